@@ -1,0 +1,58 @@
+Imports System.Net
+Imports System.Xml.XPath
+Imports System.Text
+
+Public Class Cache
+    Private ConnErr As String
+    Private _ErrorCode As Integer
+    Private ServerURL As String
+    Private Web As New WebClient
+    Private Auth As NetworkCredential
+    Public ReadOnly Property ConnectionError As String
+        Get
+            Return ConnErr
+        End Get
+    End Property
+    Public ReadOnly Property ErrorCode As Integer
+        Get
+            Return _ErrorCode
+        End Get
+    End Property
+    ''' <summary>
+    ''' Returns True whenever the status page downloads, whatever its contents. A WebException
+    ''' returns False with ConnErr set. Any other exception falls through to the default False with
+    ''' ConnErr left Nothing.
+    ''' </summary>
+    Public Function CanConnectAsynch() As Boolean
+
+        ' Cleared first so that an earlier failure is not reported after a later success.
+        ConnErr = Nothing
+        Try
+            Dim StatusPage As Byte() = Web.DownloadData(New Uri(ServerURL))
+            Dim isBusy As Boolean = False
+            Dim pageContents As String = Encoding.ASCII.GetString(StatusPage)
+            If UCase(pageContents).Contains("<BACKUP>INPROGRESS</BACKUP>") Then
+                isBusy = True
+            Else
+                isBusy = False
+            End If
+            Return True
+        Catch e As WebException
+            ConnErr = e.Message.ToString
+            If e.Message.Contains("(401)") Then ConnErr = "Invalid Username or Password"
+            If e.Message.Contains("(404)") Then ConnErr = "Invalid URL"
+            Return False
+        Catch ex As Exception
+        End Try
+
+    End Function
+    Public Sub New(url As String, uid As String, pwd As String)
+        Try
+            ServerURL = url
+            Auth = New NetworkCredential(uid, pwd)
+            Web.Credentials = Auth
+        Catch ex As Exception
+            Helpers.ShowEx(ex, False, Nothing)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,71 @@
+Partial Class FertilizerBlending
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonLookupAccount As System.Windows.Forms.Button
+    Friend WithEvents ComboAccount As System.Windows.Forms.ComboBox
+    Friend WithEvents Data As BelmeNia.data
+    Friend WithEvents Account_masterBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Account_masterTableAdapter As BelmeNia.dataTableAdapters.account_masterTableAdapter
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ComboCrop As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TextAcres As System.Windows.Forms.TextBox
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageBlends As System.Windows.Forms.TabPage
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TabPageProducts As System.Windows.Forms.TabPage
+    Friend WithEvents TabPagePricing As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageBatches As System.Windows.Forms.TabPage
+    Friend WithEvents ButtonClose As System.Windows.Forms.Button
+    Friend WithEvents ButtonSave As System.Windows.Forms.Button
+    Friend WithEvents TextBlendComments As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridFormula As System.Windows.Forms.DataGridView
+
+    Friend WithEvents TextRec11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec10 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec9 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextRec0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents i9 As System.Windows.Forms.Label
+    Friend WithEvents i8 As System.Windows.Forms.Label
+    Friend WithEvents i7 As System.Windows.Forms.Label
+    Friend WithEvents i6 As System.Windows.Forms.Label
+    Friend WithEvents i5 As System.Windows.Forms.Label
+    Friend WithEvents i4 As System.Windows.Forms.Label
+    Friend WithEvents i3 As System.Windows.Forms.Label
+    Friend WithEvents i2 As System.Windows.Forms.Label
+    Friend WithEvents i1 As System.Windows.Forms.Label
+    Friend WithEvents i0 As System.Windows.Forms.Label
+    Friend WithEvents i11 As System.Windows.Forms.Label
+    Friend WithEvents i10 As System.Windows.Forms.Label
+    Friend WithEvents ButtonCalc As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TextPoundsPerAcre As System.Windows.Forms.TextBox
+    Friend WithEvents Formula_masterBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Formula_masterTableAdapter As BelmeNia.dataTableAdapters.formula_masterTableAdapter
+    Friend WithEvents Crop_masterBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Crop_masterTableAdapter As BelmeNia.dataTableAdapters.crop_masterTableAdapter
+    Friend WithEvents Formula_detailBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Formula_detailTableAdapter As BelmeNia.dataTableAdapters.formula_detailTableAdapter
+    Friend WithEvents fd_seqmix As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents fd_seqprint As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Farm_masterBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Farm_masterTableAdapter As BelmeNia.dataTableAdapters.farm_masterTableAdapter
+    Friend WithEvents Field_masterBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Field_masterTableAdapter As BelmeNia.dataTableAdapters.field_masterTableAdapter
+    Friend WithEvents ErrPro As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ButtonClearField As System.Windows.Forms.Button
+    Friend WithEvents ButtonClearFarm As System.Windows.Forms.Button
+
+End Class

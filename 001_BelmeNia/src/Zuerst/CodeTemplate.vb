@@ -1,0 +1,32 @@
+Imports BelmeNia
+Namespace Global.Zuerst
+''' <summary>
+''' Holds shared helpers; the properties are write-only, so callers set them and only this module's
+''' code reads the fields.
+''' </summary>
+Module CodeTemplate
+
+    Dim Err As Helpers.ErrorWriter
+    Dim Settings As Helpers.Settings
+    Dim ProcLog As Helpers.ProcessLog
+
+    Public WriteOnly Property ErrorWriter() As Helpers.ErrorWriter
+        Set(value As Helpers.ErrorWriter)
+            Err = value
+        End Set
+    End Property
+
+    Public WriteOnly Property MySettings() As Helpers.Settings
+        Set(value As Helpers.Settings)
+            Settings = value
+        End Set
+    End Property
+
+    Public WriteOnly Property ProcessLog() As Helpers.ProcessLog
+        Set(value As Helpers.ProcessLog)
+            ProcLog = value
+        End Set
+    End Property
+
+End Module
+End Namespace
