@@ -39,6 +39,7 @@ Public Class Cache
             Return True
         Catch e As WebException
             ConnErr = e.Message.ToString
+            If TypeOf e.Response Is HttpWebResponse Then _ErrorCode = CType(e.Response, HttpWebResponse).StatusCode
             If e.Message.Contains("(401)") Then ConnErr = "Invalid Username or Password"
             If e.Message.Contains("(404)") Then ConnErr = "Invalid URL"
             Return False
@@ -46,6 +47,36 @@ Public Class Cache
         End Try
 
     End Function
+    ''' <summary>
+    ''' The main window's check of the status page, the same check as CanConnectAsynch.
+    ''' </summary>
+    Public Function CanConnect() As Boolean
+        Return CanConnectAsynch()
+    End Function
+    ''' <summary>
+    ''' Signs in to the Edge web server at url for the library. Its login page answers with the
+    ''' session id that the Edge pages take as pid, kept in PublicParms.edgeToken.
+    ''' </summary>
+    Public Function EdgeConnect(url As String, uid As String, pwd As String, library As String) As Boolean
+        ConnErr = Nothing
+        Try
+            Web.Credentials = New NetworkCredential(uid, pwd)
+            Helpers.PublicParms.edgeToken = Web.DownloadString(String.Format("{0}/U0/login.php?lib={1}", url, library)).Trim
+            Return True
+        Catch e As WebException
+            ConnErr = e.Message
+            Return False
+        End Try
+    End Function
+    ''' <summary>
+    ''' The main window passes its flags as the last argument; this class does not use them.
+    ''' </summary>
+    Public Sub New(url As String, uid As String, pwd As String, debug As Boolean)
+        Me.New(url, uid, pwd)
+    End Sub
+    Public Sub New(uid As String, pwd As String, edge As Boolean, debug As Boolean)
+        Me.New(Nothing, uid, pwd)
+    End Sub
     Public Sub New(url As String, uid As String, pwd As String)
         Try
             ServerURL = url
