@@ -50,7 +50,7 @@ Public Class CompanyHeader
         End Get
     End Property
 
-    Public Sub New(ByVal billthru As Int64)
+    Public Sub New(Optional ByVal billthru As Int64 = 0)
         Dim da As New dataTableAdapters.company_infoTableAdapter
         Dim table As New data.company_infoDataTable
         Dim row As data.company_infoRow

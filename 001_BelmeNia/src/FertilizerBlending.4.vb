@@ -94,7 +94,7 @@ Partial Public Class FertilizerBlending
                 Dim _printer As New BlendPrinter
                 _printer.BlendNumber = bid
                 _printer.Account = ComboAccount.SelectedValue
-                _printer.Analysis = ga.l
+                _printer.Analysis = ga.FormattedData
                 _printer.BatchSize = TextBatchSize.Text
                 _printer.BatchType = ComboBatchType.SelectedIndex
                 _printer.BatchUnit = ComboBatchUnit.SelectedIndex

@@ -483,7 +483,7 @@ Partial Public Class FertilizerBlending
 
             ga.Calculate(LabelTP.Text)
             ' Commas in the analysis string become spaces in the window title.
-            Text = String.Format("Fertilizer Blending | Analysis: {0}", Replace(ga.l(), ",", " "))
+            Text = String.Format("Fertilizer Blending | Analysis: {0}", Replace(ga.FormattedData(), ",", " "))
             ' Water and clay are fractions shown as percents, so 0.125 displays as 12.50.
             LabelWater.Text = FormatNumber(ga.Water * 100, 2)
             LabelClay.Text = FormatNumber(ga.Clay * 100, 2)

@@ -537,7 +537,7 @@ Public Class GeneralSettings
                 ' decimals, which CInt rounds to even, for example "2.5" becomes 2 and "3.5"
                 ' becomes 4.
                 .LocInv = CInt(TextInvLoc.Text)
-                .LocInvRange = CInt(TextInvLocRange.Text)
+                .LocInvRange = TextInvLocRange.Text
                 .LocSales = CInt(TextSalesLoc.Text)
                 .LocSalesTax = CInt(TextLocSalesTax.Text)
                 .EnergyShowOnlyLocTaxes = CheckTaxesByLocation.Checked

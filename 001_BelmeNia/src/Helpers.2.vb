@@ -302,7 +302,7 @@ Partial Module Helpers
                 dr("pi_item") = item
                 dr("pi_loc") = 0
                 dr("pi_pricetype") = ""
-                If (My.Settings.inventoryLocationRange.Contains(",") And (Not My.Settings.ShowPriceLevelsForSalesLoc And Not My.Settings.EnergyShowOnlyLocTaxes)) Then
+                If (My.Settings.LocInvRange.Contains(",") And (Not My.Settings.ShowPriceLevelsForSalesLoc And Not My.Settings.EnergyShowOnlyLocTaxes)) Then
                     Dim arr() As String = range.Split(",")
                     For Each ss As String In arr
                         ' Each entry in the range must be numeric. A non-numeric entry throws

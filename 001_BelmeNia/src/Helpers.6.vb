@@ -3,8 +3,6 @@ Imports System.Threading
 Imports System.IO
 
 Module Helpers
-    Public fCN10, fCN10b As Font
-    Public jL, jC, jR As StringFormat
 
     ''' <summary>
     ''' Prints today's end-of-day report for the configured driver and truck. It has a

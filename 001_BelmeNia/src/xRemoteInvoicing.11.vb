@@ -37,12 +37,12 @@ Partial Public Class xRemoteInvoicing
             Dim loc As Long
             ' Only the first entry of a comma list is used as the location. "3,5,7" gives 3, and a
             ' single value is converted as it stands.
-            If My.Settings.inventoryLocationRange.Contains(",") Then
+            If My.Settings.LocInvRange.Contains(",") Then
                 Dim locations() As String
-                locations = My.Settings.inventoryLocationRange.Split(",")
+                locations = My.Settings.LocInvRange.Split(",")
                 loc = locations(0)
             Else
-                loc = My.Settings.inventoryLocationRange
+                loc = My.Settings.LocInvRange
             End If
             ' tax_codes is keyed on code and location. The inventory location is tried first, then
             ' LocSales, and with no match at either the result is empty.

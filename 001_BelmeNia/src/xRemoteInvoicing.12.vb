@@ -208,11 +208,11 @@ Partial Public Class xRemoteInvoicing
                     priceType = tankAdapter.PriceType(CInt(ComboAccount.SelectedValue), CInt(ComboTank.SelectedValue))
                     ' "3,5" gives location 3, and a single value is used as is. A non-numeric
                     ' value throws, and the outer Catch reports it.
-                    If My.Settings.inventoryLocationRange.Contains(",") Then
-                        locations = My.Settings.inventoryLocationRange.Split(","c)
+                    If My.Settings.LocInvRange.Contains(",") Then
+                        locations = My.Settings.LocInvRange.Split(","c)
                         location = CLng(locations(0))
                     Else
-                        location = CLng(My.Settings.inventoryLocationRange)
+                        location = CLng(My.Settings.LocInvRange)
                     End If
                     If Not IsNothing(levelItemAdapter.UnitPrice(priceType, CInt(location), CStr(ComboItem.SelectedValue))) Then
                         unitPrice = levelItemAdapter.UnitPrice(priceType, CInt(location), CStr(ComboItem.SelectedValue)).Value
@@ -377,11 +377,11 @@ Partial Public Class xRemoteInvoicing
             ' Comparing to Nothing is true for both Nothing and "".
             If taxCode = Nothing Then
                 Dim location As Long
-                If My.Settings.inventoryLocationRange.Contains(",") Then
-                    Dim locations As String() = My.Settings.inventoryLocationRange.Split(","c)
+                If My.Settings.LocInvRange.Contains(",") Then
+                    Dim locations As String() = My.Settings.LocInvRange.Split(","c)
                     location = CLng(locations(0))
                 Else
-                    location = CLng(My.Settings.inventoryLocationRange)
+                    location = CLng(My.Settings.LocInvRange)
                 End If
                 If ComboTank.Enabled Then
                     taxCode = Helpers.TaxCode(CStr(ComboItem.SelectedValue), CInt(location), CLng(ComboAccount.SelectedValue), CInt(ComboTank.SelectedValue))
@@ -411,11 +411,11 @@ Partial Public Class xRemoteInvoicing
         Try
             If taxCode = Nothing Then
                 Dim location As Long
-                If My.Settings.inventoryLocationRange.Contains(",") Then
-                    Dim locations As String() = My.Settings.inventoryLocationRange.Split(","c)
+                If My.Settings.LocInvRange.Contains(",") Then
+                    Dim locations As String() = My.Settings.LocInvRange.Split(","c)
                     location = CLng(locations(0))
                 Else
-                    location = CLng(My.Settings.inventoryLocationRange)
+                    location = CLng(My.Settings.LocInvRange)
                 End If
                 taxCode = Helpers.TaxCode(_prod, CInt(location), CLng(ComboAccount.SelectedValue), 0)
             End If

@@ -17,7 +17,7 @@ Namespace My
             Try
                 ' Check for availability of a network connection and
                 ' an update and shows a dialog if true
-                If connstat And CheckForUpdates And Not UpdateShown Then
+                If connstat And My.Settings.CheckForUpdates And Not UpdateShown Then
                     If My.Application.IsNetworkDeployed And My.Application.Deployment.CheckForUpdate Then
                         UpdateForm.ShowDialog()
                     End If

@@ -2636,18 +2636,6 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property inventoryLocationRange() As String
-            Get
-                Return CType(Me("inventoryLocationRange"),String)
-            End Get
-            Set
-                Me("inventoryLocationRange") = value
-            End Set
-        End Property
-        
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
         Public Property InventoryTransferItems() As Boolean
             Get
@@ -3105,9 +3093,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property LocInvRange() As Integer
+        Public Property LocInvRange() As String
             Get
-                Return CType(Me("LocInvRange"),Integer)
+                Return CType(Me("LocInvRange"),String)
             End Get
             Set
                 Me("LocInvRange") = value

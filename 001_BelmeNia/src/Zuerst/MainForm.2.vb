@@ -674,6 +674,8 @@ Partial Public Class MainForm
             AROpenWorkordesToolStripMenuItem.Visible = (Settings.AldeRiaVersion = "8.1")
 
             isEnergyPC = myAuth.AuthEnergy
+            EnableEnergy = isEnergyPC
+            EnableAgronomy = myAuth.AuthAgronomy
 
 
 
