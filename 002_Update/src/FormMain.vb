@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 
 Public Class FormMain
 
-  Private Const host As String = "ftp://updates.example"
+  Private Shared ReadOnly host As String = My.Settings.FtpServer
   Private Const username As String = "USERNAME"
   Private Const password As String = "PASSWORD"
 
@@ -161,6 +161,7 @@ Public Class FormMain
 
     'set the title bar text
     Me.Text = "BelmeNia Updates"
+    QueryRelease()
 
   End Sub
 

@@ -18,7 +18,7 @@ Public Class FormUpdate2
     Dim _database As String
     Dim _releaseUpdates As String = "http://docs.example/ead_updates.htm"
     Dim _betaUpdates As String = "http://docs.example/ead_updates_beta.htm"
-    Dim _prevUpdates As String = "http://docs.example/ead_previous.htm"
+    Dim _prevUpdates As String = My.Settings.DocsServer & "/ead_previous.htm"
     Private _currentFile As Integer = 0
     Private _maxFiles As Integer = 0
     Private _filename As String
@@ -76,10 +76,10 @@ Public Class FormUpdate2
             canGetUpdates = False
         End If
 
-        Me.WebBrowser.Url = New Uri("https://updates.example:10090/apc/ead/rlsDocs/ead_updates.htm")
+        Me.WebBrowser.Url = New Uri(My.Settings.UpdateServer & "/apc/ead/rlsDocs/ead_updates.htm")
 
-        _releaseUpdates = "https://updates.example:10090/apc/ead/rlsDocs/ead_updates.htm"
-        _betaUpdates = "https://updates.example:10090/apc/ead/rlsDocs/ead_updates_beta.htm"
+        _releaseUpdates = My.Settings.UpdateServer & "/apc/ead/rlsDocs/ead_updates.htm"
+        _betaUpdates = My.Settings.UpdateServer & "/apc/ead/rlsDocs/ead_updates_beta.htm"
 
         Try
             Dim x = Process.GetProcessesByName("BelmeNia")
@@ -300,7 +300,7 @@ Public Class FormUpdate2
             DataSet.Tables("update_scripts").Rows.Clear()
 
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
-            Dim requestURL As String = "https://updates.example:10090/edgev81/prod/pub/apc.php?package=ead&type=version"
+            Dim requestURL As String = My.Settings.UpdateServer & "/edgev81/prod/pub/apc.php?package=ead&type=version"
 
             Dim request As WebRequest = WebRequest.Create(requestURL)
             Dim response As WebResponse = Nothing
@@ -321,9 +321,9 @@ Public Class FormUpdate2
                 reader.Close()
                 If cv.build > String.Format("{0}.{1}", My.Application.Info.Version.Major, My.Application.Info.Version.Minor) Then
                     If _autoUpdate Then
-                        requestURL = "https://updates.example:10090/edgev81/prod/pub/apc.php?package=eadi&type=files"
+                        requestURL = My.Settings.UpdateServer & "/edgev81/prod/pub/apc.php?package=eadi&type=files"
                     Else
-                        requestURL = "https://updates.example:10090/edgev81/prod/pub/apc.php?package=ead&type=files"
+                        requestURL = My.Settings.UpdateServer & "/edgev81/prod/pub/apc.php?package=ead&type=files"
                     End If
 
                     request = WebRequest.Create(requestURL)

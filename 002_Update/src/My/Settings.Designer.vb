@@ -65,6 +65,42 @@ Namespace My
                 Me("EADdBaseVersion") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:10090")>  _
+        Public Property UpdateServer() As String
+            Get
+                Return CType(Me("UpdateServer"),String)
+            End Get
+            Set
+                Me("UpdateServer") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:10090")>  _
+        Public Property DocsServer() As String
+            Get
+                Return CType(Me("DocsServer"),String)
+            End Get
+            Set
+                Me("DocsServer") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://127.0.0.1:2121")>  _
+        Public Property FtpServer() As String
+            Get
+                Return CType(Me("FtpServer"),String)
+            End Get
+            Set
+                Me("FtpServer") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
