@@ -142,16 +142,29 @@ Public Class Document
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Each page is drawn on a 200 dpi bitmap and printed as one image. Drawn straight on Mono's
+    ''' printer surface, text is placed in points rather than hundredths of an inch and lands off
+    ''' its line.
+    ''' </summary>
     Private Sub OnPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-        For Each v As Object() In pages(printing)
-            Select Case v(0)
-                Case "image" : e.Graphics.DrawImage(v(1), v(2), v(3), v(4), v(5))
-                Case "line" : e.Graphics.DrawLine(v(1), v(2), v(3), v(4), v(5))
-                Case "rectangle" : e.Graphics.DrawRectangle(v(1), v(2), v(3), v(4), v(5))
-                Case "text" : e.Graphics.DrawString(v(1), v(2), v(3), v(4), v(5), v(6))
-                Case "box" : e.Graphics.DrawString(v(1), v(2), v(3), v(4), v(5))
-            End Select
-        Next
+        Using b As New Bitmap(e.PageBounds.Width * 2, e.PageBounds.Height * 2)
+            b.SetResolution(200, 200)
+            Using g As Graphics = Graphics.FromImage(b)
+                g.Clear(Color.White)
+                g.ScaleTransform(2, 2)
+                For Each v As Object() In pages(printing)
+                    Select Case v(0)
+                        Case "image" : g.DrawImage(v(1), v(2), v(3), v(4), v(5))
+                        Case "line" : g.DrawLine(v(1), v(2), v(3), v(4), v(5))
+                        Case "rectangle" : g.DrawRectangle(v(1), v(2), v(3), v(4), v(5))
+                        Case "text" : g.DrawString(v(1), v(2), v(3), v(4), v(5), v(6))
+                        Case "box" : g.DrawString(v(1), v(2), v(3), v(4), v(5))
+                    End Select
+                Next
+            End Using
+            e.Graphics.DrawImage(b, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
+        End Using
         printing += 1
         e.HasMorePages = printing < pages.Count
     End Sub
