@@ -1,0 +1,87 @@
+Option Strict Off
+Option Explicit On
+
+Namespace dataTableAdapters
+
+    Partial Public Class tank_master2TableAdapter
+        Inherits Global.System.ComponentModel.Component
+
+        Private _adapter As Global.System.Data.OleDb.OleDbDataAdapter
+        Private _connection As Global.System.Data.OleDb.OleDbConnection
+        Private _commandCollection() As Global.System.Data.OleDb.OleDbCommand
+        Private _clearBeforeFill As Boolean = True
+
+        Protected Friend ReadOnly Property Adapter() As Global.System.Data.OleDb.OleDbDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter()
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+
+        Friend ReadOnly Property Connection() As Global.System.Data.OleDb.OleDbConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection()
+                End If
+                Return Me._connection
+            End Get
+        End Property
+
+        Protected ReadOnly Property CommandCollection() As Global.System.Data.OleDb.OleDbCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection()
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set(ByVal value As Boolean)
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+
+        Private Sub InitConnection()
+            Me._connection = New Global.System.Data.OleDb.OleDbConnection()
+            Me._connection.ConnectionString = Global.BelmeNia.My.MySettings.Default.dataConnectionString
+        End Sub
+
+        Private Sub InitAdapter()
+            Me._adapter = TableAdapterHelper.CreateAdapter(Me.Connection, New data.tank_master2DataTable())
+        End Sub
+
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tm_discount FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tm_po FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer")}
+        End Sub
+
+        Public Overloads Overridable Function Fill_Account_Tank(ByVal dataTable As data.tank_master2DataTable, ByVal tm_account As Integer, ByVal tm_tank As Integer) As Integer
+            Me.Adapter.SelectCommand = TableAdapterHelper.SetValues(Me.CommandCollection(0), tm_account, tm_tank)
+            If (Me.ClearBeforeFill = True) Then
+                dataTable.Clear()
+            End If
+            Return Me.Adapter.Fill(dataTable)
+        End Function
+
+        Public Overloads Overridable Function TankDiscount(ByVal tm_account As Integer, ByVal tm_tank As Integer) As Global.System.Nullable(Of Integer)
+            Return TableAdapterHelper.ToNullable(Of Integer)(TableAdapterHelper.ExecuteScalar(TableAdapterHelper.SetValues(Me.CommandCollection(1), tm_account, tm_tank)))
+        End Function
+
+        Public Overloads Overridable Function TankPO(ByVal tm_account As Integer, ByVal tm_tank As Integer) As Object
+            Return TableAdapterHelper.ExecuteScalar(TableAdapterHelper.SetValues(Me.CommandCollection(2), tm_account, tm_tank))
+        End Function
+
+        Public Overloads Overridable Function Update(ByVal dataTable As data.tank_master2DataTable) As Integer
+            Return Me.Adapter.Update(dataTable)
+        End Function
+    End Class
+
+End Namespace
