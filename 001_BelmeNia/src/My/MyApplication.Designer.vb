@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.BelmeNia.MainAPC
+            Me.MainForm = Global.Zuerst.MainForm
         End Sub
     End Class
 End Namespace

@@ -18,7 +18,7 @@ Namespace My
                 ' Check for availability of a network connection and
                 ' an update and shows a dialog if true
                 If connstat And My.Settings.CheckForUpdates And Not UpdateShown Then
-                    If My.Application.IsNetworkDeployed And My.Application.Deployment.CheckForUpdate Then
+                    If UpdateIsAvailable() Then
                         UpdateForm.ShowDialog()
                     End If
                 End If
@@ -32,6 +32,15 @@ Namespace My
                 UpdateForm.Dispose()
             End Try
         End Sub
+
+        ''' <summary>
+        ''' The ClickOnce check stands in a method of its own: where the runtime has no ClickOnce
+        ''' (Mono's System.Deployment is empty), it then fails only here, inside the caller's Try,
+        ''' and only when the check is asked for.
+        ''' </summary>
+        Private Function UpdateIsAvailable() As Boolean
+            Return My.Application.IsNetworkDeployed And My.Application.Deployment.CheckForUpdate
+        End Function
 
     End Class
 End Namespace

@@ -50,7 +50,7 @@ Partial Public Class MainForm
     End Sub
     Private Sub BlendingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BlendingToolStripMenuItem.Click
         'Sub to open the Agronomy Orders window
-        Dim ordersWin As New Agronomy.AgronomyOrders
+        Dim ordersWin As New FertilizerBlending
         With ordersWin
             .ErrorWriter = Err
             .MySettings = Settings
@@ -134,6 +134,17 @@ Partial Public Class MainForm
             custMaint.Dispose()
         End Try
     End Sub
+    Private Sub DeliveryInvoicingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeliveryInvoicingToolStripMenuItem.Click
+        'Sub to open the delivery and invoicing window
+        Dim invoicingWin As New xRemoteInvoicing
+        With invoicingWin
+            .ErrorWriter = Err
+            .MySettings = Settings
+            .ProcessLog = procLog
+            .MdiParent = Me
+            .Show()
+        End With
+    End Sub
     Private Sub DownloadContainerDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadDataToolStripMenuItem.Click
         'Sub to load Container Sync from ALIENRFID file
         Dim contSync As New Agronomy.ContainerSync
@@ -194,7 +205,7 @@ Partial Public Class MainForm
     End Sub
     Private Sub EnergySettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnergySettingsToolStripMenuItem.Click
         'Sub to display Energy Settings Form
-        Dim mySettings As New Energy.Settings
+        Dim mySettings As New EnergySettings
         With mySettings
             .MySettings = Settings
             .ErrorWriter = Err
@@ -282,7 +293,7 @@ Partial Public Class MainForm
     End Sub
     Private Sub FuelDispatchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuelDispatchToolStripMenuItem.Click
         'Sub to open fuel dispatch window
-        Dim fuelDispatchWin As New Energy.FuelDispatch
+        Dim fuelDispatchWin As New FuelDispatch
         With fuelDispatchWin
             .MdiParent = Me
             .ErrorWriter = Err
@@ -444,10 +455,10 @@ Partial Public Class MainForm
                 Dim sDirectory As String = String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "emf")
                 Dim xDirectory As String = String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "xml")
                 If System.IO.Directory.Exists(sDirectory) Then
-                    DataCache.XMLGeneration.CleanUpEMF(sDirectory)
+                    XMLGeneration.CleanUpEMF(sDirectory)
                 End If
                 If System.IO.Directory.Exists(xDirectory) Then
-                    DataCache.XMLGeneration.CleanUpXML(xDirectory)
+                    XMLGeneration.CleanUpXML(xDirectory)
                 End If
             End If
 
@@ -689,7 +700,7 @@ Partial Public Class MainForm
             If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & "\settings.xml") Then
                 'check for existing settings file if none found then show the settings manager
                 Settings.CreateDefaultSettings()
-                Dim settingsWindow As New SettingsManager
+                Dim settingsWindow As New GeneralSettings
                 With settingsWindow
                     .ErrorWriter = Err
                     .MySettings = Settings

@@ -84,7 +84,7 @@ Partial Public Class MainForm
 
   Private Sub SettingsAgronomyToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem1.Click
     If GrantAccess() Then
-      With New Agronomy.Settings
+      With New AgronomySettings
         .ErrorWriter = Err
         .MySettings = Settings
         .ProcessLog = ProcLog
@@ -141,7 +141,7 @@ Partial Public Class MainForm
 
   Private Sub SettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem.Click
     If GrantAccess() Then
-      With New Helpers.SettingsManager
+      With New GeneralSettings
         .ErrorWriter = Err
         .MySettings = Settings
         .ProcessLog = ProcLog
@@ -153,7 +153,7 @@ Partial Public Class MainForm
 
   Private Sub SettingsToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsSeedToolStripMenuItem.Click
     If GrantAccess() Then
-      With New Agronomy.Settings
+      With New AgronomySettings
         .ErrorWriter = Err
         .MySettings = Settings
         .ProcessLog = ProcLog
@@ -185,7 +185,7 @@ Partial Public Class MainForm
     End With
   End Sub
   Private Sub TankMaintenanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TankMaintenanceToolStripMenuItem.Click
-    With New Energy.TankMaintenance
+    With New TankMaintenance
       .ErrorWriter = Err
       .MySettings = Settings
       .ProcessLog = ProcLog
@@ -216,8 +216,8 @@ Partial Public Class MainForm
   Sub ConnCheck()
 
     Try
-      Dim DC As DataCache.Cache
-      DC = New DataCache.Cache(Settings.RequestXMLPost, _
+      Dim DC As Cache
+      DC = New Cache(Settings.RequestXMLPost, _
                                Helpers.PublicParms.iSeriesUsername, _
                                Helpers.PublicParms.iSeriesPassword, _
                                False)

@@ -189,7 +189,7 @@ Partial Public Class MainForm
         Dim url As String
         If Me.Settings.AldeRiaVersion = "8.1" Then
             If Me.Settings.EdgeURL <> "" Then
-                Dim edge As New DataCache.Cache(Helpers.PublicParms.iSeriesUsername, Helpers.PublicParms.iSeriesPassword, True, False)
+                Dim edge As New Cache(Helpers.PublicParms.iSeriesUsername, Helpers.PublicParms.iSeriesPassword, True, False)
                 If edge.EdgeConnect(Helpers.PublicParms.edgeURL, Helpers.PublicParms.iSeriesUsername, Helpers.PublicParms.iSeriesPassword, Helpers.PublicParms.iSeriesLibrary) Then
                     Dim url1 = String.Format("{0}/U0/index_pc.php?pid={1}&trace=0", Helpers.PublicParms.edgeURL, Helpers.PublicParms.edgeToken)
                     Dim url2 = String.Format("U4/transactionEditReport.php?pid={0}&trace=0", Helpers.PublicParms.edgeToken)
@@ -217,7 +217,7 @@ Partial Public Class MainForm
         Dim url As String
         If Me.Settings.AldeRiaVersion = "8.1" Then
             If Me.Settings.EdgeURL <> "" Then
-                Dim edge As New DataCache.Cache(Helpers.PublicParms.iSeriesUsername, Helpers.PublicParms.iSeriesPassword, True, False)
+                Dim edge As New Cache(Helpers.PublicParms.iSeriesUsername, Helpers.PublicParms.iSeriesPassword, True, False)
                 If edge.EdgeConnect(Helpers.PublicParms.edgeURL, Helpers.PublicParms.iSeriesUsername, Helpers.PublicParms.iSeriesPassword, Helpers.PublicParms.iSeriesLibrary) Then
                     Dim url1 = String.Format("{0}/U0/index_pc.php?pid={1}&trace=0", Helpers.PublicParms.edgeURL, Helpers.PublicParms.edgeToken)
                     Dim url2 = String.Format("U0/runcmd.php?pid={0}&trace=0&cmd=U4WKR1CL", Helpers.PublicParms.edgeToken)
