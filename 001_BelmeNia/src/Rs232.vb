@@ -38,6 +38,9 @@ Public Class Rs232
     ''' Size of the input buffer; 0 keeps the port's own.
     ''' </summary>
     Public Property BufferSize As Integer
+    ''' <summary>
+    ''' Bytes that would raise a receive event; this class raises none and only keeps the value.
+    ''' </summary>
     Public Property RxBufferThreshold As Integer = 1
 
     Public Property Rts() As Boolean
@@ -114,7 +117,6 @@ Public Class Rs232
         comm = New SerialPort("COM" & Port, BaudRate, CType(Parity, IO.Ports.Parity), DataBit, CType(StopBit, StopBits))
         comm.Encoding = OneByte
         If BufferSize > 0 Then comm.ReadBufferSize = BufferSize
-        If RxBufferThreshold > 0 Then comm.ReceivedBytesThreshold = RxBufferThreshold
         comm.RtsEnable = _rts
         comm.DtrEnable = _dtr
         comm.Open()

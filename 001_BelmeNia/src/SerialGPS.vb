@@ -54,13 +54,13 @@ Public Class SerialGPS
     Public Sub Open()                                   'open serial ports
         Try
             ' The port number comes from My.Settings.GPSCommPort.
-            comm = My.Computer.Ports.OpenSerialPort("COM" & My.Settings.GPSCommPort)
+            comm = New IO.Ports.SerialPort("COM" & My.Settings.GPSCommPort)
             ' ReadLine waits up to ten seconds for a line; the TimeoutException ends up in
             ' timer_tick's Catch.
             comm.ReadTimeout = 10000
             With comm
                 .BaudRate = rate
-                .DataBits = 9
+                .DataBits = 8
                 .Parity = IO.Ports.Parity.None
                 .StopBits = IO.Ports.StopBits.One
             End With
@@ -141,6 +141,7 @@ Public Class SerialGPS
                 Case Else                                   'Nobody benefits from a hard error report plus it will stop the program.  Report 0 and allow the program to continue.
                     ret = 0
             End Select
+            If dir = "S" Or dir = "W" Then ret = -CDbl(ret) 'south and west are negative
             Return ret                                      'NMEA string allow for the use of 90 degrees (pole to pole)
         Else
             Return 0                                        'if no lat or long was submitted send back 0
@@ -168,9 +169,9 @@ Public Class SerialGPS
         ' remaining lines are skipped for this tick.
         tempStrg = output.Split(ControlChars.Cr)            'batch could be long 9 to 12 lines or more.  Lines are formed with CR+LF.  Cr removed to allow multiple lines to be parsed (otherwise only the first string would be processed)
         For cntr = 0 To UBound(tempStrg)
-            ' Characters 4 to 6 hold the sentence type after "$" and the two-letter talker ID, so
+            ' Characters 3 to 5 hold the sentence type after "$" and the two-letter talker ID, so
             ' $GPGGA and $GNGGA both match.
-            If tempStrg(cntr).Substring(4, 3) = "GGA" Then  'Checking string identifer (GGA)
+            If tempStrg(cntr).Substring(3, 3) = "GGA" Then  'Checking string identifer (GGA)
                 tempStrg2 = Split(tempStrg(cntr), ",")      'Split into an array of comman delimited values ($GPGGA	0=GGA String)
                 ' A GGA sentence has 15 comma fields, the checksum being attached to the last one.
                 ' Any other count is ignored.

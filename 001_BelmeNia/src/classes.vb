@@ -148,6 +148,7 @@ Public Class GPS
                 Case Else
                     cLatLong = 0
             End Select
+            If dir = "S" Or dir = "W" Then cLatLong = -CDbl(cLatLong)
         Else
             cLatLong = 0
         End If
