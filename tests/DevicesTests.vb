@@ -31,8 +31,37 @@ Public Class DevicesTests
 
     <Fact>
     Public Sub TestPortFindsTheStandInPortAndNotAMissingOne()
-        Assert.True(Rs232.IsPortAvailable(DeviceLines.Epson))
-        Assert.False(Rs232.IsPortAvailable(DeviceLines.Missing))
+        UI.AnswerMessages()
+        Using f As New SetupEpson
+            f.Show()
+            UI.Pump()
+            For Each port As Integer In {DeviceLines.Epson, DeviceLines.Missing}
+                f.ComboEpsonComm.SelectedValue = CStr(port)
+                Handler(f, "LinkTestGPSPort_LinkClicked")
+                UI.Pump()
+            Next
+        End Using
+        Assert.Equal({": Comm 44 is available and ready to use.", ": Comm 49 is unavailable." & vbNewLine & "Please try another comm port or contact support for assistance."},
+                     UI.Messages.Select(Function(m) m.Substring(m.IndexOf(":"))))
+    End Sub
+
+    <Fact>
+    Public Sub SetupGpsLiveTestShowsWhatTheReceiverSends()
+        UI.AnswerMessages()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Using f As New SetupGPS
+            f.Show()
+            UI.Pump()
+            f.ComboGPSComm.SelectedValue = CStr(DeviceLines.Gps)
+            f.ComboGPSBaud.SelectedValue = "4800"
+            f.TextGPSBuffer.Text = "100"
+            f.CheckDebug.Checked = False
+            f.ButtonOpen.PerformClick()
+            UI.Pump(4500)
+            Assert.Contains(",4304.3860,N,08924.0720,W,", f.TextOutput.Text)
+            f.ButtonClose.PerformClick()
+        End Using
+        Assert.Empty(UI.Messages)
     End Sub
 
     <Fact>
@@ -54,6 +83,66 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub GpsReadsThePositionWithWestNegative()
+        Dim receiver As New GPS With {.CommPort = DeviceLines.Gps, .BaudRate = 4800, .Buffer = 300}
+        receiver.Open()
+        Try
+            Assert.True(receiver.Connected)
+            Dim until As Date = Now.AddSeconds(20)
+            Do While receiver.Latitude = 0 And Now < until
+                Threading.Thread.Sleep(200)
+            Loop
+            Assert.Equal(43.0731, receiver.Latitude, 4)
+            Assert.Equal(-89.4012, receiver.Longitude, 4)
+        Finally
+            receiver.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LcDeliveryGivesTheGallonsTheNodeTestReads()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.LCMeters = 1
+        BelmeNia.My.MySettings.Default.LCQtyType = "Net"
+        With EnergyHelpers.IntL
+            .OpenConnection(1, 1)
+            .MagGal(1, 2.5, "N")
+            .StartPump(1, 0)
+            Threading.Thread.Sleep(3000)
+            .StopPump(1)
+        End With
+        Using f As New newLCSetup
+            f.Show()
+            UI.Pump()
+            Handler(f, "ButtonConfigureLC_Click")
+            UI.Pump()
+        End Using
+        Assert.Contains("LC node test results: Node #1: 2.5", UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub MidcomDeliveryGivesTheGallonsMeasured()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.MidcomInterface = "Smartlink"
+        Dim meter As New Midcom With {.CommPort = DeviceLines.Midcom, .BaudRate = 9600}
+        meter.Open()
+        Try
+            Assert.True(meter.Connected)
+            meter.StartTicket(0, 2)
+            Threading.Thread.Sleep(2500)
+            meter.StopTicket()
+            Threading.Thread.Sleep(1500)
+            Assert.True(meter.MeterTicketPrinted)
+            meter.GetInfo(1)
+            Assert.NotEqual(0.0, meter.TicketNumber)
+            Assert.Equal(2.0, meter.QuantityGross)
+            Assert.Equal(2.0, meter.QuantityNet)
+        Finally
+            meter.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ECountDeliveryGivesTheGallonsMeasured()
         UI.AnswerMessages()
         Dim meter As New eCount With {.CommPort = DeviceLines.ECount, .BaudRate = 9600}
@@ -70,6 +159,31 @@ Public Class DevicesTests
             meter.Close()
         End Try
         Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub EpsonReportLandsInThePrintersFile()
+        UI.AnswerMessages()
+        Dim printout As String = "COM" & DeviceLines.Epson & ".txt"
+        File.Delete(printout)
+        With BelmeNia.My.MySettings.Default
+            .EpsonCommPort = DeviceLines.Epson
+            .EpsonBaudRate = 9600
+            .EpsonPrintCompany = False
+            .EnergyDriver = "7"
+        End With
+        Using f As New DriverDeliveries
+            f.DateTimeStart.Value = #6/1/2024#
+            f.DateTimeEnd.Value = #6/8/2024#
+            f.PrintEDDR()
+        End Using
+        Threading.Thread.Sleep(1000)
+        Assert.StartsWith("DRIVER DELIVERIES REPORT" & vbCrLf & #6/1/2024#.ToShortDateString & " to " & #6/8/2024#.ToShortDateString & vbCrLf & vbCrLf &
+                          "DRIVER  " & New String(" "c, 23) & "7" & vbCrLf, File.ReadAllText(printout))
+    End Sub
+
+    Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
+        f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, Nothing})
     End Sub
 
 End Class

@@ -41,7 +41,7 @@ Public Class SetupGPS
             With Comm
                 .Port = ComboGPSComm.SelectedValue
                 .BaudRate = ComboGPSBaud.SelectedValue
-                .DataBit = 9
+                .DataBit = 8
                 .Parity = Rs232.DataParity.Parity_None
                 .StopBit = Rs232.DataStopBit.StopBit_1
                 .Timeout = 1000
@@ -258,7 +258,7 @@ Public Class SetupGPS
 
     ''' <summary>
     ''' Converts NMEA ddmm.mmmm or dddmm.mmmm to decimal degrees as a string. Example: 4807.038 with
-    ''' "N" gives "48" and 7.038 / 60 = 0.1173, so "48.1173".
+    ''' "N" gives "48" and 7.038 / 60 = 0.1173, so "48.1173"; south and west come out negative.
     ''' </summary>
     Private Function cLatLong(ByVal coord As Double, Optional dir As String = Nothing) As String
         'convert degrees and minutes (ddmm.mmmm) to decimal degrees
@@ -274,7 +274,7 @@ Public Class SetupGPS
                     Dim m = CDbl(coor.Substring(2, Len(coor) - 2)) / 60
                     Dim mstr = Split(m, ".")
                     Dim m2 = mstr(1)
-                    Return (d & "." & m2)
+                    Return If(dir = "S" Or dir = "W", "-", "") & d & "." & m2
 
                 Case 5   'ddddd
                     ' Example: 12311.12 gives "123" and 11.12 / 60 = 0.185333..., so
@@ -283,7 +283,7 @@ Public Class SetupGPS
                     Dim m = CDbl(coor.Substring(3, Len(coor) - 3)) / 60
                     Dim mstr = Split(m, ".")
                     Dim m2 = mstr(1)
-                    Return (d & "." & m2)
+                    Return If(dir = "S" Or dir = "W", "-", "") & d & "." & m2
 
                 Case Else
                     Return 0

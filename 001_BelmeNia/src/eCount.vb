@@ -383,9 +383,9 @@ Public Class eCount
                     End If
                 End If
             Next
-            ' Nine comma-separated fields, using net volumes when MidcomQtyType is "N" and gross
+            ' Nine comma-separated fields, using net volumes when MidcomQtyType is "Net" and gross
             ' volumes otherwise.
-            If My.Settings.MidcomQtyType = "N" Then
+            If My.Settings.MidcomQtyType = "Net" Then
                 _meterBlock = String.Format("{0}{1}{2}{1}{3}{1}{4}{1}{5}{1}{6}{1}{7}{1}{8}",
                                     sStart, ",", sStop, sTruck, sDriver, sSale, sNetVol,
                                     sPreviousNet, sNetTotal)
