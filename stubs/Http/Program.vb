@@ -1,6 +1,7 @@
 ' Stands in for the web services the programs call on their hosts, on 127.0.0.1:
 ' the update web service (apc.php: a package's build and its file list, read from the files
-' of the folder it serves) and the files of that folder for download.
+' of the folder it serves), the files of that folder for download, and the status page of the
+' iSeries XML service (UXMLREQ.PGM).
 ' Start: Http.exe [port] [folder], by default 10090 and /srv/ftp/apcupdate (the update tree
 ' that the FTP stand-in serves too). Each route is one entry in Routes, named by the last
 ' part of the path it answers; any other path is a file under the folder.
@@ -12,7 +13,8 @@ Module Program
     Private ReadOnly Json As New JavaScriptSerializer
 
     Private ReadOnly Routes As New Dictionary(Of String, Func(Of HttpListenerContext, String))(StringComparer.OrdinalIgnoreCase) From {
-        {"apc.php", AddressOf UpdateService}
+        {"apc.php", AddressOf UpdateService},
+        {"UXMLREQ.PGM", AddressOf XMLService}
     }
 
     Sub Main(args As String())
@@ -69,6 +71,22 @@ Module Program
                     .version = If(FileVersion(f)?.ToString(), ""), .filesize = f.Length})})
         End Select
         Throw New FileNotFoundException("No type " & context.Request.QueryString("type"))
+    End Function
+
+    ' UXMLREQ.PGM: the iSeries XML service. A GET is its status page, which tells whether a
+    ' backup is in progress (none is, on the stand-in). Only the iSeries users of users.txt beside
+    ' Http.exe (a user name and its password a line) are let in; anyone else gets 401, as from
+    ' the iSeries.
+    Private Function XMLService(context As HttpListenerContext) As String
+        Dim header = If(context.Request.Headers("Authorization"), "")
+        Dim login = If(header.StartsWith("Basic "), Text.Encoding.UTF8.GetString(Convert.FromBase64String(header.Substring(6))).Split({":"c}, 2), {})
+        Dim users = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "users.txt")).Select(Function(l) l.Split({" "c}, 2))
+        If login.Length < 2 OrElse Not users.Any(Function(u) u.Length = 2 AndAlso String.Equals(u(0), login(0), StringComparison.OrdinalIgnoreCase) AndAlso u(1) = login(1)) Then
+            context.Response.StatusCode = 401
+            context.Response.AddHeader("WWW-Authenticate", "Basic realm=""iSeries""")
+            Return "Not authorized"
+        End If
+        Return "<STATUS><BACKUP>NONE</BACKUP></STATUS>"
     End Function
 
     Private Function FileVersion(f As FileInfo) As Version

@@ -1,0 +1,299 @@
+Imports System.Reflection
+Imports BelmeNia
+
+''' <summary>
+''' The iSeries XML service's stand-in (stubs/Http) on a port of its own, started for these tests
+''' unless it answers already. Its user is DRIVER1, password truck1 (stubs/Http/users.txt).
+''' </summary>
+Public Class XMLServiceStandIn
+    Implements IDisposable
+
+    Public Const Url As String = "http://127.0.0.1:10093/uwebxml/UXMLREQ.PGM"
+    Public Const Down As String = "http://127.0.0.1:10094/uwebxml/UXMLREQ.PGM"
+    Private ReadOnly standIn As Process
+
+    Public Sub New()
+        Try
+            Using client As New Net.Sockets.TcpClient("127.0.0.1", 10093)
+            End Using
+            Exit Sub
+        Catch ex As Net.Sockets.SocketException
+        End Try
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Http", "bin", "Http.exe")
+        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 10093", exe)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn.StandardOutput.ReadLine()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If standIn IsNot Nothing Then standIn.Kill()
+    End Sub
+
+End Class
+
+''' <summary>
+''' The main window, started as the program starts it, with the dialogs it opens answered by their
+''' Name while the test waits.
+''' </summary>
+Public Class ShellTests
+    Implements IClassFixture(Of XMLServiceStandIn), IDisposable
+
+    Private Shared ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+    Private WithEvents Answerer As New Timer With {.Interval = 100}
+    Private ReadOnly Answers As New Dictionary(Of String, Action(Of Form))
+    Private ReadOnly Seen As New List(Of String)
+    Private main As Zuerst.MainForm
+
+    Public Sub New()
+        File.Delete(Path.Combine(Folder, "LSD.xml"))
+        If Not File.Exists(Path.Combine(Folder, "settings.xml")) Then Call New Helpers.Settings().CreateDefaultSettings()
+        BelmeNia.My.MySettings.Default.iseriesXMLPath = XMLServiceStandIn.Url
+        Helpers.PublicParms.isConnected = False
+        Answers("KeyCreator") = Sub(f) f.DialogResult = DialogResult.Cancel
+        Answers("Login") = Sub(f) LogIn(f, "driver1", "truck1")
+        UI.AnswerMessages()
+        Answerer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Helpers.PublicParms.isConnected = False
+        If main IsNot Nothing AndAlso Not main.IsDisposed Then main.Close()
+        main?.Dispose()
+        UI.Pump()
+        Answerer.Stop()
+    End Sub
+
+    Private Sub Answerer_Tick(sender As Object, e As EventArgs) Handles Answerer.Tick
+        Answerer.Stop()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            Dim answer As Action(Of Form) = Nothing
+            If f.Modal AndAlso f.Visible AndAlso Answers.TryGetValue(f.Name, answer) Then
+                Seen.Add(f.Name)
+                answer(f)
+            End If
+        Next
+        Answerer.Start()
+    End Sub
+
+    Private Shared Sub LogIn(f As Form, user As String, password As String)
+        f.Controls("TextUsername").Text = user
+        f.Controls("TextPassword").Text = password
+        f.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Function Start() As Zuerst.MainForm
+        main = New Zuerst.MainForm
+        main.Show()
+        UI.Pump(2000)
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Runs a menu handler of the main window, as its menu item does once the licence shows it.
+    ''' </summary>
+    Private Sub Click(handler As String)
+        main.GetType.GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+        UI.Pump()
+    End Sub
+
+    Private Shared Sub SaveLSD(table As String, ParamArray rows()() As Object)
+        Dim lsd As New DataCache.LSD
+        For Each row In rows
+            lsd.Tables(table).Rows.Add(row)
+        Next
+        lsd.WriteXml(Path.Combine(Folder, "LSD.xml"), XmlWriteMode.IgnoreSchema)
+    End Sub
+
+    <Fact>
+    Public Sub FirstStartOpensGeneralSettingsAndCancelThereEndsTheProgram()
+        File.Delete(Path.Combine(Folder, "settings.xml"))
+        For Each made In {"sigs", "xml", "scale"}
+            If Directory.Exists(Path.Combine(Folder, made)) Then Directory.Delete(Path.Combine(Folder, made), True)
+        Next
+        Answers("GeneralSettings") = Sub(f) f.DialogResult = DialogResult.Cancel
+
+        Start()
+
+        Assert.Equal({"KeyCreator", "GeneralSettings"}, Seen.Take(2))
+        Assert.Contains(UI.Messages, Function(m) m.Contains("BelmeNia requires that you complete the setup process.  The program will now quit."))
+        Assert.False(main.Visible)
+        Assert.True(File.Exists(Path.Combine(Folder, "settings.xml")))
+        For Each made In {"sigs", "xml", "scale"}
+            Assert.True(Directory.Exists(Path.Combine(Folder, made)), made)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheLicenceRefusesAKeyAndTheModuleMenusStayHidden()
+        Answers("KeyCreator") = Sub(f)
+                                    f.Controls("TextKey").Text = "1234-5678"
+                                    CType(f.Controls("ButtonRegister"), Button).PerformClick()
+                                    f.DialogResult = DialogResult.Cancel
+                                End Sub
+        Start()
+
+        Assert.Contains("Licence Key: The licence key is not valid.", UI.Messages)
+        For Each item In {main.AgronomyToolStripMenuItem, main.SeedToolStripMenuItem, main.ContainerTrackingToolStripMenuItem,
+                          main.EnergyToolStripMenuItem, main.FeedToolStripMenuItem, main.GrainToolStripMenuItem,
+                          main.PointOfSaleToolStripMenuItem, main.InterfacesToolStripMenuItem}
+            Assert.False(item.Available, item.Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LoginKeepsTheUserAndTheStatusBarTellsWhetherTheServiceAnswers()
+        Start()
+
+        Assert.Equal("DRIVER1", Helpers.PublicParms.iSeriesUsername)
+        Assert.Equal("truck1", Helpers.PublicParms.iSeriesPassword)
+        Assert.Equal("DRIVER1", main.ToolStripUser.Text)
+        Assert.Equal("Connected", main.ToolStripConnStatus.Text)
+        Assert.Contains(main.MdiChildren, Function(f) TypeOf f Is DataCache.BackgroundDataTransfer)
+
+        BelmeNia.My.MySettings.Default.iseriesXMLPath = XMLServiceStandIn.Down
+        Click("LoginOrChangeUserToolStripMenuItem_Click")
+        Assert.Equal("Disconnected", main.ToolStripConnStatus.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPasswordAsksForTheLoginAgain()
+        Dim logins As Integer = 0
+        Answers("Login") = Sub(f)
+                               logins += 1
+                               If logins = 1 Then LogIn(f, "driver1", "wrong") Else f.DialogResult = DialogResult.Cancel
+                           End Sub
+        Start()
+
+        Assert.Equal(2, logins)
+        Assert.Equal("Disconnected", main.ToolStripConnStatus.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AboutListsTheProgramsAssemblies()
+        Dim files As New List(Of String)
+        Answers("About") = Sub(f)
+                               files.AddRange(CType(f, Zuerst.About).Data.Tables("file_master").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("fm_filename"))))
+                               f.Close()
+                           End Sub
+        Start()
+        Click("AboutToolStripMenuItem_Click")
+
+        Assert.Contains("Suite.dll", files)
+        Assert.DoesNotContain("MySql.Data.dll", files)
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub HelpOpensSOS()
+        Start()
+        Click("AldeRiaSOSToolStripMenuItem_Click")
+
+        Dim sos = Application.OpenForms.OfType(Of Zuerst.SOS).Single
+        Assert.True(sos.Visible)
+        sos.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ResetWindowPositionsClearsTheSavedPositions()
+        Dim positions As New Helpers.Settings With {.WindowState_ScaleTicket = "10,10,400,300", .WindowState_TenderInvoice = "Maximized"}
+        Start()
+        UI.AnswerMessages(DialogResult.Yes)
+        Click("ResetWindowPositionsToolStripMenuItem_Click")
+
+        Dim saved As New Helpers.Settings
+        Assert.Equal("", saved.WindowState_ScaleTicket)
+        Assert.Equal("", saved.WindowState_TenderInvoice)
+        Assert.Contains(UI.Messages, Function(m) m.EndsWith("All window position and states have been reset."))
+    End Sub
+
+    <Fact>
+    Public Sub EachJoinedMenuItemOpensItsScreen()
+        For Each dialog In {"EnergySettings", "AgronomySettings", "GeneralSettings"}
+            Answers(dialog) = Sub(f) f.DialogResult = DialogResult.Cancel
+        Next
+        Start()
+        For Each handler In {"FuelDispatchToolStripMenuItem_Click", "TankMaintenanceToolStripMenuItem_Click",
+                             "DeliveryInvoicingToolStripMenuItem_Click", "BlendingToolStripMenuItem_Click",
+                             "EnergySettingsToolStripMenuItem_Click", "SettingsAgronomyToolStripMenuItem1_Click",
+                             "SettingsToolStripMenuItem_Click"}
+            Click(handler)
+        Next
+
+        For Each screen In {GetType(FuelDispatch), GetType(TankMaintenance), GetType(xRemoteInvoicing), GetType(FertilizerBlending)}
+            Assert.Contains(main.MdiChildren, Function(f) f.GetType Is screen)
+        Next
+        Assert.Equal({"EnergySettings", "AgronomySettings", "GeneralSettings"}, Seen.Skip(2))
+    End Sub
+
+    <Fact>
+    Public Sub ASuiteMenuItemOpensItsStandInOnce()
+        Start()
+        Click("ScaleTicketsToolStripMenuItem_Click")
+        Dim ticket = main.MdiChildren.OfType(Of Grain.ScaleTicketMaster).Single
+        Assert.Contains("Stand-in for Grain.ScaleTicketMaster", ticket.Controls("LabelStandIn").Text)
+
+        Click("ScaleTicketsToolStripMenuItem_Click")
+        Assert.Single(main.MdiChildren.OfType(Of Grain.ScaleTicketMaster))
+        Assert.Contains(UI.Messages, Function(m) m.Contains("Only one active scale ticket is permitted."))
+    End Sub
+
+    <Fact>
+    Public Sub CtrlTShowsTheTestMenuAndPrintInvoiceFindsTheCachedInvoice()
+        SaveLSD("transaction_master", {7L, 1001L, 55, #3/4/2026#, True})
+        Dim printed As Boolean
+        Answers("InvoiceTest") = Sub(f)
+                                     Dim screen = CType(f, Zuerst.InvoiceTest)
+                                     screen.TextInvoice.Text = If(printed, "56", "55")
+                                     screen.TextCustomer.Text = "1001"
+                                     screen.DateTimeInvdate.Value = #3/4/2026 10:30:00 AM#
+                                     screen.Radio1UP.Checked = True
+                                     screen.ButtonPrint.PerformClick()
+                                     printed = screen.IsDisposed
+                                     If Not printed Then screen.Close()
+                                 End Sub
+        Start()
+        main.GetType.GetMethod("MainForm_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, New KeyEventArgs(Keys.Control Or Keys.T)})
+        Assert.True(main.DesignToolStripMenuItem.Available)
+        Assert.True(Helpers.isDebug)
+
+        Click("PrintInvoiceToolStripMenuItem_Click")
+        Assert.True(printed)
+        Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("Invoice not found"))
+
+        Click("PrintInvoiceToolStripMenuItem_Click")
+        Assert.Contains("Invoice Not Found: Invoice not found, please try again", UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub TestSuggestAppendCountsTheCachedCustomersAndFindsOneByName()
+        SaveLSD("customer_master", Enumerable.Range(1, 95000).Select(Function(i) New Object() {CLng(i), "TEST ACCOUNT " & i}).ToArray)
+        Start()
+        Click("TestSuggestAppendToolStripMenuItem_Click")
+        UI.Pump(3000)
+
+        Dim screen = Application.OpenForms.OfType(Of Zuerst.TestSuggestAppend).Single
+        Assert.Contains(UI.Messages, Function(m) m.EndsWith("There are 95000 records in the customer master file."))
+        screen.TextBox1.Text = "TEST ACCOUNT 4711"
+        screen.GetType.GetMethod("TextBox1_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {screen.TextBox1, New KeyEventArgs(Keys.Enter)})
+        Assert.Equal("4711", screen.TextBox2.Text)
+        screen.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExitWithUnsentTransactionsCountsDownBeforeClosing()
+        SaveLSD("transaction_master", {8L, 1001L, 57, Date.Today, False})
+        Dim countdown As String = Nothing
+        Answers("WaitForSynch") = Sub(f)
+                                      UI.Pump(1200)
+                                      countdown = f.Controls.Find("LabelStatus", True)(0).Text
+                                      f.DialogResult = DialogResult.OK
+                                  End Sub
+        Start()
+        Assert.True(Helpers.isConnected)
+        Click("ExitToolStripMenuItem_Click")
+
+        Assert.Equal({"WaitForSynch"}, Seen.Skip(2))
+        Assert.Equal("Closing in 29 seconds...", countdown)
+        Assert.False(main.Visible)
+    End Sub
+
+End Class
