@@ -76,7 +76,7 @@ Partial Public Class InventoryMaintenance
 
     End Sub
 
-    Private Sub ButtonCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonCancel_Click(sender As Object, e As EventArgs) Handles ButtonCancel.Click
         Try
             ClearFilter()
             Item_masterTableAdapter.Fill(Data.item_master)
@@ -146,7 +146,7 @@ Partial Public Class InventoryMaintenance
         ' report. Otherwise one report goes to the thermal printer if one is set and not
         ' suppressed, and to the standard printer if not.
         If CheckPrintNS.Enabled = True And CheckPrintNS.Checked = True Then
-            If My.Settings.EnableLC = True Then EnergyHelpers.PrintEEOD(DateTimeEOD.Value.ToShortDateString(), True)
+            If My.Settings.EnableLC = True Then EnergyHelpers.PrintLEOD(DateTimeEOD.Value.ToShortDateString(), True)
             If My.Settings.EnableEpson = True Then EnergyHelpers.PrintEEOD(DateTimeEOD.Value.ToShortDateString(), True)
         Else
             If My.Settings.ThermalPrinter <> "" And My.Settings.noEodToThermal = False Then

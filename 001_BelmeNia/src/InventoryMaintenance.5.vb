@@ -183,9 +183,9 @@ Partial Public Class InventoryMaintenance
             Doc.Add("SIGNATURE: ____________________________________  DATE: ______________ ", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL)
 
             ' Output goes to PDF only when end-of-day saving is on, the report order includes
-            ' CheckInventory, and the form was not opened from "main". Every other case takes the
+            ' Inventory, and the form was not opened from "main". Every other case takes the
             ' normal print path below.
-            If (My.Settings.EODSaveRepots And My.Settings.EODReportOrder.Contains("CheckInventory") And _caller <> "main") Then
+            If (My.Settings.EODSaveRepots And My.Settings.EODReportOrder.Contains("Inventory") And _caller <> "main") Then
             ' The name joins the literal title, the driver setting and today's date as yyyyMMdd,
             ' separated by " - ". Two saves by the same driver on the same day produce the same
             ' name.

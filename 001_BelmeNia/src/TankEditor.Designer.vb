@@ -53,6 +53,7 @@ Partial Class TankEditor
         Me.TabPage2 = New System.Windows.Forms.TabPage()
         Me.ButtonEdit = New System.Windows.Forms.Button()
         Me.ButtonAdd = New System.Windows.Forms.Button()
+        Me.ButtonDelete = New System.Windows.Forms.Button()
         Me.DataGridAppliances = New System.Windows.Forms.DataGridView()
         Me.ta_appliance = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.ta_desc = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -337,6 +338,7 @@ Partial Class TankEditor
         '
         Me.TabPage2.Controls.Add(Me.ButtonEdit)
         Me.TabPage2.Controls.Add(Me.ButtonAdd)
+        Me.TabPage2.Controls.Add(Me.ButtonDelete)
         Me.TabPage2.Controls.Add(Me.DataGridAppliances)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
@@ -363,6 +365,15 @@ Partial Class TankEditor
         Me.ButtonAdd.TabIndex = 1
         Me.ButtonAdd.Text = "&Add"
         Me.ButtonAdd.UseVisualStyleBackColor = True
+        '
+        'ButtonDelete
+        '
+        Me.ButtonDelete.Location = New System.Drawing.Point(173, 231)
+        Me.ButtonDelete.Name = "ButtonDelete"
+        Me.ButtonDelete.Size = New System.Drawing.Size(75, 23)
+        Me.ButtonDelete.TabIndex = 3
+        Me.ButtonDelete.Text = "&Delete"
+        Me.ButtonDelete.UseVisualStyleBackColor = True
         '
         'DataGridAppliances
         '
@@ -540,6 +551,7 @@ Partial Class TankEditor
     Friend WithEvents DataGridAppliances As System.Windows.Forms.DataGridView
     Friend WithEvents ButtonEdit As System.Windows.Forms.Button
     Friend WithEvents ButtonAdd As System.Windows.Forms.Button
+    Friend WithEvents ButtonDelete As System.Windows.Forms.Button
     Friend WithEvents ta_appliance As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ta_desc As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ta_galperday As System.Windows.Forms.DataGridViewTextBoxColumn

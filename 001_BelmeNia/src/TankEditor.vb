@@ -147,7 +147,9 @@ Public Class TankEditor
         End If
     End Sub
 
-    Private Sub ButtonDelete_Click(sender As Object, e As EventArgs)
-
+    Private Sub ButtonDelete_Click(sender As Object, e As EventArgs) Handles ButtonDelete.Click
+        ' The row is only marked deleted here; Save removes it from the database and Cancel keeps it.
+        If DataGridAppliances.SelectedRows.Count = 0 Then Exit Sub
+        data.tank_appliances.Rows.Find(New Object() {acct, tank, DataGridAppliances.SelectedRows(0).Cells("ta_appliance").Value}).Delete()
     End Sub
 End Class
