@@ -7,13 +7,13 @@ Imports BelmeNia
 Public Class DeviceLines
     Implements IDisposable
 
-    Public Const Gps As Integer = 41, Midcom As Integer = 42, ECount As Integer = 43, Epson As Integer = 44, Missing As Integer = 49
+    Public Const Gps As Integer = 41, Midcom As Integer = 42, ECount As Integer = 43, Epson As Integer = 44, Neptune As Integer = 45, Missing As Integer = 49
     Private ReadOnly standIn As Process
 
     Public Sub New()
         If Rs232.IsPortAvailable(Gps) Then Exit Sub
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Devices", "bin", "Devices.exe")
-        Dim args As String = String.Format("""{0}"" . gps:{1}:43.0731,-89.4012 midcom:{2} ecount:{3} epson:{4}", exe, Gps, Midcom, ECount, Epson)
+        Dim args As String = String.Format("""{0}"" . gps:{1}:43.0731,-89.4012 midcom:{2} ecount:{3} epson:{4} neptune:{5}", exe, Gps, Midcom, ECount, Epson, Neptune)
         standIn = Process.Start(New ProcessStartInfo("mono", args) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
         Assert.Equal("ready", standIn.StandardOutput.ReadLine())
     End Sub
@@ -180,6 +180,27 @@ Public Class DevicesTests
         Threading.Thread.Sleep(1000)
         Assert.StartsWith("DRIVER DELIVERIES REPORT" & vbCrLf & #6/1/2024#.ToShortDateString & " to " & #6/8/2024#.ToShortDateString & vbCrLf & vbCrLf &
                           "DRIVER  " & New String(" "c, 23) & "7" & vbCrLf, File.ReadAllText(printout))
+    End Sub
+
+    <Fact>
+    Public Sub NeptuneReportLandsInTheRegistersPrintout()
+        UI.AnswerMessages()
+        Dim printout As String = "COM" & DeviceLines.Neptune & ".txt"
+        File.Delete(printout)
+        With BelmeNia.My.MySettings.Default
+            .NeptuneCommPort = DeviceLines.Neptune
+            .NeptuneBaudRate = 9600
+            .EpsonPrintCompany = False
+        End With
+        Using f As New DriverDeliveries
+            f.Show()
+            UI.Pump()
+            f.DateTimeStart.Value = #6/1/2024#
+            f.DateTimeEnd.Value = #6/8/2024#
+            f.PrintNDDR()
+        End Using
+        Threading.Thread.Sleep(500)
+        Assert.StartsWith("DRIVER DELIVERIES REPORT" & vbCrLf & #6/1/2024#.ToShortDateString & " to " & #6/8/2024#.ToShortDateString & vbCrLf, File.ReadAllText(printout))
     End Sub
 
     Private Shared Sub Handler(ByVal f As Form, ByVal name As String)

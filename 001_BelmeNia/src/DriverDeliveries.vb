@@ -73,6 +73,9 @@ Public Class DriverDeliveries
             ' box; FillData is called explicitly below instead. The date pickers are not covered
             ' by this flag.
             isLoading = True
+            ' The Neptune register's port, as its setup saves it.
+            SerialPort.PortName = "COM" & My.Settings.NeptuneCommPort
+            SerialPort.BaudRate = My.Settings.NeptuneBaudRate
             TextBoxDriver.Text = My.Settings.EnergyDriver
             ' An empty saved driver falls back to all drivers.
             If TextBoxDriver.Text = "" Then TextBoxDriver.Text = "0"

@@ -18,7 +18,7 @@ Partial Module Helpers
         Try
             ' Port name and baud rate are read from settings on every print. A changed setting
             ' takes effect on the next call without restarting.
-            cPort.PortName = My.Settings.NeptuneCommPort
+            cPort.PortName = "COM" & My.Settings.NeptuneCommPort
             cPort.BaudRate = My.Settings.NeptuneBaudRate
 
             If cPort.IsOpen = False Then

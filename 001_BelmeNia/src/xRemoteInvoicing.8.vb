@@ -219,6 +219,8 @@ Partial Public Class xRemoteInvoicing
 
     Private Sub EnableNeptune()
         Try
+            SerialPort.PortName = "COM" & My.Settings.NeptuneCommPort
+            SerialPort.BaudRate = My.Settings.NeptuneBaudRate
             SerialPort.Open()
             If SerialPort.IsOpen Then
                 ButtonStartNeptune.Enabled = True
