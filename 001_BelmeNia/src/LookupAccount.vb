@@ -4,9 +4,10 @@
 ''' </summary>
 Public Class LookupAccount
 
-    Private acct As Long
+    Private acct As Integer
 
-    Public ReadOnly Property AcctNumber() As Long
+    ''' <summary>The account number, of am_account's type, so the callers' account lists can select it.</summary>
+    Public ReadOnly Property AcctNumber() As Integer
         Get
             Return acct
         End Get
@@ -52,7 +53,7 @@ Public Class LookupAccount
 
     Private Sub SelectAccount()
         If DataGridAccounts.SelectedRows.Count = 0 Then Exit Sub
-        acct = CLng(DataGridAccounts.SelectedRows(0).Cells("am_account").Value)
+        acct = CInt(DataGridAccounts.SelectedRows(0).Cells("am_account").Value)
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 

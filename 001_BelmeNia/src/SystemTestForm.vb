@@ -45,7 +45,7 @@ Public Class SystemTestForm
 
                 If dt.Rows.Count <> 0 Then
                     ' When this selects a row, SelectedIndexChanged loads that account's tanks.
-                    Me.ComboAccount.SelectedValue = Me.ComboAccount.Text
+                    Me.ComboAccount.SelectedValue = CInt(Me.ComboAccount.Text)
                 Else
                     ErrPro.SetError(ComboAccount, "The account number you entered could not be found.")
                 End If

@@ -61,9 +61,9 @@ Public Class TankMaintenance
                 If IsNumeric(Me.ComboAccount.Text) Then
                     Me.Account_masterTableAdapter.Fill_Account(dt, CInt(Me.ComboAccount.Text))
                     If dt.Rows.Count <> 0 Then
-                        ' Matches against am_account in the list loaded at form load; the
+                        ' Matches against am_account, a number, in the list loaded at form load; the
                         ' resulting index change reloads the tanks and clears this error.
-                        Me.ComboAccount.SelectedValue = Me.ComboAccount.Text
+                        Me.ComboAccount.SelectedValue = CInt(Me.ComboAccount.Text)
                     Else
                         Me.ErrPro.SetError(Me.ComboAccount, "The account number you entered could not be found.")
                     End If
