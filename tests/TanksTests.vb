@@ -8,6 +8,9 @@ Public Class TanksTests
 
     Public Sub New()
         Db.Reset()
+        failure = Nothing
+        ' Settings start at their defaults, whatever another run kept.
+        BelmeNia.My.MySettings.Default.Reset()
         BelmeNia.My.MySettings.Default.dataConnectionString = Db.Local
         For Each statement As String In {
             "INSERT INTO account_master (am_account, am_display, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1001, 'ANDERSON FARMS', '12 Elm Rd', 'Ames', 'IA', 50010, '515-555-0101')",
@@ -26,6 +29,10 @@ Public Class TanksTests
             "INSERT INTO item_balance (ib_item, ib_loc, ib_balance) VALUES ('LP', 0, 1000)",
             "INSERT INTO item_balance (ib_item, ib_loc, ib_balance) VALUES ('DSL', 0, 500)"}
             Db.Execute(Db.Local, statement)
+        Next
+        ' Yesterday's end of day, which today's balances start from.
+        For Each item In {({"LP", "PROPANE", 1000}), ({"DSL", "DIESEL", 500})}
+            Db.Execute(Db.Local, "INSERT INTO inventory_balance (ie_date, ie_item, ie_desc, ie_previous, ie_loaded, ie_unloaded, ie_delivered, ie_computed, ie_actual) VALUES (?, ?, ?, 0, 0, 0, 0, ?, ?)", Today.AddDays(-1), item(0), item(1), item(2), item(2))
         Next
         BelmeNia.My.MySettings.Default.EnergyAllowTankCheck = True
         BelmeNia.My.MySettings.Default.EnergyAllowTankEdit = True
@@ -71,23 +78,160 @@ Public Class TanksTests
     End Sub
 
     <Fact>
-    Public Sub AnAccountNumberTypedIntoTankMaintenancePicksTheAccount()
+    Public Sub ATankCheckOpensForTheChosenTankAndKeepsTheLeakTest()
         UI.AnswerMessages()
         Using f As New TankMaintenance
             f.Show()
             UI.Pump()
-            f.ComboAccount.Text = "1002"
-            f.GetType.GetMethod("ComboAccount_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+            f.ComboAccount.SelectedValue = 1001
+            f.ComboTank.SelectedValue = 1
             UI.Pump()
-            Assert.Equal(1002, CInt(f.ComboAccount.SelectedValue))
+            OnDialog(Of TankCheck)(Sub(check)
+                                       Assert.Equal("ANDERSON FARMS|1 HOUSE TANK", check.LabelAccount.Text & "|" & check.LabelTank.Text)
+                                       check.CheckLeak.Checked = True
+                                       check.DateLeak.Value = #5/1/2026#
+                                       check.DateLeak.Checked = True
+                                       check.TextMeter.Text = "M-7"
+                                       check.ButtonSave.PerformClick()
+                                   End Sub)
+            f.ButtonTankCheck.PerformClick()
+            If failure IsNot Nothing Then Throw failure
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("True|2026-05-01|M-7|1", Fields("SELECT tm_okleaktest, tm_dateleaktest, tm_meter, tm_modified FROM tank_master WHERE tm_account = 1001 AND tm_tank = 1"))
+        Assert.Equal("20260501", Fields("SELECT tm_lastLeakTest FROM tank_master2 WHERE tm_account = 1001 AND tm_tank = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub AForcedLeakTestIsNotSavedWithoutItsDate()
+        UI.AnswerMessages()
+        Using check As New TankCheck With {.AccountNumber = 1001, .TankNumber = 2, .ForceLeakTest = True}
+            check.Show()
+            UI.Pump()
+            Assert.False(check.ButtonCancel.Enabled)
+            check.ButtonSave.PerformClick()
+            UI.Pump()
+            Assert.Equal({"BelmeNia: A leak test is required for this tank."}, UI.Messages)
+            Assert.Null(Fields("SELECT tm_tank FROM tank_master2 WHERE tm_account = 1001 AND tm_tank = 2"))
+            check.DateLeak.Value = #5/2/2026#
+            check.DateLeak.Checked = True
+            check.ButtonSave.PerformClick()
+        End Using
+        Assert.Equal("20260502", Fields("SELECT tm_lastLeakTest FROM tank_master2 WHERE tm_account = 1001 AND tm_tank = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownAccountNumberIsMarkedNotFound()
+        Using f As New TankMaintenance
+            f.Show()
+            UI.Pump()
+            f.ComboAccount.Text = "9999"
+            Handler(f, "ComboAccount_LostFocus")
+            Assert.Equal("The account number you entered could not be found.", f.ErrPro.GetError(f.ComboAccount))
+            f.ComboAccount.Text = "1002"
+            Handler(f, "ComboAccount_LostFocus")
+            UI.Pump()
+            Assert.Equal("", f.ErrPro.GetError(f.ComboAccount))
+            Assert.Equal(1002, f.ComboAccount.SelectedValue)
             Assert.Equal(1, f.ComboTank.Items.Count)
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ReceiveAndUnloadInventoryIsSavedAsOneTransaction()
+        UI.AnswerMessages()
+        Using f As New InventoryMaintenance
+            f.Show()
+            UI.Pump()
+            f.TextVendor.Text = "ACME GAS"
+            f.TextInvoice.Text = "INV-9"
+            f.ComboItemIR.SelectedValue = "LP"
+            f.TextQtyIR1.Text = "300"
+            f.ButtonAddIR.PerformClick()
+            f.ComboItemIR.SelectedValue = "DSL"
+            f.TextQtyIR1.Text = "50"
+            f.ButtonUnload.PerformClick()
+            UI.Pump()
+            f.ButtonSaveIR.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1|PROPANE|300|1300|ACME GAS|INV-9", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance, ir_vendor, ir_invoice FROM inventory_received WHERE ir_item = 'LP'"))
+        Assert.Equal("1|DIESEL|-50|450", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance FROM inventory_received WHERE ir_item = 'DSL'"))
+    End Sub
+
+    <Fact>
+    Public Sub EndOfDayKeepsTheCountAndPrintsTheReport()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.EnergyPrintCopies = 1
+        BelmeNia.My.MySettings.Default.EnergyPrintDefault = True
+        Dim printed As Integer = PrintJobs()
+        Using f As New InventoryMaintenance
+            f.Show()
+            f.TabControl1.SelectedTab = f.TabPage2
+            UI.Pump()
+            f.ComboItemEOD.SelectedValue = "LP"
+            UI.Pump()
+            Assert.Equal("1,000.00", f.TextBalanceEOD.Text)
+            f.TextQtyEOD.Text = "950"
+            f.ButtonAddEOD.PerformClick()
+            f.ButtonSaveEOD.PerformClick()
+            UI.Pump()
+            f.ButtonPrintEOD.PerformClick()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("PROPANE|1000|1000|950", Fields("SELECT ie_desc, ie_previous, ie_computed, ie_actual FROM inventory_balance WHERE ie_item = 'LP' AND ie_date = ?", Today))
+        Assert.Equal("950", Fields("SELECT ib_balance FROM item_balance WHERE ib_item = 'LP' AND ib_loc = 0"))
+        Assert.Equal(printed + 1, PrintJobs(printed))
+    End Sub
+
+    <Fact>
+    Public Sub ABillOfLadingPrintsForASavedTransaction()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.EnergyPrintCopies = 1
+        BelmeNia.My.MySettings.Default.EnergyPrintDefault = True
+        Db.Execute(Db.Local, "INSERT INTO inventory_received (ir_date, ir_transaction, ir_item, ir_seq, ir_desc, ir_invoice, ir_vendor, ir_qty, ir_balance) VALUES (?, 1, 'LP', 1, 'PROPANE', 'INV-9', 'ACME GAS', 300, 1300)", Today)
+        Dim printed As Integer = PrintJobs()
+        Using f As New InventoryMaintenance
+            f.Show()
+            UI.Pump()
+            f.ComboTran.SelectedIndex = 0
+            UI.Pump()
+            Assert.Equal("&Reprint", f.ButtonPrintIR.Text)
+            f.ButtonPrintIR.PerformClick()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal(printed + 1, PrintJobs(printed))
+    End Sub
+
+    <Fact>
+    Public Sub AnItemCellEditIsSaved()
+        UI.AnswerMessages()
+        Using f As New InventoryMaintenance
+            f.Show()
+            f.TabControl1.SelectedTab = f.TabPage3
+            UI.Pump()
+            Dim grid As DataGridView = f.Item_masterDataGridView
+            Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "LP")
+            grid.CurrentCell = row.Cells(1)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "PROPANE HD5"
+            grid.CurrentCell = row.Cells(2)
+            UI.Pump()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("PROPANE HD5", Fields("SELECT im_desc FROM item_master WHERE im_item = 'LP'"))
+    End Sub
+
     ''' <summary>The fields of the first row, joined by "|", dates as yyyy-MM-dd.</summary>
-    Private Shared Function Fields(sql As String) As String
+    Private Shared Function Fields(sql As String, ParamArray values() As Object) As String
         Using conn = Db.Open(Db.Local), cmd = conn.CreateCommand()
             cmd.CommandText = sql
+            For Each v In values
+                Dim p = cmd.CreateParameter()
+                p.Value = v
+                cmd.Parameters.Add(p)
+            Next
             Using r = cmd.ExecuteReader()
                 If Not r.Read() Then Return Nothing
                 Return String.Join("|", Enumerable.Range(0, r.FieldCount).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("yyyy-MM-dd"), CStr(r(i)))))
@@ -96,6 +240,28 @@ Public Class TanksTests
     End Function
 
     Private Shared failure As Exception
+
+    Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
+        f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' The jobs the stand-in printer (CUPS) has finished, once there are more than before or ten
+    ''' seconds have passed.
+    ''' </summary>
+    Private Shared Function PrintJobs(Optional before As Integer = Integer.MaxValue) As Integer
+        Dim until As Date = Now.AddSeconds(10)
+        Dim count As Integer
+        Do
+            Using lpstat = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                count = lpstat.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+                lpstat.WaitForExit()
+            End Using
+            If count > before Then Exit Do
+            Threading.Thread.Sleep(500)
+        Loop While Now < until And before <> Integer.MaxValue
+        Return count
+    End Function
 
     ''' <summary>Runs act on the dialog of type T once it shows, from within its modal loop.</summary>
     Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T))

@@ -109,9 +109,10 @@ Partial Public Class InventoryMaintenance
         End Try
     End Sub
 
-    Private Sub Item_masterDataGridView_CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles Item_masterDataGridView.CellValidated
+    Private Sub Item_masterDataGridView_CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles Item_masterDataGridView.CellValidated, Item_masterDataGridView.CellValueChanged
         Try
-            ' Each validated cell is saved at once. The receive and end-of-day lists are then
+            ' Each validated cell is saved at once; Mono validates a cell before it commits the
+            ' value, so a changed value is saved too. The receive and end-of-day lists are then
             ' refreshed because item fields such as the tracking flag may have changed.
             Item_masterBindingSource.EndEdit()
             Item_masterTableAdapter.Update(Data.item_master)
