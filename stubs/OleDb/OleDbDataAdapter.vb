@@ -1,0 +1,63 @@
+' Stand-in for System.Data.OleDb (see OleDbConnection.vb): Fill and Update come from DbDataAdapter
+' and run through the stand-in's commands.
+Imports System.Data.Common
+
+Namespace Global.System.Data.OleDb
+
+    Public Class OleDbDataAdapter
+        Inherits DbDataAdapter
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(selectCommand As OleDbCommand)
+            Me.SelectCommand = selectCommand
+        End Sub
+
+        Public Sub New(selectCommandText As String, selectConnection As OleDbConnection)
+            SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
+        End Sub
+
+        Public Sub New(selectCommandText As String, selectConnectionString As String)
+            Me.New(selectCommandText, New OleDbConnection(selectConnectionString))
+        End Sub
+
+        Public Shadows Property SelectCommand As OleDbCommand
+            Get
+                Return DirectCast(MyBase.SelectCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property InsertCommand As OleDbCommand
+            Get
+                Return DirectCast(MyBase.InsertCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.InsertCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property UpdateCommand As OleDbCommand
+            Get
+                Return DirectCast(MyBase.UpdateCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.UpdateCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property DeleteCommand As OleDbCommand
+            Get
+                Return DirectCast(MyBase.DeleteCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.DeleteCommand = value
+            End Set
+        End Property
+
+    End Class
+
+End Namespace
