@@ -6,7 +6,9 @@ Namespace Global.System.Data.OleDb
     ''' <summary>The OLE DB types the code names.</summary>
     Public Enum OleDbType
         BigInt = 20
+        [Boolean] = 11
         [Char] = 129
+        Currency = 6
         [Date] = 7
         DBDate = 133
         [Decimal] = 14
@@ -14,6 +16,7 @@ Namespace Global.System.Data.OleDb
         [Integer] = 3
         VarBinary = 204
         VarChar = 200
+        VarWChar = 202
         WChar = 130
     End Enum
 
@@ -81,13 +84,14 @@ Namespace Global.System.Data.OleDb
             Get
                 If Value Is Nothing OrElse IsDBNull(Value) OrElse Not _typed Then Return Value
                 Select Case _type
-                    Case OleDb.OleDbType.Char, OleDb.OleDbType.VarChar, OleDb.OleDbType.WChar
+                    Case OleDb.OleDbType.Char, OleDb.OleDbType.VarChar, OleDb.OleDbType.WChar, OleDb.OleDbType.VarWChar
                         Dim s = CStr(Value)
                         Return If(Size > 0 AndAlso s.Length > Size, s.Substring(0, Size), s)
                     Case OleDb.OleDbType.Integer : Return CInt(Value)
                     Case OleDb.OleDbType.BigInt : Return CLng(Value)
                     Case OleDb.OleDbType.Double : Return CDbl(Value)
-                    Case OleDb.OleDbType.Decimal : Return CDec(Value)
+                    Case OleDb.OleDbType.Decimal, OleDb.OleDbType.Currency : Return CDec(Value)
+                    Case OleDb.OleDbType.Boolean : Return CBool(Value)
                     Case OleDb.OleDbType.Date, OleDb.OleDbType.DBDate : Return CDate(Value)
                     Case Else : Return Value
                 End Select
