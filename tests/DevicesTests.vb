@@ -162,6 +162,30 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub MidcomSerialDeliveryGivesTheGallonsAndMeterBlock()
+        UI.AnswerMessages()
+        With BelmeNia.My.MySettings.Default
+            .MidcomCommPort = DeviceLines.ECount
+            .MidcomBaudRate = 9600
+            .MidcomQtyType = "Net"
+        End With
+        Dim meter As New MidcomSerial
+        meter.Open()
+        Try
+            Assert.True(meter.Connected)
+            meter.StartTicket(1, 1, 2)
+            Threading.Thread.Sleep(2500)
+            meter.StopTicket()
+            meter.GetInfo()
+            Assert.Equal(2.0, meter.QuantityNet)
+            Assert.EndsWith(",GALLONS 2,GALLONS START 0.0,GALLONS FINISH 2.0", meter.MeterBlock)
+        Finally
+            meter.Close()
+        End Try
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub EpsonReportLandsInThePrintersFile()
         UI.AnswerMessages()
         Dim printout As String = "COM" & DeviceLines.Epson & ".txt"
