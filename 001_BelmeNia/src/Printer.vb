@@ -65,16 +65,26 @@ Public Class Printer
         Dim v As Object(), i As Integer
         ' Every item is drawn on a single page; there is no paging.
         e.HasMorePages = False
+        ' The page is drawn on a 200 dpi bitmap and printed as one image, as Document does: drawn
+        ' straight on Mono's printer surface, text lands in points rather than hundredths of an inch.
+        Dim b As New Bitmap(e.PageBounds.Width * 2, e.PageBounds.Height * 2)
+        b.SetResolution(200, 200)
+        Dim gr As Graphics = Graphics.FromImage(b)
+        gr.Clear(Color.White)
+        gr.ScaleTransform(2, 2)
         ' Collection indexes start at 1.
         For i = 1 To _doc.Count
             v = CType(_doc(i), Object())
             Select Case v(0)
-                Case "image" : e.Graphics.DrawImage(v(1), v(2), v(3), v(4), v(5))
-                Case "line" : e.Graphics.DrawLine(v(1), v(2), v(3), v(4), v(5))
-                Case "rectangle" : e.Graphics.DrawRectangle(v(1), v(2), v(3), v(4), v(5))
-                Case "text" : e.Graphics.DrawString(v(1), v(2), v(3), v(4), v(5), v(6))
+                Case "image" : gr.DrawImage(v(1), v(2), v(3), v(4), v(5))
+                Case "line" : gr.DrawLine(v(1), v(2), v(3), v(4), v(5))
+                Case "rectangle" : gr.DrawRectangle(v(1), v(2), v(3), v(4), v(5))
+                Case "text" : gr.DrawString(v(1), v(2), v(3), v(4), v(5), v(6))
             End Select
         Next i
+        gr.Dispose()
+        e.Graphics.DrawImage(b, 0, 0, e.PageBounds.Width, e.PageBounds.Height)
+        b.Dispose()
     End Sub
     Sub SaveImage(ByVal account As Long, ByVal invoice As Long, ByVal batch As Long, ByVal invoiceDate As Date, Optional ByVal printer As String = "", Optional ByVal copies As Integer = 1, Optional ByVal landscape As Boolean = False)
         Try
