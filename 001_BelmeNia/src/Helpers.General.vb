@@ -99,6 +99,23 @@ Partial Module Helpers
     End Sub
 
     ''' <summary>
+    ''' The tank's description from the local tank master, or an empty string.
+    ''' </summary>
+    Public Function TankDescription(ByVal account As Long, ByVal tank As Integer) As String
+        Dim ta As New dataTableAdapters.tank_masterTableAdapter
+        Dim desc As String = ""
+        Try
+            desc = ta.TankDescription(account, tank)
+            If desc Is Nothing Then desc = ""
+        Catch ex As Exception
+        Finally
+            ta.Dispose()
+        End Try
+        Return desc
+    End Function
+
+
+    ''' <summary>
     ''' Only Windows 10 and 11 are still supported; the reports save to PDF through their built-in
     ''' printer.
     ''' </summary>
@@ -185,6 +202,65 @@ Partial Module Helpers
     Public Function RemoteCertificateValidationCallback(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean
         Return True
     End Function
+
+    ''' <summary>
+    ''' Moves the next number of the range past inv: range "D" for a delivery document, "I" for an
+    ''' invoice, and the matching DeliveryNext or InvoiceNext setting. Calling it again for the
+    ''' same inv changes nothing. Returns False when the number could not be stored.
+    ''' </summary>
+    Public Function UpdateNextInvoice(ByVal inv As Long, ByVal deldoc As Boolean) As Boolean
+        Dim ta As New dataTableAdapters.invoice_rangesTableAdapter
+        Dim dt As New data.invoice_rangesDataTable
+        Try
+            Dim nxt As Integer = CInt(inv + 1)
+            ta.Fill_Type(dt, If(deldoc, "D", "I"))
+            If dt.Rows.Count > 0 Then
+                dt(0).ir_next = nxt
+                ta.Update(dt)
+            End If
+            If deldoc Then
+                My.Settings.DeliveryNext = nxt
+            Else
+                My.Settings.InvoiceNext = nxt
+            End If
+            My.Settings.Save()
+            Return True
+        Catch ex As Exception
+            ShowEx(ex, False, Nothing)
+            Return False
+        Finally
+            ta.Dispose()
+            dt.Dispose()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' E-mails the customer that the call for this tank was processed, to the address the iSeries
+    ''' keeps for the account, through the energy SMTP settings. An account without an address gets
+    ''' nothing. attachment, when given, is a file sent with the mail. Errors reach the caller.
+    ''' </summary>
+    Public Sub EmailCustomer(ByVal account As Long, ByVal tank As Integer, ByVal invoice As Long, ByVal conn As OleDbConnection, ByVal attachment As String)
+        Dim address As String
+        Using cmd As New OleDbCommand("SELECT CSEADR FROM U4CSTMR WHERE CSCNO = ?", conn)
+            cmd.Parameters.Add("CSCNO", OleDbType.BigInt).Value = account
+            address = Trim(CStr(If(cmd.ExecuteScalar, "")))
+        End Using
+        If address = "" Then Exit Sub
+
+        Using mail As New MailMessage(My.Settings.emailFromAddress, address)
+            mail.Subject = String.Format("{0} - Delivery for account {1}", My.Settings.CoName, account)
+            mail.Body = String.Format("Your call for tank {0} {1} has been processed.", tank, TankDescription(account, tank))
+            If invoice <> 0 Then mail.Body &= String.Format("{0}Invoice # {1}", vbCrLf, invoice)
+            mail.Body &= String.Format("{0}{0}{1}{0}{2}", vbCrLf, My.Settings.CoName, My.Settings.CoPhone)
+            If attachment <> Nothing AndAlso File.Exists(attachment) Then mail.Attachments.Add(New Attachment(attachment))
+            Using smtp As New SmtpClient(My.Settings.EnergySMTPServer, If(My.Settings.EnergySMTPPort <> 0, My.Settings.EnergySMTPPort, 25))
+                smtp.Credentials = New NetworkCredential(My.Settings.EnergySMTPUsername, My.Settings.EnergySMTPPassword)
+                smtp.EnableSsl = My.Settings.EnergySMTPSSL
+                If smtp.EnableSsl Then ServicePointManager.ServerCertificateValidationCallback = AddressOf RemoteCertificateValidationCallback
+                smtp.Send(mail)
+            End Using
+        End Using
+    End Sub
 
     ''' <summary>
     ''' The driver's shift for today in driver_shift. With start, returns True when the driver has
