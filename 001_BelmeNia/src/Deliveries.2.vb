@@ -11,7 +11,7 @@ Partial Public Class Deliveries
     Private overrideCOD As Boolean = False
     Private _callMode As String = "U"
     Private isLoaded As Boolean = False
-    Private sp As New sharedParms
+    Private sp As New PublicParms
 
     Public Sub New()
         InitializeComponent()

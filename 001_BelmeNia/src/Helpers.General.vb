@@ -308,27 +308,29 @@ Partial Module Helpers
         WriteSettings("settings2.xml", False)
     End Sub
 
+    ''' <summary>
+    ''' Elements already in the file that are no setting of this program, such as the main
+    ''' window's own settings in settings.xml, are kept.
+    ''' </summary>
     Private Sub WriteSettings(ByVal xmlPath As String, ByVal includeConnection As Boolean)
         Try
-            If File.Exists(xmlPath) Then File.Delete(xmlPath)
-            Dim SettingsXml As New Xml.XmlTextWriter(xmlPath, Nothing)
-            With SettingsXml
-                .WriteStartDocument()
-                .WriteComment("BelmeNia Settings Export")
-                .WriteComment(DateTime.Now)
-                .WriteStartElement("Settings")
-                For Each Setting As System.Configuration.SettingsProperty In My.Settings.Properties
-                    If Setting.Name <> "dataConnectionString" Or includeConnection Then
-                        .WriteStartElement(Setting.Name)
-                        .WriteAttributeString("Type", Setting.PropertyType.ToString)
-                        .WriteAttributeString("Value", CStr(My.Settings(Setting.Name)))
-                        .WriteEndElement()
-                    End If
-                Next
-                .WriteEndElement()
-                .WriteEndDocument()
-                .Close()
-            End With
+            Dim doc As New Xml.XmlDocument
+            If File.Exists(xmlPath) Then
+                doc.Load(xmlPath)
+            Else
+                doc.AppendChild(doc.CreateXmlDeclaration("1.0", Nothing, Nothing))
+                doc.AppendChild(doc.CreateComment("BelmeNia Settings Export"))
+                doc.AppendChild(doc.CreateElement("Settings"))
+            End If
+            For Each Setting As System.Configuration.SettingsProperty In My.Settings.Properties
+                If Setting.Name <> "dataConnectionString" Or includeConnection Then
+                    Dim node As Xml.XmlElement = doc.DocumentElement(Setting.Name)
+                    If node Is Nothing Then node = doc.DocumentElement.AppendChild(doc.CreateElement(Setting.Name))
+                    node.SetAttribute("Type", Setting.PropertyType.ToString)
+                    node.SetAttribute("Value", CStr(My.Settings(Setting.Name)))
+                End If
+            Next
+            doc.Save(xmlPath)
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         End Try

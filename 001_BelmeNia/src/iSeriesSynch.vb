@@ -95,9 +95,9 @@ Partial Public Class iSeriesSynch
     Private forceSynchComplete As Boolean
     Private _canClose As Boolean
     ''' <summary>
-    ''' Each form instance creates its own sharedParms when it is constructed.
+    ''' Each form instance creates its own PublicParms when it is constructed.
     ''' </summary>
-    Dim sp As New sharedParms
+    Dim sp As New PublicParms
     Private _autoSynchVertrax As Boolean
     Private _skyBitz As Boolean
 
