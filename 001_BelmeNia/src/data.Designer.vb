@@ -504,13 +504,13 @@ Namespace dataTableAdapters
             Dim type As Global.System.Data.OleDb.OleDbType = Global.System.Data.OleDb.OleDbType.Integer
             If (nullMapping) Then
             ElseIf (column.DataType Is GetType(String)) Then
-                type = Global.System.Data.OleDb.OleDbType.VarWChar
+                type = Global.System.Data.OleDb.OleDbType.WChar
             ElseIf (column.DataType Is GetType(Date)) Then
                 type = Global.System.Data.OleDb.OleDbType.Date
             ElseIf (column.DataType Is GetType(Double)) Then
                 type = Global.System.Data.OleDb.OleDbType.Double
             ElseIf (column.DataType Is GetType(Decimal)) Then
-                type = Global.System.Data.OleDb.OleDbType.Currency
+                type = Global.System.Data.OleDb.OleDbType.Decimal
             ElseIf (column.DataType Is GetType(Boolean)) Then
                 type = Global.System.Data.OleDb.OleDbType.Boolean
             ElseIf (column.DataType Is GetType(Long)) Then

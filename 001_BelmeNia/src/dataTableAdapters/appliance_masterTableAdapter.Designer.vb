@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM appliance_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM appliance_master"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT am_galperday FROM appliance_master WHERE (am_appliance = ?)", "am_appliance:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT am_galperday FROM appliance_master WHERE (am_appliance = ?)", "am_appliance:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.appliance_masterDataTable) As Integer

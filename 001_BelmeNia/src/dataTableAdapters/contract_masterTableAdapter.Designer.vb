@@ -62,7 +62,7 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM contract_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM contract_master WHERE (cm_account = ?) ORDER BY cm_contract, cm_seq", "cm_account:Integer"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM contract_master WHERE (cm_account = ?) AND (cm_contract = ?)", "cm_account:Integer cm_contract:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT cm_upr FROM contract_master WHERE (cm_contract = ?) AND (cm_account = ?) AND (cm_item = ?)", "cm_contract:Integer cm_account:Integer cm_item:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT cm_upr FROM contract_master WHERE (cm_contract = ?) AND (cm_account = ?) AND (cm_item = ?)", "cm_contract:Integer cm_account:Integer cm_item:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.contract_masterDataTable) As Integer

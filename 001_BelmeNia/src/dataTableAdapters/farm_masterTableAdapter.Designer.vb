@@ -61,7 +61,7 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM farm_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM farm_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM farm_master WHERE (fm_account = ?) ORDER BY fm_farm", "fm_account:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT fm_desc FROM farm_master WHERE (fm_farm = ?) AND (fm_account = ?)", "fm_farm:VarWChar fm_account:Integer")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT fm_desc FROM farm_master WHERE (fm_farm = ?) AND (fm_account = ?)", "fm_farm:WChar fm_account:Integer")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.farm_masterDataTable) As Integer

@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_crops"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM field_crops"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_crops WHERE (fc_account = ?) AND (fc_farm = ?) AND (fc_field = ?)", "fc_account:Integer fc_farm:VarWChar fc_field:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_crops WHERE (fc_account = ?) AND (fc_farm = ?) AND (fc_field = ?)", "fc_account:Integer fc_farm:WChar fc_field:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.field_cropsDataTable) As Integer

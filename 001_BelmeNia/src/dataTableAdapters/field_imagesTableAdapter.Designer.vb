@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_images"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM field_images"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT fi_image FROM field_images WHERE (fi_account = ?) AND (fi_farm = ?) AND (fi_field = ?) AND (fi_type = ?)", "fi_account:Integer fi_farm:VarWChar fi_field:VarWChar fi_type:Integer")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT fi_image FROM field_images WHERE (fi_account = ?) AND (fi_farm = ?) AND (fi_field = ?) AND (fi_type = ?)", "fi_account:Integer fi_farm:WChar fi_field:WChar fi_type:Integer")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.field_imagesDataTable) As Integer

@@ -60,8 +60,8 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM field_master"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_master WHERE (fd_account = ?) AND (fd_farm = ?) ORDER BY fd_field", "fd_account:Integer fd_farm:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT fd_acres FROM field_master WHERE (fd_field = ?) AND (fd_farm = ?) AND (fd_account = ?)", "fd_field:VarWChar fd_farm:VarWChar fd_account:Integer")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM field_master WHERE (fd_account = ?) AND (fd_farm = ?) ORDER BY fd_field", "fd_account:Integer fd_farm:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT fd_acres FROM field_master WHERE (fd_field = ?) AND (fd_farm = ?) AND (fd_account = ?)", "fd_field:WChar fd_farm:WChar fd_account:Integer")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.field_masterDataTable) As Integer

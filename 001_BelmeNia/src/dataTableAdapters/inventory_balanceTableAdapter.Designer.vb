@@ -62,7 +62,7 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM inventory_balance"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM inventory_balance WHERE (ie_date = ?)", "ie_date:Date"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM inventory_balance WHERE (ie_date = ?)", "ie_date:Date"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ie_actual FROM inventory_balance WHERE (ie_item = ?) ORDER BY ie_date DESC", "ie_item:VarWChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ie_actual FROM inventory_balance WHERE (ie_item = ?) ORDER BY ie_date DESC", "ie_item:WChar"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT MAX(ie_date) FROM inventory_balance")}
         End Sub
 

@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM inventory_blends"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM inventory_blends"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM inventory_blends WHERE (ib_blend = ?) ORDER BY ib_seq", "ib_blend:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM inventory_blends WHERE (ib_blend = ?) ORDER BY ib_seq", "ib_blend:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.inventory_blendsDataTable) As Integer

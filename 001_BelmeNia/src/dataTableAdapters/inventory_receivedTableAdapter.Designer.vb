@@ -62,8 +62,8 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM inventory_received"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM inventory_received WHERE (ir_date = ?) AND (ir_transaction = ?) ORDER BY ir_seq", "ir_date:Date ir_transaction:Integer"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT MAX(ir_transaction) FROM inventory_received WHERE (ir_date = ?)", "ir_date:Date"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT SUM(ir_qty) FROM inventory_received WHERE (ir_date > ?) AND (ir_item = ?) AND (ir_qty > 0)", "ir_date:Date ir_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT SUM(ir_qty) FROM inventory_received WHERE (ir_date > ?) AND (ir_item = ?) AND (ir_qty < 0)", "ir_date:Date ir_item:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT SUM(ir_qty) FROM inventory_received WHERE (ir_date >= ?) AND (ir_item = ?) AND (ir_qty > 0)", "ir_date:Date ir_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT 0 - SUM(ir_qty) FROM inventory_received WHERE (ir_date >= ?) AND (ir_item = ?) AND (ir_qty < 0)", "ir_date:Date ir_item:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.inventory_receivedDataTable) As Integer

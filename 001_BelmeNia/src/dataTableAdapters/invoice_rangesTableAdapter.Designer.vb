@@ -58,8 +58,8 @@ Namespace dataTableAdapters
 
         Private Sub InitCommandCollection()
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM invoice_ranges WHERE (ir_type = ?)", "ir_type:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ir_next FROM invoice_ranges WHERE (ir_type = ?)", "ir_type:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM invoice_ranges WHERE (ir_type = ?)", "ir_type:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ir_next FROM invoice_ranges WHERE (ir_type = ?)", "ir_type:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill_Type(ByVal dataTable As data.invoice_rangesDataTable, ByVal ir_type As String) As Integer

@@ -60,13 +60,13 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_balance"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM item_balance"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:VarWChar ib_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_discitem FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:VarWChar ib_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_cost FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:VarWChar ib_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT COUNT(*) FROM item_balance WHERE (ib_item = ?)", "ib_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_upr FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:VarWChar ib_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_taxcode FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:VarWChar ib_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_transferCost FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:VarWChar ib_loc:Integer")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:WChar ib_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_discitem FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:WChar ib_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_cost FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:WChar ib_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT COUNT(*) FROM item_balance WHERE (ib_item = ?)", "ib_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_upr FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:WChar ib_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_taxcode FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:WChar ib_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ib_transferCost FROM item_balance WHERE (ib_item = ?) AND (ib_loc = ?)", "ib_item:WChar ib_loc:Integer")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.item_balanceDataTable) As Integer

@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_hazard"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM item_hazard"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_hazard WHERE (ih_item = ?)", "ih_item:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_hazard WHERE (ih_item = ?)", "ih_item:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.item_hazardDataTable) As Integer

@@ -60,22 +60,22 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_master ORDER BY im_display"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM item_master"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_master WHERE (im_service = 0) OR (im_service IS NULL) ORDER BY im_display"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_master WHERE (im_track = 1) ORDER BY im_display"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM item_master WHERE (im_track <> 1) OR (im_track IS NULL)"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "UPDATE item_master SET im_favorite = 1 WHERE (im_item = ?)", "im_item:VarWChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "UPDATE item_master SET im_favorite = 1 WHERE (im_item = ?)", "im_item:WChar"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "UPDATE item_master SET im_favorite = 0"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_epa FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_desc FROM item_master, item_balance WHERE (im_item = ib_item) AND (im_item = ?) AND (ib_loc = ?)", "im_item:VarWChar ib_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_desc FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT COUNT(*) FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_flc FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_restricted FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_salesgl FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_service FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_transfer FROM item_master WHERE (im_item = ?)", "im_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_manualitem FROM item_master WHERE (im_item = ?)", "im_item:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_epa FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_desc FROM item_master, item_balance WHERE (im_item = ib_item) AND (im_item = ?) AND (ib_loc = ?)", "im_item:WChar ib_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_desc FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT COUNT(*) FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_flc FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_restricted FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_salesgl FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_service FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_transfer FROM item_master WHERE (im_item = ?)", "im_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT im_manualitem FROM item_master WHERE (im_item = ?)", "im_item:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.item_masterDataTable) As Integer

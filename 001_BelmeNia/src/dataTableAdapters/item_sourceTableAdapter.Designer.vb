@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM item_source"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM item_source"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT is_weight FROM item_source WHERE (is_item = ?)", "is_item:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT is_weight FROM item_source WHERE (is_item = ?)", "is_item:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.item_sourceDataTable) As Integer

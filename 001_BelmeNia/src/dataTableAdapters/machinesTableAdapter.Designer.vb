@@ -61,7 +61,7 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM machines"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM machines"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ma_capacity FROM machines WHERE (ma_machine = ?) AND (ma_loc = ?)", "ma_machine:Integer ma_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ma_desc FROM machines WHERE (ma_machine = ?)", "ma_machine:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT ma_desc FROM machines WHERE (ma_machine = ?)", "ma_machine:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.machinesDataTable) As Integer

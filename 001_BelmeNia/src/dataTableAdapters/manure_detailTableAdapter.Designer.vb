@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM manure_detail"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM manure_detail"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM manure_detail WHERE (md_account = ?) AND (md_farm = ?) AND (md_field = ?)", "md_account:Integer md_farm:VarWChar md_field:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM manure_detail WHERE (md_account = ?) AND (md_farm = ?) AND (md_field = ?)", "md_account:Integer md_farm:WChar md_field:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.manure_detailDataTable) As Integer

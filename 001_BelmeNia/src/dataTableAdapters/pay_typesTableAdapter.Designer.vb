@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM pay_types"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM pay_types"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pt_desc FROM pay_types WHERE (pt_type = ?)", "pt_type:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pt_desc FROM pay_types WHERE (pt_type = ?)", "pt_type:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.pay_typesDataTable) As Integer

@@ -60,10 +60,10 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_item"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM plevel_item"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_item WHERE (pi_item = ?) AND (pi_loc = ?) ORDER BY pi_pricetype", "pi_item:VarWChar pi_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_item WHERE (pi_item = ?) ORDER BY pi_pricetype, pi_loc", "pi_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pi_percent FROM plevel_item WHERE (pi_pricetype = ?) AND (pi_loc = ?) AND (pi_item = ?)", "pi_pricetype:VarWChar pi_loc:Integer pi_item:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pi_upr FROM plevel_item WHERE (pi_pricetype = ?) AND (pi_loc = ?) AND (pi_item = ?)", "pi_pricetype:VarWChar pi_loc:Integer pi_item:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_item WHERE (pi_item = ?) AND (pi_loc = ?) ORDER BY pi_pricetype", "pi_item:WChar pi_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_item WHERE (pi_item = ?) ORDER BY pi_pricetype, pi_loc", "pi_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pi_percent FROM plevel_item WHERE (pi_pricetype = ?) AND (pi_loc = ?) AND (pi_item = ?)", "pi_pricetype:WChar pi_loc:Integer pi_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pi_upr FROM plevel_item WHERE (pi_pricetype = ?) AND (pi_loc = ?) AND (pi_item = ?)", "pi_pricetype:WChar pi_loc:Integer pi_item:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.plevel_itemDataTable) As Integer

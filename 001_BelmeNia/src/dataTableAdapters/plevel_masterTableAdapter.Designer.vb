@@ -60,9 +60,9 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM plevel_master"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_master WHERE (pm_pricetype = ?)", "pm_pricetype:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pm_description FROM plevel_master WHERE (pm_pricetype = ?)", "pm_pricetype:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pm_amount FROM plevel_master WHERE (pm_pricetype = ?)", "pm_pricetype:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM plevel_master WHERE (pm_pricetype = ?)", "pm_pricetype:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pm_description FROM plevel_master WHERE (pm_pricetype = ?)", "pm_pricetype:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pm_amount FROM plevel_master WHERE (pm_pricetype = ?)", "pm_pricetype:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.plevel_masterDataTable) As Integer

@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM price_codes"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM price_codes"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pc_price FROM price_codes WHERE (pc_pricecode = ?)", "pc_pricecode:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT pc_price FROM price_codes WHERE (pc_pricecode = ?)", "pc_pricecode:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.price_codesDataTable) As Integer

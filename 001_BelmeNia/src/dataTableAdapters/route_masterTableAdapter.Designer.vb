@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM route_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM route_master"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT rm_desc FROM route_master WHERE (rm_route = ?)", "rm_route:VarWChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT rm_desc FROM route_master WHERE (rm_route = ?)", "rm_route:WChar")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.route_masterDataTable) As Integer

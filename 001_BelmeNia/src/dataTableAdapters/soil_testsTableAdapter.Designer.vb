@@ -60,7 +60,7 @@ Namespace dataTableAdapters
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM soil_tests"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM soil_tests"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM soil_tests WHERE (st_field = ?) AND (st_farm = ?) AND (st_account = ?) ORDER BY st_year DESC", "st_field:VarWChar st_farm:VarWChar st_account:Integer")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM soil_tests WHERE (st_field = ?) AND (st_farm = ?) AND (st_account = ?) ORDER BY st_year DESC", "st_field:WChar st_farm:WChar st_account:Integer")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.soil_testsDataTable) As Integer

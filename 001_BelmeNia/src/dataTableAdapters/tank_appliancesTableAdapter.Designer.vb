@@ -61,7 +61,7 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tank_appliances"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM tank_appliances"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tank_appliances WHERE (ta_account = ?) AND (ta_tank = ?)", "ta_account:Integer ta_tank:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tank_appliances WHERE (ta_modified = 1)")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tank_appliances WHERE (ta_modified <> 0)")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.tank_appliancesDataTable) As Integer

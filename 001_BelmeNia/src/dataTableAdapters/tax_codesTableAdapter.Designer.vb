@@ -61,10 +61,10 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tax_codes"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM tax_codes"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tax_codes WHERE (tc_loc = ?)", "tc_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT COUNT(*) FROM tax_codes WHERE (tc_code = ?) AND (tc_loc = ?)", "tc_code:VarWChar tc_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tc_code FROM tax_codes WHERE (tc_item = ?) AND (tc_loc = ?)", "tc_item:VarWChar tc_loc:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tc_type FROM tax_codes WHERE (tc_code = ?)", "tc_code:VarWChar"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tc_desc FROM tax_codes WHERE (tc_code = ?) AND (tc_loc = ?)", "tc_code:VarWChar tc_loc:Integer")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT COUNT(*) FROM tax_codes WHERE (tc_code = ?) AND (tc_loc = ?)", "tc_code:WChar tc_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tc_code FROM tax_codes WHERE (tc_item = ?) AND (tc_loc = ?)", "tc_item:WChar tc_loc:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tc_type FROM tax_codes WHERE (tc_code = ?)", "tc_code:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tc_desc FROM tax_codes WHERE (tc_code = ?) AND (tc_loc = ?)", "tc_code:WChar tc_loc:Integer")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.tax_codesDataTable) As Integer

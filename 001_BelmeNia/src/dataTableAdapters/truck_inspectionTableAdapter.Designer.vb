@@ -61,7 +61,7 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM truck_inspection"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM truck_inspection"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM truck_inspection WHERE (ti_date = ?) AND (ti_truck = ?)", "ti_date:Date ti_truck:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM truck_inspection WHERE (ti_modified = 1)")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM truck_inspection WHERE (ti_modified <> 0)")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.truck_inspectionDataTable) As Integer
