@@ -13,13 +13,15 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly Invariant As CultureInfo = CultureInfo.InvariantCulture
         Private ReadOnly Words As New Regex("[A-Za-z_$@][A-Za-z0-9_$@#]*")
         Private ReadOnly Top As New Regex("^(\s*SELECT\s+(?:DISTINCT\s+)?)TOP\s+(\d+)\s+", RegexOptions.IgnoreCase)
-        Private ReadOnly Library As New Regex("\b(FROM|JOIN|INTO|UPDATE)(\s+)[A-Za-z_$#@][A-Za-z0-9_$#@]*\.", RegexOptions.IgnoreCase)
+        Private ReadOnly Library As New Regex("\b(FROM|JOIN|INTO|UPDATE|VIEW)(\s+)[A-Za-z_$#@][A-Za-z0-9_$#@]*\.", RegexOptions.IgnoreCase)
+        Private ReadOnly Parenthesised As New Regex("^(\s*(?:INSERT\s+INTO\s+\S+|CREATE\s+VIEW\s+\S+\s+AS)\s*)\((\s*SELECT\b.*)\)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         Private ReadOnly ReadOnlyClause As New Regex("\s+FOR\s+(FETCH|READ)\s+ONLY\b", RegexOptions.IgnoreCase)
 
         ''' <summary>
         ''' The statement in SQLite's dialect. Outside quotes and brackets: an Access #date# literal
         ''' becomes the text SQLite keeps dates as; a name holding # is bracketed; a library before a
-        ''' table name is dropped; DB2's FOR FETCH ONLY is dropped; Access's TOP n becomes LIMIT n.
+        ''' table name is dropped; DB2's FOR FETCH ONLY is dropped; Access's TOP n becomes LIMIT n; DB2's
+        ''' parenthesised SELECT after INSERT INTO t or CREATE VIEW v AS loses its parentheses.
         ''' </summary>
         Public Function Translate(sql As String) As String
             Dim out As New StringBuilder
@@ -57,6 +59,7 @@ Namespace Global.System.Data.OleDb
                 End If
             End While
             Dim result = Library.Replace(ReadOnlyClause.Replace(out.ToString, ""), "$1$2")
+            result = Parenthesised.Replace(result, "$1$2")
             Dim topMatch = Top.Match(result)
             If topMatch.Success Then
                 result = topMatch.Groups(1).Value & result.Substring(topMatch.Length).TrimEnd().TrimEnd(";"c) & " LIMIT " & topMatch.Groups(2).Value
