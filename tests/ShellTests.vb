@@ -20,7 +20,7 @@ Public Class XMLServiceStandIn
         Catch ex As Net.Sockets.SocketException
         End Try
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Http", "bin", "Http.exe")
-        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 10093", exe)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 10093", exe)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         standIn.StandardOutput.ReadLine()
     End Sub
 
@@ -32,7 +32,7 @@ End Class
 
 ''' <summary>
 ''' The main window, started as the program starts it, with the dialogs it opens answered by their
-''' Name while the test waits.
+''' class name while the test waits.
 ''' </summary>
 Public Class ShellTests
     Implements IClassFixture(Of XMLServiceStandIn), IDisposable
@@ -66,8 +66,8 @@ Public Class ShellTests
         Answerer.Stop()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             Dim answer As Action(Of Form) = Nothing
-            If f.Modal AndAlso f.Visible AndAlso Answers.TryGetValue(f.Name, answer) Then
-                Seen.Add(f.Name)
+            If f.Modal AndAlso f.Visible AndAlso Answers.TryGetValue(f.GetType.Name, answer) Then
+                Seen.Add(f.GetType.Name)
                 answer(f)
             End If
         Next

@@ -21,7 +21,7 @@ Public Class Login
 
     Public ReadOnly Property Username() As String
         Get
-            Return TextUsername.Text.Trim
+            Return UCase(TextUsername.Text.Trim)
         End Get
     End Property
 
