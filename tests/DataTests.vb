@@ -54,4 +54,103 @@ Public Class DataTests
         Assert.Equal(3, CInt(Db.Scalar(iSeriesConn, "SELECT COUNT(*) FROM U4CONST")))
     End Sub
 
+    <Fact>
+    Public Sub ArchiveCallsMovesClosedCallsToTheArchiveAndBack()
+        Db.Reset()
+        Dim iSeries = Db.ISeries()
+        Db.Execute(iSeries, "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPCDATE, LPSTATUS, LPNAME) VALUES (?, 1, 20240501, 800, 20240501, 7, 'CLOSED')", 100)
+        Db.Execute(iSeries, "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPCDATE, LPSTATUS, LPNAME) VALUES (?, 1, 20240501, 900, 20240501, 2, 'OPEN')", 101)
+        Db.Execute(iSeries, "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPCDATE, LPSTATUS, LPNAME) VALUES (?, 1, 20240601, 800, 20240601, 9, 'LATER')", 102)
+        UI.AnswerMessages()
+        Using f As New BelmeNia.ArchiveCalls
+            f.Show()
+            f.RadioArchive.Checked = True
+            f.DateTimeArchive.Value = New Date(2024, 5, 15)
+            f.ButtonOK.PerformClick()
+            UI.Pump()
+            Assert.Equal("Archive Operation Successful: Successfully archived 1 calls", UI.Messages.Single)
+            Assert.Equal("CLOSED", Db.Scalar(iSeries, "SELECT LPNAME FROM U7LPCLSARC"))
+            Assert.Equal(2L, Db.Scalar(iSeries, "SELECT COUNT(*) FROM U7LPCALLS WHERE LPCNO IN (101, 102)"))
+            UI.Messages.Clear()
+            f.RadioRestore.Checked = True
+            f.ButtonOK.PerformClick()
+            UI.Pump()
+            Assert.Equal("Archive Operation Successful: Successfully restored 1 calls from archive", UI.Messages.Single)
+            Assert.Equal(3L, Db.Scalar(iSeries, "SELECT COUNT(*) FROM U7LPCALLS"))
+            Assert.Equal(0L, Db.Scalar(iSeries, "SELECT COUNT(*) FROM U7LPCLSARC"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TankIsReadFromTheISeriesWithItsFuelDescription()
+        Db.Reset()
+        Dim iSeries = Db.ISeries()
+        Db.Execute(iSeries, "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTTKSZ, CTFUEL, CTTAD1, CTCFDT, CTINS2) VALUES (?, ?, ?, ?, ?, ?, ?, ?)",
+                   1234, 2, "BACK YARD", 500, "LP", "1 MAIN ST", 20240510, "CALL FIRST")
+        Db.Execute(iSeries, "INSERT INTO U4FLC (FLFLC, FLIMDS) VALUES ('LP', 'PROPANE')")
+        Dim conn As New BelmeNia.oConn
+        Dim tank As New BelmeNia.oTank(conn, 1234, 2)
+        Assert.True(conn.IsOpen)
+        Assert.Equal("BACK YARD", tank.TankDescription)
+        Assert.Equal(500L, tank.TankCapacity)
+        Assert.Equal("LP - PROPANE", tank.FuelType & " - " & tank.FuelTypeDesc)
+        Assert.Equal("1 MAIN ST", tank.Address1)
+        Assert.Equal(20240510L, tank.ComputedFillDate)
+        Assert.Equal("CALL FIRST", tank.Instruction2)
+        Dim missing As New BelmeNia.oTank(conn, 1234, 3)
+        Assert.Equal("", missing.TankDescription)
+        Assert.Equal(0L, missing.ComputedFillDate)
+        conn.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionThatCannotOpenSaysSoAndStaysClosed()
+        Dim saved = BelmeNia.My.Settings.iSeriesAddress
+        BelmeNia.My.Settings.iSeriesAddress = ""
+        Try
+            UI.AnswerMessages()
+            Dim conn As New BelmeNia.oConn
+            conn.Open()
+            UI.Pump()
+            Assert.False(conn.IsOpen)
+            Assert.Single(UI.Messages)
+        Finally
+            BelmeNia.My.Settings.iSeriesAddress = saved
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AccessDateLiteralsAndTopReadTheLocalDatabase()
+        Db.Reset()
+        For Each row In {({1, New Date(2024, 5, 1)}), ({2, New Date(2024, 5, 2)}), ({3, New Date(2024, 6, 1)})}
+            Db.Execute(Db.Local, "INSERT INTO invoice_header (ih_invoice, ih_account, ih_invdate) VALUES (?, 7, ?)", row(0), row(1))
+        Next
+        Dim d1 As Date = New Date(2024, 5, 1), d2 As Date = New Date(2024, 5, 2)
+        ' As DriverDeliveries writes its range: the dates put into the text between # marks.
+        Assert.Equal(2L, Db.Scalar(Db.Local, "SELECT COUNT(*) FROM invoice_header WHERE ih_invdate BETWEEN #" & d1 & "# AND #" & d2 & "#"))
+        Assert.Equal(1L, Db.Scalar(Db.Local, "SELECT COUNT(*) FROM invoice_header WHERE ih_invdate = ?", d2))
+        Assert.Equal(3L, Db.Scalar(Db.Local, "SELECT TOP 1 ih_invoice FROM invoice_header ORDER BY ih_invoice DESC"))
+    End Sub
+
+    <Fact>
+    Public Sub Db2StatementsRunOnTheISeriesStandIn()
+        Db.Reset()
+        Dim iSeries = Db.ISeries()
+        ' Names holding #, and DB2's read-only cursor clause.
+        Db.Execute(iSeries, "INSERT INTO U4TRNH (THBTCH, THCNO, THIVDT, THINV#) VALUES (?, ?, ?, ?)", 55, 1234, 20240501, 9001)
+        Assert.Equal(55L, CLng(Db.Scalar(iSeries, "select thbtch from u4trnh where thcno = ? and thivdt = ? and thinv# = ? FOR FETCH ONLY", 1234, 20240501, 9001)))
+        ' A library before the table, and a password the back office keeps encrypted.
+        Db.Execute(iSeries, "INSERT INTO coadata.ead_email (ee_user, ee_password) VALUES ('settingsPW', ENCRYPT('secret', 'hash'))")
+        Assert.Equal("secret", Db.Scalar(iSeries, "SELECT decrypt_char(ee_password, CAST(? AS VARCHAR(127))) as ee_password FROM coadata.ead_email", "hash"))
+        ' A view made from a parenthesised SELECT, and VARCHAR of a column.
+        Db.Execute(iSeries, "INSERT INTO U7DRIVR (DRDRVR, DRNAM) VALUES (12, 'SMITH')")
+        Db.Execute(iSeries, "create view COADATA.u7drvv as (SELECT DRDRVR, DRNAM FROM U7DRIVR)")
+        Assert.Equal("SMITH", Db.Scalar(iSeries, "SELECT varchar(DRNAM) FROM u7drvv WHERE DRDRVR = ?", 12))
+        ' A duplicate key is DB2's SQL0803, which iSeriesSynch passes over.
+        Dim shift = "INSERT INTO U7drvshft (shdrvr, shdate, shshft) VALUES (12, 20240501, 1)"
+        Db.Execute(iSeries, shift)
+        Dim duplicate = Assert.ThrowsAny(Of Exception)(Sub() Db.Execute(iSeries, shift))
+        Assert.Contains("SQL0803", duplicate.ToString)
+    End Sub
+
 End Class

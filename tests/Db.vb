@@ -10,9 +10,9 @@ Public Module Db
     ''' <summary>The local database, as My.Settings.dataConnectionString names it.</summary>
     Public Const Local As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\data.mdb;Persist Security Info=True"
 
-    ''' <summary>An iSeries connection string as the main window builds it.</summary>
-    Public Function ISeries(Optional host As String = "localhost", Optional library As String = "COADATA") As String
-        Return "Provider=IBMDA400;Data Source=" & host & ";Default Collection=" & library & ";"
+    ''' <summary>An iSeries connection string as the main window builds it, by default to the saved iSeries address.</summary>
+    Public Function ISeries(Optional host As String = Nothing, Optional library As String = "COADATA") As String
+        Return "Provider=IBMDA400;Data Source=" & If(host, BelmeNia.My.Settings.iSeriesAddress) & ";Default Collection=" & library & ";"
     End Function
 
     ''' <summary>Removes data.mdb and every iSeries stand-in file beside the programs.</summary>

@@ -93,7 +93,7 @@ Namespace Global.System.Data.OleDb
 
         Public Shadows Function ExecuteReader(behavior As CommandBehavior) As OleDbDataReader
             Dim cmd = Prepared()
-            Return New OleDbDataReader(Run(Function() cmd.ExecuteReader(behavior)), cmd)
+            Return New OleDbDataReader(Run(Function() cmd.ExecuteReader(behavior)), cmd, _connection.IsISeries)
         End Function
 
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
@@ -116,12 +116,17 @@ Namespace Global.System.Data.OleDb
             Return cmd
         End Function
 
-        ''' <summary>Runs on SQLite and gives its errors as OLE DB's.</summary>
-        Friend Shared Function Run(Of T)(work As Func(Of T)) As T
+        Private Function Run(Of T)(work As Func(Of T)) As T
+            Return Run(work, _connection.IsISeries)
+        End Function
+
+        ''' <summary>Runs on SQLite and gives its errors as OLE DB's; on the iSeries a duplicate key is DB2's SQL0803.</summary>
+        Friend Shared Function Run(Of T)(work As Func(Of T), iSeries As Boolean) As T
             Try
                 Return work()
             Catch ex As SqliteException
-                Throw New OleDbException(ex.Message, ex)
+                Dim duplicate = iSeries AndAlso ex.ErrorCode = SQLiteErrorCode.Constraint AndAlso ex.Message.Contains("UNIQUE")
+                Throw New OleDbException(If(duplicate, "SQL0803: Duplicate key value specified. ", "") & ex.Message, ex)
             End Try
         End Function
 

@@ -10,10 +10,12 @@ Namespace Global.System.Data.OleDb
 
         Private ReadOnly _inner As SqliteDataReader
         Private ReadOnly _command As SqliteCommand
+        Private ReadOnly _iSeries As Boolean
 
-        Friend Sub New(inner As SqliteDataReader, command As SqliteCommand)
+        Friend Sub New(inner As SqliteDataReader, command As SqliteCommand, iSeries As Boolean)
             _inner = inner
             _command = command
+            _iSeries = iSeries
         End Sub
 
         Default Public Overrides ReadOnly Property Item(ordinal As Integer) As Object
@@ -59,7 +61,7 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Overrides Function Read() As Boolean
-            Return OleDbCommand.Run(Function() _inner.Read())
+            Return OleDbCommand.Run(Function() _inner.Read(), _iSeries)
         End Function
 
         Public Overrides Function NextResult() As Boolean
