@@ -400,14 +400,14 @@ Partial Module EnergyHelpers
                     ' The file name is handed to the page object here, before Print is called,
                     ' rather than written to printer settings.
                     mypage.eodFileName = RepName
-                    mypage.Print(CStr(My.Settings.EnergyPrintCopies), 0, "Microsoft Print to PDF", True)
+                    mypage.Print(My.Settings.PDFPrinter, My.Settings.EnergyPrintCopies, False, True)
                 Else
                     ' The printer settings carrying the report name are written first. Print must
                     ' come after this call so the job picks up that name.
                     UpdatePrinterSettings(RepName)
                     ' Half-second pause between writing the settings and starting the print.
                     Threading.Thread.Sleep(500)
-                    mypage.Print(CStr(My.Settings.EnergyPrintCopies), 0, "Bullzip PDF Printer", False)
+                    mypage.Print(My.Settings.PDFPrinter, My.Settings.EnergyPrintCopies, False, False)
                 End If
             Else
                 ' Every run that is not an end-of-day PDF save comes here, using the thermal

@@ -368,18 +368,18 @@ Partial Module EnergyHelpers
                 ' end of day therefore carries the current date, written as eight digits in
                 ' year-month-day order.
                 Dim desc = $"Vehicle Inspection Report - {My.Settings.EnergyDriver} - {Today.ToString("yyyyMMdd")}"
-                ' This is a substring match on the OS name. Windows 10 and 11 use the built-in
-                ' Microsoft Print to PDF printer, which takes the file name from eodFileName.
+                ' This is a substring match on the OS name. Windows 10 and 11 print to the PDF printer that
+                ' PDFPrinter names, which takes the file name from eodFileName.
                 If My.Computer.Info.OSFullName.Contains("Microsoft Windows 10") Or My.Computer.Info.OSFullName.Contains("Microsoft Windows 11") Then
                     doc.eodFileName = desc
-                    doc.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF",, True)
+                    doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter,, True)
                 Else
                     ' On this branch the name reaches the printer through UpdatePrinterSettings
                     ' instead of eodFileName. That call and the 500 ms pause both come before
                     ' Print, and doc.eodFileName stays unset here.
                     Call UpdatePrinterSettings(desc)
                     System.Threading.Thread.Sleep(500)
-                    doc.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer")
+                    doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter)
                 End If
             Else
                 doc.Print(My.Settings.EnergyPrintCopies)

@@ -1073,7 +1073,7 @@ Partial Module EnergyHelpers
                     ' On this path the file name is handed to the document itself. The other path
                     ' passes it through printer settings and never sets eodFileName.
                     d.eodFileName = tFileName
-                    d.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    d.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     ' The printer settings carrying the file name must be written before Print
                     ' starts the job, so this call stays ahead of Print.
@@ -1081,7 +1081,7 @@ Partial Module EnergyHelpers
                     ' Blocks the calling thread for 500 ms between writing the printer settings
                     ' and printing. Keep it after UpdatePrinterSettings and before Print.
                     System.Threading.Thread.Sleep(500)
-                    d.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    d.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
             Else
                 ' Paper print, also reached at end of day when saving is off or not listed. The

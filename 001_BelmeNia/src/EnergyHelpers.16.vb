@@ -744,13 +744,13 @@ Partial Module EnergyHelpers
                     ' The file name is assigned before Print, so it is already in place when
                     ' printing starts.
                     pr.eodFileName = TempFileName
-                    pr.Print(My.Settings.EnergyPrintCopies, 0, "Microsoft Print to PDF", True)
+                    pr.Print(My.Settings.PDFPrinter, My.Settings.EnergyPrintCopies, False, True)
                 Else
                     ' The printer settings get the file name before the print job is sent. The
                     ' half-second pause separates the two steps, so keep this call ahead of Print.
                     Helpers.UpdatePrinterSettings(TempFileName)
                     System.Threading.Thread.Sleep(500)
-                    pr.Print(My.Settings.EnergyPrintCopies, 0, "Bullzip PDF Printer", False)
+                    pr.Print(My.Settings.PDFPrinter, My.Settings.EnergyPrintCopies, False, False)
                 End If
             Else
                 ' Every case other than the end-of-day PDF goes to the printer named by the

@@ -147,14 +147,14 @@ Partial Module EnergyHelpers
                     document.eodFileName = filename
                     ' eodFileName must be set on the document before Print for this route to use
                     ' it.
-                    document.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    document.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     'use external pdf printer
                     UpdatePrinterSettings(filename)
                     ' The thread blocks for 500 ms between writing the printer settings and
                     ' printing. UpdatePrinterSettings must stay before Print.
                     Sleep(500)
-                    document.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    document.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
             Else
                 'direct print (default external printer)

@@ -419,13 +419,13 @@ Partial Module Helpers
                 Dim pdfFileName As String = String.Format("Daily Invoice Detail - {0} - {1}", My.Settings.EnergyDriver, Today.ToString("yyyyMMdd"))
                 If isOSSupported() Then
                     myPrint.eodFileName = pdfFileName
-                    myPrint.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    myPrint.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     ' Printer settings get the file name before Print is called, with the 500 ms
                     ' pause between the two steps.
                     UpdatePrinterSettings(pdfFileName)
                     System.Threading.Thread.Sleep(500)
-                    myPrint.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    myPrint.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
             Else
                 myPrint.Print(My.Settings.EnergyPrintCopies, False, Nothing, False, False)

@@ -337,13 +337,13 @@ Partial Module Helpers
 
                 If isOSSupported() Then
                     pd.eodFileName = tmp ' Use Windows Printer To PDF
-                    pd.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    pd.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     ' The file name reaches this printer only through UpdatePrinterSettings,
                     ' since eodFileName is set only in the other branch. The settings update
                     ' and the pause must stay before Print.
                     UpdatePrinterSettings(tmp) : Threading.Thread.Sleep(500) ' Use Free Bullzip PDF Printer App
-                    pd.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    pd.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
 
             Else

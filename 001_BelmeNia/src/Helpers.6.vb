@@ -189,11 +189,11 @@ Module Helpers
                 ' the output file name and the silent-save options are read from it.
                 If isOSSupported() Then
                     doc.eodFileName = effName
-                    doc.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     UpdatePrinterSettings(effName)
                     Thread.Sleep(500)
-                    doc.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
             Else
                 doc.Print(My.Settings.EnergyPrintCopies, False, Nothing, False, False)

@@ -195,13 +195,13 @@ Partial Public Class InventoryMaintenance
                 ' settings instead.
                 If My.Computer.Info.OSFullName.Contains("Microsoft Windows 10") Then
                     Doc.eodFileName = formname
-                    Doc.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    Doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     UpdatePrinterSettings(formname)
                     ' This pause sits between writing the PDF printer settings and printing. Keep
                     ' that order.
                     Thread.Sleep(500)
-                    Doc.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    Doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
             Else
                 Doc.Print(My.Settings.EnergyPrintCopies, Not My.Settings.EnergyPrintDefault, Nothing)

@@ -1988,7 +1988,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")>  _
         Public Property EnergyPrintCopies() As Integer
             Get
                 Return CType(Me("EnergyPrintCopies"),Integer)
@@ -3591,6 +3591,18 @@ Namespace My
             End Get
             Set
                 Me("PayTypeRestrictions") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("PDF")>  _
+        Public Property PDFPrinter() As String
+            Get
+                Return CType(Me("PDFPrinter"),String)
+            End Get
+            Set
+                Me("PDFPrinter") = value
             End Set
         End Property
         
