@@ -1654,7 +1654,7 @@ Partial Public Class data
             Me.Columns.Add("cm_plevel", GetType(String))
             Me.Columns.Add("cm_mditem", GetType(String))
             Me.Columns.Add("cm_mdpay", GetType(Double))
-            Me.Columns.Add("cm_mdterm", GetType(Integer))
+            Me.Columns.Add("cm_mdterm", GetType(String))
             Me.Columns.Add("cm_multiLine", GetType(String))
             Me.Columns.Add("cm_bloc", GetType(Integer))
             Me.Columns.Add("cm_eloc", GetType(Integer))
@@ -1842,11 +1842,11 @@ Partial Public Class data
             End Set
         End Property
 
-        Public Property cm_mdterm() As Integer
+        Public Property cm_mdterm() As String
             Get
-                Return CType(GetValue(Me, "cm_mdterm"), Integer)
+                Return CType(GetValue(Me, "cm_mdterm"), String)
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("cm_mdterm") = value
             End Set
         End Property

@@ -829,7 +829,7 @@ Partial Public Class data
             Me.Columns.Add("id_beginningPercent", GetType(Double))
             Me.Columns.Add("id_callDate", GetType(Integer))
             Me.Columns.Add("id_callTime", GetType(Integer))
-            Me.Columns.Add("id_feecancelled", GetType(Integer))
+            Me.Columns.Add("id_feecancelled", GetType(String))
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("id_invoice"), Me.Columns("id_account"), Me.Columns("id_invdate"), Me.Columns("id_seq")}
         End Sub
     End Class
@@ -922,11 +922,11 @@ Partial Public Class data
             End Set
         End Property
 
-        Public Property id_feecancelled() As Integer
+        Public Property id_feecancelled() As String
             Get
-                Return CType(GetValue(Me, "id_feecancelled"), Integer)
+                Return CType(GetValue(Me, "id_feecancelled"), String)
             End Get
-            Set(ByVal value As Integer)
+            Set(ByVal value As String)
                 Me("id_feecancelled") = value
             End Set
         End Property

@@ -183,7 +183,7 @@ CREATE TABLE contract_master (
   cm_plevel TEXT,
   cm_mditem TEXT,
   cm_mdpay DOUBLE,
-  cm_mdterm INT,
+  cm_mdterm TEXT,
   cm_multiLine TEXT,
   cm_bloc INT,
   cm_eloc INT,
@@ -513,7 +513,7 @@ CREATE TABLE invoice_detail2 (
   id_beginningPercent DOUBLE,
   id_callDate INT,
   id_callTime INT,
-  id_feecancelled INT,
+  id_feecancelled TEXT,
   PRIMARY KEY (id_invoice, id_account, id_invdate, id_seq)
 );
 
