@@ -15,11 +15,10 @@ Public Module Db
         Return "Provider=IBMDA400;Data Source=" & If(host, BelmeNia.My.Settings.iSeriesAddress) & ";Default Collection=" & library & ";"
     End Function
 
-    ''' <summary>Removes data.mdb and every iSeries stand-in file beside the programs.</summary>
+    ''' <summary>Removes data.mdb and every iSeries stand-in file beside the programs, with their logs.</summary>
     Public Sub Reset()
         Dim folder = AppDomain.CurrentDomain.BaseDirectory
-        File.Delete(Path.Combine(folder, "data.mdb"))
-        For Each f In Directory.GetFiles(folder, "*.db")
+        For Each f In Directory.GetFiles(folder, "data.mdb*").Concat(Directory.GetFiles(folder, "*.db*"))
             File.Delete(f)
         Next
     End Sub

@@ -1,7 +1,7 @@
 ' Stand-in for System.Data.OleDb, which throws under Mono and whose engines (Jet, IBMDA400) are not
 ' here. Each connection opens a SQLite file through Mono.Data.Sqlite:
-' - a Jet connection string opens its Data Source file, made from data.sql beside the program when
-'   it is missing;
+' - a Jet connection string opens its Data Source file; data.mdb is made from data.sql beside the
+'   program when it is missing;
 ' - an IBMDA400 one opens the iSeries stand-in, "<Data Source>.db" in the program's folder, made
 '   from iseries.sql beside the program when it is missing.
 Imports System.Data.Common
@@ -93,18 +93,19 @@ Namespace Global.System.Data.OleDb
             Dim file = FilePath
             Dim script = Path.Combine(ProgramFolder, If(IsISeries, "iseries.sql", "data.sql"))
             Dim create = Not IO.File.Exists(file)
-            If create AndAlso Not IO.File.Exists(script) Then
+            Dim made = IsISeries OrElse Path.GetFileName(file).Equals("data.mdb", StringComparison.OrdinalIgnoreCase)
+            If create AndAlso Not (made AndAlso IO.File.Exists(script)) Then
                 Throw New OleDbException(String.Format("Could not find file '{0}'.", file))
             End If
             Inner = New SqliteConnection("Data Source=" & file)
             Inner.Open()
             LibraryList = Nothing
-            If create Then
-                Using cmd = Inner.CreateCommand()
-                    cmd.CommandText = IO.File.ReadAllText(script)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End If
+            Using cmd = Inner.CreateCommand()
+                ' With a write-ahead log a reader left open does not hold off another connection's
+                ' writes, as neither engine does.
+                cmd.CommandText = If(create, IO.File.ReadAllText(script) & ";", "") & "PRAGMA journal_mode=WAL"
+                cmd.ExecuteNonQuery()
+            End Using
         End Sub
 
         Public Overrides Sub Close()
