@@ -97,15 +97,17 @@ Namespace Global.System.Data.OleDb
             If create AndAlso Not (made AndAlso IO.File.Exists(script)) Then
                 Throw New OleDbException(String.Format("Could not find file '{0}'.", file))
             End If
-            Inner = New SqliteConnection("Data Source=" & file)
+            ' With a write-ahead log a reader left open does not hold off another connection's
+            ' writes, as neither engine does.
+            Inner = New SqliteConnection("Data Source=" & file & ";Journal Mode=WAL")
             Inner.Open()
             LibraryList = Nothing
-            Using cmd = Inner.CreateCommand()
-                ' With a write-ahead log a reader left open does not hold off another connection's
-                ' writes, as neither engine does.
-                cmd.CommandText = If(create, IO.File.ReadAllText(script) & ";", "") & "PRAGMA journal_mode=WAL"
-                cmd.ExecuteNonQuery()
-            End Using
+            If create Then
+                Using cmd = Inner.CreateCommand()
+                    cmd.CommandText = IO.File.ReadAllText(script)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End If
         End Sub
 
         Public Overrides Sub Close()
