@@ -83,7 +83,7 @@ Partial Public Class EnergySettings
 
     End Sub
 
-    Private Sub EnergySettings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub EnergySettings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.Control Then
                 ' Ctrl+H only reveals CheckHideAccountInfo. Nothing here hides it again.
@@ -97,7 +97,7 @@ Partial Public Class EnergySettings
 
     End Sub
 
-    Private Sub EnergySettings_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub EnergySettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             'set location
@@ -267,7 +267,7 @@ Partial Public Class EnergySettings
         TextDefaultPercFull.Text = CType(s.EnergyDefaultPercent, String)
         CheckOverrideTank.Checked = s.EnergyOverrideTank
         TextConsumptiveTerm.Text = s.EnergyConsumptiveTermCode
-        TextFilterGroups.Text = s.FilterGroups
+        TextFilterGroups.Text = s.filterGroup
         'End Energy
 
         CheckAllowTankCheck.Checked = s.EnergyAllowTankCheck

@@ -172,7 +172,7 @@ Partial Public Class EnergySettings
             End If
             s.EnergyOverrideTank = CheckOverrideTank.Checked
             s.EnergyConsumptiveTermCode = TextConsumptiveTerm.Text
-            s.FilterGroups = TextFilterGroups.Text
+            s.filterGroup = TextFilterGroups.Text
             s.EnergyAllowTankCheck = CheckAllowTankCheck.Checked
             s.EnergyAllowTankEdit = CheckAllowTankEdit.Checked
             s.EnergyAllowVoid = CheckAllowVoid.Checked

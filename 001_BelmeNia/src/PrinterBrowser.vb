@@ -74,10 +74,11 @@ Public Class PrinterBrowser
         ' Runs after the default, so a caller-set Printer wins over DefaultPrinter.
         If _selectedPrinter <> vbNullString Then ComboPrinter.SelectedValue = _selectedPrinter
 
-        ' Blaster and Omit PO start from saved settings, not from the caller; the EOD box always
-        ' starts unchecked.
+        ' Blaster and Omit PO start from saved settings, not from the caller; the EOD box shows
+        ' the EOD value the caller passed in.
         CheckBlaster.Checked = My.Settings.blaster
         CheckOmitPO.Checked = My.Settings.omitPO
+        CheckEOD.Checked = _eod
     End Sub
     Private Sub LoadPrinters()
         Dim dRow As DataRow

@@ -68,6 +68,10 @@ Namespace dataTableAdapters
             End If
             Return Me.Adapter.Fill(dataTable)
         End Function
+
+        Public Overloads Overridable Function Update(ByVal dataTable As data.item_favoritesDataTable) As Integer
+            Return Me.Adapter.Update(dataTable)
+        End Function
     End Class
 
 End Namespace
