@@ -2,6 +2,28 @@ Imports BelmeNia.dataTableAdapters
 Partial Public Class EnergySettings
     Inherits System.Windows.Forms.Form
 
+    Dim Err As Helpers.ErrorWriter
+    Dim Settings As Helpers.Settings
+    Dim ProcLog As Helpers.ProcessLog
+
+    Public WriteOnly Property ErrorWriter() As Helpers.ErrorWriter
+        Set(value As Helpers.ErrorWriter)
+            Err = value
+        End Set
+    End Property
+
+    Public WriteOnly Property MySettings() As Helpers.Settings
+        Set(value As Helpers.Settings)
+            Settings = value
+        End Set
+    End Property
+
+    Public WriteOnly Property ProcessLog() As Helpers.ProcessLog
+        Set(value As Helpers.ProcessLog)
+            ProcLog = value
+        End Set
+    End Property
+
     Private Sub SaveSettings()
 
         Dim SaveOK As Boolean = True

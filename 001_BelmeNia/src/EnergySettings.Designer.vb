@@ -375,7 +375,7 @@ Partial Class EnergySettings
         '
         'TextTermCode
         '
-        Me.TextTermCode.Location = New System.Drawing.Point(128, 20)
+        Me.TextTermCode.Location = New System.Drawing.Point(120, 20)
         Me.TextTermCode.Name = "TextTermCode"
         Me.TextTermCode.Size = New System.Drawing.Size(80, 20)
         Me.TextTermCode.TabIndex = 1
@@ -390,7 +390,7 @@ Partial Class EnergySettings
         '
         'TextConsumptiveTerm
         '
-        Me.TextConsumptiveTerm.Location = New System.Drawing.Point(128, 46)
+        Me.TextConsumptiveTerm.Location = New System.Drawing.Point(120, 46)
         Me.TextConsumptiveTerm.Name = "TextConsumptiveTerm"
         Me.TextConsumptiveTerm.Size = New System.Drawing.Size(80, 20)
         Me.TextConsumptiveTerm.TabIndex = 3
@@ -405,7 +405,7 @@ Partial Class EnergySettings
         '
         'TextGasCheckTerms
         '
-        Me.TextGasCheckTerms.Location = New System.Drawing.Point(128, 72)
+        Me.TextGasCheckTerms.Location = New System.Drawing.Point(120, 72)
         Me.TextGasCheckTerms.Name = "TextGasCheckTerms"
         Me.TextGasCheckTerms.Size = New System.Drawing.Size(80, 20)
         Me.TextGasCheckTerms.TabIndex = 5
@@ -420,7 +420,7 @@ Partial Class EnergySettings
         '
         'TextFirstDay
         '
-        Me.TextFirstDay.Location = New System.Drawing.Point(128, 98)
+        Me.TextFirstDay.Location = New System.Drawing.Point(120, 98)
         Me.TextFirstDay.Name = "TextFirstDay"
         Me.TextFirstDay.Size = New System.Drawing.Size(80, 20)
         Me.TextFirstDay.TabIndex = 7
@@ -517,7 +517,7 @@ Partial Class EnergySettings
         '
         'TextDefaultPriceLevel
         '
-        Me.TextDefaultPriceLevel.Location = New System.Drawing.Point(128, 196)
+        Me.TextDefaultPriceLevel.Location = New System.Drawing.Point(120, 196)
         Me.TextDefaultPriceLevel.Name = "TextDefaultPriceLevel"
         Me.TextDefaultPriceLevel.Size = New System.Drawing.Size(80, 20)
         Me.TextDefaultPriceLevel.TabIndex = 20
@@ -532,7 +532,7 @@ Partial Class EnergySettings
         '
         'TextEmergencyPhone
         '
-        Me.TextEmergencyPhone.Location = New System.Drawing.Point(128, 222)
+        Me.TextEmergencyPhone.Location = New System.Drawing.Point(120, 222)
         Me.TextEmergencyPhone.Name = "TextEmergencyPhone"
         Me.TextEmergencyPhone.Size = New System.Drawing.Size(80, 20)
         Me.TextEmergencyPhone.TabIndex = 22
@@ -572,7 +572,7 @@ Partial Class EnergySettings
         'TextFarmPlanPayType
         '
         Me.TextFarmPlanPayType.Enabled = False
-        Me.TextFarmPlanPayType.Location = New System.Drawing.Point(128, 314)
+        Me.TextFarmPlanPayType.Location = New System.Drawing.Point(120, 314)
         Me.TextFarmPlanPayType.Name = "TextFarmPlanPayType"
         Me.TextFarmPlanPayType.Size = New System.Drawing.Size(80, 20)
         Me.TextFarmPlanPayType.TabIndex = 27
@@ -634,7 +634,7 @@ Partial Class EnergySettings
         '
         'TextSpecialUseTax
         '
-        Me.TextSpecialUseTax.Location = New System.Drawing.Point(376, 86)
+        Me.TextSpecialUseTax.Location = New System.Drawing.Point(368, 86)
         Me.TextSpecialUseTax.Name = "TextSpecialUseTax"
         Me.TextSpecialUseTax.Size = New System.Drawing.Size(80, 20)
         Me.TextSpecialUseTax.TabIndex = 34
@@ -642,9 +642,9 @@ Partial Class EnergySettings
         '
         'ButtonLookupItem
         '
-        Me.ButtonLookupItem.Location = New System.Drawing.Point(460, 85)
+        Me.ButtonLookupItem.Location = New System.Drawing.Point(452, 85)
         Me.ButtonLookupItem.Name = "ButtonLookupItem"
-        Me.ButtonLookupItem.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonLookupItem.Size = New System.Drawing.Size(24, 22)
         Me.ButtonLookupItem.TabIndex = 35
         Me.ButtonLookupItem.Text = "..."
         Me.ButtonLookupItem.Visible = False
@@ -767,7 +767,7 @@ Partial Class EnergySettings
         '
         'TextDriver
         '
-        Me.TextDriver.Location = New System.Drawing.Point(128, 20)
+        Me.TextDriver.Location = New System.Drawing.Point(120, 20)
         Me.TextDriver.Name = "TextDriver"
         Me.TextDriver.Size = New System.Drawing.Size(80, 20)
         Me.TextDriver.TabIndex = 1
@@ -782,7 +782,7 @@ Partial Class EnergySettings
         '
         'TextTruck
         '
-        Me.TextTruck.Location = New System.Drawing.Point(128, 46)
+        Me.TextTruck.Location = New System.Drawing.Point(120, 46)
         Me.TextTruck.Name = "TextTruck"
         Me.TextTruck.Size = New System.Drawing.Size(80, 20)
         Me.TextTruck.TabIndex = 3
@@ -797,16 +797,16 @@ Partial Class EnergySettings
         '
         'TextDefaultItem
         '
-        Me.TextDefaultItem.Location = New System.Drawing.Point(128, 72)
+        Me.TextDefaultItem.Location = New System.Drawing.Point(120, 72)
         Me.TextDefaultItem.Name = "TextDefaultItem"
         Me.TextDefaultItem.Size = New System.Drawing.Size(80, 20)
         Me.TextDefaultItem.TabIndex = 5
         '
         'ButtonLookupItem2
         '
-        Me.ButtonLookupItem2.Location = New System.Drawing.Point(212, 71)
+        Me.ButtonLookupItem2.Location = New System.Drawing.Point(204, 71)
         Me.ButtonLookupItem2.Name = "ButtonLookupItem2"
-        Me.ButtonLookupItem2.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonLookupItem2.Size = New System.Drawing.Size(24, 22)
         Me.ButtonLookupItem2.TabIndex = 6
         Me.ButtonLookupItem2.Text = "..."
         Me.ButtonLookupItem2.UseVisualStyleBackColor = True
@@ -821,7 +821,7 @@ Partial Class EnergySettings
         '
         'TextFuelTypes
         '
-        Me.TextFuelTypes.Location = New System.Drawing.Point(128, 98)
+        Me.TextFuelTypes.Location = New System.Drawing.Point(120, 98)
         Me.TextFuelTypes.Name = "TextFuelTypes"
         Me.TextFuelTypes.Size = New System.Drawing.Size(80, 20)
         Me.TextFuelTypes.TabIndex = 8
@@ -846,7 +846,7 @@ Partial Class EnergySettings
         'TextDefaultPercFull
         '
         Me.TextDefaultPercFull.Enabled = False
-        Me.TextDefaultPercFull.Location = New System.Drawing.Point(128, 146)
+        Me.TextDefaultPercFull.Location = New System.Drawing.Point(120, 146)
         Me.TextDefaultPercFull.Name = "TextDefaultPercFull"
         Me.TextDefaultPercFull.Size = New System.Drawing.Size(80, 20)
         Me.TextDefaultPercFull.TabIndex = 11
@@ -995,7 +995,7 @@ Partial Class EnergySettings
         '
         'TextEnergyCopies
         '
-        Me.TextEnergyCopies.Location = New System.Drawing.Point(128, 20)
+        Me.TextEnergyCopies.Location = New System.Drawing.Point(120, 20)
         Me.TextEnergyCopies.Name = "TextEnergyCopies"
         Me.TextEnergyCopies.Size = New System.Drawing.Size(80, 20)
         Me.TextEnergyCopies.TabIndex = 1
@@ -1078,7 +1078,7 @@ Partial Class EnergySettings
         'TextCapacity
         '
         Me.TextCapacity.Enabled = False
-        Me.TextCapacity.Location = New System.Drawing.Point(128, 42)
+        Me.TextCapacity.Location = New System.Drawing.Point(120, 42)
         Me.TextCapacity.Name = "TextCapacity"
         Me.TextCapacity.Size = New System.Drawing.Size(80, 20)
         Me.TextCapacity.TabIndex = 2
@@ -1322,7 +1322,7 @@ Partial Class EnergySettings
         Me.DataGridDiscounts.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DataGridDiscounts.Location = New System.Drawing.Point(8, 20)
         Me.DataGridDiscounts.Name = "DataGridDiscounts"
-        Me.DataGridDiscounts.Size = New System.Drawing.Size(224, 220)
+        Me.DataGridDiscounts.Size = New System.Drawing.Size(472, 220)
         Me.DataGridDiscounts.TabIndex = 0
         '
         'Label14
@@ -1335,16 +1335,16 @@ Partial Class EnergySettings
         '
         'TextDiscItem
         '
-        Me.TextDiscItem.Location = New System.Drawing.Point(128, 246)
+        Me.TextDiscItem.Location = New System.Drawing.Point(120, 246)
         Me.TextDiscItem.Name = "TextDiscItem"
         Me.TextDiscItem.Size = New System.Drawing.Size(80, 20)
         Me.TextDiscItem.TabIndex = 2
         '
         'ButtonDisc
         '
-        Me.ButtonDisc.Location = New System.Drawing.Point(212, 245)
+        Me.ButtonDisc.Location = New System.Drawing.Point(204, 245)
         Me.ButtonDisc.Name = "ButtonDisc"
-        Me.ButtonDisc.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonDisc.Size = New System.Drawing.Size(24, 22)
         Me.ButtonDisc.TabIndex = 3
         Me.ButtonDisc.Text = "..."
         Me.ButtonDisc.UseVisualStyleBackColor = True
@@ -1359,7 +1359,7 @@ Partial Class EnergySettings
         '
         'TextDiscRate
         '
-        Me.TextDiscRate.Location = New System.Drawing.Point(128, 272)
+        Me.TextDiscRate.Location = New System.Drawing.Point(120, 272)
         Me.TextDiscRate.Name = "TextDiscRate"
         Me.TextDiscRate.Size = New System.Drawing.Size(80, 20)
         Me.TextDiscRate.TabIndex = 5
@@ -1374,7 +1374,7 @@ Partial Class EnergySettings
         '
         'TextDiscPercent
         '
-        Me.TextDiscPercent.Location = New System.Drawing.Point(128, 298)
+        Me.TextDiscPercent.Location = New System.Drawing.Point(120, 298)
         Me.TextDiscPercent.Name = "TextDiscPercent"
         Me.TextDiscPercent.Size = New System.Drawing.Size(80, 20)
         Me.TextDiscPercent.TabIndex = 7
@@ -1460,16 +1460,16 @@ Partial Class EnergySettings
         '
         'TextDepositItem
         '
-        Me.TextDepositItem.Location = New System.Drawing.Point(128, 20)
+        Me.TextDepositItem.Location = New System.Drawing.Point(120, 20)
         Me.TextDepositItem.Name = "TextDepositItem"
         Me.TextDepositItem.Size = New System.Drawing.Size(80, 20)
         Me.TextDepositItem.TabIndex = 1
         '
         'ButtonLookupItem1
         '
-        Me.ButtonLookupItem1.Location = New System.Drawing.Point(212, 19)
+        Me.ButtonLookupItem1.Location = New System.Drawing.Point(204, 19)
         Me.ButtonLookupItem1.Name = "ButtonLookupItem1"
-        Me.ButtonLookupItem1.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonLookupItem1.Size = New System.Drawing.Size(24, 22)
         Me.ButtonLookupItem1.TabIndex = 2
         Me.ButtonLookupItem1.Text = "..."
         Me.ButtonLookupItem1.UseVisualStyleBackColor = True
@@ -1485,7 +1485,7 @@ Partial Class EnergySettings
         'TextDepositRate
         '
         Me.TextDepositRate.Enabled = False
-        Me.TextDepositRate.Location = New System.Drawing.Point(128, 46)
+        Me.TextDepositRate.Location = New System.Drawing.Point(120, 46)
         Me.TextDepositRate.Name = "TextDepositRate"
         Me.TextDepositRate.Size = New System.Drawing.Size(80, 20)
         Me.TextDepositRate.TabIndex = 4
@@ -1501,7 +1501,7 @@ Partial Class EnergySettings
         'TextDepositTerm
         '
         Me.TextDepositTerm.Enabled = False
-        Me.TextDepositTerm.Location = New System.Drawing.Point(128, 72)
+        Me.TextDepositTerm.Location = New System.Drawing.Point(120, 72)
         Me.TextDepositTerm.Name = "TextDepositTerm"
         Me.TextDepositTerm.Size = New System.Drawing.Size(80, 20)
         Me.TextDepositTerm.TabIndex = 6
@@ -1530,16 +1530,16 @@ Partial Class EnergySettings
         '
         'TextCashDisc
         '
-        Me.TextCashDisc.Location = New System.Drawing.Point(128, 20)
+        Me.TextCashDisc.Location = New System.Drawing.Point(120, 20)
         Me.TextCashDisc.Name = "TextCashDisc"
         Me.TextCashDisc.Size = New System.Drawing.Size(80, 20)
         Me.TextCashDisc.TabIndex = 1
         '
         'ButtonCash
         '
-        Me.ButtonCash.Location = New System.Drawing.Point(212, 19)
+        Me.ButtonCash.Location = New System.Drawing.Point(204, 19)
         Me.ButtonCash.Name = "ButtonCash"
-        Me.ButtonCash.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonCash.Size = New System.Drawing.Size(24, 22)
         Me.ButtonCash.TabIndex = 2
         Me.ButtonCash.Text = "..."
         Me.ButtonCash.UseVisualStyleBackColor = True
@@ -1555,7 +1555,7 @@ Partial Class EnergySettings
         'TextCashRate
         '
         Me.TextCashRate.Enabled = False
-        Me.TextCashRate.Location = New System.Drawing.Point(128, 46)
+        Me.TextCashRate.Location = New System.Drawing.Point(120, 46)
         Me.TextCashRate.Name = "TextCashRate"
         Me.TextCashRate.Size = New System.Drawing.Size(80, 20)
         Me.TextCashRate.TabIndex = 4
@@ -1586,16 +1586,16 @@ Partial Class EnergySettings
         '
         'TextSurchargeItem
         '
-        Me.TextSurchargeItem.Location = New System.Drawing.Point(128, 20)
+        Me.TextSurchargeItem.Location = New System.Drawing.Point(120, 20)
         Me.TextSurchargeItem.Name = "TextSurchargeItem"
         Me.TextSurchargeItem.Size = New System.Drawing.Size(80, 20)
         Me.TextSurchargeItem.TabIndex = 1
         '
         'ButtonSurcharge
         '
-        Me.ButtonSurcharge.Location = New System.Drawing.Point(212, 19)
+        Me.ButtonSurcharge.Location = New System.Drawing.Point(204, 19)
         Me.ButtonSurcharge.Name = "ButtonSurcharge"
-        Me.ButtonSurcharge.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonSurcharge.Size = New System.Drawing.Size(24, 22)
         Me.ButtonSurcharge.TabIndex = 2
         Me.ButtonSurcharge.Text = "..."
         Me.ButtonSurcharge.UseVisualStyleBackColor = True
@@ -1611,7 +1611,7 @@ Partial Class EnergySettings
         'TextSurchargeAmt
         '
         Me.TextSurchargeAmt.Enabled = False
-        Me.TextSurchargeAmt.Location = New System.Drawing.Point(128, 46)
+        Me.TextSurchargeAmt.Location = New System.Drawing.Point(120, 46)
         Me.TextSurchargeAmt.Name = "TextSurchargeAmt"
         Me.TextSurchargeAmt.Size = New System.Drawing.Size(80, 20)
         Me.TextSurchargeAmt.TabIndex = 4
@@ -1661,16 +1661,16 @@ Partial Class EnergySettings
         '
         'TextDeliveryFeeItem
         '
-        Me.TextDeliveryFeeItem.Location = New System.Drawing.Point(128, 20)
+        Me.TextDeliveryFeeItem.Location = New System.Drawing.Point(120, 20)
         Me.TextDeliveryFeeItem.Name = "TextDeliveryFeeItem"
         Me.TextDeliveryFeeItem.Size = New System.Drawing.Size(80, 20)
         Me.TextDeliveryFeeItem.TabIndex = 1
         '
         'ButtonDeliveryFee
         '
-        Me.ButtonDeliveryFee.Location = New System.Drawing.Point(212, 19)
+        Me.ButtonDeliveryFee.Location = New System.Drawing.Point(204, 19)
         Me.ButtonDeliveryFee.Name = "ButtonDeliveryFee"
-        Me.ButtonDeliveryFee.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonDeliveryFee.Size = New System.Drawing.Size(24, 22)
         Me.ButtonDeliveryFee.TabIndex = 2
         Me.ButtonDeliveryFee.Text = "..."
         Me.ButtonDeliveryFee.UseVisualStyleBackColor = True
@@ -1685,7 +1685,7 @@ Partial Class EnergySettings
         '
         'TextDeliveryFeeAmount
         '
-        Me.TextDeliveryFeeAmount.Location = New System.Drawing.Point(128, 46)
+        Me.TextDeliveryFeeAmount.Location = New System.Drawing.Point(120, 46)
         Me.TextDeliveryFeeAmount.Name = "TextDeliveryFeeAmount"
         Me.TextDeliveryFeeAmount.Size = New System.Drawing.Size(80, 20)
         Me.TextDeliveryFeeAmount.TabIndex = 4
@@ -1700,7 +1700,7 @@ Partial Class EnergySettings
         '
         'TextDeliveryFeeThreshold
         '
-        Me.TextDeliveryFeeThreshold.Location = New System.Drawing.Point(128, 72)
+        Me.TextDeliveryFeeThreshold.Location = New System.Drawing.Point(120, 72)
         Me.TextDeliveryFeeThreshold.Name = "TextDeliveryFeeThreshold"
         Me.TextDeliveryFeeThreshold.Size = New System.Drawing.Size(80, 20)
         Me.TextDeliveryFeeThreshold.TabIndex = 6
@@ -1883,7 +1883,7 @@ Partial Class EnergySettings
         '
         'TextFilterGroups
         '
-        Me.TextFilterGroups.Location = New System.Drawing.Point(128, 182)
+        Me.TextFilterGroups.Location = New System.Drawing.Point(120, 182)
         Me.TextFilterGroups.Name = "TextFilterGroups"
         Me.TextFilterGroups.Size = New System.Drawing.Size(80, 20)
         Me.TextFilterGroups.TabIndex = 10
@@ -2007,7 +2007,7 @@ Partial Class EnergySettings
         '
         'TextSMTPServer
         '
-        Me.TextSMTPServer.Location = New System.Drawing.Point(382, 6)
+        Me.TextSMTPServer.Location = New System.Drawing.Point(374, 6)
         Me.TextSMTPServer.Name = "TextSMTPServer"
         Me.TextSMTPServer.Size = New System.Drawing.Size(80, 20)
         Me.TextSMTPServer.TabIndex = 2
@@ -2022,7 +2022,7 @@ Partial Class EnergySettings
         '
         'TextSMTPPort
         '
-        Me.TextSMTPPort.Location = New System.Drawing.Point(382, 32)
+        Me.TextSMTPPort.Location = New System.Drawing.Point(374, 32)
         Me.TextSMTPPort.Name = "TextSMTPPort"
         Me.TextSMTPPort.Size = New System.Drawing.Size(80, 20)
         Me.TextSMTPPort.TabIndex = 4
@@ -2037,7 +2037,7 @@ Partial Class EnergySettings
         '
         'TextSMTPUsername
         '
-        Me.TextSMTPUsername.Location = New System.Drawing.Point(382, 58)
+        Me.TextSMTPUsername.Location = New System.Drawing.Point(374, 58)
         Me.TextSMTPUsername.Name = "TextSMTPUsername"
         Me.TextSMTPUsername.Size = New System.Drawing.Size(80, 20)
         Me.TextSMTPUsername.TabIndex = 6
@@ -2052,7 +2052,7 @@ Partial Class EnergySettings
         '
         'TextSMTPPassword
         '
-        Me.TextSMTPPassword.Location = New System.Drawing.Point(382, 84)
+        Me.TextSMTPPassword.Location = New System.Drawing.Point(374, 84)
         Me.TextSMTPPassword.Name = "TextSMTPPassword"
         Me.TextSMTPPassword.Size = New System.Drawing.Size(80, 20)
         Me.TextSMTPPassword.TabIndex = 8
@@ -2349,7 +2349,7 @@ Partial Class EnergySettings
         Me.ButtonBrowseNucomm.Enabled = False
         Me.ButtonBrowseNucomm.Location = New System.Drawing.Point(204, 41)
         Me.ButtonBrowseNucomm.Name = "ButtonBrowseNucomm"
-        Me.ButtonBrowseNucomm.Size = New System.Drawing.Size(26, 22)
+        Me.ButtonBrowseNucomm.Size = New System.Drawing.Size(24, 22)
         Me.ButtonBrowseNucomm.TabIndex = 2
         Me.ButtonBrowseNucomm.Text = "..."
         Me.ButtonBrowseNucomm.UseVisualStyleBackColor = True

@@ -1,5 +1,27 @@
 Public Class GeneralSettings
 
+    Dim Err As Helpers.ErrorWriter
+    Dim Settings As Helpers.Settings
+    Dim ProcLog As Helpers.ProcessLog
+
+    Public WriteOnly Property ErrorWriter() As Helpers.ErrorWriter
+        Set(value As Helpers.ErrorWriter)
+            Err = value
+        End Set
+    End Property
+
+    Public WriteOnly Property MySettings() As Helpers.Settings
+        Set(value As Helpers.Settings)
+            Settings = value
+        End Set
+    End Property
+
+    Public WriteOnly Property ProcessLog() As Helpers.ProcessLog
+        Set(value As Helpers.ProcessLog)
+            ProcLog = value
+        End Set
+    End Property
+
     ''' <summary>
     ''' KeyPreview is set on the form, so Ctrl+B reaches this handler from any control and shows the
     ''' otherwise hidden Bill-Thru button. Whether it is enabled still depends on EnableEnergy from
