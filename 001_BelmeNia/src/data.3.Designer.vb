@@ -163,9 +163,9 @@ Partial Public Class data
         Private Sub InitClass()
             Me.Columns.Add("dl_item", GetType(String))
             Me.Columns.Add("dl_desc", GetType(String))
-            Me.Columns.Add("dl_percent", GetType(Double))
-            Me.Columns.Add("dl_rate", GetType(Double))
-            Me.Columns.Add("dl_xover", GetType(Double))
+            Me.Columns.Add("dl_percent", GetType(Double)).DefaultValue = 0.0
+            Me.Columns.Add("dl_rate", GetType(Double)).DefaultValue = 0.0
+            Me.Columns.Add("dl_xover", GetType(Double)).DefaultValue = 0.0
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("dl_item")}
         End Sub
     End Class
