@@ -2708,7 +2708,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>  _
         Public Property iSeriesAddress() As String
             Get
                 Return CType(Me("iSeriesAddress"),String)
