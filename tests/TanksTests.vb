@@ -78,6 +78,41 @@ Public Class TanksTests
     End Sub
 
     <Fact>
+    Public Sub LookupAccountPicksTheAccountForTankMaintenance()
+        UI.AnswerMessages()
+        Using f As New TankMaintenance
+            f.Show()
+            UI.Pump()
+            OnDialog(Of LookupAccount)(Sub(lookup)
+                                           lookup.TextFilter.Text = "berg"
+                                           Assert.Equal(1, lookup.DataGridAccounts.Rows.Count)
+                                           lookup.DataGridAccounts.Rows(0).Selected = True
+                                           lookup.ButtonSelect.PerformClick()
+                                       End Sub)
+            f.ButtonLookupAccount.PerformClick()
+            If failure IsNot Nothing Then Throw failure
+            UI.Pump()
+            Assert.Equal(1002, f.ComboAccount.SelectedValue)
+            Assert.Equal("1 BARN TANK", f.ComboTank.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub MapShowsAndKeepsTheMapLink()
+        BelmeNia.My.MySettings.Default.MapCaller = "Dispatch"
+        BelmeNia.My.MySettings.Default.MapLink = "http://127.0.0.1/route.html"
+        Using m As New Map
+            m.Show()
+            UI.Pump()
+            Assert.Equal("Map - Dispatch|http://127.0.0.1/route.html", m.Text & "|" & m.TextAddress.Text)
+            m.TextAddress.Text = "/tmp/route.html"
+            m.ButtonGo.PerformClick()
+        End Using
+        Assert.Equal("/tmp/route.html", BelmeNia.My.MySettings.Default.MapLink)
+    End Sub
+
+    <Fact>
     Public Sub ATankCheckOpensForTheChosenTankAndKeepsTheLeakTest()
         UI.AnswerMessages()
         Using f As New TankMaintenance
