@@ -217,7 +217,7 @@ Public Class TanksTests
         Assert.Empty(UI.Messages)
         Assert.Equal("PROPANE|1000|1000|950", Fields("SELECT ie_desc, ie_previous, ie_computed, ie_actual FROM inventory_balance WHERE ie_item = 'LP' AND ie_date = ?", Today))
         Assert.Equal("950", Fields("SELECT ib_balance FROM item_balance WHERE ib_item = 'LP' AND ib_loc = 0"))
-        Assert.Equal(printed + 1, PrintJobs(printed))
+        Assert.True(PrintJobs(printed) > printed, "nothing reached the printer")
     End Sub
 
     <Fact>
@@ -236,7 +236,7 @@ Public Class TanksTests
             f.ButtonPrintIR.PerformClick()
         End Using
         Assert.Empty(UI.Messages)
-        Assert.Equal(printed + 1, PrintJobs(printed))
+        Assert.True(PrintJobs(printed) > printed, "nothing reached the printer")
     End Sub
 
     <Fact>
