@@ -200,7 +200,6 @@ Public Class TanksTests
         UI.AnswerMessages()
         BelmeNia.My.MySettings.Default.EnergyPrintCopies = 1
         BelmeNia.My.MySettings.Default.EnergyPrintDefault = True
-        Dim printed As Integer = PrintJobs()
         Using f As New InventoryMaintenance
             f.Show()
             f.TabControl1.SelectedTab = f.TabPage2
@@ -212,12 +211,12 @@ Public Class TanksTests
             f.ButtonAddEOD.PerformClick()
             f.ButtonSaveEOD.PerformClick()
             UI.Pump()
-            f.ButtonPrintEOD.PerformClick()
+            Dim report As String = Printed(Sub() f.ButtonPrintEOD.PerformClick(), "END OF DAY")
+            Assert.Contains("PROPANE", report)
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("PROPANE|1000|1000|950", Fields("SELECT ie_desc, ie_previous, ie_computed, ie_actual FROM inventory_balance WHERE ie_item = 'LP' AND ie_date = ?", Today))
         Assert.Equal("950", Fields("SELECT ib_balance FROM item_balance WHERE ib_item = 'LP' AND ib_loc = 0"))
-        Assert.True(PrintJobs(printed) > printed, "nothing reached the printer")
     End Sub
 
     <Fact>
@@ -226,17 +225,16 @@ Public Class TanksTests
         BelmeNia.My.MySettings.Default.EnergyPrintCopies = 1
         BelmeNia.My.MySettings.Default.EnergyPrintDefault = True
         Db.Execute(Db.Local, "INSERT INTO inventory_received (ir_date, ir_transaction, ir_item, ir_seq, ir_desc, ir_invoice, ir_vendor, ir_qty, ir_balance) VALUES (?, 1, 'LP', 1, 'PROPANE', 'INV-9', 'ACME GAS', 300, 1300)", Today)
-        Dim printed As Integer = PrintJobs()
         Using f As New InventoryMaintenance
             f.Show()
             UI.Pump()
             f.ComboTran.SelectedIndex = 0
             UI.Pump()
             Assert.Equal("&Reprint", f.ButtonPrintIR.Text)
-            f.ButtonPrintIR.PerformClick()
+            Dim bill As String = Printed(Sub() f.ButtonPrintIR.PerformClick(), "BILL OF LADING")
+            Assert.Contains("ACME GAS", bill)
         End Using
         Assert.Empty(UI.Messages)
-        Assert.True(PrintJobs(printed) > printed, "nothing reached the printer")
     End Sub
 
     <Fact>
@@ -281,21 +279,34 @@ Public Class TanksTests
     End Sub
 
     ''' <summary>
-    ''' The jobs the stand-in printer (CUPS) has finished, once there are more than before or ten
-    ''' seconds have passed.
+    ''' Runs print and gives the text, read back with tesseract, of the new PDF in the printer
+    ''' stand-in's folder (~/PDF) that shows mark; other prints may land there too.
     ''' </summary>
-    Private Shared Function PrintJobs(Optional before As Integer = Integer.MaxValue) As Integer
-        Dim until As Date = Now.AddSeconds(10)
-        Dim count As Integer
-        Do
-            Using lpstat = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                count = lpstat.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-                lpstat.WaitForExit()
-            End Using
-            If count > before Then Exit Do
+    Private Shared Function Printed(print As Action, mark As String) As String
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(folder)
+        Dim seen As New HashSet(Of String)(Directory.GetFiles(folder, "*.pdf"))
+        print()
+        Dim until As Date = Now.AddSeconds(30)
+        Do While Now < until
             Threading.Thread.Sleep(500)
-        Loop While Now < until And before <> Integer.MaxValue
-        Return count
+            For Each pdf In Directory.GetFiles(folder, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
+                seen.Add(pdf)
+                Dim page As String = Path.Combine(Path.GetTempPath, "belmenia-tanks")
+                Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
+                Dim text As String = Run("tesseract", page & ".png", "-", "--psm", "6")
+                If text.Contains(mark) Then Return text
+            Next
+        Loop
+        Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
+    End Function
+
+    Private Shared Function Run(program As String, ParamArray args() As String) As String
+        Using p = Process.Start(New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim text As String = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            Return If(p.ExitCode = 0, text, Nothing)
+        End Using
     End Function
 
     ''' <summary>Runs act on the dialog of type T once it shows, from within its modal loop.</summary>
