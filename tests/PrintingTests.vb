@@ -2,8 +2,9 @@ Imports BelmeNia
 
 ''' <summary>
 ''' Prints through the printer stand-in (stubs/Printer, which tests/run starts): cups-pdf turns each
-''' job sent to its default queue into a PDF in ~/PDF. Document sends each page as one image, so
-''' pdftotext finds no text in it; the page is read back with tesseract instead.
+''' job into a PDF: those of the default queue, PDF, in ~/PDF, those of Thermal in ~/PDF/Thermal.
+''' Document and Printer send each page as one image, so pdftotext finds no text in it; the page is
+''' read back with tesseract instead.
 ''' </summary>
 Public Class PrintingTests
 
@@ -30,7 +31,7 @@ Public Class PrintingTests
             d.id_invoice = 4711 : d.id_account = 1001 : d.id_invdate = Day.Date : d.id_seq = line(0) : d.id_ddcno = 1001
             d.id_item = line(1) : d.id_desc = line(2) : d.id_qty = line(3) : d.id_upr = line(4) : d.id_amt = line(3) * line(4)
             d.id_code = "N" : d.id_term = 1 : d.id_paytype = "" : d.id_trancode = "2" : d.id_trantype = "R" : d.id_driver = 7
-            d.id_ctype = "" : d.id_contract = 0 : d.id_discount = 0 : d.id_tank = 0 : d.id_meter = "" : d.id_full = 0
+            d.id_ctype = "" : d.id_contract = 0 : d.id_discount = 0 : d.id_tank = 0 : d.id_meter = "150.0" : d.id_full = 0
             d.id_duedate = h.ih_duedate : d.id_idate = Day
             lines.Rows.Add(d)
         Next
@@ -46,16 +47,17 @@ Public Class PrintingTests
     ''' Runs print and gives the text of the PDF that it adds to the stand-in's folder: the new one
     ''' that shows mark, as other prints may land there too.
     ''' </summary>
-    Private Shared Function Printed(print As Action, mark As String) As String
-        Directory.CreateDirectory(Folder)
-        Dim seen As New HashSet(Of String)(Directory.GetFiles(Folder, "*.pdf"))
+    Private Shared Function Printed(print As Action, mark As String, Optional queue As String = "") As String
+        Dim pdfs = Path.Combine(Folder, queue)
+        Directory.CreateDirectory(pdfs)
+        Dim seen As New HashSet(Of String)(Directory.GetFiles(pdfs, "*.pdf"))
         UI.AnswerMessages()
         print()
         Assert.Empty(UI.Messages)
         Dim until = Date.Now.AddSeconds(30)
         Do While Date.Now < until
             Threading.Thread.Sleep(500)
-            For Each pdf In Directory.GetFiles(Folder, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
+            For Each pdf In Directory.GetFiles(pdfs, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
                 seen.Add(pdf)
                 Dim page = Path.Combine(Path.GetTempPath, "belmenia-printed")
                 Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
@@ -87,6 +89,20 @@ Public Class PrintingTests
         Assert.Matches("INVOICE TOTAL +.400\.00", text)
         Assert.Matches("AMOUNT DUE +.400\.00", text)
         Assert.Contains("GATE CODE 4455", text)
+    End Sub
+
+    <Fact>
+    Public Sub ThermalTicketPrintsOnTheThermalPrinter()
+        SaveInvoice()
+        BelmeNia.My.MySettings.Default.ThermalPrinter = "Thermal"
+        Try
+            Dim text = Printed(Sub() EnergyHelpers.PrintTEI(4711, 1001, Day.Date), "4711", "Thermal")
+            Assert.Contains("ANNA MILLER", text)
+            Assert.Matches("1\.00 +DELIVERY FEE +.25\.00000 +.25\.00", text)
+            Assert.Matches("INVOICE TOTAL +.400\.00", text)
+        Finally
+            BelmeNia.My.MySettings.Default.ThermalPrinter = ""
+        End Try
     End Sub
 
     <Fact>
