@@ -1,0 +1,20 @@
+Namespace My
+
+    'This class allows you to handle specific events on the settings class:
+    ' The SettingsSaving event is raised before the setting values are saved.
+    Partial Friend NotInheritable Class MySettings
+
+        ''' <summary>
+        ''' Mono writes a setting that still holds its default as an empty value, so a string setting
+        ''' read again after a save (dataConnectionString, iSeriesAddress) comes back empty. Setting
+        ''' each value to itself before the save writes every value as it stands.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+        End Sub
+
+    End Class
+
+End Namespace
