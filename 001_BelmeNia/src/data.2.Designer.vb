@@ -32,7 +32,6 @@ Partial Public Class data
             Me.Columns.Add("ad_over90", GetType(Double))
             Me.Columns.Add("ad_budget", GetType(Double))
             Me.Columns.Add("ad_prepaid", GetType(Double))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("ad_account"), Me.Columns("ad_loc")}
         End Sub
     End Class
 
@@ -153,7 +152,6 @@ Partial Public Class data
             Me.Columns.Add("ae_prompt", GetType(Integer))
             Me.Columns.Add("ae_verifyDate", GetType(Integer))
             Me.Columns.Add("ae_expDate", GetType(Date))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("ae_account"), Me.Columns("ae_taxcode")}
         End Sub
     End Class
 
@@ -829,7 +827,6 @@ Partial Public Class data
             Me.Columns.Add("bd_requested", GetType(Double))
             Me.Columns.Add("bd_analysis", GetType(Double))
             Me.Columns.Add("bd_used", GetType(Integer))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("bd_bid"), Me.Columns("bd_account"), Me.Columns("bd_seq")}
         End Sub
     End Class
 
@@ -1428,7 +1425,6 @@ Partial Public Class data
         Private Sub InitClass()
             Me.Columns.Add("bt_tank", GetType(Integer))
             Me.Columns.Add("bt_desc", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("bt_tank")}
         End Sub
     End Class
 
@@ -1660,7 +1656,8 @@ Partial Public Class data
             Me.Columns.Add("cm_eloc", GetType(Integer))
             Me.Columns.Add("cm_bflc", GetType(Integer))
             Me.Columns.Add("cm_eflc", GetType(Integer))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("cm_contract"), Me.Columns("cm_account")}
+            Me.Columns("cm_seq").DefaultValue = 0
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("cm_contract"), Me.Columns("cm_account"), Me.Columns("cm_seq")}
         End Sub
     End Class
 
@@ -1923,6 +1920,68 @@ Partial Public Class data
         Public Function Iscm_mdtermNull() As Boolean
             Return Me.IsNull("cm_mdterm")
         End Function
+    End Class
+
+    Partial Public Class crop_masterDataTable
+        Inherits Global.System.Data.TypedTableBase(Of crop_masterRow)
+
+        Public Sub New()
+            Me.TableName = "crop_master"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New crop_masterRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(crop_masterRow)
+        End Function
+
+        Private Sub InitClass()
+            Me.Columns.Add("cm_crop", GetType(String))
+            Me.Columns.Add("cm_desc", GetType(String))
+            Me.Columns.Add("cm_N1", GetType(Double))
+            Me.Columns.Add("cm_N2", GetType(Double))
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("cm_crop")}
+        End Sub
+    End Class
+
+    Partial Public Class crop_masterRow
+        Inherits Global.System.Data.DataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property cm_desc() As String
+            Get
+                Return CType(GetValue(Me, "cm_desc"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("cm_desc") = value
+            End Set
+        End Property
+
+        Public Property cm_N1() As Double
+            Get
+                Return CType(GetValue(Me, "cm_N1"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("cm_N1") = value
+            End Set
+        End Property
+
+        Public Property cm_N2() As Double
+            Get
+                Return CType(GetValue(Me, "cm_N2"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("cm_N2") = value
+            End Set
+        End Property
     End Class
 
 End Class

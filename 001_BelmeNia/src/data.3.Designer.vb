@@ -3,68 +3,6 @@ Option Explicit On
 
 Partial Public Class data
 
-    Partial Public Class crop_masterDataTable
-        Inherits Global.System.Data.TypedTableBase(Of crop_masterRow)
-
-        Public Sub New()
-            Me.TableName = "crop_master"
-            Me.BeginInit()
-            Me.InitClass()
-            Me.EndInit()
-        End Sub
-
-        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
-            Return New crop_masterRow(builder)
-        End Function
-
-        Protected Overrides Function GetRowType() As Global.System.Type
-            Return GetType(crop_masterRow)
-        End Function
-
-        Private Sub InitClass()
-            Me.Columns.Add("cm_crop", GetType(String))
-            Me.Columns.Add("cm_desc", GetType(String))
-            Me.Columns.Add("cm_N1", GetType(Double))
-            Me.Columns.Add("cm_N2", GetType(Double))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("cm_crop")}
-        End Sub
-    End Class
-
-    Partial Public Class crop_masterRow
-        Inherits Global.System.Data.DataRow
-
-        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
-            MyBase.New(rb)
-        End Sub
-
-        Public Property cm_desc() As String
-            Get
-                Return CType(GetValue(Me, "cm_desc"), String)
-            End Get
-            Set(ByVal value As String)
-                Me("cm_desc") = value
-            End Set
-        End Property
-
-        Public Property cm_N1() As Double
-            Get
-                Return CType(GetValue(Me, "cm_N1"), Double)
-            End Get
-            Set(ByVal value As Double)
-                Me("cm_N1") = value
-            End Set
-        End Property
-
-        Public Property cm_N2() As Double
-            Get
-                Return CType(GetValue(Me, "cm_N2"), Double)
-            End Get
-            Set(ByVal value As Double)
-                Me("cm_N2") = value
-            End Set
-        End Property
-    End Class
-
     Partial Public Class discount_codesDataTable
         Inherits Global.System.Data.TypedTableBase(Of discount_codesRow)
 
@@ -290,7 +228,6 @@ Partial Public Class data
         Private Sub InitClass()
             Me.Columns.Add("dm_driver", GetType(Integer))
             Me.Columns.Add("dm_name", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("dm_driver")}
         End Sub
     End Class
 
@@ -582,7 +519,6 @@ Partial Public Class data
             Me.Columns.Add("fc_field", GetType(String))
             Me.Columns.Add("fc_year", GetType(Integer))
             Me.Columns.Add("fc_crop", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("fc_account"), Me.Columns("fc_farm"), Me.Columns("fc_field"), Me.Columns("fc_year")}
         End Sub
     End Class
 
@@ -645,7 +581,6 @@ Partial Public Class data
             Me.Columns.Add("fi_field", GetType(String))
             Me.Columns.Add("fi_type", GetType(Integer))
             Me.Columns.Add("fi_image", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("fi_account"), Me.Columns("fi_farm"), Me.Columns("fi_field"), Me.Columns("fi_type")}
         End Sub
     End Class
 
@@ -962,7 +897,6 @@ Partial Public Class data
             Me.Columns.Add("fd_seqB", GetType(Integer))
             Me.Columns.Add("fd_seqM", GetType(Integer))
             Me.Columns.Add("fd_seqP", GetType(Integer))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("fd_formula"), Me.Columns("fd_item")}
         End Sub
     End Class
 
@@ -1968,6 +1902,38 @@ Partial Public Class data
         Public Function Isfc_commentBackNull() As Boolean
             Return Me.IsNull("fc_commentBack")
         End Function
+    End Class
+
+    Partial Public Class fuel_truckDataTable
+        Inherits Global.System.Data.TypedTableBase(Of fuel_truckRow)
+
+        Public Sub New()
+            Me.TableName = "fuel_truck"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New fuel_truckRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(fuel_truckRow)
+        End Function
+
+        Private Sub InitClass()
+            Me.Columns.Add("ft_truck", GetType(Integer))
+            Me.Columns.Add("ft_desc", GetType(String))
+        End Sub
+    End Class
+
+    Partial Public Class fuel_truckRow
+        Inherits Global.System.Data.DataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
     End Class
 
 End Class

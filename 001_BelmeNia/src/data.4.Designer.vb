@@ -3,39 +3,6 @@ Option Explicit On
 
 Partial Public Class data
 
-    Partial Public Class fuel_truckDataTable
-        Inherits Global.System.Data.TypedTableBase(Of fuel_truckRow)
-
-        Public Sub New()
-            Me.TableName = "fuel_truck"
-            Me.BeginInit()
-            Me.InitClass()
-            Me.EndInit()
-        End Sub
-
-        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
-            Return New fuel_truckRow(builder)
-        End Function
-
-        Protected Overrides Function GetRowType() As Global.System.Type
-            Return GetType(fuel_truckRow)
-        End Function
-
-        Private Sub InitClass()
-            Me.Columns.Add("ft_truck", GetType(Integer))
-            Me.Columns.Add("ft_desc", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("ft_truck")}
-        End Sub
-    End Class
-
-    Partial Public Class fuel_truckRow
-        Inherits Global.System.Data.DataRow
-
-        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
-            MyBase.New(rb)
-        End Sub
-    End Class
-
     Partial Public Class inventory_balanceDataTable
         Inherits Global.System.Data.TypedTableBase(Of inventory_balanceRow)
 
@@ -180,7 +147,6 @@ Partial Public Class data
             Me.Columns.Add("ib_seq", GetType(Integer))
             Me.Columns.Add("ib_item", GetType(String))
             Me.Columns.Add("ib_qty", GetType(Double))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("ib_blend"), Me.Columns("ib_seq")}
         End Sub
     End Class
 
@@ -830,7 +796,6 @@ Partial Public Class data
             Me.Columns.Add("id_callDate", GetType(Integer))
             Me.Columns.Add("id_callTime", GetType(Integer))
             Me.Columns.Add("id_feecancelled", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("id_invoice"), Me.Columns("id_account"), Me.Columns("id_invdate"), Me.Columns("id_seq")}
         End Sub
     End Class
 
@@ -1283,7 +1248,6 @@ Partial Public Class data
             Me.Columns.Add("is_invdate", GetType(Date))
             Me.Columns.Add("is_account", GetType(Integer))
             Me.Columns.Add("is_percent", GetType(Double))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("is_invoice"), Me.Columns("is_invdate"), Me.Columns("is_account")}
         End Sub
     End Class
 
@@ -1546,7 +1510,6 @@ Partial Public Class data
 
         Private Sub InitClass()
             Me.Columns.Add("if_item", GetType(String))
-            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("if_item")}
         End Sub
     End Class
 
@@ -2068,6 +2031,295 @@ Partial Public Class data
         Public Function Isim_trackNull() As Boolean
             Return Me.IsNull("im_track")
         End Function
+    End Class
+
+    Partial Public Class item_sourceDataTable
+        Inherits Global.System.Data.TypedTableBase(Of item_sourceRow)
+
+        Public Sub New()
+            Me.TableName = "item_source"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Public Function Newitem_sourceRow() As item_sourceRow
+            Return CType(Me.NewRow(), item_sourceRow)
+        End Function
+
+        Public Function FindByis_item(ByVal is_item As String) As item_sourceRow
+            Return CType(Me.Rows.Find(New Object() {is_item}), item_sourceRow)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New item_sourceRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(item_sourceRow)
+        End Function
+
+        Private Sub InitClass()
+            Me.Columns.Add("is_item", GetType(String))
+            Me.Columns.Add("is_weight", GetType(Double))
+            Me.Columns.Add("is_N", GetType(Double))
+            Me.Columns.Add("is_P", GetType(Double))
+            Me.Columns.Add("is_K", GetType(Double))
+            Me.Columns.Add("is_water", GetType(Double))
+            Me.Columns.Add("is_clay", GetType(Double))
+            Me.Columns.Add("is_ttype1", GetType(String))
+            Me.Columns.Add("is_ttype2", GetType(String))
+            Me.Columns.Add("is_ttype3", GetType(String))
+            Me.Columns.Add("is_ttype4", GetType(String))
+            Me.Columns.Add("is_ttype5", GetType(String))
+            Me.Columns.Add("is_ttype6", GetType(String))
+            Me.Columns.Add("is_ttype7", GetType(String))
+            Me.Columns.Add("is_ttype8", GetType(String))
+            Me.Columns.Add("is_tperc1", GetType(Double))
+            Me.Columns.Add("is_tperc2", GetType(Double))
+            Me.Columns.Add("is_tperc3", GetType(Double))
+            Me.Columns.Add("is_tperc4", GetType(Double))
+            Me.Columns.Add("is_tperc5", GetType(Double))
+            Me.Columns.Add("is_tperc6", GetType(Double))
+            Me.Columns.Add("is_tperc7", GetType(Double))
+            Me.Columns.Add("is_tperc8", GetType(Double))
+            Me.Columns.Add("is_modified", GetType(Integer))
+            Me.Columns.Add("is_updated", GetType(Date))
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("is_item")}
+        End Sub
+    End Class
+
+    Partial Public Class item_sourceRow
+        Inherits Global.System.Data.DataRow
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property is_item() As String
+            Get
+                Return CType(GetValue(Me, "is_item"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_item") = value
+            End Set
+        End Property
+
+        Public Property is_weight() As Double
+            Get
+                Return CType(GetValue(Me, "is_weight"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_weight") = value
+            End Set
+        End Property
+
+        Public Property is_N() As Double
+            Get
+                Return CType(GetValue(Me, "is_N"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_N") = value
+            End Set
+        End Property
+
+        Public Property is_P() As Double
+            Get
+                Return CType(GetValue(Me, "is_P"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_P") = value
+            End Set
+        End Property
+
+        Public Property is_K() As Double
+            Get
+                Return CType(GetValue(Me, "is_K"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_K") = value
+            End Set
+        End Property
+
+        Public Property is_water() As Double
+            Get
+                Return CType(GetValue(Me, "is_water"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_water") = value
+            End Set
+        End Property
+
+        Public Property is_clay() As Double
+            Get
+                Return CType(GetValue(Me, "is_clay"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_clay") = value
+            End Set
+        End Property
+
+        Public Property is_ttype1() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype1"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype1") = value
+            End Set
+        End Property
+
+        Public Property is_ttype2() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype2"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype2") = value
+            End Set
+        End Property
+
+        Public Property is_ttype3() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype3"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype3") = value
+            End Set
+        End Property
+
+        Public Property is_ttype4() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype4"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype4") = value
+            End Set
+        End Property
+
+        Public Property is_ttype5() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype5"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype5") = value
+            End Set
+        End Property
+
+        Public Property is_ttype6() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype6"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype6") = value
+            End Set
+        End Property
+
+        Public Property is_ttype7() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype7"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype7") = value
+            End Set
+        End Property
+
+        Public Property is_ttype8() As String
+            Get
+                Return CType(GetValue(Me, "is_ttype8"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("is_ttype8") = value
+            End Set
+        End Property
+
+        Public Property is_tperc1() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc1"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc1") = value
+            End Set
+        End Property
+
+        Public Property is_tperc2() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc2"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc2") = value
+            End Set
+        End Property
+
+        Public Property is_tperc3() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc3"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc3") = value
+            End Set
+        End Property
+
+        Public Property is_tperc4() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc4"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc4") = value
+            End Set
+        End Property
+
+        Public Property is_tperc5() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc5"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc5") = value
+            End Set
+        End Property
+
+        Public Property is_tperc6() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc6"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc6") = value
+            End Set
+        End Property
+
+        Public Property is_tperc7() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc7"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc7") = value
+            End Set
+        End Property
+
+        Public Property is_tperc8() As Double
+            Get
+                Return CType(GetValue(Me, "is_tperc8"), Double)
+            End Get
+            Set(ByVal value As Double)
+                Me("is_tperc8") = value
+            End Set
+        End Property
+
+        Public Property is_modified() As Integer
+            Get
+                Return CType(GetValue(Me, "is_modified"), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me("is_modified") = value
+            End Set
+        End Property
+
+        Public Property is_updated() As Date
+            Get
+                Return CType(GetValue(Me, "is_updated"), Date)
+            End Get
+            Set(ByVal value As Date)
+                Me("is_updated") = value
+            End Set
+        End Property
     End Class
 
 End Class

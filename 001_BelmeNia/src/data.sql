@@ -11,8 +11,7 @@ CREATE TABLE account_detail (
   ad_bal90 DOUBLE,
   ad_over90 DOUBLE,
   ad_budget DOUBLE,
-  ad_prepaid DOUBLE,
-  PRIMARY KEY (ad_account, ad_loc)
+  ad_prepaid DOUBLE
 );
 
 CREATE TABLE account_exempt (
@@ -20,8 +19,7 @@ CREATE TABLE account_exempt (
   ae_taxcode TEXT,
   ae_prompt INT,
   ae_verifyDate INT,
-  ae_expDate DATETIME,
-  PRIMARY KEY (ae_account, ae_taxcode)
+  ae_expDate DATETIME
 );
 
 CREATE TABLE account_master (
@@ -93,8 +91,7 @@ CREATE TABLE blend_detail (
   bd_us TEXT,
   bd_requested DOUBLE,
   bd_analysis DOUBLE,
-  bd_used INT,
-  PRIMARY KEY (bd_bid, bd_account, bd_seq)
+  bd_used INT
 );
 
 CREATE TABLE blend_master (
@@ -140,8 +137,7 @@ CREATE TABLE blend_master (
 
 CREATE TABLE bulk_tanks (
   bt_tank INT,
-  bt_desc TEXT,
-  PRIMARY KEY (bt_tank)
+  bt_desc TEXT
 );
 
 CREATE TABLE cod_codes (
@@ -166,7 +162,7 @@ CREATE TABLE company_info (
 CREATE TABLE contract_master (
   cm_contract INT,
   cm_account INT,
-  cm_seq INT,
+  cm_seq INT DEFAULT 0,
   cm_type TEXT,
   cm_desc TEXT,
   cm_item TEXT,
@@ -189,7 +185,7 @@ CREATE TABLE contract_master (
   cm_eloc INT,
   cm_bflc INT,
   cm_eflc INT,
-  PRIMARY KEY (cm_contract, cm_account)
+  PRIMARY KEY (cm_contract, cm_account, cm_seq)
 );
 
 CREATE TABLE crop_master (
@@ -227,8 +223,7 @@ CREATE TABLE Display_Accounts (
 
 CREATE TABLE driver_master (
   dm_driver INT,
-  dm_name TEXT,
-  PRIMARY KEY (dm_driver)
+  dm_name TEXT
 );
 
 CREATE TABLE driver_shift (
@@ -263,8 +258,7 @@ CREATE TABLE field_crops (
   fc_farm TEXT,
   fc_field TEXT,
   fc_year INT,
-  fc_crop TEXT,
-  PRIMARY KEY (fc_account, fc_farm, fc_field, fc_year)
+  fc_crop TEXT
 );
 
 CREATE TABLE field_images (
@@ -272,8 +266,7 @@ CREATE TABLE field_images (
   fi_farm TEXT,
   fi_field TEXT,
   fi_type INT,
-  fi_image TEXT,
-  PRIMARY KEY (fi_account, fi_farm, fi_field, fi_type)
+  fi_image TEXT
 );
 
 CREATE TABLE field_master (
@@ -315,8 +308,7 @@ CREATE TABLE formula_detail (
   fd_use BIT,
   fd_seqB INT,
   fd_seqM INT,
-  fd_seqP INT,
-  PRIMARY KEY (fd_formula, fd_item)
+  fd_seqP INT
 );
 
 CREATE TABLE formula_master (
@@ -419,8 +411,7 @@ CREATE TABLE fuel_calls (
 
 CREATE TABLE fuel_truck (
   ft_truck INT,
-  ft_desc TEXT,
-  PRIMARY KEY (ft_truck)
+  ft_desc TEXT
 );
 
 CREATE TABLE inventory_balance (
@@ -440,8 +431,7 @@ CREATE TABLE inventory_blends (
   ib_blend TEXT,
   ib_seq INT,
   ib_item TEXT,
-  ib_qty DOUBLE,
-  PRIMARY KEY (ib_blend, ib_seq)
+  ib_qty DOUBLE
 );
 
 CREATE TABLE inventory_received (
@@ -513,8 +503,7 @@ CREATE TABLE invoice_detail2 (
   id_beginningPercent DOUBLE,
   id_callDate INT,
   id_callTime INT,
-  id_feecancelled TEXT,
-  PRIMARY KEY (id_invoice, id_account, id_invdate, id_seq)
+  id_feecancelled TEXT
 );
 
 CREATE TABLE invoice_header (
@@ -553,8 +542,7 @@ CREATE TABLE invoice_splits (
   is_invoice INT,
   is_invdate DATETIME,
   is_account INT,
-  is_percent DOUBLE,
-  PRIMARY KEY (is_invoice, is_invdate, is_account)
+  is_percent DOUBLE
 );
 
 CREATE TABLE item_balance (
@@ -578,8 +566,7 @@ CREATE TABLE item_balance (
 );
 
 CREATE TABLE item_favorites (
-  if_item TEXT,
-  PRIMARY KEY (if_item)
+  if_item TEXT
 );
 
 CREATE TABLE item_hazard (
@@ -664,8 +651,7 @@ CREATE TABLE machines (
   ma_machine TEXT,
   ma_loc INT,
   ma_desc TEXT,
-  ma_capacity DOUBLE,
-  PRIMARY KEY (ma_machine)
+  ma_capacity DOUBLE
 );
 
 CREATE TABLE manure_detail (
@@ -682,14 +668,12 @@ CREATE TABLE manure_detail (
 
 CREATE TABLE manure_master (
   mm_manure TEXT,
-  mm_desc TEXT,
-  PRIMARY KEY (mm_manure)
+  mm_desc TEXT
 );
 
 CREATE TABLE multiple_customer (
   mc_invCust INT,
-  mc_contractCust INT,
-  PRIMARY KEY (mc_invCust, mc_contractCust)
+  mc_contractCust INT
 );
 
 CREATE TABLE operators (
@@ -707,8 +691,7 @@ CREATE TABLE pay_types (
   pt_feeItem TEXT,
   pt_feeType TEXT,
   pt_feeAmount DOUBLE,
-  pt_feePercent DOUBLE,
-  PRIMARY KEY (pt_type)
+  pt_feePercent DOUBLE
 );
 
 CREATE TABLE plan_detail (
@@ -723,8 +706,7 @@ CREATE TABLE plan_detail (
   pd_qty DOUBLE,
   pd_upr DOUBLE,
   pd_amt DOUBLE,
-  pd_pricetype TEXT,
-  PRIMARY KEY (pd_account, pd_pid, pd_seq)
+  pd_pricetype TEXT
 );
 
 CREATE TABLE plan_master (
@@ -772,20 +754,17 @@ CREATE TABLE plevel_master (
   pm_percent DOUBLE,
   pm_amount DOUBLE,
   pm_modified INT,
-  pm_updated DATETIME,
-  PRIMARY KEY (pm_pricetype)
+  pm_updated DATETIME
 );
 
 CREATE TABLE ppe_master (
   pm_ppeid TEXT,
-  pm_desc TEXT,
-  PRIMARY KEY (pm_ppeid)
+  pm_desc TEXT
 );
 
 CREATE TABLE price_codes (
   pc_pricecode TEXT,
-  pc_price DOUBLE,
-  PRIMARY KEY (pc_pricecode)
+  pc_price DOUBLE
 );
 
 CREATE TABLE route_master (
@@ -813,15 +792,13 @@ CREATE TABLE splits_detail (
   sd_group INT,
   sd_account INT,
   sd_name TEXT,
-  sd_percent DOUBLE,
-  PRIMARY KEY (sd_group, sd_account)
+  sd_percent DOUBLE
 );
 
 CREATE TABLE splits_master (
   sm_account INT,
   sm_group INT,
-  sm_desc TEXT,
-  PRIMARY KEY (sm_group)
+  sm_desc TEXT
 );
 
 CREATE TABLE starter_master (
@@ -834,8 +811,7 @@ CREATE TABLE starter_master (
 
 CREATE TABLE state_master (
   sm_state TEXT,
-  sm_desc TEXT,
-  PRIMARY KEY (sm_state)
+  sm_desc TEXT
 );
 
 CREATE TABLE statement_cycles (
@@ -1022,14 +998,12 @@ CREATE TABLE term_codes (
 
 CREATE TABLE tran_codes (
   tc_code INT,
-  tc_desc TEXT,
-  PRIMARY KEY (tc_code)
+  tc_desc TEXT
 );
 
 CREATE TABLE tran_types (
   tt_type TEXT,
-  tt_desc TEXT,
-  PRIMARY KEY (tt_type)
+  tt_desc TEXT
 );
 
 CREATE TABLE truck_inspection (
@@ -1104,8 +1078,7 @@ CREATE TABLE unit_conversion (
 
 CREATE TABLE unit_master (
   um_unit TEXT,
-  um_desc TEXT,
-  PRIMARY KEY (um_unit)
+  um_desc TEXT
 );
 
 CREATE TABLE VehicleInspectionAnswers (
