@@ -1633,7 +1633,7 @@ Partial Public Class data
         Private Sub InitClass()
             Me.Columns.Add("cm_contract", GetType(Integer))
             Me.Columns.Add("cm_account", GetType(Integer))
-            Me.Columns.Add("cm_seq", GetType(Integer))
+            Me.Columns.Add("cm_seq", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("cm_type", GetType(String))
             Me.Columns.Add("cm_desc", GetType(String))
             Me.Columns.Add("cm_item", GetType(String))
@@ -1656,7 +1656,6 @@ Partial Public Class data
             Me.Columns.Add("cm_eloc", GetType(Integer))
             Me.Columns.Add("cm_bflc", GetType(Integer))
             Me.Columns.Add("cm_eflc", GetType(Integer))
-            Me.Columns("cm_seq").DefaultValue = 0
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("cm_contract"), Me.Columns("cm_account"), Me.Columns("cm_seq")}
         End Sub
     End Class

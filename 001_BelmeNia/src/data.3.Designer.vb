@@ -124,6 +124,15 @@ Partial Public Class data
             End Set
         End Property
 
+        Public Property dl_desc() As String
+            Get
+                Return CType(GetValue(Me, "dl_desc"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("dl_desc") = value
+            End Set
+        End Property
+
         Public Property dl_percent() As Double
             Get
                 Return CType(GetValue(Me, "dl_percent"), Double)

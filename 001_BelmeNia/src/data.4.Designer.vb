@@ -1510,6 +1510,7 @@ Partial Public Class data
 
         Private Sub InitClass()
             Me.Columns.Add("if_item", GetType(String))
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("if_item")}
         End Sub
     End Class
 

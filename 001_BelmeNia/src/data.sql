@@ -209,9 +209,9 @@ CREATE TABLE discount_codes (
 CREATE TABLE discount_lines (
   dl_item TEXT,
   dl_desc TEXT,
-  dl_percent DOUBLE,
-  dl_rate DOUBLE,
-  dl_xover DOUBLE,
+  dl_percent DOUBLE DEFAULT 0.0,
+  dl_rate DOUBLE DEFAULT 0.0,
+  dl_xover DOUBLE DEFAULT 0.0,
   PRIMARY KEY (dl_item)
 );
 
@@ -566,7 +566,8 @@ CREATE TABLE item_balance (
 );
 
 CREATE TABLE item_favorites (
-  if_item TEXT
+  if_item TEXT,
+  PRIMARY KEY (if_item)
 );
 
 CREATE TABLE item_hazard (
