@@ -40,16 +40,16 @@ Public Class FormMain
 
         'rename database file
         If Not File.Exists(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb")) Then
-          File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "Data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
+          File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
         Else
           File.Delete(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
-          File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "Data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
+          File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
         End If
 
       End If
 
       'copy the new database file to the directory and store it
-      File.Move(String.Format("{0}\{1}", My.Computer.FileSystem.SpecialDirectories.Temp, "Data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "Data.mdb"))
+      File.Move(String.Format("{0}\{1}", My.Computer.FileSystem.SpecialDirectories.Temp, "data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "data.mdb"))
 
       'let the user know the database has been updated and close the project
       System.Windows.Forms.MessageBox.Show("Update Complete", "Update Databse File", MessageBoxButtons.OK, MessageBoxIcon.Information)

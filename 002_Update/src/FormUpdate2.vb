@@ -154,12 +154,12 @@ Public Class FormUpdate2
             LabelStatus.Text = "Done..."
             My.Application.DoEvents()
             If Not File.Exists(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb")) Then
-                File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "Data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
+                File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
             Else
                 File.Delete(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
-                File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "Data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
+                File.Move(String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "bad Data.mdb"))
             End If
-            File.Move(String.Format("{0}\{1}", My.Computer.FileSystem.SpecialDirectories.Temp, "Data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "Data.mdb"))
+            File.Move(String.Format("{0}\{1}", My.Computer.FileSystem.SpecialDirectories.Temp, "data.mdb"), String.Format("{0}\{1}", My.Application.Info.DirectoryPath, "data.mdb"))
             If _autoUpdate = False Then MessageBox.Show("Update Complete", "Update Databse File", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
         Catch ex As Exception
