@@ -183,9 +183,9 @@ Partial Public Class InventoryMaintenance
             Doc.Add("SIGNATURE: ____________________________________  DATE: ______________ ", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL)
 
             ' Output goes to PDF only when end-of-day saving is on, the report order includes
-            ' CheckInventory, and the form was not opened from "main". Every other case takes the
+            ' Inventory, and the form was not opened from "main". Every other case takes the
             ' normal print path below.
-            If (My.Settings.EODSaveRepots And My.Settings.EODReportOrder.Contains("CheckInventory") And _caller <> "main") Then
+            If (My.Settings.EODSaveRepots And My.Settings.EODReportOrder.Contains("Inventory") And _caller <> "main") Then
             ' The name joins the literal title, the driver setting and today's date as yyyyMMdd,
             ' separated by " - ". Two saves by the same driver on the same day produce the same
             ' name.
@@ -195,13 +195,13 @@ Partial Public Class InventoryMaintenance
                 ' settings instead.
                 If My.Computer.Info.OSFullName.Contains("Microsoft Windows 10") Then
                     Doc.eodFileName = formname
-                    Doc.Print(My.Settings.EnergyPrintCopies, False, "Microsoft Print to PDF", False, True)
+                    Doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, True)
                 Else
                     UpdatePrinterSettings(formname)
                     ' This pause sits between writing the PDF printer settings and printing. Keep
                     ' that order.
                     Thread.Sleep(500)
-                    Doc.Print(My.Settings.EnergyPrintCopies, False, "Bullzip PDF Printer", False, False)
+                    Doc.Print(My.Settings.EnergyPrintCopies, False, My.Settings.PDFPrinter, False, False)
                 End If
             Else
                 Doc.Print(My.Settings.EnergyPrintCopies, Not My.Settings.EnergyPrintDefault, Nothing)

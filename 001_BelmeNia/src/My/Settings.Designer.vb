@@ -1988,7 +1988,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")>  _
         Public Property EnergyPrintCopies() As Integer
             Get
                 Return CType(Me("EnergyPrintCopies"),Integer)
@@ -2636,18 +2636,6 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
-        Public Property inventoryLocationRange() As String
-            Get
-                Return CType(Me("inventoryLocationRange"),String)
-            End Get
-            Set
-                Me("inventoryLocationRange") = value
-            End Set
-        End Property
-        
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
-         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
         Public Property InventoryTransferItems() As Boolean
             Get
@@ -2720,7 +2708,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>  _
         Public Property iSeriesAddress() As String
             Get
                 Return CType(Me("iSeriesAddress"),String)
@@ -3105,9 +3093,9 @@ Namespace My
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
-        Public Property LocInvRange() As Integer
+        Public Property LocInvRange() As String
             Get
-                Return CType(Me("LocInvRange"),Integer)
+                Return CType(Me("LocInvRange"),String)
             End Get
             Set
                 Me("LocInvRange") = value
@@ -3603,6 +3591,18 @@ Namespace My
             End Get
             Set
                 Me("PayTypeRestrictions") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("PDF")>  _
+        Public Property PDFPrinter() As String
+            Get
+                Return CType(Me("PDFPrinter"),String)
+            End Get
+            Set
+                Me("PDFPrinter") = value
             End Set
         End Property
         
