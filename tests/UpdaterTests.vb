@@ -48,7 +48,7 @@ Public Class UpdaterTests
             Dim file = Path.Combine(AppDir, name)
             Kept(file) = If(IO.File.Exists(file), IO.File.ReadAllBytes(file), Nothing)
         Next
-        For Each name In {"data.mdb", "bad Data.mdb", "updateSettings.xml"}
+        For Each name In {"data.mdb", "bad Data.mdb", "updateSettings.xml", "updates.example.db"}
             File.Delete(Path.Combine(AppDir, name))
         Next
         For Each folder In {FtpFolder, HttpFolder}
@@ -83,7 +83,7 @@ Public Class UpdaterTests
     Public Sub UpdateInstallsANewerBuildRunsTheScriptsAndRecordsTheVersion()
         Dim served = Build("1.1.0.0", Path.Combine(HttpFolder, "EAD", "_release"))
         Dim f = OpenUpdater()
-        Scripts(f, "EAD_R")
+        Scripts("EAD_R")
         Click(f, "ButtonUpdate")
         WaitFor(Function() f.Controls.Find("LabelStatus", True)(0).Text = "Download Complete")
         Assert.Equal(served, File.ReadAllBytes(Path.Combine(AppDir, "BelmeNia.exe")))
@@ -97,7 +97,7 @@ Public Class UpdaterTests
         Dim installed = File.ReadAllBytes(Path.Combine(AppDir, "BelmeNia.exe"))
         Build("1.0.0.0", Path.Combine(HttpFolder, "EAD", "_release"))
         Dim f = OpenUpdater()
-        Scripts(f, "EAD_R")
+        Scripts("EAD_R")
         Probe("EAD_R")
         Dim data = File.ReadAllBytes(Path.Combine(AppDir, "data.mdb"))
         Click(f, "ButtonUpdate")
@@ -112,7 +112,7 @@ Public Class UpdaterTests
         Build("1.1.0.0", Path.Combine(HttpFolder, "EAD", "_release"))
         Dim beta = Build("1.2.0.0", Path.Combine(HttpFolder, "EAD", "_beta"))
         Dim f = OpenUpdater()
-        Scripts(f, "EAD_B")
+        Scripts("EAD_B")
         Press(f, Keys.Control Or Keys.F3)
         Assert.Equal("&Update (Beta)", f.Controls.Find("ButtonUpdate", True)(0).Text)
         Click(f, "ButtonUpdate")
@@ -188,24 +188,22 @@ Public Class UpdaterTests
         Dim f As New Global.Update.FormUpdate2
         f.Show()
         UI.Pump()
+        ' The window takes any command line as an unattended run; this process's is the test runner's.
+        f.GetType.GetField("_autoUpdate", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, False)
         Global.Update.My.Settings.UpdateServer = HttpUrl
         Global.Update.My.Settings.EADdBaseVersion = 0
-        Using cn = ISeries(f)
-            Run(cn, "UPDATE update_server2 SET us_server = ?", HttpUrl & "/")
-        End Using
+        Db.Execute(Db.ISeries("updates.example"), "UPDATE update_server2 SET us_server = ?", HttpUrl & "/")
         Return f
     End Function
 
     ''' <summary>Makes the update scripts of a package on the iSeries the ones that fill update_probe.</summary>
-    Private Sub Scripts(f As Global.Update.FormUpdate2, package As String)
-        Using cn = ISeries(f)
-            Run(cn, "DELETE FROM update_scripts")
-            Dim uid = 0
-            For Each statement In ProbeSql(package)
-                uid += 1
-                Run(cn, "INSERT INTO update_scripts (us_package, us_uid, us_sql) VALUES (?, ?, ?)", package, uid, statement)
-            Next
-        End Using
+    Private Shared Sub Scripts(package As String)
+        Db.Execute(Db.ISeries("updates.example"), "DELETE FROM update_scripts")
+        Dim uid = 0
+        For Each statement In ProbeSql(package)
+            uid += 1
+            Db.Execute(Db.ISeries("updates.example"), "INSERT INTO update_scripts (us_package, us_uid, us_sql) VALUES (?, ?, ?)", package, uid, statement)
+        Next
     End Sub
 
     Private Shared Function ProbeSql(package As String) As String()
@@ -213,40 +211,11 @@ Public Class UpdaterTests
     End Function
 
     ''' <summary>How many update_probe rows data.mdb holds for a package; 0 when there is no such table.</summary>
-    Private Function Probe(package As String) As Long
-        Using cn = Connect(String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0}\data.mdb", AppDir.TrimEnd("/"c)))
-            Try
-                Return Run(cn, "SELECT COUNT(*) FROM update_probe WHERE name = ?", package)
-            Catch ex As Exception
-                Return 0
-            End Try
-        End Using
-    End Function
-
-    ''' <summary>The iSeries that the updater reads, through the updater's own connection string.</summary>
-    Private Function ISeries(f As Global.Update.FormUpdate2) As IDisposable
-        Return Connect(f.GetType.GetField("c2", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-    End Function
-
-    ''' <summary>A connection of the OleDb stand-in built into the updater.</summary>
-    Private Function Connect(connectionString As String) As IDisposable
-        Dim cn As Object = Activator.CreateInstance(GetType(Global.Update.FormUpdate2).Assembly.GetType("System.Data.OleDb.OleDbConnection"), connectionString)
-        cn.Open()
-        Return cn
-    End Function
-
-    Private Function Run(cn As Object, text As String, ParamArray values As Object()) As Object
-        Dim cmd = cn.CreateCommand()
-        cmd.CommandText = text
-        For Each value In values
-            Dim p = cmd.CreateParameter()
-            p.Value = value
-            cmd.Parameters.Add(p)
-        Next
+    Private Shared Function Probe(package As String) As Long
         Try
-            Return cmd.ExecuteScalar()
-        Finally
-            cmd.Dispose()
+            Return Db.Scalar(Db.Local, "SELECT COUNT(*) FROM update_probe WHERE name = ?", package)
+        Catch ex As Exception
+            Return 0
         End Try
     End Function
 
