@@ -14,6 +14,7 @@ Public Class UpdaterTests
     Private Shared ReadOnly RunName As String = "updater-tests-" & Process.GetCurrentProcess.Id
     Private Shared ReadOnly FtpFolder As String = Path.Combine("/srv/ftp", RunName, "apcupdate", "EAD")
     Private Shared ReadOnly HttpFolder As String = Path.Combine(Path.GetTempPath, RunName)
+    Private Shared ReadOnly FtpUrl As String = "ftp://127.0.0.1:2121/" & RunName
     Private Shared HttpUrl As String
     Private Shared HttpServer As Process
     Private ReadOnly Kept As New Dictionary(Of String, Byte())
@@ -22,8 +23,6 @@ Public Class UpdaterTests
     Shared Sub New()
         Assembly.Load("BelmeNia")
         If Not Answers(2121) Then Process.Start("bash", Path.Combine(AppDir, "..", "..", "stubs", "Ftp", "start")).WaitForExit()
-        Global.Update.My.Settings.FtpServer = "ftp://127.0.0.1:2121/" & RunName
-        Runtime.CompilerServices.RuntimeHelpers.RunClassConstructor(GetType(Global.Update.FormMain).TypeHandle)
         Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         free.Start()
         Dim port = CType(free.LocalEndpoint, Net.IPEndPoint).Port
@@ -151,10 +150,7 @@ Public Class UpdaterTests
             Serve(FtpFolder, name, name & " from the server")
             File.Delete(Path.Combine(AppDir, name))
         Next
-        UI.AnswerMessages()
-        Dim f As New Global.Update.FormMain
-        f.Show()
-        UI.Pump()
+        Dim f = OpenOlderUpdater()
         Assert.Equal("7.0.1", f.Controls.Find("LabelCV", True)(0).Text)
         Click(f, "ButtonUpdate")
         WaitFor(Function() UI.Messages.Contains("Update BelmeNia: The update has completed sucessfully."))
@@ -171,10 +167,7 @@ Public Class UpdaterTests
         Serve(FtpFolder, "update.data", "1" & vbCrLf & "0" & vbCrLf & "1" & vbCrLf)
         Dim served = Serve(FtpFolder, "Data.mdb", "the database on the server")
         File.WriteAllText(Path.Combine(AppDir, "data.mdb"), "the local database")
-        UI.AnswerMessages()
-        Dim f As New Global.Update.FormMain
-        f.Show()
-        UI.Pump()
+        Dim f = OpenOlderUpdater()
         Press(f, Keys.Control Or Keys.D)
         Click(f, "ButtonGetDB")
         Said("Update Databse File: Update Complete")
@@ -191,8 +184,19 @@ Public Class UpdaterTests
         ' The window takes any command line as an unattended run; this process's is the test runner's.
         f.GetType.GetField("_autoUpdate", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, False)
         Global.Update.My.Settings.UpdateServer = HttpUrl
+        Global.Update.My.Settings.FtpServer = FtpUrl
         Global.Update.My.Settings.EADdBaseVersion = 0
         Db.Execute(Db.ISeries("updates.example"), "UPDATE update_server2 SET us_server = ?", HttpUrl & "/")
+        Return f
+    End Function
+
+    ''' <summary>Opens the older FTP updater on this run's folder of the FTP stand-in.</summary>
+    Private Shared Function OpenOlderUpdater() As Global.Update.FormMain
+        UI.AnswerMessages()
+        Global.Update.My.Settings.FtpServer = FtpUrl
+        Dim f As New Global.Update.FormMain
+        f.Show()
+        UI.Pump()
         Return f
     End Function
 

@@ -4,7 +4,11 @@ Imports System.Data.OleDb
 
 Public Class FormMain
 
-  Private Shared ReadOnly host As String = My.Settings.FtpServer
+  Private Shared ReadOnly Property host As String
+    Get
+      Return My.Settings.FtpServer
+    End Get
+  End Property
   Private Const username As String = "USERNAME"
   Private Const password As String = "PASSWORD"
 
