@@ -470,17 +470,17 @@ Namespace dataTableAdapters
             adapter.UpdateCommand = CreateCommand(connection, "")
             adapter.DeleteCommand = CreateCommand(connection, "")
             For Each column As Global.System.Data.DataColumn In table.Columns
-                columns.Add(column.ColumnName)
+                columns.Add("[" & column.ColumnName & "]")
                 marks.Add("?")
-                sets.Add(column.ColumnName & " = ?")
+                sets.Add("[" & column.ColumnName & "] = ?")
                 AddParameter(adapter.InsertCommand, column, "", Global.System.Data.DataRowVersion.Current, False)
                 AddParameter(adapter.UpdateCommand, column, "", Global.System.Data.DataRowVersion.Current, False)
             Next
             For Each column As Global.System.Data.DataColumn In table.Columns
                 If (Global.System.Array.IndexOf(table.PrimaryKey, column) >= 0) Then
-                    where.Add("(" & column.ColumnName & " = ?)")
+                    where.Add("([" & column.ColumnName & "] = ?)")
                 ElseIf (concurrency AndAlso Not memos.Contains(column.ColumnName)) Then
-                    where.Add("((? = 1 AND " & column.ColumnName & " IS NULL) OR (" & column.ColumnName & " = ?))")
+                    where.Add("((? = 1 AND [" & column.ColumnName & "] IS NULL) OR ([" & column.ColumnName & "] = ?))")
                     AddParameter(adapter.UpdateCommand, column, "IsNull_", Global.System.Data.DataRowVersion.Original, True)
                     AddParameter(adapter.DeleteCommand, column, "IsNull_", Global.System.Data.DataRowVersion.Original, True)
                 Else
