@@ -2,12 +2,14 @@ Namespace My
 
     Partial Friend NotInheritable Class MySettings
 
-        ' Mono saves a setting still at its default (read or not) as an empty value, which reads back
-        ' as "" on the next start; the default is written instead.
-        Private Sub MySettings_SettingsSaving(sender As Object, e As ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
-            For Each value As Configuration.SettingsPropertyValue In PropertyValues
-                Dim current = value.PropertyValue
-                If value.UsingDefaultValue Then value.SerializedValue = value.Property.DefaultValue
+        ''' <summary>
+        ''' Mono writes a setting that still holds its default as an empty value, so a host setting
+        ''' read again after a save comes back empty. Setting each value to itself before the save
+        ''' writes every value as it stands, as BelmeNia's settings do.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                value.PropertyValue = value.PropertyValue
             Next
         End Sub
 
