@@ -9,12 +9,14 @@ Public Class TanksTests
     Public Sub New()
         Db.Reset()
         failure = Nothing
-        ' Settings start at their defaults, whatever another run kept.
-        BelmeNia.My.MySettings.Default.Reset()
-        BelmeNia.My.MySettings.Default.dataConnectionString = Db.Local
+        ' Settings start at their defaults, whatever another run kept in the user settings file,
+        ' which this test neither reads again nor writes.
+        For Each setting As Configuration.SettingsProperty In BelmeNia.My.MySettings.Default.Properties
+            BelmeNia.My.MySettings.Default(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
         For Each statement As String In {
-            "INSERT INTO account_master (am_account, am_display, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1001, 'ANDERSON FARMS', '12 Elm Rd', 'Ames', 'IA', 50010, '515-555-0101')",
-            "INSERT INTO account_master (am_account, am_display, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1002, 'BERG DAIRY', '40 Oak St', 'Nevada', 'IA', 50201, '515-555-0102')",
+            "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1001, 'ANDERSON FARMS', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '12 Elm Rd', 'Ames', 'IA', 50010, '515-555-0101')",
+            "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1002, 'BERG DAIRY', 'BERG DAIRY', '', '', '40 Oak St', 'Nevada', 'IA', 50201, '515-555-0102')",
             "INSERT INTO tank_master (tm_account, tm_tank, tm_modified, tm_serial, tm_desc, tm_lookup, tm_kfactor, tm_nextfill, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_address1, tm_address2, tm_city, tm_state, tm_zip) VALUES (1001, 1, 0, 'S-100', 'HOUSE TANK', '1 HOUSE TANK', 25, #2026-01-15#, '', '', '', '', '', '', '', '', '', '12 Elm Rd', '', 'Ames', 'IA', 50010)",
             "INSERT INTO tank_master (tm_account, tm_tank, tm_modified, tm_serial, tm_desc, tm_lookup, tm_kfactor, tm_nextfill, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_address1, tm_address2, tm_city, tm_state, tm_zip) VALUES (1001, 2, 0, 'S-200', 'SHOP TANK', '2 SHOP TANK', 30, #2026-02-01#, '', '', '', '', '', '', '', '', '', '14 Elm Rd', '', 'Ames', 'IA', 0)",
             "INSERT INTO tank_master (tm_account, tm_tank, tm_modified, tm_serial, tm_desc, tm_lookup, tm_kfactor, tm_nextfill, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_address1, tm_address2, tm_city, tm_state, tm_zip) VALUES (1002, 1, 0, 'B-1', 'BARN TANK', '1 BARN TANK', 20, #2026-03-01#, '', '', '', '', '', '', '', '', '', '40 Oak St', '', 'Nevada', 'IA', 50201)",
@@ -254,6 +256,59 @@ Public Class TanksTests
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("PROPANE HD5", Fields("SELECT im_desc FROM item_master WHERE im_item = 'LP'"))
+    End Sub
+
+    <Fact>
+    Public Sub SystemTestFormPrintsForAnAccountAndTank()
+        UI.AnswerMessages()
+        Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTTKSR, CTTKSZ, CTFUEL, CTTAD1, CTCITY, CTST, CTZIP) VALUES (1001, 1, 'HOUSE TANK', 'SN-4455', 500, 'LP', '12 Elm Rd', 'Ames', 'IA', '50010')")
+        Using f As New SystemTestForm
+            f.Show()
+            UI.Pump()
+            f.ComboAccount.SelectedValue = 1001
+            f.ComboTank.SelectedValue = 1
+            UI.Pump()
+            ' The form asks for the printer first; OK takes the default one.
+            Dim answer As New Timer With {.Interval = 200}
+            AddHandler answer.Tick, Sub()
+                                        For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(d) d.GetType.Name = "DialogForm").ToList
+                                            answer.Stop()
+                                            AllControls(dialog).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                        Next
+                                    End Sub
+            answer.Start()
+            Dim form As String = Printed(Sub() f.ButtonGenerate.PerformClick(), "Test Form")
+            Assert.Contains("SN-4455", form)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    Private Shared Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each child In AllControls(c)
+                Yield child
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub GeocodeRunsThroughTheTanksAndMapOpensTheMapForm()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.MapLink = "http://127.0.0.1/tanks.html"
+        Using f As New GeocodeTanks
+            f.Show()
+            UI.Pump()
+            Assert.Equal("http://127.0.0.1/tanks.html", f.TextUrl.Text)
+            f.ButtonGeocode.PerformClick()
+            Assert.Equal("Geocoding Complete...", f.Label1.Text)
+            f.ButtonMap.PerformClick()
+            UI.Pump()
+            Using m As Map = Application.OpenForms.OfType(Of Map).Single
+                Assert.Equal("Map|", m.Text & "|" & m.TextAddress.Text)
+            End Using
+        End Using
+        Assert.Empty(UI.Messages)
     End Sub
 
     ''' <summary>The fields of the first row, joined by "|", dates as yyyy-MM-dd.</summary>
