@@ -9,12 +9,14 @@ Public Class TanksTests
     Public Sub New()
         Db.Reset()
         failure = Nothing
-        ' Settings start at their defaults, whatever another run kept.
-        BelmeNia.My.MySettings.Default.Reset()
-        BelmeNia.My.MySettings.Default.dataConnectionString = Db.Local
+        ' Settings start at their defaults, whatever another run kept in the user settings file,
+        ' which this test neither reads again nor writes.
+        For Each setting As Configuration.SettingsProperty In BelmeNia.My.MySettings.Default.Properties
+            BelmeNia.My.MySettings.Default(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
         For Each statement As String In {
-            "INSERT INTO account_master (am_account, am_display, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1001, 'ANDERSON FARMS', '12 Elm Rd', 'Ames', 'IA', 50010, '515-555-0101')",
-            "INSERT INTO account_master (am_account, am_display, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1002, 'BERG DAIRY', '40 Oak St', 'Nevada', 'IA', 50201, '515-555-0102')",
+            "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1001, 'ANDERSON FARMS', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '12 Elm Rd', 'Ames', 'IA', 50010, '515-555-0101')",
+            "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_address1, am_city, am_state, am_zip, am_phone) VALUES (1002, 'BERG DAIRY', 'BERG DAIRY', '', '', '40 Oak St', 'Nevada', 'IA', 50201, '515-555-0102')",
             "INSERT INTO tank_master (tm_account, tm_tank, tm_modified, tm_serial, tm_desc, tm_lookup, tm_kfactor, tm_nextfill, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_address1, tm_address2, tm_city, tm_state, tm_zip) VALUES (1001, 1, 0, 'S-100', 'HOUSE TANK', '1 HOUSE TANK', 25, #2026-01-15#, '', '', '', '', '', '', '', '', '', '12 Elm Rd', '', 'Ames', 'IA', 50010)",
             "INSERT INTO tank_master (tm_account, tm_tank, tm_modified, tm_serial, tm_desc, tm_lookup, tm_kfactor, tm_nextfill, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_address1, tm_address2, tm_city, tm_state, tm_zip) VALUES (1001, 2, 0, 'S-200', 'SHOP TANK', '2 SHOP TANK', 30, #2026-02-01#, '', '', '', '', '', '', '', '', '', '14 Elm Rd', '', 'Ames', 'IA', 0)",
             "INSERT INTO tank_master (tm_account, tm_tank, tm_modified, tm_serial, tm_desc, tm_lookup, tm_kfactor, tm_nextfill, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_address1, tm_address2, tm_city, tm_state, tm_zip) VALUES (1002, 1, 0, 'B-1', 'BARN TANK', '1 BARN TANK', 20, #2026-03-01#, '', '', '', '', '', '', '', '', '', '40 Oak St', '', 'Nevada', 'IA', 50201)",
@@ -75,6 +77,41 @@ Public Class TanksTests
         Assert.Equal("HOUSE TANK NORTH|S-101|1|2026-04-01", Fields("SELECT tm_desc, tm_serial, tm_modified, tm_nextfill FROM tank_master WHERE tm_account = 1001 AND tm_tank = 1"))
         Assert.Equal(holdDate.ToString("yyyy-MM-dd"), Fields("SELECT tm_holdDate FROM tank_master2 WHERE tm_account = 1001 AND tm_tank = 1"))
         Assert.Equal("M2|90000|True", Fields("SELECT ta_model, ta_btu, ta_modified FROM tank_appliances WHERE ta_account = 1001 AND ta_tank = 1 AND ta_appliance = 'FUR'"))
+    End Sub
+
+    <Fact>
+    Public Sub LookupAccountPicksTheAccountForTankMaintenance()
+        UI.AnswerMessages()
+        Using f As New TankMaintenance
+            f.Show()
+            UI.Pump()
+            OnDialog(Of LookupAccount)(Sub(lookup)
+                                           lookup.TextFilter.Text = "berg"
+                                           Assert.Equal(1, lookup.DataGridAccounts.Rows.Count)
+                                           lookup.DataGridAccounts.Rows(0).Selected = True
+                                           lookup.ButtonSelect.PerformClick()
+                                       End Sub)
+            f.ButtonLookupAccount.PerformClick()
+            If failure IsNot Nothing Then Throw failure
+            UI.Pump()
+            Assert.Equal(1002, f.ComboAccount.SelectedValue)
+            Assert.Equal("1 BARN TANK", f.ComboTank.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub MapShowsAndKeepsTheMapLink()
+        BelmeNia.My.MySettings.Default.MapCaller = "Dispatch"
+        BelmeNia.My.MySettings.Default.MapLink = "http://127.0.0.1/route.html"
+        Using m As New Map
+            m.Show()
+            UI.Pump()
+            Assert.Equal("Map - Dispatch|http://127.0.0.1/route.html", m.Text & "|" & m.TextAddress.Text)
+            m.TextAddress.Text = "/tmp/route.html"
+            m.ButtonGo.PerformClick()
+        End Using
+        Assert.Equal("/tmp/route.html", BelmeNia.My.MySettings.Default.MapLink)
     End Sub
 
     <Fact>
@@ -165,7 +202,6 @@ Public Class TanksTests
         UI.AnswerMessages()
         BelmeNia.My.MySettings.Default.EnergyPrintCopies = 1
         BelmeNia.My.MySettings.Default.EnergyPrintDefault = True
-        Dim printed As Integer = PrintJobs()
         Using f As New InventoryMaintenance
             f.Show()
             f.TabControl1.SelectedTab = f.TabPage2
@@ -177,12 +213,12 @@ Public Class TanksTests
             f.ButtonAddEOD.PerformClick()
             f.ButtonSaveEOD.PerformClick()
             UI.Pump()
-            f.ButtonPrintEOD.PerformClick()
+            Dim report As String = Printed(Sub() f.ButtonPrintEOD.PerformClick(), "END OF DAY")
+            Assert.Contains("PROPANE", report)
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("PROPANE|1000|1000|950", Fields("SELECT ie_desc, ie_previous, ie_computed, ie_actual FROM inventory_balance WHERE ie_item = 'LP' AND ie_date = ?", Today))
         Assert.Equal("950", Fields("SELECT ib_balance FROM item_balance WHERE ib_item = 'LP' AND ib_loc = 0"))
-        Assert.Equal(printed + 1, PrintJobs(printed))
     End Sub
 
     <Fact>
@@ -191,17 +227,16 @@ Public Class TanksTests
         BelmeNia.My.MySettings.Default.EnergyPrintCopies = 1
         BelmeNia.My.MySettings.Default.EnergyPrintDefault = True
         Db.Execute(Db.Local, "INSERT INTO inventory_received (ir_date, ir_transaction, ir_item, ir_seq, ir_desc, ir_invoice, ir_vendor, ir_qty, ir_balance) VALUES (?, 1, 'LP', 1, 'PROPANE', 'INV-9', 'ACME GAS', 300, 1300)", Today)
-        Dim printed As Integer = PrintJobs()
         Using f As New InventoryMaintenance
             f.Show()
             UI.Pump()
             f.ComboTran.SelectedIndex = 0
             UI.Pump()
             Assert.Equal("&Reprint", f.ButtonPrintIR.Text)
-            f.ButtonPrintIR.PerformClick()
+            Dim bill As String = Printed(Sub() f.ButtonPrintIR.PerformClick(), "BILL OF LADING")
+            Assert.Contains("ACME GAS", bill)
         End Using
         Assert.Empty(UI.Messages)
-        Assert.Equal(printed + 1, PrintJobs(printed))
     End Sub
 
     <Fact>
@@ -221,6 +256,59 @@ Public Class TanksTests
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("PROPANE HD5", Fields("SELECT im_desc FROM item_master WHERE im_item = 'LP'"))
+    End Sub
+
+    <Fact>
+    Public Sub SystemTestFormPrintsForAnAccountAndTank()
+        UI.AnswerMessages()
+        Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTTKSR, CTTKSZ, CTFUEL, CTTAD1, CTCITY, CTST, CTZIP) VALUES (1001, 1, 'HOUSE TANK', 'SN-4455', 500, 'LP', '12 Elm Rd', 'Ames', 'IA', '50010')")
+        Using f As New SystemTestForm
+            f.Show()
+            UI.Pump()
+            f.ComboAccount.SelectedValue = 1001
+            f.ComboTank.SelectedValue = 1
+            UI.Pump()
+            ' The form asks for the printer first; OK takes the default one.
+            Dim answer As New Timer With {.Interval = 200}
+            AddHandler answer.Tick, Sub()
+                                        For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(d) d.GetType.Name = "DialogForm").ToList
+                                            answer.Stop()
+                                            AllControls(dialog).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                        Next
+                                    End Sub
+            answer.Start()
+            Dim form As String = Printed(Sub() f.ButtonGenerate.PerformClick(), "Test Form")
+            Assert.Contains("SN-4455", form)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    Private Shared Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each child In AllControls(c)
+                Yield child
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub GeocodeRunsThroughTheTanksAndMapOpensTheMapForm()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.MapLink = "http://127.0.0.1/tanks.html"
+        Using f As New GeocodeTanks
+            f.Show()
+            UI.Pump()
+            Assert.Equal("http://127.0.0.1/tanks.html", f.TextUrl.Text)
+            f.ButtonGeocode.PerformClick()
+            Assert.Equal("Geocoding Complete...", f.Label1.Text)
+            f.ButtonMap.PerformClick()
+            UI.Pump()
+            Using m As Map = Application.OpenForms.OfType(Of Map).Single
+                Assert.Equal("Map|", m.Text & "|" & m.TextAddress.Text)
+            End Using
+        End Using
+        Assert.Empty(UI.Messages)
     End Sub
 
     ''' <summary>The fields of the first row, joined by "|", dates as yyyy-MM-dd.</summary>
@@ -246,21 +334,34 @@ Public Class TanksTests
     End Sub
 
     ''' <summary>
-    ''' The jobs the stand-in printer (CUPS) has finished, once there are more than before or ten
-    ''' seconds have passed.
+    ''' Runs print and gives the text, read back with tesseract, of the new PDF in the printer
+    ''' stand-in's folder (~/PDF) that shows mark; other prints may land there too.
     ''' </summary>
-    Private Shared Function PrintJobs(Optional before As Integer = Integer.MaxValue) As Integer
-        Dim until As Date = Now.AddSeconds(10)
-        Dim count As Integer
-        Do
-            Using lpstat = Process.Start(New ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                count = lpstat.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
-                lpstat.WaitForExit()
-            End Using
-            If count > before Then Exit Do
+    Private Shared Function Printed(print As Action, mark As String) As String
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(folder)
+        Dim seen As New HashSet(Of String)(Directory.GetFiles(folder, "*.pdf"))
+        print()
+        Dim until As Date = Now.AddSeconds(30)
+        Do While Now < until
             Threading.Thread.Sleep(500)
-        Loop While Now < until And before <> Integer.MaxValue
-        Return count
+            For Each pdf In Directory.GetFiles(folder, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
+                seen.Add(pdf)
+                Dim page As String = Path.Combine(Path.GetTempPath, "belmenia-tanks")
+                Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
+                Dim text As String = Run("tesseract", page & ".png", "-", "--psm", "6")
+                If text.Contains(mark) Then Return text
+            Next
+        Loop
+        Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
+    End Function
+
+    Private Shared Function Run(program As String, ParamArray args() As String) As String
+        Using p = Process.Start(New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim text As String = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            Return If(p.ExitCode = 0, text, Nothing)
+        End Using
     End Function
 
     ''' <summary>Runs act on the dialog of type T once it shows, from within its modal loop.</summary>
