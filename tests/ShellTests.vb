@@ -13,16 +13,25 @@ Public Class XMLServiceStandIn
     Private ReadOnly standIn As Process
 
     Public Sub New()
+        If Answers() Then Exit Sub
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Http", "bin", "Http.exe")
+        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 10093", exe)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn.BeginOutputReadLine()
+        Dim until = Date.Now.AddSeconds(20)
+        Do Until Answers() OrElse Date.Now > until
+            Threading.Thread.Sleep(100)
+        Loop
+    End Sub
+
+    Private Shared Function Answers() As Boolean
         Try
             Using client As New Net.Sockets.TcpClient("127.0.0.1", 10093)
+                Return True
             End Using
-            Exit Sub
         Catch ex As Net.Sockets.SocketException
+            Return False
         End Try
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Http", "bin", "Http.exe")
-        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 10093", exe)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        standIn.StandardOutput.ReadLine()
-    End Sub
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If standIn IsNot Nothing Then standIn.Kill()
@@ -48,6 +57,8 @@ Public Class ShellTests
         If Not File.Exists(Path.Combine(Folder, "settings.xml")) Then Call New Helpers.Settings().CreateDefaultSettings()
         BelmeNia.My.MySettings.Default.iseriesXMLPath = XMLServiceStandIn.Url
         Helpers.PublicParms.isConnected = False
+        ' The key the iSeries stand-in's passwords are encrypted with (stubs/iSeries/iseries.sql).
+        Helpers.decryptHash = "<decrypt-key>"
         Answers("KeyCreator") = Sub(f) f.DialogResult = DialogResult.Cancel
         Answers("Login") = Sub(f) LogIn(f, "driver1", "truck1")
         UI.AnswerMessages()

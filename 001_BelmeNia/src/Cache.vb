@@ -39,7 +39,11 @@ Public Class Cache
             Return True
         Catch e As WebException
             ConnErr = e.Message.ToString
-            If TypeOf e.Response Is HttpWebResponse Then _ErrorCode = CType(e.Response, HttpWebResponse).StatusCode
+            ' The refused response is read for its code and closed, so that its connection is freed.
+            If TypeOf e.Response Is HttpWebResponse Then
+                _ErrorCode = CType(e.Response, HttpWebResponse).StatusCode
+                e.Response.Close()
+            End If
             If e.Message.Contains("(401)") Then ConnErr = "Invalid Username or Password"
             If e.Message.Contains("(404)") Then ConnErr = "Invalid URL"
             Return False
