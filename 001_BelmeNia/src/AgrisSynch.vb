@@ -354,7 +354,7 @@ Public Class AgrisSynch
                         ' an empty code add no tax to the ticket total.
                         If Not dr1.id_code = Nothing Then
                             tx = New Tax
-                            tx.CalculateTax(dr1.id_code, CInt(dr1.id_qty), dr1.id_amt, CDbl(""))
+                            tx.CalculateTax(dr1.id_code, dr1.id_glloc, dr1.id_qty, dr1.id_amt)
                             ' This total covers every line of the ticket and is written into the
                             ' ACRI0 header. It is reset to zero at the start of each ticket.
                             TotalTax += tx.TotalTax
@@ -415,7 +415,7 @@ Public Class AgrisSynch
 
                             If Not dr1.id_code = Nothing Then
                                 tx = New Tax
-                                tx.CalculateTax(dr1.id_code, CInt(dr1.id_qty), dr1.id_amt, CDbl(""))
+                                tx.CalculateTax(dr1.id_code, dr1.id_glloc, dr1.id_qty, dr1.id_amt)
                                 TotalTax = tx.TotalTax
                             Else
                                 TotalTax = 0

@@ -417,9 +417,14 @@ Public Class BackgroundTransfer
                 ' the row stays flagged in the local database and is retried next time.
                 drwDelivery.fc_modified = 0
                 drwDelivery.fc_updated = Date.Now()
-                ' Status -2 cancels the call on the server. Any higher status closes it with
+                ' A cancelled status or any comment back sends fc_commentBack to LPCMMN2 in place
+                ' of the closing text.
+                Dim isCancel As Boolean = False
+                If drwDelivery.fc_status = -2 Or drwDelivery.fc_commentBack.Trim <> "" Then isCancel = True
+                ' Status -2 cancels the call on the server, and a comment back goes back to its
+                ' initiator the same way, as UploadCalls sends it. Any other call closes with
                 ' LPSTATUS 7.
-                If drwDelivery.fc_status > -2 Then
+                If Not isCancel Then
                     If My.Settings.AgVV8 Or My.Settings.agvv81 Then
                         ' On AgVV8 and agvv81, closing text longer than 50 characters after
                         ' trimming goes to the 512-character LPCMMN2 column instead of the
@@ -436,10 +441,6 @@ Public Class BackgroundTransfer
                 Else
                     LPCmd.CommandText = "UPDATE U7LPCALLS SET LPSTATUS = -2, LPCCMT3 = ?, LPCMMN2 =?, LPCUSR = ?, LPCLSDT = ?, LPINV = ? WHERE LPCNO = ? AND LPSEQ = ? AND LPDATE = ? AND LPTIME = ? "
                 End If 'This could be -1,7,or -2 statuses
-                ' A cancelled status or any comment back sends fc_commentBack to LPCMMN2 in place
-                ' of the closing text.
-                Dim isCancel As Boolean = False
-                If drwDelivery.fc_status = -2 Or drwDelivery.fc_commentBack.Trim <> "" Then isCancel = True
                 Dim isBigComment As Boolean = False
                 If My.Settings.AgVV8 Or My.Settings.agvv81 Then
                     If drwDelivery.fc_closingInfo.Trim.Length > 50 Then
@@ -1535,7 +1536,7 @@ Public Class BackgroundTransfer
         Dim fileName As String
         Dim vertraxClient As New Net.WebClient
         Dim fileContent As String
-        Dim vertraxUrl As String = "https://smartdrops-omega-legacy.vertrax.com/SmartConnect/servlet/extern/getDeliveries?uoid=YOUR_UOID&selectedDate="
+        Dim vertraxUrl As String = My.Settings.VertraxDeliveriesURL
         If Not autoPull Then
             Select Case reportDate.ShowDialog()
                 Case DialogResult.OK
@@ -1596,7 +1597,7 @@ Public Class BackgroundTransfer
                     fileContent = Nothing
                     fileName = Nothing
                     ' The URL is reset after every pass so each request carries a single date.
-                    vertraxUrl = "https://smartdrops-omega-legacy.vertrax.com/SmartConnect/servlet/extern/getDeliveries?uoid=YOUR_UOID&selectedDate="
+                    vertraxUrl = My.Settings.VertraxDeliveriesURL
                 Next
                 Dim iSeries As New iSeriesSynch
                 iSeries.uploadData()

@@ -342,35 +342,34 @@ Partial Public Class iSeriesSynch
                         .ti_item13 = ds.Item("FIREEXTING") = "Y"
                         .ti_item14 = ds.Item("FRONTAXEL") = "Y"
                         .ti_item16 = ds.Item("HEATER") = "Y"
-                        .ti_item16 = ds.Item("HORN") = "Y"
-                        .ti_item17 = ds.Item("LIGHTS") = "Y"
+                        .ti_item17 = ds.Item("HORN") = "Y"
+                        .ti_item18 = ds.Item("LIGHTS") = "Y"
 
-                        .ti_item18 = ds.Item("GAUGES") = "Y"
-                        .ti_item19 = ds.Item("MIRRORS") = "Y"
-                        .ti_item20 = ds.Item("MUDFLAPS") = "Y"
-                        .ti_item21 = ds.Item("OILPRESS") = "Y"
-                        .ti_item22 = ds.Item("PLACARDS") = "Y"
-                        .ti_item23 = ds.Item("RADIATOR") = "Y"
-                        .ti_item24 = ds.Item("REARAXEL") = "Y"
-                        .ti_item25 = ds.Item("SAFETY") = "Y"
-                        .ti_item26 = ds.Item("SPRINGS") = "Y"
-                        .ti_item27 = ds.Item("STEERING") = "Y"
-                        .ti_item28 = ds.Item("TACH") = "Y"
-                        .ti_item29 = ds.Item("TANKS") = "Y"
-                        .ti_item30 = ds.Item("TIRES") = "Y"
-                        .ti_item31 = ds.Item("TRANSM") = "Y"
-                        .ti_item32 = ds.Item("UNLOAD") = "Y"
-                        .ti_item33 = ds.Item("WHEELS") = "Y"
+                        .ti_item19 = ds.Item("GAUGES") = "Y"
+                        .ti_item20 = ds.Item("MIRRORS") = "Y"
+                        .ti_item21 = ds.Item("MUDFLAPS") = "Y"
+                        .ti_item22 = ds.Item("OILPRESS") = "Y"
+                        .ti_item23 = ds.Item("PLACARDS") = "Y"
+                        .ti_item24 = ds.Item("RADIATOR") = "Y"
+                        .ti_item25 = ds.Item("REARAXEL") = "Y"
+                        .ti_item26 = ds.Item("SAFETY") = "Y"
+                        .ti_item27 = ds.Item("SPRINGS") = "Y"
+                        .ti_item28 = ds.Item("STEERING") = "Y"
+                        .ti_item29 = ds.Item("TACH") = "Y"
+                        .ti_item30 = ds.Item("TANKS") = "Y"
+                        .ti_item31 = ds.Item("TIRES") = "Y"
+                        .ti_item32 = ds.Item("TRANSM") = "Y"
+                        .ti_item33 = ds.Item("UNLOAD") = "Y"
+                        .ti_item34 = ds.Item("WHEELS") = "Y"
 
-                        .ti_item34 = ds.Item("WINDOWS") = "Y"
-                        .ti_item35 = ds.Item("WIPERS") = "Y"
-                        .ti_item36 = ds.Item("HOSE") = "Y"
+                        .ti_item35 = ds.Item("WINDOWS") = "Y"
+                        .ti_item36 = ds.Item("WIPERS") = "Y"
+                        .ti_item37 = ds.Item("HOSE") = "Y"
                         .ti_repairs = ds.Item("REPAIRS") = "Y"
                         .ti_item15 = ds.Item("FUELTANKS") = "Y"
 
 
-                        ' Items 37 to 50 have no host column and are always stored as False.
-                        .ti_item37 = False
+                        ' Items 38 to 50 have no host column and are always stored as False.
                         .ti_item38 = False
                         .ti_item39 = False
                         .ti_item40 = False

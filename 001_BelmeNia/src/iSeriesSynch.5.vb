@@ -248,7 +248,7 @@ Partial Public Class iSeriesSynch
                                 " CTGCDT = ?, CTFITT = ?, CTTOCD = ?, CTPGTL = ?, CTPCDT = ?, CTRVOK = ?, CTDTRV = ?, CTLTOK = ?, " &
                                 " CTLTDT = ?, CTACOK = ?, CTACD = ?, CTCMT1 =  ?, CTCMT2 = ?, CTCMT3 = ?, CTCMT4 = ?, CTINS1 = ?, " &
                                 " CTINS2 = ?, CTINS3 = ?, CTINS4 = ?, CTINS5 = ?, CTTKDS = ?, CTTKSR = ?, CTKFC = ?, CTDTNF = ?, " &
-                                " CTHPR = ?, CTLPR = ?, CTHPDT = ?, CTLPDT = ?, CTDT1 = ?, CTMS1 =?, CTMS2 =?, CTMS3 =?, CTMS4 =?, CTDSDT4 =?  " &
+                                " CTHPR = ?, CTLPR = ?, CTHPDT = ?, CTLPDT = ?, CTDT1 = ?, CTMS1 =?, CTMS2 =?, CTMS3 =?, CTMS4 =? " &
                                 " WHERE CTCNO = ? AND CTSEQ = ?"
                     ElseIf My.Settings.AgVV8 Then
 

@@ -342,32 +342,32 @@ Partial Public Class iSeriesSynch
                         Else
                             .Add("TANKS", OleDbType.Char, 1).Value = "N"
                         End If
-                        If virow.ti_item32 = True Then
+                        If virow.ti_item31 = True Then
                             .Add("TIRES", OleDbType.Char, 1).Value = "Y"
                         Else
                             .Add("TIRES", OleDbType.Char, 1).Value = "N"
                         End If
-                        If virow.ti_item33 = True Then
+                        If virow.ti_item32 = True Then
                             .Add("TRANSM", OleDbType.Char, 1).Value = "Y"
                         Else
                             .Add("TRANSM", OleDbType.Char, 1).Value = "N"
                         End If
-                        If virow.ti_item34 = True Then
+                        If virow.ti_item33 = True Then
                             .Add("UNLOAD", OleDbType.Char, 1).Value = "Y"
                         Else
                             .Add("UNLOAD", OleDbType.Char, 1).Value = "N"
                         End If
-                        If virow.ti_item35 = True Then
+                        If virow.ti_item34 = True Then
                             .Add("WHEELS", OleDbType.Char, 1).Value = "Y"
                         Else
                             .Add("WHEELS", OleDbType.Char, 1).Value = "N"
                         End If
-                        If virow.ti_item36 = True Then
+                        If virow.ti_item35 = True Then
                             .Add("WINDOWS", OleDbType.Char, 1).Value = "Y"
                         Else
                             .Add("WINDOWS", OleDbType.Char, 1).Value = "N"
                         End If
-                        If virow.ti_item37 = True Then
+                        If virow.ti_item36 = True Then
                             .Add("WIPERS", OleDbType.Char, 1).Value = "Y"
                         Else
                             .Add("WIPERS", OleDbType.Char, 1).Value = "N"

@@ -1,23 +1,28 @@
 ' Stands in for the web services the programs call on their hosts, on 127.0.0.1:
 ' the update web service (apc.php: a package's build and its file list, read from the files
 ' of the folder it serves) and the files of that folder for download.
-' Start: Http.exe [port] [folder], by default 10090 and /srv/ftp/apcupdate (the update tree
-' that the FTP stand-in serves too). Each route is one entry in Routes, named by the last
-' part of the path it answers; any other path is a file under the folder.
+' Start: Http.exe [port] [folder] [iSeries database], by default 10090 and /srv/ftp/apcupdate (the
+' update tree that the FTP stand-in serves too); the iSeries XML service (ISeriesXml.vb) works on
+' the database, the iSeries stand-in's SQLite file. Each route is one entry in Routes, named by
+' the last part of the path it answers; any other path is a file under the folder.
 Imports System.Web.Script.Serialization
 
 Module Program
 
-    Private Root As String
+    Friend Root As String
+    Friend ISeriesDatabase As String
     Private ReadOnly Json As New JavaScriptSerializer
 
     Private ReadOnly Routes As New Dictionary(Of String, Func(Of HttpListenerContext, String))(StringComparer.OrdinalIgnoreCase) From {
-        {"apc.php", AddressOf UpdateService}
+        {"apc.php", AddressOf UpdateService},
+        {"UXMLREQ.PGM", AddressOf ISeriesXml.XmlService},
+        {"getDeliveries", AddressOf Vertrax.Deliveries}
     }
 
     Sub Main(args As String())
         Dim port = If(args.Length > 0, args(0), "10090")
         Root = Path.GetFullPath(If(args.Length > 1, args(1), "/srv/ftp/apcupdate"))
+        If args.Length > 2 Then ISeriesDatabase = Path.GetFullPath(args(2))
         Dim listener As New HttpListener
         listener.Prefixes.Add(String.Format("http://127.0.0.1:{0}/", port))
         listener.Start()

@@ -2768,7 +2768,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:10090/uwebxml/UXMLREQ.PGM")>  _
         Public Property iseriesXMLPath() As String
             Get
                 Return CType(Me("iseriesXMLPath"),String)
@@ -4107,6 +4107,19 @@ Namespace My
             End Get
             Set
                 Me("VertraxInvoice") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:10090/SmartConnect/servlet/extern/getDeliveries?uoid=YOUR_UOID&selectedD"& _ 
+            "ate=")>  _
+        Public Property VertraxDeliveriesURL() As String
+            Get
+                Return CType(Me("VertraxDeliveriesURL"),String)
+            End Get
+            Set
+                Me("VertraxDeliveriesURL") = value
             End Set
         End Property
         

@@ -1,0 +1,7 @@
+''' <summary>
+''' Offers the downloaded delivery map when the synch window closes: View Map answers OK, No
+''' answers Cancel.
+''' </summary>
+Public Class ShowMap
+
+End Class
