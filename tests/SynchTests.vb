@@ -23,8 +23,9 @@ Public Class SynchTests
         HttpUrl = "http://127.0.0.1:" & port
         Directory.CreateDirectory(Path.Combine(HttpFolder, "uwebxml"))
         File.WriteAllText(Path.Combine(HttpFolder, "uwebxml", "users"), "DRIVER SECRET" & vbLf)
-        HttpServer = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", Path.Combine(AppDir, "..", "..", "stubs", "Http", "bin", "Http.exe"), port, HttpFolder, Path.Combine(AppDir, "localhost.db"))) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        HttpServer = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", Path.Combine(AppDir, "..", "..", "stubs", "Http", "bin", "Http.exe"), port, HttpFolder, Path.Combine(AppDir, "localhost.db"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         HttpServer.BeginOutputReadLine()
+        HttpServer.BeginErrorReadLine()
         Dim until = Date.Now.AddSeconds(20)
         Do Until Answers(port) OrElse Date.Now > until
             Threading.Thread.Sleep(100)
@@ -49,6 +50,7 @@ Public Class SynchTests
             .VertraxDeliveriesURL = HttpUrl & "/SmartConnect/servlet/extern/getDeliveries?uoid=ACME&selectedDate="
             .EnergyDriver = "7"
             .EnergyTruck = "12"
+            .FirstDay = "1"
         End With
         UI.AnswerMessages()
     End Sub
@@ -78,6 +80,166 @@ Public Class SynchTests
         Assert.Equal("0;1", LocalRows("SELECT ih_modified FROM invoice_header ORDER BY ih_invoice DESC"))
         ' The inspection goes out with each item in its own column.
         Assert.Equal("Y|N|Y|N|N", ISeriesRows("SELECT HEATER, HORN, TIRES, WIPERS, HOSE FROM U7DIRPT WHERE TRUCK = 12"))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadCustomersItemsAndTanksFillsTheLocalTables()
+        For Each statement In {
+            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSFRNM, CSLSNM, CSAD1, CSCITY, CSSTAT, CSZIP, CSPHON, CSTMCD, CSDSCD, CSACT) VALUES (1001, 'ANDERSON', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '12 Elm Rd', 'Ames', 'IA', '50010', '515-555-0101', '1', '0', '')",
+            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSCITY, CSZIP, CSTMCD, CSDSCD, CSACT) VALUES (1002, 'BERG', 'BERG DAIRY', 'Nevada', '50201', '1', '0', '')",
+            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSZIP, CSTMCD, CSDSCD, CSACT) VALUES (1003, 'CLOSED', 'CLOSED ACCOUNT', '50010', '1', '0', 'I')",
+            "INSERT INTO U4ITMMB2 (IMPROD, IMDESC, IMIMCD, IMDSCD, IMRSCD, IBPROD, IBLC, IBRETL, IBTXCD, IBUM, IBMS6) VALUES ('LP', 'PROPANE', '8', '0', '0', 'LP', 0, 1.899, 'ST', 'GAL', '0')",
+            "INSERT INTO U4ITMMB2 (IMPROD, IMDESC, IMIMCD, IMDSCD, IMRSCD, IBPROD, IBLC, IBRETL, IBTXCD, IBUM, IBMS6) VALUES ('SVC', 'SERVICE CALL', '9', '0', '0', 'SVC', 0, 85, '', 'EA', '0')",
+            "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTTKSR, CTTAD1, CTCITY, CTST, CTZIP, CTTKSZ, CTKFC, CTDTNF, CTTANK, CTACT) VALUES (1001, 1, 'HOUSE TANK', 'S-100', '12 Elm Rd', 'Ames', 'IA', '50010', 500, 25, 20260115, 'Y', '')",
+            "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTACT) VALUES (1001, 2, 'OLD SHOP TANK', 'I')"}
+            Db.Execute(Db.ISeries(), statement)
+        Next
+        Using f As New iSeriesSynch
+            f.Show()
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.CheckCustomers.Checked = True
+            f.CheckItems.Checked = True
+            f.CheckEnergy.Checked = True
+            f.ButtonDownloadData.PerformClick()
+            WaitFor(Function() f.ButtonDownloadData.Enabled)
+            Assert.Equal("Download Complete", f.LabelStatusData.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("0|*** NEW ACCOUNT (AUTO) ***|;1001|ANDERSON (1001)|Ames;1002|BERG (1002)|Nevada", LocalRows("SELECT am_account, am_display, am_city FROM account_master ORDER BY am_account"))
+        Assert.Equal("LP|PROPANE (LP)|1|;SVC|SERVICE CALL (SVC)||1", LocalRows("SELECT im_item, im_display, im_energy, im_service FROM item_master ORDER BY im_item"))
+        Assert.Equal("LP|1.899;SVC|85", LocalRows("SELECT ib_item, ib_upr FROM item_balance ORDER BY ib_item"))
+        Assert.Equal("1001|1|HOUSE TANK|1 HOUSE TANK|S-100|Ames|50010|500|2026-01-15|True", LocalRows("SELECT tm_account, tm_tank, tm_desc, tm_lookup, tm_serial, tm_city, tm_zip, tm_size, tm_nextfill, tm_oktank FROM tank_master"))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadDeliveryHistoryBringsTheDriversTicketsAndInspections()
+        For Each row In {({"5001", "1001", "1", "LP", "-120.50", "7"}), ({"5001", "1001", "2", "SVC", "-52.25", "7"}), ({"6001", "1002", "1", "LP", "-80", "8"})}
+            Db.Execute(Db.ISeries(), "INSERT INTO MIDCOM (XXINV, XXCNO, XXIVDT, XXSEQ, XXITEM, XXAMT, XXU7DR, XXDESC, XXTRAN, XXTYPE, XXCTNO, XXDSCD, XXDUDT, XXTMCD, XXU7PC, XXLAT, XXLONG, XXPYTP, XXQTY, XXU7SQ, XXUPR, XXMS2, XXLC, XXPAT) " &
+                       "VALUES (?, ?, ?, ?, ?, ?, ?, 'DELIVERY', '2', 'R', '0', '0', '0', '1', 0.8, 42.03, -93.62, '2', 100, 1, 1.205, 0, '1', 'Y')", row(0), row(1), Day, row(2), row(3), row(4), row(5))
+        Next
+        Db.Execute(Db.ISeries(), "INSERT INTO U7DIRPT (DRIVER, TRUCK, ODOMETER, TIMESTAMP, DEFECTS, HEATER, HORN, HOSE, TIRES) VALUES (7, '12', 81234, ?, 'Y', 'N', 'Y', 'Y', 'N')", Day)
+        Using f As New iSeriesSynch
+            f.Show()
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage3
+            UI.Pump()
+            f.TextDriver.Text = "7"
+            f.RadioDeliveryAll.Checked = True
+            f.ButtonDownloadDeliveries.PerformClick()
+            WaitFor(Function() f.LabelDeliveries.Text = "Download Complete")
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("5001|1001|" & Today.ToString("yyyy-MM-dd") & "|172.75|0", LocalRows("SELECT ih_invoice, ih_account, ih_invdate, ih_amount, ih_modified FROM invoice_header"))
+        Assert.Equal("1|LP|120.5|80;2|SVC|52.25|80", LocalRows("SELECT id_seq, id_item, id_amt, id_full FROM invoice_detail ORDER BY id_seq"))
+        ' Heater, horn, tires and hose come back each into its own item.
+        Assert.Equal("12|True|False|True|False|True", LocalRows("SELECT ti_truck, ti_defects, ti_item16, ti_item17, ti_item31, ti_item37 FROM truck_inspection"))
+    End Sub
+
+    <Fact>
+    Public Sub AgrisExportForADateWritesTheDaysInvoicesWithTheirTax()
+        Ticket(5001, 1001, Today, 1, 100, 40)
+        Ticket(4999, 1002, Today.AddDays(-1), 1, 80)
+        Db.Execute(Db.Local, "INSERT INTO tax_codes (tc_code, tc_loc, tc_desc, tc_item, tc_rate, tc_type, tc_code0, tc_code1, tc_code2, tc_code3, tc_code4, tc_code5, tc_code6, tc_code7, tc_code8, tc_code9) VALUES ('ST', 1, 'STATE TAX', 'TAX', 5, 'A', '', '', '', '', '', '', '', '', '', '')")
+        Dim export = Path.Combine(AppDir, "agris-export.txt")
+        Using f As New AgrisSynch
+            f.Show()
+            UI.Pump()
+            f.RadioUploadDate.Checked = True
+            f.DateTimeUpload.Value = Today
+            f.TextFileExport.Text = export
+            f.CheckMerge.Checked = True
+            f.ButtonExport.PerformClick()
+            WaitFor(Function() f.LabelStatusUp.Text <> "" AndAlso f.ButtonDone.Enabled)
+            Assert.Equal("Upload Complete - 1 ticket was exported to " & export, f.LabelStatusUp.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+        Dim records = File.ReadAllLines(export)
+        File.Delete(export)
+        Dim yymmdd = Today.ToString("yyMMdd")
+        Assert.Equal(3, records.Length)
+        ' The invoice: number, account, dates, amount 140.00 and its 5% tax, 7.00.
+        Assert.StartsWith("ACRI000050010001001   1" & yymmdd & yymmdd & Space(18) & "0000000140.00 000007.00", records(0))
+        ' Its lines: item, quantity, unit price and amount, each with the line's own tax.
+        Assert.StartsWith("ACRI1M0LP             C00000100.00000000001.000000000000100.00", records(1))
+        Assert.Contains(" 000005.00", records(1))
+        Assert.StartsWith("ACRI1M0SVC            C00000001.00000000040.000000000000040.00", records(2))
+        Assert.Contains(" 000002.00", records(2))
+        Assert.Equal("0;1", LocalRows("SELECT ih_modified FROM invoice_header ORDER BY ih_invoice DESC"))
+    End Sub
+
+    <Fact>
+    Public Sub AgrisImportFromAnMdbFillsTheLocalTables()
+        Dim mdb = Path.Combine(AppDir, "agris.mdb")
+        File.WriteAllBytes(mdb, {})
+        Dim agris = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdb & ";Persist Security Info=True"
+        For Each statement In {
+            "CREATE TABLE FuelData ([Acct#] INT, FName TEXT, LName TEXT, Name TEXT, Address1 TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT)",
+            "INSERT INTO FuelData VALUES (1001, 'ERIK', 'ANDERSON', 'ANDERSON FARMS', '12 Elm Rd', '', 'Ames', 'IA', '50010')",
+            "INSERT INTO FuelData VALUES (1002, '', '', 'BERG DAIRY', '40 Oak St', '', 'Nevada', 'IA', '50201-1234')",
+            "CREATE TABLE FuelCodesTrans (FuelCode TEXT, Fuel TEXT, TankCode BIT, Price TEXT)",
+            "INSERT INTO FuelCodesTrans VALUES ('LP', 'PROPANE', 1, '1.899')",
+            "CREATE TABLE LPPrice (PriceCode TEXT, Price DOUBLE)",
+            "INSERT INTO LPPrice VALUES ('R1', 1.799)",
+            "CREATE TABLE TankList01 ([DeliveryAcct#] INT, ID INT, PriceCode TEXT, DeliveryType TEXT, Size TEXT, [Serial#] TEXT, Latitude TEXT, Longitude TEXT, TankNo TEXT, Comments TEXT, SiteID TEXT, TankID TEXT, TaxCode TEXT)",
+            "INSERT INTO TankList01 VALUES (1001, 1, 'R1', '1', '500', 'S-100', '42.03', '-93.62', 'HOUSE TANK', 'Gate code 1234', 'S1', 'T1', 'ST')",
+            "CREATE TABLE tax_codes (tc_code TEXT, tc_code0 TEXT, tc_code1 TEXT, tc_code2 TEXT, tc_code3 TEXT, tc_code4 TEXT, tc_code5 TEXT, tc_code6 TEXT, tc_code7 TEXT, tc_code8 TEXT, tc_code9 TEXT, tc_desc TEXT, tc_item TEXT, tc_rate DOUBLE, tc_type TEXT)",
+            "INSERT INTO tax_codes VALUES ('ST', '', '', '', '', '', '', '', '', '', '', 'STATE TAX', 'TAX', 5, 'A')",
+            "CREATE TABLE Contracts ([Acct#] INT, ContractID INT, StartDate DATETIME, EndDate DATETIME, Quantity DOUBLE, QtyRemain DOUBLE, ContractType INT, Prepaid BIT, FuelType TEXT, Price DOUBLE, Deposit DOUBLE, Expired BIT)",
+            "INSERT INTO Contracts VALUES (1001, 77, #2026-06-01#, #2027-05-31#, 1000, 640, 1, 1, 'LP', 1.599, 0, 0)",
+            "INSERT INTO Contracts VALUES (1002, 78, #2025-06-01#, #2026-05-31#, 500, 0, 1, 0, 'LP', 1.699, 0, 1)"}
+            Db.Execute(agris, statement)
+        Next
+        Using f As New AgrisSynch
+            f.Show()
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage2
+            UI.Pump()
+            f.TextFileImport.Text = mdb
+            f.RadioImportAll.Checked = True
+            f.ButtonImport.PerformClick()
+            WaitFor(Function() f.LabelStatusDown.Text = "Import Complete" OrElse UI.Messages.Count > 0)
+        End Using
+        File.Delete(mdb)
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1001|ANDERSON FARMS|50010;1002|BERG DAIRY|", LocalRows("SELECT am_account, am_display, am_zip FROM account_master ORDER BY am_account"))
+        Assert.Equal("LP|PROPANE (LP)|1|1.899", LocalRows("SELECT im_item, im_display, im_energy, ib_upr FROM item_master, item_balance WHERE ib_item = im_item"))
+        Assert.Equal("R1|1.799", LocalRows("SELECT pc_pricecode, pc_price FROM price_codes"))
+        Assert.Equal("1001|1|HOUSE TANK|S1 - T1 [S-100] (R1)|500|ST", LocalRows("SELECT tm_account, tm_tank, tm_desc, tm_lookup, tm_size, tm_taxcode FROM tank_master"))
+        Assert.Equal("ST|0|5|A", LocalRows("SELECT tc_code, tc_loc, tc_rate, tc_type FROM tax_codes"))
+        ' Only the contract that has not expired comes in.
+        Assert.Equal("1001|77|PP|640", LocalRows("SELECT cm_account, cm_contract, cm_type, cm_balance FROM contract_master"))
+    End Sub
+
+    <Fact>
+    Public Sub BackUpTheTablesBeforeAnUpdateAndRestoreThem()
+        Ticket(5001, 1001, Today, 1, 100, 40)
+        Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display, am_city, am_zip) VALUES (1001, 'ANDERSON (1001)', 'Ames', 50010)")
+        Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_nextfill) VALUES (1001, 1, 'HOUSE TANK', #2027-01-15#)")
+        Dim temp = My.Computer.FileSystem.SpecialDirectories.Temp
+        Using f As New UpdateAvailable
+            f.Show()
+            UI.Pump()
+            f.ButtonUpdate.PerformClick()
+            UI.Pump()
+        End Using
+        ' The backup is made; the download then fails, as the program was not installed through ClickOnce.
+        Assert.Equal(2, UI.Messages.Count)
+        Assert.Contains("It is normal for BelmeNia to appear to hang during the update process.", UI.Messages(0))
+        For Each table In {"account_master", "invoice_header", "invoice_detail", "tank_master"}
+            Assert.True(File.Exists(Path.Combine(temp, table & ".xml")), table)
+        Next
+        ' The update's new database starts empty, and the restore fills it from the backup.
+        Db.Reset()
+        Using f As New AutoRestore With {.ImportPath = temp}
+            f.Show()
+            WaitFor(Function() Not f.Visible)
+        End Using
+        Assert.Equal("1001|ANDERSON (1001)|Ames", LocalRows("SELECT am_account, am_display, am_city FROM account_master"))
+        Assert.Equal("5001|1001|140|1", LocalRows("SELECT ih_invoice, ih_account, ih_amount, ih_modified FROM invoice_header"))
+        Assert.Equal("1|LP;2|SVC", LocalRows("SELECT id_seq, id_item FROM invoice_detail ORDER BY id_seq"))
+        Assert.Equal("1001|1|HOUSE TANK|2027-01-15", LocalRows("SELECT tm_account, tm_tank, tm_desc, tm_nextfill FROM tank_master"))
+        Assert.False(File.Exists(Path.Combine(temp, "account_master.xml")))
     End Sub
 
     ''' <summary>A ticket waiting to be sent: its header and a propane line, with a service line when serviceAmount is given.</summary>
@@ -122,7 +284,7 @@ Public Class SynchTests
             Dim found As New List(Of String)
             Using r = cmd.ExecuteReader()
                 Do While r.Read()
-                    found.Add(String.Join("|", Enumerable.Range(0, r.FieldCount).Select(Function(i) If(TypeOf r(i) Is Date, CDate(r(i)).ToString("yyyy-MM-dd"), CStr(r(i)).Trim))))
+                    found.Add(String.Join("|", Enumerable.Range(0, r.FieldCount).Select(Function(i) If(IsDBNull(r(i)), "", If(TypeOf r(i) Is Date, CDate(r(i)).ToString("yyyy-MM-dd"), CStr(r(i)).Trim)))))
                 Loop
             End Using
             Return String.Join(";", found)
@@ -135,7 +297,7 @@ Public Class SynchTests
         Do Until condition() OrElse Date.Now > until
             UI.Pump(200)
         Loop
-        Assert.True(condition(), "timed out")
+        Assert.True(condition(), "timed out; messages: " & String.Join(" / ", UI.Messages))
     End Sub
 
     Private Shared Function Answers(port As Integer) As Boolean

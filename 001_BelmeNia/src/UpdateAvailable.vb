@@ -80,7 +80,7 @@ Public Class UpdateAvailable
     ButtonUpdate.Text = "Downloading..."
     Application.DoEvents()
     'Run the download here
-    My.Application.Deployment.Update()
+    DownloadUpdate()
 
     ButtonUpdate.Text = "Download Complete"
     Application.DoEvents()
@@ -100,6 +100,15 @@ Public Class UpdateAvailable
       Call ShowEx(ex, False, Nothing)
     End Try
 
+  End Sub
+
+  ''' <summary>
+  ''' The ClickOnce download, on its own so that a runtime without ClickOnce (Mono's
+  ''' System.Deployment holds no ApplicationDeployment) fails here, inside the caller's Try, rather
+  ''' than before the backup runs.
+  ''' </summary>
+  Private Sub DownloadUpdate()
+    My.Application.Deployment.Update()
   End Sub
 
   ''' <summary>
