@@ -242,6 +242,119 @@ Public Class SynchTests
         Assert.False(File.Exists(Path.Combine(temp, "account_master.xml")))
     End Sub
 
+    <Fact>
+    Public Sub SendTransactionsPostsTheTicketsAndClosesOrReturnsTheCalls()
+        Ticket(5001, 1001, Today, 1, 100, 40)
+        Ticket(4999, 1002, Today.AddDays(-1), 0, 80)
+        For Each c In {({1001, 1, 2230}), ({1002, 1, 2245})}
+            Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPSTATUS, LPNAME) VALUES (?, ?, ?, ?, 1, 'CALL')", c(0), c(1), Day, c(2))
+            Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTICK) VALUES (?, ?, 'N')", c(0), c(1))
+        Next
+        ' One call was delivered and closes; on the other the driver sends a comment back.
+        Db.Execute(Db.Local, "INSERT INTO fuel_calls (fc_account, fc_tank, fc_date, fc_time, fc_status, fc_closingInfo, fc_commentBack, fc_cuser, fc_closingDate, fc_invoiceNumber, fc_modified) VALUES (1001, 1, ?, 2230, 7, 'Filled 100 gal', '', 'DRIVER7', ?, 5001, 1)", CInt(Day), CInt(Day))
+        Db.Execute(Db.Local, "INSERT INTO fuel_calls (fc_account, fc_tank, fc_date, fc_time, fc_status, fc_closingInfo, fc_commentBack, fc_cuser, fc_closingDate, fc_invoiceNumber, fc_modified) VALUES (1002, 1, ?, 2245, 3, '', 'Gate locked, call first', 'DRIVER7', 0, 0, 1)", CInt(Day))
+        Dim transfer As New BackgroundTransfer
+        transfer.SendTransactions()
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1001|5001|" & Day & "|1|LP|-100;1001|5001|" & Day & "|2|SVC|-40", ISeriesRows("SELECT XXCNO, XXINV, XXIVDT, XXSEQ, XXITEM, XXAMT FROM MIDCOM ORDER BY XXSEQ"))
+        Assert.Equal("0;0", LocalRows("SELECT ih_modified FROM invoice_header"))
+        Assert.Equal("1001|7|Filled 100 gal||5001;1002|-2||Gate locked, call first|0", ISeriesRows("SELECT LPCNO, LPSTATUS, LPCCMT3, LPCMMN2, LPINV FROM U7LPCALLS ORDER BY LPCNO"))
+        Assert.Equal("Y;Y", ISeriesRows("SELECT CTTICK FROM U7CSTNK"))
+        Assert.Equal("0;0", LocalRows("SELECT fc_modified FROM fuel_calls"))
+        Assert.Equal(2, transfer.callCount)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongISeriesPasswordGivesTheProgramsMessage()
+        Ticket(5001, 1001, Today, 1, 100)
+        BelmeNia.My.MySettings.Default.iSeriesPassword = "WRONG"
+        Dim status As New Cache(BelmeNia.My.MySettings.Default.iseriesXMLPath, "DRIVER", "WRONG")
+        Assert.False(status.CanConnect())
+        Assert.Equal("Invalid Username or Password", status.ConnectionError)
+        Assert.True(New Cache(BelmeNia.My.MySettings.Default.iseriesXMLPath, "DRIVER", "SECRET").CanConnect())
+        ' The tickets wait for the next transfer.
+        Dim transfer As New BackgroundTransfer
+        transfer.SendTransactions()
+        UI.Pump()
+        Assert.Equal({"BelmeNia: The remote server returned an error: (401) Unauthorized."}, UI.Messages)
+        Assert.Equal("1", LocalRows("SELECT ih_modified FROM invoice_header"))
+        Assert.Equal("", ISeriesRows("SELECT XXINV FROM MIDCOM"))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadFuelCallsBringsTheOpenCallsIntoFuelCalls()
+        For Each c In {({1001, 1, 2230, 1}), ({1002, 1, 2245, 7})}
+            Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPSTATUS, LPNAME, LPFUEL, LPDAD1, LPDCITY, LPDSTATE, LPLAT, LPLONG, LPQTY, LPCDATE, LPRDATE, LPSDATE, LPLTDD, LPDRVR, LPSTRUCK, LPOUSR, LPUPR, LPDT1, LPMS2) " &
+                       "VALUES (?, ?, ?, ?, ?, 'ANDERSON FARMS', 'P', '12 Elm Rd', 'Ames', 'IA', 42.03, -93.62, 150, ?, ?, ?, 20261101, 7, 12, 'DISPATCH', 1.899, '0', '0')", c(0), c(1), Day, c(2), c(3), Day, Day, Day)
+            Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTRTSQ, CTCTNO, CTBCNO) VALUES (?, ?, 3, '0', 1001)", c(0), c(1))
+        Next
+        Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
+        Dim transfer As New BackgroundTransfer
+        transfer.DownloadFuelCalls()
+        Assert.Empty(UI.Messages)
+        ' Only the open call comes down; the closed one stays on the server.
+        Assert.Equal("1001|1|" & Day & "|2230|1|ANDERSON FARMS|Ames|150|7|3|ANDERSON (1001)", LocalRows("SELECT fc_account, fc_tank, fc_date, fc_time, fc_status, fc_name, fc_city, fc_quantity, fc_driver, fc_routeSeq, fc_billTo FROM fuel_calls"))
+        Assert.NotEqual("", BelmeNia.My.MySettings.Default.lastCallSynch)
+    End Sub
+
+    <Fact>
+    Public Sub AVertraxImportMakesTicketsOfTheDaysDeliveries()
+        Dim day = Today.AddDays(-1)
+        Dim listing = Path.Combine(HttpFolder, "vertrax", "ACME", day.ToString("yyyyMMdd") & ".xml")
+        Directory.CreateDirectory(Path.GetDirectoryName(listing))
+        File.WriteAllText(listing, "<DELIVERIES><DELIVERY><TICKET_ID>9001</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
+                          "<DRIVER_HOST_ID>7</DRIVER_HOST_ID><TRUCK_HOST_ID>TRK12</TRUCK_HOST_ID><PRODUCT_HOST_ID>LP</PRODUCT_HOST_ID><NET_GALLONS>150.5</NET_GALLONS>" &
+                          "<PRICE_USED>2.399</PRICE_USED><SALES_TAX>0</SALES_TAX><DELIVERY_TOTAL>366.05</DELIVERY_TOTAL><DISCOUNT_CODE>0</DISCOUNT_CODE><PERCENTAFTER>80</PERCENTAFTER>" &
+                          "<DELIVERY_END_DATETIME>" & day.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME><DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC>" &
+                          "<DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total></DELIVERY></DELIVERIES>")
+        Directory.CreateDirectory(Path.Combine(AppDir, "xml"))
+        Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
+        Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_billthru) VALUES (1001, 1, 'HOUSE TANK', 1001)")
+        Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc) VALUES ('LP', 'PROPANE')")
+        BelmeNia.My.MySettings.Default.VertraxInvoice = True
+        Using f As New iSeriesSynch
+            f.Show()
+            UI.Pump()
+            Dim asked As Boolean
+            Dim poll As New Timer With {.Interval = 100}
+            AddHandler poll.Tick, Sub()
+                                      Dim d = Application.OpenForms.OfType(Of VertraxReportDate).FirstOrDefault
+                                      If d IsNot Nothing AndAlso d.Visible Then
+                                          poll.Stop()
+                                          asked = True
+                                          d.DateTimeReport.Value = day
+                                          d.OK_Button.PerformClick()
+                                      End If
+                                  End Sub
+            poll.Start()
+            Assert.True(f.ButtonImportVertrax.Visible)
+            f.ButtonImportVertrax.PerformClick()
+            Assert.True(asked)
+        End Using
+        Assert.Equal({"BelmeNia: import complete"}, UI.Messages)
+        Dim d8 = day.ToString("yyyy-MM-dd")
+        Assert.Equal("9001|1001|" & d8 & "|366.05|1", LocalRows("SELECT ih_invoice, ih_account, ih_invdate, ih_amount, ih_modified FROM invoice_header"))
+        Assert.Equal("1|LP|PROPANE|150.5|2.399|361.05|1;2|HAZ||1|5|5|0", LocalRows("SELECT id_seq, id_item, id_desc, id_qty, id_upr, id_amt, id_tank FROM invoice_detail ORDER BY id_seq"))
+    End Sub
+
+    <Fact>
+    Public Sub TheComponentLicenceCheckRefusesEveryKey()
+        Using f As New ComponentAuthorization
+            f.Show()
+            UI.Pump()
+            f.TextSerial.Text = "PCE-1234-5678"
+            f.ButtonOK.PerformClick()
+            UI.Pump()
+            Assert.NotEqual(DialogResult.OK, f.DialogResult)
+        End Using
+        ' Neither licence database answers: the iSeries stand-in has no licence table, and the
+        ' maker's MySQL server is not there.
+        Assert.Equal(2, UI.Messages.Count)
+        Assert.Contains("uapclic", UI.Messages(0))
+        Assert.False(BelmeNia.My.MySettings.Default.PKG1)
+        Assert.False(BelmeNia.My.MySettings.Default.AuthBySettingsFile)
+    End Sub
+
     ''' <summary>A ticket waiting to be sent: its header and a propane line, with a service line when serviceAmount is given.</summary>
     Private Shared Sub Ticket(invoice As Integer, account As Integer, day As Date, modified As Integer, amount As Double, Optional serviceAmount As Double = 0)
         Db.Execute(Db.Local, "INSERT INTO invoice_header (ih_invoice, ih_account, ih_invdate, ih_loc, ih_driver, ih_duedate, ih_amount, ih_balance, ih_billthru, ih_check, ih_runout, ih_pulled, ih_modified, ih_updated) VALUES (?, ?, ?, 1, 7, ?, ?, ?, ?, '0', 'N', 0, ?, ?)",
@@ -251,8 +364,8 @@ Public Class SynchTests
     End Sub
 
     Private Shared Sub Line(invoice As Integer, account As Integer, day As Date, seq As Integer, item As String, desc As String, qty As Double, upr As Double, amt As Double, tank As Integer)
-        Db.Execute(Db.Local, "INSERT INTO invoice_detail (id_invoice, id_account, id_invdate, id_seq, id_amt, id_billto, id_code, id_contract, id_ctype, id_ddcno, id_desc, id_discount, id_driver, id_duedate, id_full, id_glloc, id_item, id_lat, id_loc, id_long, id_moneydown, id_paytype, id_qty, id_salesgl, id_tank, id_tax, id_taxcode, id_tdlodn, id_term, id_timestamp, id_trancode, id_trantype, id_upr, id_downpmtunit) " &
-                   "VALUES (?, ?, ?, ?, ?, ?, 'ST', 0, '', ?, ?, 0, 7, ?, 80, 1, ?, 42.03, 1, -93.62, 0, '2', ?, '4000', ?, 0, 'ST', 0, 1, '101500', '2', 'R', ?, 0)",
+        Db.Execute(Db.Local, "INSERT INTO invoice_detail (id_invoice, id_account, id_invdate, id_seq, id_amt, id_billto, id_code, id_contract, id_ctype, id_ddcno, id_desc, id_discount, id_driver, id_duedate, id_full, id_glloc, id_item, id_lat, id_loc, id_long, id_moneydown, id_paytype, id_qty, id_salesgl, id_tank, id_tax, id_taxcode, id_tdlodn, id_term, id_timestamp, id_trancode, id_trantype, id_upr, id_downpmtitem, id_downpmtunit) " &
+                   "VALUES (?, ?, ?, ?, ?, ?, 'ST', 0, '', ?, ?, 0, 7, ?, 80, 1, ?, 42.03, 1, -93.62, 0, '2', ?, '4000', ?, 0, 'ST', 0, 1, '101500', '2', 'R', ?, '', 0)",
                    invoice, account, day, seq, amt, account, account, desc, day.AddDays(30), item, qty, tank, upr)
     End Sub
 

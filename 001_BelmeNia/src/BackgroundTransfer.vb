@@ -1561,7 +1561,7 @@ Public Class BackgroundTransfer
                     End If
                     ' The file is named by the invoice date, so pulling the same date again
                     ' overwrites the earlier file.
-                    fileName = $"{My.Application.Info.DirectoryPath}\XML\vertraxInvoices{invoiceDate.ToString("yyyyMMdd")}.xml"
+                    fileName = $"{My.Application.Info.DirectoryPath}\xml\vertraxInvoices{invoiceDate.ToString("yyyyMMdd")}.xml"
                     Dim invoicefile As New IO.StreamWriter(fileName)
                     invoicefile.Write(fileContent)
                     invoicefile.Close()
@@ -1574,7 +1574,7 @@ Public Class BackgroundTransfer
                 Dim invoiceDay = Today.AddDays(-1)
                 vertraxUrl &= CType(invoiceDay, String)
                 fileContent = vertraxClient.DownloadString(vertraxUrl)
-                fileName = $"{My.Application.Info.DirectoryPath}\XML\vertraxInvoices{invoiceDay.ToString("yyyyMMdd")}.xml"
+                fileName = $"{My.Application.Info.DirectoryPath}\xml\vertraxInvoices{invoiceDay.ToString("yyyyMMdd")}.xml"
                 Dim invoicefile As New IO.StreamWriter(fileName)
                 invoicefile.Write(fileContent)
                 invoicefile.Close()
@@ -1587,7 +1587,7 @@ Public Class BackgroundTransfer
                     Dim invoiceDay = Today.AddDays(0 - i)
                     vertraxUrl &= CType(invoiceDay, String)
                     fileContent = vertraxClient.DownloadString(vertraxUrl)
-                    fileName = $"{My.Application.Info.DirectoryPath}\XML\vertraxInvoices{invoiceDay.ToString("yyyyMMdd")}.xml"
+                    fileName = $"{My.Application.Info.DirectoryPath}\xml\vertraxInvoices{invoiceDay.ToString("yyyyMMdd")}.xml"
                     Dim invoicefile As New IO.StreamWriter(fileName)
                     invoicefile.Write(fileContent)
                     invoicefile.Close()
