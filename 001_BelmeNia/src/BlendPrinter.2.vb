@@ -3,13 +3,6 @@ Imports System.Drawing.Printing
 Partial Public Class BlendPrinter
     Inherits System.Windows.Forms.Form
 
-    Private bCheckBlendMultiple As Boolean
-    Private bCheckSpray As Boolean
-    Private bCheckShip As Boolean
-    Private bCheckFullPageMap As Boolean
-    Private bCheckNoGA As Boolean
-    Private bCheckDualPrinters As Boolean
-
     Private Sub BlendPrinter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim tmpPrinter As String, vPrinter As String
         ' The PrintDocument is only needed to read the default printer's name, and it is disposed

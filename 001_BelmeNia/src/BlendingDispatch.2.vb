@@ -34,7 +34,7 @@ Partial Public Class BlendingDispatch
     ''' These accessors have no setters, so callers can only read what the form has put in these
     ''' fields.
     ''' </summary>
-    Public ReadOnly Property Account() As Long
+    Public ReadOnly Property Account() As Integer
         Get
             Return (lAcct)
         End Get
@@ -52,7 +52,7 @@ Partial Public Class BlendingDispatch
         End Get
     End Property
 
-    Public ReadOnly Property Oper() As Long
+    Public ReadOnly Property Oper() As Integer
         Get
             Return (lOperator)
         End Get

@@ -296,8 +296,8 @@ Partial Public Class BlendingDispatch
             ' only the first row is read.
             If reader_account.HasRows Then
                 reader_account.Read()
-                TextCreditLimit.Text = String.Format("$ {0}", FormatNumber(reader_account.Item("UTNBAL"), 2))
-                TextAccountBalance.Text = String.Format("$ {0}", FormatNumber(reader_account.Item("CSCRLM"), 2))
+                TextCreditLimit.Text = String.Format("$ {0}", FormatNumber(reader_account.Item("CSCRLM"), 2))
+                TextAccountBalance.Text = String.Format("$ {0}", FormatNumber(reader_account.Item("UTNBAL"), 2))
             Else
                 TextCreditLimit.Text = String.Format("$ {0}", FormatNumber(0, 2))
                 TextAccountBalance.Text = String.Format("$ {0}", FormatNumber(0, 2))

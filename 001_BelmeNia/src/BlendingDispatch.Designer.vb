@@ -131,10 +131,10 @@ Partial Class BlendingDispatch
         Me.BdqtyDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.bd_amt = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.BduomDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.TimerRenlaza = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerKahler = New System.Windows.Forms.Timer(Me.components)
         Me.data = New BelmeNia.data()
         Me.Field_imagesTableAdapter = New BelmeNia.dataTableAdapters.field_imagesTableAdapter()
-        Me.TimerFenrorio = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerMurray = New System.Windows.Forms.Timer(Me.components)
         Me.Cod_codesTableAdapter = New BelmeNia.dataTableAdapters.cod_codesTableAdapter()
         Me.GroupAccountInfo = New System.Windows.Forms.GroupBox()
         Me.TextMessage = New System.Windows.Forms.TextBox()
@@ -969,9 +969,9 @@ Partial Class BlendingDispatch
         Me.BduomDataGridViewTextBoxColumn.HeaderText = "App. Unit"
         Me.BduomDataGridViewTextBoxColumn.Name = "BduomDataGridViewTextBoxColumn"
         '
-        'TimerRenlaza
+        'TimerKahler
         '
-        Me.TimerRenlaza.Interval = 30000
+        Me.TimerKahler.Interval = 30000
         '
         'data
         '
@@ -982,9 +982,9 @@ Partial Class BlendingDispatch
         '
         Me.Field_imagesTableAdapter.ClearBeforeFill = True
         '
-        'TimerFenrorio
+        'TimerMurray
         '
-        Me.TimerFenrorio.Interval = 30000
+        Me.TimerMurray.Interval = 30000
         '
         'Cod_codesTableAdapter
         '

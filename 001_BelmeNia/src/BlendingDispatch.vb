@@ -85,7 +85,7 @@ Partial Public Class BlendingDispatch
     ''' every part of the partial class. dtLC starts as Nothing, so reading a member from it
     ''' before assignment throws NullReferenceException.
     ''' </summary>
-    Dim dtLC As DataTable
+    Dim dtLC As New DataTable
     ''' <summary>
     ''' choose and loaded start False, and iLoc, lAcct, lBlend and lOperator start at 0, so an
     ''' unassigned value can't be told apart from an assigned False or 0.

@@ -82,7 +82,7 @@ Partial Public Class FertilizerBlending
                     SaveBlend(_factor, i, TextBatches.Text)
                     _numTo += 1
                 Next
-                MessageBox.Show(String.Format("Wholesale work order numbers {0} through {1} have been created successfully." & vbCrLf & "Individual work orders can be printed using 'change' mode.", _numFrom, _numTo), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(String.Format("Wholesale work order numbers {0} through {1} have been created successfully." & vbCrLf & "Individual work orders can be printed using 'change' mode.", _numFrom, _numTo - 1), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
             ' Wholesale orders are never printed here; only the single-blend path opens the

@@ -168,6 +168,15 @@ Partial Public Class FertilizerBlending
 
     End Sub
 
+    ''' <summary>
+    ''' Started at load when the Kahler blender is in use: each tick reads what it blended, then
+    ''' uploads, as the blend dispatch does.
+    ''' </summary>
+    Private Sub TimerKahler_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerKahler.Tick
+        AgronomyHelpers.ImportKahler()
+        AgronomyHelpers.UploadAgronomy()
+    End Sub
+
     Private Sub TextLocation_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextLocation.TextChanged
         ' Non-numeric text leaves loc at its previous value.
         If IsNumeric(TextLocation.Text) Then loc = TextLocation.Text

@@ -69,5 +69,5 @@ Partial Class FertilizerBlending
     ''' element before then throws NullReferenceException.
     ''' </summary>
     Dim factors() As Double
-    Dim a As AccountInfo
+    Dim account As AccountInfo
 End Class

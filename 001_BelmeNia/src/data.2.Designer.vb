@@ -1045,7 +1045,7 @@ Partial Public Class data
             Me.Columns.Add("bm_field", GetType(String))
             Me.Columns.Add("bm_crop", GetType(String))
             Me.Columns.Add("bm_operator", GetType(Integer))
-            Me.Columns.Add("bm_license", GetType(String))
+            Me.Columns.Add("bm_license", GetType(String)).DefaultValue = ""
             Me.Columns.Add("bm_expdate", GetType(Date))
             Me.Columns.Add("bm_machine", GetType(Integer))
             Me.Columns.Add("bm_vrt", GetType(Boolean))
