@@ -100,11 +100,12 @@ Public Class Document
 
     ''' <summary>
     ''' Draws the image at a fixed place on the current page, shrunk to fit width and height with
-    ''' its shape kept. A missing file adds nothing.
+    ''' its shape kept. A missing file adds nothing. The file is read as bytes, as the drawing library
+    ''' under Mono would not open the program's Windows paths.
     ''' </summary>
     Public Sub AddImage(ByVal file As String, ByVal x As Single, ByVal y As Single, ByVal width As Single, ByVal height As Single)
         If IO.File.Exists(file) Then
-            Dim img As Image = Image.FromFile(file)
+            Dim img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(file)))
             Dim ratio As Double = Math.Min(1, Math.Min(width / img.Width, height / img.Height))
             Page.Add(New Object() {"image", img, x, y, CSng(img.Width * ratio), CSng(img.Height * ratio)})
         End If

@@ -74,16 +74,15 @@ Namespace Global.Lesnikowski.Barcode
             Return img
         End Function
 
-        ''' <summary>Saves the drawing at the given resolution, in the format the file name's extension names.</summary>
+        ''' <summary>
+        ''' Saves the drawing at the given resolution, in the format the file name's extension names.
+        ''' The file is written through a stream, which takes the program's Windows paths as they are.
+        ''' </summary>
         Public Sub Save(ByVal fileName As String, ByVal format As Integer, ByVal dpiX As Integer, ByVal dpiY As Integer)
-            Using img As Bitmap = Render()
+            Dim formats As New Dictionary(Of String, ImageFormat) From {{".png", ImageFormat.Png}, {".gif", ImageFormat.Gif}, {".jpg", ImageFormat.Jpeg}}
+            Using img As Bitmap = Render(), file As New IO.FileStream(fileName, IO.FileMode.Create)
                 img.SetResolution(dpiX, dpiY)
-                Select Case IO.Path.GetExtension(fileName).ToLowerInvariant()
-                    Case ".png" : img.Save(fileName, ImageFormat.Png)
-                    Case ".gif" : img.Save(fileName, ImageFormat.Gif)
-                    Case ".jpg", ".jpeg" : img.Save(fileName, ImageFormat.Jpeg)
-                    Case Else : img.Save(fileName, ImageFormat.Bmp)
-                End Select
+                img.Save(file, If(formats.ContainsKey(IO.Path.GetExtension(fileName).ToLowerInvariant()), formats(IO.Path.GetExtension(fileName).ToLowerInvariant()), ImageFormat.Bmp))
             End Using
         End Sub
 
