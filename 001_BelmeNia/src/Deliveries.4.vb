@@ -348,12 +348,11 @@ Partial Public Class Deliveries
                 upr = 0.0
             End If
         End If
-        ' fc_date is formatted as yyyyMMdd, eight digits with the year first. This string
+        ' The call-in date, fc_date (the grid's fc_date2 column), is a yyyyMMdd number. This string
         ' identifies the call to DriverPulled and is also kept as _callDate.
-        Dim jdate As Date = DataGridCalls.SelectedRows(0).Cells("fc_date").Value
         Dim stime As String = DataGridCalls.SelectedRows(0).Cells("fc_time").Value
-        Dim sdate As String = jdate.ToString("yyyyMMdd")
-        _callDate = jdate.ToString("yyyyMMdd")
+        Dim sdate As String = DataGridCalls.SelectedRows(0).Cells("fc_date2").Value
+        _callDate = sdate
         _callTime = DataGridCalls.SelectedRows(0).Cells("fc_time").Value
         _callID = DataGridCalls.SelectedRows(0).Cells("fc_callid").Value
         _callDiscount = DataGridCalls.SelectedRows(0).Cells("fc_discount").Value

@@ -8,7 +8,7 @@ Partial Public Class Deliveries
     ''' <summary>
     ''' The sort column and order are saved at once, so the next FilterCalls reapplies them.
     ''' </summary>
-    Private Sub DataGridCalls_ColumnSortModeChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles DataGridCalls.ColumnSortModeChanged
+    Private Sub DataGridCalls_Sorted(sender As Object, e As EventArgs) Handles DataGridCalls.Sorted
 
         Dim columnName = DataGridCalls.SortedColumn.Name
         My.Settings.driverSortcolumns1 = columnName
@@ -321,7 +321,7 @@ Partial Public Class Deliveries
                 Me.Fuel_callsTableAdapter.Fill_OpenCalls_Driver(Me.data.fuel_calls, CInt(TextDriver.Text))
             End If
 
-            If IsNothing(My.Settings.scheduledDateFilter) Then
+            If My.Settings.scheduledDateFilter <> Nothing Then
                 DateTimeScheduledDateFilter.Value = My.Settings.scheduledDateFilter
             Else
                 DateTimeScheduledDateFilter.CustomFormat = " "
@@ -390,7 +390,13 @@ Partial Public Class Deliveries
                 End If
             End If
 
-            If My.Settings.MapFilter = True Then
+            If _callMode <> "U" Then
+                ' Delivered calls are the closed ones, of this driver unless the driver is 0.
+                Me.Fuel_callsTableAdapter.FillClosedCalls(Me.data.fuel_calls)
+                If TextDriver.Text <> "0" Then value = If(value <> vbNullString, value & " and ", "") & "fc_driver = " & CInt(TextDriver.Text)
+                Me.Fuel_callsBindingSource.Sort = "fc_sdate,fc_sseq"
+
+            ElseIf My.Settings.MapFilter = True Then
 
                 If TextDriver.Text = "0" Then
                     Me.Fuel_callsTableAdapter.FillMapFilterNoDriver(Me.data.fuel_calls)
@@ -571,7 +577,7 @@ Partial Public Class Deliveries
             End If
 
             DataGridCalls.Columns("fc_callID").Visible = False
-            DataGridCalls.Columns("fc_callDiscount").Visible = False
+            DataGridCalls.Columns("fc_discount").Visible = False
 
         Catch ex As NullReferenceException
 
@@ -651,6 +657,63 @@ Partial Public Class Deliveries
 
         Finally
             newCalls()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Clears the scheduled date filter: the setting goes back to no date and the picker shows
+    ''' blank until a date is picked again.
+    ''' </summary>
+    Private Sub ButtonClearDate_Click(sender As Object, e As EventArgs) Handles ButtonClearDate.Click
+        My.Settings.scheduledDateFilter = Nothing
+        My.Settings.Save()
+        DateTimeScheduledDateFilter.CustomFormat = " "
+        FilterCalls()
+    End Sub
+
+    ''' <summary>
+    ''' A picked date filters the calls to those scheduled that day, and is kept for the next time
+    ''' the list opens. The date the load puts back is not picked again.
+    ''' </summary>
+    Private Sub DateTimeScheduledDateFilter_ValueChanged(sender As Object, e As EventArgs) Handles DateTimeScheduledDateFilter.ValueChanged
+        If bIsLoading Then Exit Sub
+        My.Settings.scheduledDateFilter = DateTimeScheduledDateFilter.Value.Date
+        My.Settings.Save()
+        DateTimeScheduledDateFilter.CustomFormat = "MM/dd/yyyy"
+        FilterCalls()
+    End Sub
+
+    ''' <summary>
+    ''' Switches the list between the open calls (mode "U") and the delivered ones, where the
+    ''' Delivered button puts the selected call back among the open calls.
+    ''' </summary>
+    Private Sub ButtonShowDelivered_Click(sender As Object, e As EventArgs) Handles ButtonShowDelivered.Click
+        If _callMode = "U" Then
+            _callMode = "D"
+            ButtonShowDelivered.Text = "Show Open Calls"
+            ButtonDelivered.Text = "&Not Delivered"
+        Else
+            _callMode = "U"
+            ButtonShowDelivered.Text = "Show Delivered Calls"
+            ButtonDelivered.Text = "&Delivered"
+        End If
+        FilterCalls()
+    End Sub
+
+    ''' <summary>
+    ''' Asks the driver for a note about the selected call and e-mails it to dispatch, the
+    ''' program's e-mail address, with the call's account, tank and name.
+    ''' </summary>
+    Private Sub ButtonSendNote_Click(sender As Object, e As EventArgs) Handles ButtonSendNote.Click
+        Try
+            If DataGridCalls.SelectedRows.Count <> 1 Then Exit Sub
+            Dim note As String = InputBox("Note to dispatch:", "Send Note to Dispatch")
+            If Trim(note) = "" Then Exit Sub
+            Dim callRow As DataGridViewRow = DataGridCalls.SelectedRows(0)
+            SendEmail(My.Settings.emailFromAddress, String.Format("Note from driver {0}: {1} ({2}) tank {3}", TextDriver.Text, Trim(callRow.Cells("fc_name").Value), callRow.Cells("fc_account").Value, callRow.Cells("fc_tank").Value), note)
+            MessageBox.Show("Your note was sent to dispatch.", "Send Note to Dispatch", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            ShowEx(ex, False, Nothing)
         End Try
     End Sub
 #End Region

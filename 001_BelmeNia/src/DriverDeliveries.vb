@@ -385,7 +385,7 @@ Public Class DriverDeliveries
             comm.Write(DateTimeStart.Value.ToShortDateString & " to " & DateTimeEnd.Value.ToShortDateString & ChrW(13) & ChrW(10))
             comm.Write(ChrW(13) & ChrW(10))
 
-            stuff = space & My.Settings.EnergyDriver
+            stuff = space & TextBoxDriver.Text
             ' Takes the last 24 characters of 25 spaces plus the value, so the value is
             ' right-aligned after the 8-character label. Example: "12.50" gives 30 characters, and
             ' Mid from 7 returns 19 spaces then "12.50". A value longer than 24 characters loses
@@ -449,7 +449,7 @@ Public Class DriverDeliveries
             IntL.PrintLine(1, DateTimeStart.Value.ToShortDateString & " to " & DateTimeEnd.Value.ToShortDateString)
             IntL.PrintLine(1, "")
 
-            stuff = space & My.Settings.EnergyDriver
+            stuff = space & TextBoxDriver.Text
             stuff = Mid(stuff, stuff.Length - 23)
             IntL.PrintLine(1, "DRIVER  " & stuff)
 
@@ -506,7 +506,7 @@ Public Class DriverDeliveries
             file.WriteLine($"{1} {DateTimeStart.Value.ToShortDateString & " to " & DateTimeEnd.Value.ToShortDateString}")
             file.WriteLine($"{1} {""}")
 
-            stuff = space & My.Settings.EnergyDriver
+            stuff = space & TextBoxDriver.Text
             stuff = Mid(stuff, stuff.Length - 23)
             file.WriteLine($"{1} {"DRIVER  " & stuff}")
 
@@ -570,7 +570,7 @@ Public Class DriverDeliveries
                 SerialPort.Write(ChrW(13) & "D01M1019" & "DRIVER DELIVERIES REPORT" & ChrW(13)) : Thread.Sleep(100)
                 SerialPort.Write(ChrW(13) & "D01M1019" & DateTimeStart.Value.ToShortDateString & " to " & DateTimeEnd.Value.ToShortDateString & ChrW(13)) : Thread.Sleep(100)
                 SerialPort.Write(ChrW(13) & "D01M1019" & space & ChrW(13)) : Thread.Sleep(100)
-                stuff = space & My.Settings.EnergyDriver
+                stuff = space & TextBoxDriver.Text
                 stuff = Mid(stuff, stuff.Length - 23)
                 SerialPort.Write(ChrW(13) & "D01M1019" & "DRIVER  " & stuff & ChrW(13)) : Thread.Sleep(100)
 

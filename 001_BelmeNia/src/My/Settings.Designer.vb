@@ -3800,7 +3800,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("01/01/2000 00:00:00")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property scheduledDateFilter() As Date
             Get
                 Return CType(Me("scheduledDateFilter"),Date)

@@ -64,6 +64,14 @@ Namespace dataTableAdapters
             Return Me.Adapter.Fill(dataTable)
         End Function
 
+        Public Overloads Overridable Function FillClosedCalls(ByVal dataTable As data.fuel_callsDataTable) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(6)
+            If (Me.ClearBeforeFill = True) Then
+                dataTable.Clear()
+            End If
+            Return Me.Adapter.Fill(dataTable)
+        End Function
+
         Public Overloads Overridable Function Fill_Modified(ByVal dataTable As data.fuel_callsDataTable) As Integer
             Me.Adapter.SelectCommand = Me.CommandCollection(7)
             If (Me.ClearBeforeFill = True) Then

@@ -1,0 +1,217 @@
+Imports BelmeNia
+
+''' <summary>
+''' The driver's list of calls (Deliveries) and the screens around it, on a local database holding
+''' calls for drivers 7 and 8, put in afresh for each test: driver 7 has two open calls, 1001/1 on
+''' route R1 scheduled March 5 (a new call) and 1002/1 on route R2 scheduled March 6, and one
+''' delivered call, 1001/2; driver 8 has one open call.
+''' </summary>
+Public Class DeliveriesTests
+
+    Public Sub New()
+        Db.Reset()
+        failure = Nothing
+        For Each setting As Configuration.SettingsProperty In BelmeNia.My.MySettings.Default.Properties
+            BelmeNia.My.MySettings.Default(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
+        BelmeNia.My.MySettings.Default.EnergyDriver = "7"
+        For Each statement As String In {
+            "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_phone, am_cod, am_budget) VALUES (1001, 'ANDERSON FARMS', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '5155550101', 'C', 0)",
+            "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_phone, am_cod, am_budget) VALUES (1002, 'BERG DAIRY', 'BERG DAIRY', '', '', '5155550102', 'C', 0)",
+            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_size, tm_billthru, tm_nextdd, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1001, 1, 'HOUSE TANK', 500, 0, 4200, 'N', 'BEHIND GARAGE', '', '', '', 'CALL AHEAD', '', '', '', '')",
+            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_size, tm_billthru, tm_nextdd, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1001, 2, 'SHOP TANK', 250, 0, 4300, 'N', '', '', '', '', '', '', '', '', '')",
+            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_size, tm_billthru, tm_nextdd, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1002, 1, 'BARN TANK', 1000, 0, 4400, 'N', '', '', '', '', '', '', '', '', '')",
+            "INSERT INTO item_master (im_item, im_desc, im_display) VALUES ('LP', 'PROPANE', 'PROPANE')"}
+            Db.Execute(Db.Local, statement)
+        Next
+        PutCall(1001, 1, 20260301, 81500, 0, 7, "R1", "ANDERSON FARMS", #3/5/2026#, "N", 250, 2.1, "CA", "PO-1", 1002, "Y")
+        PutCall(1002, 1, 20260302, 90000, 0, 7, "R2", "BERG DAIRY", #3/6/2026#, "Y", 0, 0, "", "", 0, "")
+        PutCall(1001, 2, 20260220, 100000, 8, 7, "R1", "ANDERSON FARMS", #2/22/2026#, "Y", 0, 0, "", "", 0, "")
+        PutCall(1002, 1, 20260303, 90000, 0, 8, "R1", "BERG DAIRY", #3/5/2026#, "Y", 0, 0, "", "", 0, "")
+    End Sub
+
+    ''' <summary>Puts in a propane call, requested March 4, with the fields a download gives.</summary>
+    Private Shared Sub PutCall(account As Integer, tank As Integer, callDate As Integer, time As Integer, status As Integer, driver As Integer, route As String, name As String, scheduled As Date, fill As String, gallons As Double, price As Double, payType As String, po As String, billTo As Integer, newCall As String)
+        Db.Execute(Db.Local, "INSERT INTO fuel_calls (fc_account, fc_tank, fc_date, fc_time, fc_date2, fc_status, fc_driver, fc_route, fc_name, fc_sdate, fc_fill, fc_quantity, fc_upr, fc_paytype, fc_poNumber, fc_billToOnFly, fc_newCall, fc_callID, " &
+                   "fc_modified, fc_pulled, fc_discount, fc_rdate, fc_scheduled, fc_sseq, fc_struck, fc_item1, fc_overrideCOD, fc_leak, fc_runout, fc_type, fc_dnot, fc_fuel, fc_use, fc_delivery, fc_pfull, fc_ouser, fc_address1, fc_address2, fc_city, fc_state, " &
+                   "fc_homephone, fc_cellphone, fc_ocomment1, fc_ocomment2, fc_ccomment1, fc_ccomment2, fc_armemo, fc_contact, fc_bigComment) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, " &
+                   "0, 0, 0, #2026-03-04#, 'Y', 1, 3, 'LP', 'N', 'N', 'N', 'LP', 'Y', 'P', 'H', 'B', 30, 'KAREN', '12 ELM RD', '', 'AMES', 'IA', '5155550101', '', 'GATE CODE 4455', '', '', '', '', '', '')",
+                   account, tank, callDate, time, CStr(callDate), status, driver, route, name, scheduled, fill, gallons, price, payType, po, billTo, newCall, "C" & time)
+    End Sub
+
+    ''' <summary>The calls the list shows, as account/tank, in its order.</summary>
+    Private Shared Function Shown(f As Deliveries) As String
+        Return String.Join(" ", f.DataGridCalls.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("fc_account").Value & "/" & r.Cells("fc_tank").Value))
+    End Function
+
+    ''' <summary>Selects the list's row of the call, as a click on it does.</summary>
+    Private Shared Sub SelectCall(f As Deliveries, account As Integer, tank As Integer)
+        Dim row = f.DataGridCalls.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("fc_account").Value = account AndAlso r.Cells("fc_tank").Value = tank)
+        f.DataGridCalls.CurrentCell = row.Cells("fc_name")
+        row.Selected = True
+        UI.Pump(100)
+    End Sub
+
+    <Fact>
+    Public Sub OpenCallsShowForTheDriverRouteAndDate()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            Assert.Equal("1001/1 1002/1", Shown(f))
+            f.TextRoute.Text = "R1"
+            Assert.Equal("1001/1", Shown(f))
+            f.TextRoute.Text = ""
+            f.DateTimeScheduledDateFilter.Value = #3/6/2026#
+            Assert.Equal("1002/1", Shown(f))
+            Assert.False(f.DataGridCalls.Columns("fc_discount").Visible)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal(#3/6/2026#, BelmeNia.My.MySettings.Default.scheduledDateFilter)
+    End Sub
+
+    <Fact>
+    Public Sub PickingACallHandsItBackAndMarksItPulled()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            OnDialog(Of Deliveries)(Sub(d)
+                                        UI.Pump()
+                                        SelectCall(d, 1001, 1)
+                                        Handler(d, "DataGridCalls_CellContentDoubleClick", New DataGridViewCellEventArgs(3, 0))
+                                    End Sub)
+            Assert.Equal(DialogResult.OK, f.ShowDialog())
+            If failure IsNot Nothing Then Throw failure
+            Assert.Equal("1001|1|LP|250|2.1|CA|True|1002|20260301|81500|PO-1", String.Join("|", f.AcctNumber, f.TankNumber, f.ItemNumber, f.MaxGallons, f.UnitPrice, f.Paytype, f.CallBillTo, f.BillToAccount, f.CallDate, f.CallTime, f.poNumber))
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1001|1", Fields(Db.Local, "SELECT fc_account, fc_tank FROM fuel_calls WHERE fc_pulled = 1"))
+        Assert.Equal("1", Fields(Db.Local, "SELECT COUNT(*) FROM fuel_calls WHERE fc_pulled = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub MarkingACallDeliveredTakesItOffTheList()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            SelectCall(f, 1002, 1)
+            f.ButtonDelivered.PerformClick()
+            Assert.Equal("1001/1", Shown(f))
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Matches("^8\|1\|Driver 7 Marked as Delivered on .+\|" & Today.ToString("yyyyMMdd") & "$", Fields(Db.Local, "SELECT fc_status, fc_modified, fc_closingInfo, fc_closingDate FROM fuel_calls WHERE fc_account = 1002 AND fc_driver = 7"))
+    End Sub
+
+    <Fact>
+    Public Sub AcceptingTheNewCallClearsItsMark()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            Assert.Equal(Drawing.Color.Salmon, f.DataGridCalls.Rows(0).DefaultCellStyle.BackColor)
+            f.ButtonAcceptNewCall.PerformClick()
+            Assert.NotEqual(Drawing.Color.Salmon, f.DataGridCalls.Rows(0).DefaultCellStyle.BackColor)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("", Fields(Db.Local, "SELECT fc_newCall FROM fuel_calls WHERE fc_account = 1001 AND fc_tank = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub ShowDeliveredListsTheDeliveredCallsAndPutsOneBack()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            f.ButtonShowDelivered.PerformClick()
+            Assert.Equal("1001/2", Shown(f))
+            SelectCall(f, 1001, 2)
+            f.ButtonDelivered.PerformClick()
+            Assert.Equal("", Shown(f))
+            f.ButtonShowDelivered.PerformClick()
+            Assert.Equal("1001/2 1001/1 1002/1", Shown(f))
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("0|0", Fields(Db.Local, "SELECT fc_status, fc_modified FROM fuel_calls WHERE fc_account = 1001 AND fc_tank = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub ClearingTheDateFilterShowsEveryDate()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.scheduledDateFilter = #3/6/2026#
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            Assert.Equal("1002/1", Shown(f))
+            Assert.Equal(#3/6/2026#, f.DateTimeScheduledDateFilter.Value)
+            f.ButtonClearDate.PerformClick()
+            Assert.Equal("1001/1 1002/1", Shown(f))
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal(Nothing, BelmeNia.My.MySettings.Default.scheduledDateFilter)
+    End Sub
+
+    <Fact>
+    Public Sub SendANoteToDispatch()
+        UI.AnswerMessages()
+        Dim inbox = "/srv/smtp/new"
+        With BelmeNia.My.MySettings.Default
+            .EnergySMTPServer = "127.0.0.1"
+            .EnergySMTPPort = 2525
+            .emailFromAddress = "dispatch@coop.test"
+        End With
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            SelectCall(f, 1001, 1)
+            OnDialog(Of Form)(Sub(box)
+                                  box.Controls.OfType(Of TextBox).Single.Text = "Gate 4455 is locked, call the house"
+                                  box.AcceptButton.PerformClick()
+                              End Sub, "Note to dispatch:")
+            f.ButtonSendNote.PerformClick()
+        End Using
+        Assert.Equal({"Send Note to Dispatch: Your note was sent to dispatch."}, UI.Messages)
+        Dim mail = Directory.GetFiles(inbox).Select(Function(m) IO.File.ReadAllText(m)).FirstOrDefault(Function(m) m.Contains("Gate 4455 is locked"))
+        Assert.NotNull(mail)
+        Assert.Contains("To: dispatch@coop.test", mail)
+        Assert.Contains("Subject: Note from driver 7: ANDERSON FARMS (1001) tank 1", mail)
+    End Sub
+
+    ''' <summary>The fields of the first row, joined by "|".</summary>
+    Private Shared Function Fields(connection As String, sql As String) As String
+        Using conn = Db.Open(connection), cmd = conn.CreateCommand()
+            cmd.CommandText = sql
+            Using r = cmd.ExecuteReader()
+                If Not r.Read() Then Return Nothing
+                Return String.Join("|", Enumerable.Range(0, r.FieldCount).Select(Function(i) CStr(r(i))))
+            End Using
+        End Using
+    End Function
+
+    Private Shared failure As Exception
+
+    Private Shared Sub Handler(f As Form, name As String, e As EventArgs)
+        f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, e})
+    End Sub
+
+    ''' <summary>
+    ''' Runs act on the form of type T (the one showing label, when given) once it shows, from
+    ''' within its modal loop.
+    ''' </summary>
+    Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T), Optional label As String = Nothing)
+        Dim poll As New Timer With {.Interval = 100}
+        AddHandler poll.Tick, Sub()
+                                  Dim d As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(o) label Is Nothing OrElse o.Controls.OfType(Of Label).Any(Function(l) l.Text = label))
+                                  If d IsNot Nothing AndAlso d.Visible Then
+                                      poll.Stop()
+                                      Try
+                                          act(d)
+                                      Catch ex As Exception
+                                          If failure Is Nothing Then failure = ex
+                                          d.Close()
+                                      End Try
+                                  End If
+                              End Sub
+        poll.Start()
+    End Sub
+
+End Class
