@@ -7,6 +7,7 @@ Imports BelmeNia
 ''' delivered call, 1001/2; driver 8 has one open call.
 ''' </summary>
 Public Class DeliveriesTests
+    Implements IClassFixture(Of DeviceLines)
 
     Public Sub New()
         Db.Reset()
@@ -18,9 +19,9 @@ Public Class DeliveriesTests
         For Each statement As String In {
             "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_phone, am_cod, am_budget) VALUES (1001, 'ANDERSON FARMS', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '5155550101', 'C', 0)",
             "INSERT INTO account_master (am_account, am_display, am_company, am_firstname, am_lastname, am_phone, am_cod, am_budget) VALUES (1002, 'BERG DAIRY', 'BERG DAIRY', '', '', '5155550102', 'C', 0)",
-            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_size, tm_billthru, tm_nextdd, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1001, 1, 'HOUSE TANK', 500, 0, 4200, 'N', 'BEHIND GARAGE', '', '', '', 'CALL AHEAD', '', '', '', '')",
-            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_size, tm_billthru, tm_nextdd, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1001, 2, 'SHOP TANK', 250, 0, 4300, 'N', '', '', '', '', '', '', '', '', '')",
-            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_size, tm_billthru, tm_nextdd, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1002, 1, 'BARN TANK', 1000, 0, 4400, 'N', '', '', '', '', '', '', '', '', '')",
+            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_fuel, tm_size, tm_billthru, tm_lat, tm_long, tm_nextdd, tm_nextfill, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1001, 1, 'HOUSE TANK', 'P', 500, 0, 42.03, -93.62, 4200, #2026-03-10#, 'N', 'BEHIND GARAGE', '', '', '', 'CALL AHEAD', '', '', '', '')",
+            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_fuel, tm_size, tm_billthru, tm_lat, tm_long, tm_nextdd, tm_nextfill, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1001, 2, 'SHOP TANK', 'P', 250, 0, 42.03, -93.62, 4300, #2026-03-12#, 'N', '', '', '', '', '', '', '', '', '')",
+            "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_fuel, tm_size, tm_billthru, tm_lat, tm_long, tm_nextdd, tm_nextfill, tm_budg, tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5) VALUES (1002, 1, 'BARN TANK', 'P', 1000, 0, 42.01, -93.45, 4400, #2026-03-14#, 'N', '', '', '', '', '', '', '', '', '')",
             "INSERT INTO item_master (im_item, im_desc, im_display) VALUES ('LP', 'PROPANE', 'PROPANE')"}
             Db.Execute(Db.Local, statement)
         Next
@@ -176,6 +177,101 @@ Public Class DeliveriesTests
         Assert.Contains("Subject: Note from driver 7: ANDERSON FARMS (1001) tank 1", mail)
     End Sub
 
+    <Fact>
+    Public Sub PrintAFuelCall()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            SelectCall(f, 1001, 1)
+            ' The print asks for the printer first; OK takes the default one.
+            Dim answer As New Timer With {.Interval = 200}
+            AddHandler answer.Tick, Sub()
+                                        For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(d) d.GetType.Name = "DialogForm").ToList
+                                            answer.Stop()
+                                            AllControls(dialog).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                        Next
+                                    End Sub
+            answer.Start()
+            Dim text = Printed(Sub() f.ButtonPrint.PerformClick(), "FUEL CALL")
+            Assert.Matches("ACCOUNT: +1001", text)
+            Assert.Contains("ANDERSON FARMS", text)
+            Assert.Contains("GATE CODE 4455", text)
+            Assert.Contains("CALL AHEAD", text)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryMapsListsTheMapsFolder()
+        Dim maps = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "maps")
+        Directory.CreateDirectory(maps)
+        For Each name In {"route R1.pdf", "route R2.pdf"}
+            File.WriteAllText(Path.Combine(maps, name), "")
+        Next
+        Helpers.EnableMapping = True
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            Assert.True(f.ButtonShowMap.Visible)
+            OnDialog(Of DeliveryMaps)(Sub(d)
+                                          Assert.Equal("1 2|route R1.pdf route R2.pdf", String.Join(" ", d.ListViewMaps.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)) & "|" & String.Join(" ", d.ListViewMaps.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).OrderBy(Function(n) n)))
+                                          d.Close()
+                                      End Sub)
+            f.ButtonShowMap.PerformClick()
+            If failure IsNot Nothing Then Throw failure
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HiddenColumnsStayHidden()
+        UI.AnswerMessages()
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            OnDialog(Of HideDriverDeliveries)(Sub(d)
+                                                  d.CheckBoxLPCITY.Checked = False
+                                                  d.CheckBoxBillTo.Checked = False
+                                                  d.ButtonOK.PerformClick()
+                                              End Sub)
+            f.ButtonHideDeliveries.PerformClick()
+            If failure IsNot Nothing Then Throw failure
+            Assert.Equal("fc_city,fc_billTo", BelmeNia.My.MySettings.Default.DeliveriesColumns)
+            Dim hidden = Function() String.Join(" ", f.DataGridCalls.Columns.Cast(Of DataGridViewColumn).Where(Function(c) Not c.Visible).Select(Function(c) c.Name))
+            Assert.Equal("fc_discount fc_callID fc_billTo fc_city fc_leak fc_runout fc_modified fc_lastfill fc_overrideCOD fc_lastDeliberyDate fc_invoiceNumber fc_billToOnFly", hidden())
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub DriverDeliveriesTotalsAndPrintsTheFilteredDriver()
+        UI.AnswerMessages()
+        For Each line In {({7, 1001, 1, 150.0, 375.0}), ({7, 1002, 1, 100.0, 250.0}), ({8, 1001, 2, 40.0, 100.0})}
+            Db.Execute(Db.Local, "INSERT INTO invoice_header (ih_invoice, ih_account, ih_invdate, ih_driver, ih_status) VALUES (?, ?, ?, ?, 0)", 500 + line(2) * line(1), line(1), Today, line(0))
+            Db.Execute(Db.Local, "INSERT INTO invoice_detail (id_invoice, id_account, id_invdate, id_seq, id_item, id_desc, id_qty, id_amt, id_driver, id_ddcno, id_tank) VALUES (?, ?, ?, 1, 'LP', 'PROPANE', ?, ?, ?, ?, ?)", 500 + line(2) * line(1), line(1), Today, line(3), line(4), line(0), line(1), line(2))
+        Next
+        Dim printout As String = "COM" & DeviceLines.Epson & ".txt"
+        File.Delete(printout)
+        With BelmeNia.My.MySettings.Default
+            .EnableEpson = True
+            .EpsonCommPort = DeviceLines.Epson
+            .EpsonBaudRate = 9600
+            .EnergyDriverDelDefault = 7
+        End With
+        Using f As New DriverDeliveries
+            f.Show()
+            UI.Pump()
+            Assert.Equal("250.00|$625.00|250.00|$625.00", String.Join("|", f.TextQuantity.Text, f.TextAmount.Text, f.TextQuantity2.Text, f.TextAmount2.Text))
+            f.TextBoxDriver.Text = "8"
+            Assert.Equal("40.00|$100.00", f.TextQuantity.Text & "|" & f.TextAmount.Text)
+            f.ButtonPrint.PerformClick()
+        End Using
+        Threading.Thread.Sleep(1000)
+        Assert.Contains("DRIVER  " & New String(" "c, 23) & "8" & vbCrLf, File.ReadAllText(printout))
+        Assert.Contains("QTY     " & New String(" "c, 19) & "40.00" & vbCrLf, File.ReadAllText(printout))
+        Assert.Empty(UI.Messages)
+    End Sub
+
     ''' <summary>The fields of the first row, joined by "|".</summary>
     Private Shared Function Fields(connection As String, sql As String) As String
         Using conn = Db.Open(connection), cmd = conn.CreateCommand()
@@ -213,5 +309,45 @@ Public Class DeliveriesTests
                               End Sub
         poll.Start()
     End Sub
+
+    Private Shared Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each child In AllControls(c)
+                Yield child
+            Next
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Runs print and gives the text, read back with tesseract, of the new PDF in the printer
+    ''' stand-in's folder (~/PDF) that shows mark; other prints may land there too.
+    ''' </summary>
+    Private Shared Function Printed(print As Action, mark As String) As String
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(folder)
+        Dim seen As New HashSet(Of String)(Directory.GetFiles(folder, "*.pdf"))
+        print()
+        Dim until As Date = Now.AddSeconds(30)
+        Do While Now < until
+            Threading.Thread.Sleep(500)
+            For Each pdf In Directory.GetFiles(folder, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
+                seen.Add(pdf)
+                Dim page As String = Path.Combine(Path.GetTempPath, "belmenia-deliveries")
+                Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
+                Dim text As String = Run("tesseract", page & ".png", "-", "--psm", "6")
+                If text.Contains(mark) Then Return text
+            Next
+        Loop
+        Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
+    End Function
+
+    Private Shared Function Run(program As String, ParamArray args() As String) As String
+        Using p = Process.Start(New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim text As String = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            Return If(p.ExitCode = 0, text, Nothing)
+        End Using
+    End Function
 
 End Class

@@ -99,10 +99,10 @@ Partial Public Class Deliveries
                     If dr.fc_address1 <> Nothing Then
                         doc.Add(dr.fc_address1, Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, True)
                     End If
-                    If IsDBNull(dr.fc_address2) = False Then
+                    If dr.IsNull("fc_address2") = False Then
                         doc.Add(dr.fc_address2, Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, True)
                     End If
-                    If IsDBNull(dr.fc_address3) = False Then
+                    If dr.IsNull("fc_address3") = False Then
                         doc.Add(dr.fc_address3, Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, True)
                     End If
                     If dr.fc_city <> Nothing Or dr.fc_state <> Nothing Then

@@ -98,7 +98,7 @@ Public Class HideDriverDeliveries
                         CheckBoxLPCALL.Checked = False
                     Case "fc_tank"
                         CheckBoxTankSeq.Checked = False
-                    Case "fc_billto"
+                    Case "fc_billTo"
                         CheckBoxBillTo.Checked = False
                     Case "fc_ocomment1"
                         CheckOpenComment.Checked = False
@@ -287,9 +287,9 @@ Public Class HideDriverDeliveries
                 If CheckBoxTankSeq.Checked = False Then DeliveriesColumns = DeliveriesColumns & ",fc_tank"
             End If
             If DeliveriesColumns = Nothing Then
-                If CheckBoxBillTo.Checked = False Then DeliveriesColumns = "fc_billto"
+                If CheckBoxBillTo.Checked = False Then DeliveriesColumns = "fc_billTo"
             Else
-                If CheckBoxBillTo.Checked = False Then DeliveriesColumns = DeliveriesColumns & ",fc_billto"
+                If CheckBoxBillTo.Checked = False Then DeliveriesColumns = DeliveriesColumns & ",fc_billTo"
             End If
 
             If DeliveriesColumns = Nothing Then
