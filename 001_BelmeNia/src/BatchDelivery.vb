@@ -465,7 +465,7 @@ Public Class BatchDelivery
                 ' added again. The STATUS test reads the new row, which was set to 0 above, so it
                 ' never stops a match.
                 dNew = False
-                For Each row1 As Data.DataRow In ds.Tables("U7LPCALLS").Rows
+                For Each row1 As System.Data.DataRow In ds.Tables("U7LPCALLS").Rows
                     If row1("CNO") = row("CNO") And row1("SEQ") = row("SEQ") And row("STATUS") <= 6 Then dNew = True
                 Next
                 If dNew = False Then ds.Tables("U7LPCALLS").Rows.Add(row)

@@ -59,7 +59,7 @@ Public Class DriverDeliveryMaps
         End If
     End Sub
 
-    Private Sub ListViewMaps_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ListViewMaps_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListViewMaps.DragDrop
 
         Try
             Dim item As New ListViewItem
@@ -74,7 +74,7 @@ Public Class DriverDeliveryMaps
 
     End Sub
 
-    Private Sub ListViewMaps_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ListViewMaps_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListViewMaps.DragEnter
 
         e.Effect = DragDropEffects.Copy
 

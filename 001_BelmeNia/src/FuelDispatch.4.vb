@@ -372,7 +372,7 @@ Partial Public Class FuelDispatch
             ' nothing matches, and the next line then throws into the Catch.
             row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {DataGrid.Item("CNO", e.RowIndex).Value,
                                                                      DataGrid.Item("SEQ", e.RowIndex).Value,
-                                                                     DataGrid.Item("CALLDATE", e.RowIndex).Value})
+                                                                     DataGrid.Item("DATEPK", e.RowIndex).Value})
             ' Every change path sets MODIFIED before the send or sync call that follows.
             row.Item("MODIFIED") = True
 

@@ -107,9 +107,13 @@ Partial Public Class FuelDispatch
 
             Dim iret As String = OfficeHelpers.CreateDriverMap(c, MapArray)
 
-            ' The string "FALSE" marks failure; any other value is opened with Process.Start.
+            ' The string "FALSE" marks failure; any other value is the map's address, shown in Map.
             If Not iret = "FALSE" Then
-                Process.Start(iret)
+                My.MySettings.Default.MapLink = iret
+                With New Map
+                    .MdiParent = Me.MdiParent
+                    .Show()
+                End With
             Else
                 MessageBox.Show("An Error Occurred Creating the Map", "Map Creation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -308,14 +312,14 @@ Partial Public Class FuelDispatch
             With DataGridLPCalls.SelectedRows(0)
                 CNO = .Cells("CNO").Value
                 SEQ = .Cells("SEQ").Value
-                CDTE = .Cells("CALLDATE").Value
+                CDTE = .Cells("DATEPK").Value
             End With
 
             Try
                 With EditingFuelCall
                     .FuelDataSet = dataset
                     ' Key values must follow the column order of the U7LPCALLS primary key: CNO,
-                    ' SEQ, CALLDATE. Find returns Nothing when no row matches.
+                    ' SEQ, DATE (the grid's DATEPK). Find returns Nothing when no row matches.
                     .FuelCallRow = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {CNO, SEQ, CDTE})
                     Dim r As System.Windows.Forms.DialogResult = .ShowDialog()
                     If r = Windows.Forms.DialogResult.OK Then
