@@ -78,11 +78,298 @@ Public Class DispatchTests
                                       fc.ButtonSave.PerformClick()
                                   End Sub)
             f.ButtonAddLPCall.PerformClick()
-            If failure IsNot Nothing Then Throw failure
+            Check()
             Assert.Equal("4", f.TextTotalCalls.Text)
         End Using
         Assert.Empty(Said())
         Assert.Equal("CARLSON LODGE|LODGE TANK|150|N|12|A1|0|X|GATE CODE 4455|OFFICE|43.4", Fields("SELECT LPNAME, LPTKDD, LPQTY, LPFILL, LPDRVR, LPROUTE, LPSTATUS, LPTYPE, LPOCMT1, LPOUSR, LPLAT FROM U7LPCALLS WHERE LPCNO = 1003 AND LPSTATUS < 7"))
+    End Sub
+
+    <Fact>
+    Public Sub EditingACallChangesItOnTheISeries()
+        Using f = OpenBoard()
+            SelectCalls(f, {1001, 1})
+            OnDialog(Of FuelCall)(Sub(fc)
+                                      Assert.Equal("ANDERSON FARMS|HOUSE TANK|True", String.Join("|", fc.ComboAccount.Text, fc.ComboTank.Text, fc.CheckFillTank.Checked))
+                                      fc.CheckFillTank.Checked = False
+                                      fc.TextGallons.Text = "300"
+                                      fc.TextOpenComment1.Text = "GATE CODE 4455"
+                                      fc.ButtonSave.PerformClick()
+                                  End Sub)
+            f.ButtonEditLPCall.PerformClick()
+            Check()
+            Assert.Equal("3", f.TextTotalCalls.Text)
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("1|300|N|GATE CODE 4455|090500", Fields("SELECT COUNT(*), MAX(LPQTY), MAX(LPFILL), MAX(LPOCMT1), printf('%06d', MAX(LPTIME)) FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 1 AND LPDATE = ?", DayNumber(-3)))
+    End Sub
+
+    <Fact>
+    Public Sub AnAccountTheISeriesDoesNotHaveIsSaidSo()
+        Using f = OpenBoard()
+            OnDialog(Of FuelCall)(Sub(fc)
+                                      fc.ComboAccount.Focus()
+                                      fc.ComboAccount.SelectedValue = 1009
+                                      fc.TextCallContact.Focus()
+                                      UI.Pump()
+                                      Assert.Equal(0, fc.ComboTank.Items.Count)
+                                      fc.ButtonCancel.PerformClick()
+                                  End Sub)
+            f.ButtonAddLPCall.PerformClick()
+            Check()
+        End Using
+        Assert.Equal({"BelmeNia: The account number you entered could not be found."}, Said())
+        Assert.Equal("0", Fields("SELECT COUNT(*) FROM U7LPCALLS WHERE LPCNO = 1009"))
+    End Sub
+
+    <Fact>
+    Public Sub CallsAreScheduledForTodayTomorrowOrADateAndUnscheduled()
+        Dim chosen = D0.AddDays(5)
+        Using f = OpenBoard()
+            SelectCalls(f, {1001, 1})
+            f.ContextLPScheduleToday.PerformClick()
+            SelectCalls(f, {1001, 2})
+            f.ContextLPScheduleTomorrow.PerformClick()
+            SelectCalls(f, {1002, 1})
+            OnDialog(Of ScheduleCall)(Sub(d)
+                                          d.DateSchedule.Value = chosen
+                                          d.ButtonOK.PerformClick()
+                                      End Sub)
+            f.ContextScheduleLPDate.PerformClick()
+            Check()
+            Assert.Equal({"Scheduled", "Scheduled", "Scheduled"}, Board(f).Select(Function(r) CStr(r.Cells("LP_Status").Value)))
+            Assert.Equal(String.Format("Y|{0}|2", DayNumber(0)), Fields("SELECT LPSCHD, LPSDATE, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 1 AND LPSTATUS < 7"))
+            Assert.Equal(String.Format("Y|{0}|2", DayNumber(1)), Fields("SELECT LPSCHD, LPSDATE, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 2 AND LPSTATUS < 7"))
+            Assert.Equal(String.Format("Y|{0}|2", DayNumber(5)), Fields("SELECT LPSCHD, LPSDATE, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1002 AND LPSEQ = 1 AND LPSTATUS < 7"))
+            ' Taken off the schedule, a call the driver was told of goes back to Driver Notified.
+            SelectCalls(f, {1001, 1}, {1001, 2})
+            f.ContextLPUnschedule.PerformClick()
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("N|0|0", Fields("SELECT LPSCHD, LPSDATE, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 1 AND LPSTATUS < 7"))
+        Assert.Equal("N|0|1", Fields("SELECT LPSCHD, LPSDATE, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 2 AND LPSTATUS < 7"))
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledCallLeavesTheBoard()
+        Using f = OpenBoard()
+            SelectCalls(f, {1001, 2})
+            UI.AnswerMessages(DialogResult.Yes)
+            f.ContextLPCancel.PerformClick()
+            Assert.Equal("2", f.TextTotalCalls.Text)
+        End Using
+        Assert.Equal({"BelmeNia: Are you sure you want to cancel this fuel call?"}, Said())
+        Assert.Equal("9", Fields("SELECT LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub CloseCallClosesTheCallWithItsComments()
+        Using f = OpenBoard()
+            SelectCalls(f, {1001, 2})
+            OnDialog(Of CloseCall)(Sub(d)
+                                       Assert.Equal("OFFICE", d.TextClosedBy.Text)
+                                       d.TextComments1.Text = "DELIVERED 200 GAL"
+                                       d.RadioInvoiced.Checked = True
+                                       d.ButtonOK.PerformClick()
+                                   End Sub)
+            f.ContextLPClose.PerformClick()
+            Check()
+            Assert.Equal("2", f.TextTotalCalls.Text)
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("8|OFFICE|DELIVERED 200 GAL", Fields("SELECT LPSTATUS, LPCUSR, LPCCMT3 FROM U7LPCALLS WHERE LPCNO = 1001 AND LPSEQ = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub ADriverIsAssignedToTheSelectedCalls()
+        Using f = OpenBoard()
+            SelectCalls(f, {1001, 1}, {1001, 2})
+            OnDialog(Of AddDriver)(Sub(d)
+                                       Pick(d.ComboDriver, "14")
+                                       d.OK_Button.PerformClick()
+                                   End Sub)
+            f.ContextAddDriver.PerformClick()
+            Check()
+            Assert.Equal({"1001/1 14", "1001/2 14", "1002/1 12"}, Board(f).Select(Function(r) String.Format("{0}/{1} {2}", r.Cells("CNO").Value, r.Cells("SEQ").Value, r.Cells("DRVR").Value)).OrderBy(Function(k) k))
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("2", Fields("SELECT COUNT(*) FROM U7LPCALLS WHERE LPDRVR = 14"))
+    End Sub
+
+    <Fact>
+    Public Sub ClosedCallsAreDeletedUpToTheDate()
+        BelmeNia.My.MySettings.Default.EnergyDispatchManger = True
+        Using f = OpenBoard()
+            f.DateDeleteCalls.Value = D0.AddDays(-35)
+            UI.AnswerMessages(DialogResult.Yes)
+            f.ButtonDeleteCalls.PerformClick()
+        End Using
+        Assert.Equal({"BelmeNia: Are you sure you want to delete all of the closed calls?" & vbCrLf & "This operation cannot be undone."}, Said())
+        Assert.Equal("0|0|1|3", Fields("SELECT SUM(LPSTATUS = 7), SUM(LPSTATUS = 8), SUM(LPSTATUS = 9), SUM(LPSTATUS < 7) FROM U7LPCALLS"))
+        Assert.Equal("0", Fields("SELECT COUNT(*) FROM U7RFCALLS"))
+    End Sub
+
+    <Fact>
+    Public Sub AKeepFullBatchAddsTheLowKeepFullTanksWithoutACall()
+        BelmeNia.My.MySettings.Default.EnergyShowKeepFull = True
+        Using f = OpenBoard()
+            OnDialog(Of BatchDelivery)(Sub(d)
+                                           d.CheckDeliveryType.Checked = True
+                                           d.CheckPercentFull.Checked = True
+                                           d.TextPercentFull.Text = "30"
+                                           d.ButtonOK.PerformClick()
+                                       End Sub)
+            f.ButtonBatch.PerformClick()
+            Check()
+            Assert.Equal("4", f.TextTotalCalls.Text)
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("1|CARLSON LODGE|LODGE TANK|Y|350|0|15", Fields("SELECT COUNT(*), LPNAME, LPTKDD, LPFILL, LPQTY, LPSTATUS, LPPFULL FROM U7LPCALLS WHERE LPOUSR = 'KEEP FILL BATCH'"))
+    End Sub
+
+    <Fact>
+    Public Sub TheBoardIsFilteredByRouteAndGroupAndColumnsAreHidden()
+        Using f = OpenBoard()
+            OnDialog(Of FilterCalls)(Sub(d)
+                                         Assert.Equal({"A1", "B2"}, d.ComboRoute.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                         d.ComboRoute.Text = "B2"
+                                         d.ButtonOK.PerformClick()
+                                     End Sub)
+            f.ButtonFilter.PerformClick()
+            Check()
+            Assert.Equal("1", f.TextTotalCalls.Text)
+            f.ButtonClearFilter.PerformClick()
+            Assert.Equal("3", f.TextTotalCalls.Text)
+
+            OnDialog(Of FilterGroup)(Sub(d)
+                                         Assert.Equal({"R1-RESIDENTIAL", "C1-COMMERCIAL"}, d.ListFilters.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                         d.ListFilters.SetSelected(0, True)
+                                         d.buttonOK.PerformClick()
+                                     End Sub)
+            f.ButtonFilterGroup.PerformClick()
+            Check()
+            Assert.Equal({"1001/1", "1002/1"}, Board(f).Select(Function(r) r.Cells("CNO").Value & "/" & r.Cells("SEQ").Value))
+            Assert.Equal("R1:RESIDENTIAL", BelmeNia.My.MySettings.Default.filterGroup)
+
+            OnDialog(Of HideDeliveries)(Sub(d)
+                                            d.CheckBoxLPCNO.Checked = False
+                                            d.CheckBoxLPROUT.Checked = False
+                                            d.ButtonOK.PerformClick()
+                                        End Sub)
+            f.ButtonHide.PerformClick()
+            Check()
+            Assert.Equal("False|False|True", String.Join("|", f.CNO.Visible, f.ROUTE.Visible, f.DRVR.Visible))
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("CNO,ROUTE", BelmeNia.My.MySettings.Default.dispatchColumns)
+    End Sub
+
+    <Fact>
+    Public Sub TheFuelDeliveryReportPrintsTheBoardsCalls()
+        Using f = OpenBoard()
+            Dim text = Printed(Sub() f.ButtonLPPrint.PerformClick(), "FUEL DELIVERY REPORT")
+            Assert.Matches("ACCOUNT: 1001", text)
+            Assert.Matches("ACCOUNT: 1002", text)
+            Assert.Contains("BERG DAIRY", text)
+            Assert.Contains("BARN TANK", text)
+        End Using
+        Assert.Empty(Said())
+    End Sub
+
+    <Fact>
+    Public Sub TheMapRouteIsBuiltFromTheCallsPositions()
+        Using f = OpenBoard()
+            SelectCalls(f, {1001, 1}, {1001, 2})
+            f.ContextLPScheduleTomorrow.PerformClick()
+            SelectCalls(f, {1001, 1}, {1001, 2}, {1002, 1})
+            Dim ends As New List(Of String)
+            OnDialog(Of StartingPoint)(Sub(d)
+                                           ends.Add(d.Text & " " & d.ComboStart.Text & " " & d.TextLat.Text & " " & d.TextLng.Text)
+                                           d.ButtonOK.PerformClick()
+                                       End Sub, 2)
+            f.MapRouteToolStripMenuItem.PerformClick()
+            Check()
+            Assert.Equal({"Starting Point YARD 43.05 -89.35", "Ending Point YARD 43.05 -89.35"}, ends)
+            Dim map = Application.OpenForms.OfType(Of Map).Single
+            Dim link = BelmeNia.My.MySettings.Default.MapLink
+            map.Close()
+            Assert.Contains("ph=Driver%20deliveries%20for%20driver%2012&slat=43.05&slong=-89.35&sdesc=0&elat=43.05&elong=-89.35&edesc=0&wp=", link)
+            Assert.Contains("43.1:-89.4:1001-ANDERS", link)
+            Assert.Contains("43.2:-89.5:1001-ANDERS", link)
+            Assert.Contains("43.3:-89.6:1002-BERG%20D", link)
+        End Using
+        Assert.Empty(Said())
+    End Sub
+
+    <Fact>
+    Public Sub DriverStartsAreKeptForTheDriver()
+        Using f = OpenBoard()
+            OnDialog(Of DriverStarts)(Sub(d)
+                                          Pick(d.ComboDriver, "14")
+                                          d.ST.Rows.Add("14", 43.5, -89.9, "SHOP", "1")
+                                          d.ST.Rows.Add("14", 43.6, -89.8, "HOME", "2")
+                                          d.ButtonOK.PerformClick()
+                                      End Sub)
+            f.DriverStartsToolStripMenuItem.PerformClick()
+            Check()
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("2|43.5|-89.8|HOME", Fields("SELECT COUNT(*), MIN(LAT), MAX(LNG), MIN(DESCRIPTION) FROM U7DRVSTRT WHERE DRVR = '14'"))
+    End Sub
+
+    <Fact>
+    Public Sub ADriverMapIsUploaded()
+        Dim file = Path.Combine(Path.GetTempPath, "route 12.pdf")
+        IO.File.WriteAllBytes(file, {37, 80, 68, 70, 1, 2, 3})
+        Using f = OpenBoard()
+            OnDialog(Of AddDriver)(Sub(d)
+                                       Pick(d.ComboDriver, "12")
+                                       d.OK_Button.PerformClick()
+                                   End Sub)
+            OnDialog(Of DriverDeliveryMaps)(Sub(d)
+                                                Dim drop As New DataObject(DataFormats.FileDrop, {file})
+                                                Handler(d, "ListViewMaps_DragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                                                Assert.Equal("Driver 12 Maps|route_12.pdf", d.Text & "|" & d.ListViewMaps.Items(0).SubItems(1).Text)
+                                                d.ButtonClose.PerformClick()
+                                            End Sub)
+            f.UploadMapsToolStripMenuItem.PerformClick()
+            Check()
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("12|1|route_12.pdf|7", Fields("SELECT DMDRVR, DMSEQ, DMFNAME, LENGTH(DMFILE) FROM U7DRVMAPS"))
+    End Sub
+
+    <Fact>
+    Public Sub TheDriverIsEmailedTheNewCall()
+        Dim inbox = "/srv/smtp/new"
+        With BelmeNia.My.MySettings.Default
+            .OfficeEmailDriver = True
+            .EnergySMTPServer = "127.0.0.1"
+            .EnergySMTPPort = 2525
+            .emailFromAddress = "dispatch@coop.test"
+        End With
+        Dim before = Directory.GetFiles(inbox).Length
+        Using f = OpenBoard()
+            OnDialog(Of FuelCall)(Sub(fc)
+                                      fc.ComboAccount.SelectedValue = 1003
+                                      Handler(fc, "ComboAccount_LostFocus")
+                                      Assert.Equal("True|smith@coop.test", fc.CheckEmailDriver.Checked & "|" & fc.TextEmailDriver.Text)
+                                      fc.TextGallons.Text = "150"
+                                      fc.ButtonSave.PerformClick()
+                                  End Sub)
+            f.ButtonAddLPCall.PerformClick()
+            Check()
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("Y", Fields("SELECT LPDNOT FROM U7LPCALLS WHERE LPCNO = 1003 AND LPSTATUS < 7"))
+        Dim until = Date.Now.AddSeconds(10)
+        Dim mail As String = Nothing
+        Do While mail Is Nothing And Date.Now < until
+            UI.Pump(100)
+            mail = Directory.GetFiles(inbox).Select(Function(m) IO.File.ReadAllText(m)).FirstOrDefault(Function(m) m.Contains("To: smith@coop.test") And m.Contains("CARLSON LODGE"))
+        Loop
+        Assert.NotNull(mail)
+        Assert.Contains("Quantity:  150", mail)
     End Sub
 
     ''' <summary>Runs act on the dialog of type T each time it shows, times times, from within its modal loop.</summary>
@@ -108,6 +395,42 @@ Public Class DispatchTests
 
     Private Shared failure As Exception
 
+    Private Shared Sub Check()
+        If failure IsNot Nothing Then Throw New Xunit.Sdk.XunitException(failure.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Runs print and gives the text, read back with tesseract, of the new PDF in the printer
+    ''' stand-in's folder (~/PDF) that shows mark; other prints may land there too.
+    ''' </summary>
+    Private Shared Function Printed(print As Action, mark As String) As String
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(folder)
+        Dim seen As New HashSet(Of String)(Directory.GetFiles(folder, "*.pdf"))
+        print()
+        Dim until As Date = Now.AddSeconds(30)
+        Do While Now < until
+            Threading.Thread.Sleep(500)
+            For Each pdf In Directory.GetFiles(folder, "*.pdf").Where(Function(p) Not seen.Contains(p) AndAlso Run("pdfinfo", p) IsNot Nothing)
+                seen.Add(pdf)
+                Dim page As String = Path.Combine(Path.GetTempPath, "belmenia-dispatch")
+                Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
+                Dim text As String = Run("tesseract", page & ".png", "-", "--psm", "6")
+                If text.Contains(mark) Then Return text
+            Next
+        Loop
+        Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
+    End Function
+
+    Private Shared Function Run(program As String, ParamArray args() As String) As String
+        Using p = Process.Start(New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim text As String = p.StandardOutput.ReadToEnd
+            p.WaitForExit()
+            Return If(p.ExitCode = 0, text, Nothing)
+        End Using
+    End Function
+
+
     ''' <summary>The board, shown and loaded, the way the main window opens it.</summary>
     Private Shared Function OpenBoard() As FuelDispatch
         UI.AnswerMessages()
@@ -123,6 +446,11 @@ Public Class DispatchTests
     Private Shared Function Board(f As FuelDispatch) As IEnumerable(Of DataGridViewRow)
         Return f.DataGridLPCalls.Rows.Cast(Of DataGridViewRow)
     End Function
+
+    ''' <summary>Picks the driver in a driver list, as a click on it does.</summary>
+    Private Shared Sub Pick(combo As ComboBox, driver As String)
+        combo.SelectedIndex = Enumerable.Range(0, combo.Items.Count).First(Function(i) CStr(DirectCast(combo.Items(i), DataRowView)("driver")) = driver)
+    End Sub
 
     ''' <summary>Selects the calls of these account/tank pairs on the board.</summary>
     Private Shared Sub SelectCalls(f As FuelDispatch, ParamArray calls As Integer()())

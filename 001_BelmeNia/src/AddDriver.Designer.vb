@@ -79,14 +79,14 @@ Partial Class AddDriver
         '
         Me.ComboDriver.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
         Me.ComboDriver.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
-        Me.ComboDriver.DataSource = Me.DriverInfo
-        Me.ComboDriver.DisplayMember = "di.Lookup"
+        Me.ComboDriver.DataSource = Me.di
+        Me.ComboDriver.DisplayMember = "Lookup"
         Me.ComboDriver.FormattingEnabled = True
         Me.ComboDriver.Location = New System.Drawing.Point(31, 29)
         Me.ComboDriver.Name = "ComboDriver"
         Me.ComboDriver.Size = New System.Drawing.Size(121, 21)
         Me.ComboDriver.TabIndex = 3
-        Me.ComboDriver.ValueMember = "di.Driver"
+        Me.ComboDriver.ValueMember = "Driver"
         '
         'AddDriver
         '

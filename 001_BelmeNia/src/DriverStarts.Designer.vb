@@ -159,15 +159,15 @@ Partial Class DriverStarts
         '
         'ComboDriver
         '
-        Me.ComboDriver.DataSource = Me.DS
-        Me.ComboDriver.DisplayMember = "dt.DriverName"
+        Me.ComboDriver.DataSource = Me.DT
+        Me.ComboDriver.DisplayMember = "DriverName"
         Me.ComboDriver.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboDriver.FormattingEnabled = True
         Me.ComboDriver.Location = New System.Drawing.Point(97, 25)
         Me.ComboDriver.Name = "ComboDriver"
         Me.ComboDriver.Size = New System.Drawing.Size(121, 21)
         Me.ComboDriver.TabIndex = 3
-        Me.ComboDriver.ValueMember = "dt.driver"
+        Me.ComboDriver.ValueMember = "driver"
         '
         'Label1
         '

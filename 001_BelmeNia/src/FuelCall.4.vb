@@ -295,7 +295,7 @@ Partial Public Class FuelCall
 
     Private Sub FuelCall_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            If Not conn.IsOpen Then
+            If conn.IsOpen Then
                 conn.Close()
             End If
         Catch ex As Exception

@@ -98,20 +98,20 @@ Partial Public Class FuelDispatch
             d.Add(Pens.Gray, 25, 775)
             d.Add(5)
 
-            d.Add("DELIVERY LOC", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL)
-            d.Add("COD", fCN10b, Brushes.Black, 200, fCN10b.GetHeight, jL)
-            d.Add("TANK INFORMATION", fCN10b, Brushes.Black, 250, fCN10b.GetHeight, jL)
+            d.Add("DELIVERY LOC", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
+            d.Add("COD", fCN10b, Brushes.Black, 200, fCN10b.GetHeight, jL, False)
+            d.Add("TANK INFORMATION", fCN10b, Brushes.Black, 250, fCN10b.GetHeight, jL, False)
             ' The header x positions and alignments match the data columns below. QTY is
             ' right-aligned at 525, where fillText prints.
-            d.Add("QTY", fCN10b, Brushes.Black, 525, fCN10b.GetHeight, jR)
-            d.Add("RTE", fCN10b, Brushes.Black, 550, fCN10b.GetHeight, jL)
-            d.Add("DRVR", fCN10b, Brushes.Black, 600, fCN10b.GetHeight, jL)
-            d.Add("NXDD", fCN10b, Brushes.Black, 700, fCN10b.GetHeight, jR)
+            d.Add("QTY", fCN10b, Brushes.Black, 525, fCN10b.GetHeight, jR, False)
+            d.Add("RTE", fCN10b, Brushes.Black, 550, fCN10b.GetHeight, jL, False)
+            d.Add("DRVR", fCN10b, Brushes.Black, 600, fCN10b.GetHeight, jL, False)
+            d.Add("NXDD", fCN10b, Brushes.Black, 700, fCN10b.GetHeight, jR, False)
             ' The trailing True ends the first header line. KFACT, LST DELDT and CMPFDT form the
             ' second header line.
             d.Add("% FULL", fCN10b, Brushes.Black, 775, fCN10b.GetHeight, jR, True)
-            d.Add("KFACT", fCN10b, Brushes.Black, 550, fCN10b.GetHeight, jR)
-            d.Add("LST DELDT", fCN10b, Brushes.Black, 650, fCN10b.GetHeight, jR)
+            d.Add("KFACT", fCN10b, Brushes.Black, 550, fCN10b.GetHeight, jR, False)
+            d.Add("LST DELDT", fCN10b, Brushes.Black, 650, fCN10b.GetHeight, jR, False)
             d.Add("CMPFDT", fCN10b, Brushes.Black, 775, fCN10b.GetHeight, jR, True)
             d.Add(5)
             d.Add(Pens.Gray, 25, 775)
@@ -140,13 +140,13 @@ Partial Public Class FuelDispatch
                     skip2 = False
                     skip3 = False
 
-                    d.Add(String.Format("ACCOUNT: {0}", U7LPCallsRow("CNO")), fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL)
-                    d.Add(U7LPCallsRow("COD"), fCN10b, Brushes.Black, 200, fCN10b.GetHeight, jL)
-                    d.Add(Tank.TankDescription, fCN10b, Brushes.Black, 250, fCN10b.GetHeight, jL)
-                    d.Add(fillText, fCN10, Brushes.Black, 525, fCN10b.GetHeight, jR)
-                    d.Add(U7LPCallsRow("ROUTE"), fCN10, Brushes.Black, 550, fCN10b.GetHeight, jL)
-                    d.Add(U7LPCallsRow("DRVR"), fCN10, Brushes.Black, 600, fCN10b.GetHeight, jL)
-                    d.Add(CType(U7LPCallsRow("NXDD"), String), fCN10, Brushes.Black, 700, fCN10b.GetHeight, jR)
+                    d.Add(String.Format("ACCOUNT: {0}", U7LPCallsRow("CNO")), fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
+                    d.Add(U7LPCallsRow("COD"), fCN10b, Brushes.Black, 200, fCN10b.GetHeight, jL, False)
+                    d.Add(Tank.TankDescription, fCN10b, Brushes.Black, 250, fCN10b.GetHeight, jL, False)
+                    d.Add(fillText, fCN10, Brushes.Black, 525, fCN10b.GetHeight, jR, False)
+                    d.Add(U7LPCallsRow("ROUTE"), fCN10, Brushes.Black, 550, fCN10b.GetHeight, jL, False)
+                    d.Add(U7LPCallsRow("DRVR"), fCN10, Brushes.Black, 600, fCN10b.GetHeight, jL, False)
+                    d.Add(CType(U7LPCallsRow("NXDD"), String), fCN10, Brushes.Black, 700, fCN10b.GetHeight, jR, False)
                     ' PFULL is shown with no decimals, for example 62.4 prints as "62%".
                     d.Add(String.Format("{0}%", FormatNumber(U7LPCallsRow("PFULL"), 0)), fCN10, Brushes.Black, 775, fCN10b.GetHeight, jR, True)
                     ' Names longer than 28 characters are cut to 27, so a 30-character name prints
@@ -157,9 +157,9 @@ Partial Public Class FuelDispatch
                         d.Add(U7LPCallsRow("NAME"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
                     End If
                     d.Add(U7LPCallsRow("CONTACT"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
-                    d.Add(String.Format("TANK:   {0}", U7LPCallsRow("SEQ")), fCN10, Brushes.Black, 250, fCN10b.GetHeight, jL)
-                    d.Add(CType(Tank.Kfactor, String), fCN10, Brushes.Black, 550, fCN10b.GetHeight, jR)
-                    d.Add(CType(Tank.lastfill, String), fCN10, Brushes.Black, 650, fCN10b.GetHeight, jR)
+                    d.Add(String.Format("TANK:   {0}", U7LPCallsRow("SEQ")), fCN10, Brushes.Black, 250, fCN10b.GetHeight, jL, False)
+                    d.Add(CType(Tank.Kfactor, String), fCN10, Brushes.Black, 550, fCN10b.GetHeight, jR, False)
+                    d.Add(CType(Tank.lastfill, String), fCN10, Brushes.Black, 650, fCN10b.GetHeight, jR, False)
                     d.Add(CType(Tank.ComputedFillDate, String), fCN10, Brushes.Black, 775, fCN10b.GetHeight, jR, True)
 
                     ' DAD1, DAD2 and city/state share the left column of the next three printed
@@ -168,13 +168,13 @@ Partial Public Class FuelDispatch
                     ' print only once. For example, if DAD1 is null, DAD2 goes beside SERIAL,
                     ' city/state beside SIZE, and the Last DD line has no address.
                     If Not IsDBNull(U7LPCallsRow("DAD1")) And skip1 = False Then
-                        d.Add(U7LPCallsRow("DAD1"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL)
+                        d.Add(U7LPCallsRow("DAD1"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
                         skip1 = True
                     ElseIf Not IsDBNull(U7LPCallsRow("DAD2")) And skip2 = False Then
-                        d.Add(U7LPCallsRow("DAD2"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL)
+                        d.Add(U7LPCallsRow("DAD2"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
                         skip2 = True
                     ElseIf Not IsDBNull(U7LPCallsRow("DCITY")) And skip3 = False Then
-                        d.Add(Trim(String.Format("{0} {1}", U7LPCallsRow("DCITY"), U7LPCallsRow("DSTATE"))), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL)
+                        d.Add(Trim(String.Format("{0} {1}", U7LPCallsRow("DCITY"), U7LPCallsRow("DSTATE"))), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
                         skip3 = True
                     End If
 
@@ -183,25 +183,25 @@ Partial Public Class FuelDispatch
                     ' This is the second address slot. DAD1 is not retried here because only the
                     ' first slot can take it.
                     If Not IsDBNull(U7LPCallsRow("DAD2")) And skip2 = False Then
-                        d.Add(U7LPCallsRow("DAD2"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL)
+                        d.Add(U7LPCallsRow("DAD2"), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
                         skip2 = True
                     ElseIf Not IsDBNull(U7LPCallsRow("DCITY")) And skip3 = False Then
-                        d.Add(Trim(String.Format("{0} {1}", U7LPCallsRow("DCITY"), U7LPCallsRow("DSTATE"))), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL)
+                        d.Add(Trim(String.Format("{0} {1}", U7LPCallsRow("DCITY"), U7LPCallsRow("DSTATE"))), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
                         skip3 = True
                     End If
 
-                    d.Add(String.Format("SIZE:   {0}", Tank.TankCapacity), fCN10, Brushes.Black, 250, fCN10b.GetHeight, jL)
-                    d.Add("PRICE TYPE", fCN10b, Brushes.Black, 575, fCN10b.GetHeight, jR)
+                    d.Add(String.Format("SIZE:   {0}", Tank.TankCapacity), fCN10, Brushes.Black, 250, fCN10b.GetHeight, jL, False)
+                    d.Add("PRICE TYPE", fCN10b, Brushes.Black, 575, fCN10b.GetHeight, jR, False)
                     d.Add(Tank.PriceType, fCN10, Brushes.Black, 600, fCN10.GetHeight, jL, True)
 
                     ' This is the last slot. City/state prints here only if neither earlier slot
                     ' used it.
                     If Not IsDBNull(U7LPCallsRow("DCITY")) And skip3 = False Then
-                        d.Add(Trim(String.Format("{0} {1}", U7LPCallsRow("DCITY"), U7LPCallsRow("DSTATE"))), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL)
+                        d.Add(Trim(String.Format("{0} {1}", U7LPCallsRow("DCITY"), U7LPCallsRow("DSTATE"))), fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
                         skip3 = True
                     End If
 
-                    d.Add("Last DD      ", fCN10b, Brushes.Black, 575, fCN10b.GetHeight, jR)
+                    d.Add("Last DD      ", fCN10b, Brushes.Black, 575, fCN10b.GetHeight, jR, False)
                     d.Add(CType(Tank.LastDegreeDay, String), fCN10, Brushes.Black, 600, fCN10b.GetHeight, jL, True)
 
                     d.Add(5)
