@@ -3548,7 +3548,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("60")>  _
         Public Property OfficeUpdateFreq() As Integer
             Get
                 Return CType(Me("OfficeUpdateFreq"),Integer)
