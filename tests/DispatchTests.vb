@@ -12,7 +12,10 @@ Public Class DispatchTests
     Public Sub New()
         Db.Reset()
         failure = Nothing
-        BelmeNia.My.MySettings.Default.Reset()
+        ' Settings start at their defaults in memory; other runs share the user settings file.
+        For Each setting As Configuration.SettingsProperty In BelmeNia.My.MySettings.Default.Properties
+            BelmeNia.My.MySettings.Default(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+        Next
         With BelmeNia.My.MySettings.Default
             .dataConnectionString = Db.Local
             .OfficeUpdateFreq = 3600
