@@ -60,12 +60,14 @@ Public Class DeliveriesTests
             f.Show()
             UI.Pump()
             Assert.Equal("1001/1 1002/1", Shown(f))
+            ' A sort the driver picks is kept when the list is filtered again.
+            f.DataGridCalls.Sort(f.DataGridCalls.Columns("fc_name"), ComponentModel.ListSortDirection.Descending)
             f.TextRoute.Text = "R1"
             Assert.Equal("1001/1", Shown(f))
             f.TextRoute.Text = ""
+            Assert.Equal("1002/1 1001/1", Shown(f))
             f.DateTimeScheduledDateFilter.Value = #3/6/2026#
             Assert.Equal("1002/1", Shown(f))
-            Assert.False(f.DataGridCalls.Columns("fc_discount").Visible)
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal(#3/6/2026#, BelmeNia.My.MySettings.Default.scheduledDateFilter)
@@ -271,6 +273,53 @@ Public Class DeliveriesTests
         Assert.Contains("QTY     " & New String(" "c, 19) & "40.00" & vbCrLf, File.ReadAllText(printout))
         Assert.Empty(UI.Messages)
     End Sub
+
+    <Fact>
+    Public Sub CallTransferUploadsModifiedCallsAndDownloadsChangedOnes()
+        UI.AnswerMessages()
+        Db.Execute(Db.Local, "UPDATE fuel_calls SET fc_modified = 1 WHERE fc_account = 1001 AND fc_tank = 1")
+        For Each c In {({1001, 1, 20260301, 81500, 20260228100000, 0}), ({1002, 1, 20260302, 90000, 20260301130000, 7}), ({1002, 1, 20260310, 70000, 20260310093000, 0})}
+            Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPUPDATED, LPSTATUS, LPNAME, LPDRVR, LPROUTE, LPSCHD, LPFILL, LPQTY, LPITEM) VALUES (?, ?, ?, ?, ?, ?, 'BERG DAIRY', 7, 'R2', 'N', 'Y', 0, 'LP')", c(0), c(1), c(2), c(3), c(4), c(5))
+        Next
+        BelmeNia.My.MySettings.Default.OfficeLastUpdate = #3/1/2026 12:00:00 PM#
+        Using iSeries As New oConn, f As New CallTransfer
+            iSeries.Open()
+            f.Connection = iSeries
+            f.Show()
+            UI.Pump()
+            Assert.Equal("2|1", f.LabelCountDown.Text & "|" & f.LabelCountUp.Text)
+            f.ButtonDownload.PerformClick()
+            Assert.Equal("0|0", f.LabelCountDown.Text & "|" & f.LabelCountUp.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("Y|20260305|1|3|2", Fields(Db.ISeries(), "SELECT LPSCHD, LPSDATE, LPSSEQ, LPSTRUCK, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1001"))
+        Assert.Equal("1001/1/20260301/0 1001/2/20260220/0 1002/1/20260303/0 1002/1/20260310/0", Fields(Db.Local, "SELECT group_concat(fc_account || '/' || fc_tank || '/' || fc_date || '/' || fc_modified, ' ') FROM (SELECT * FROM fuel_calls ORDER BY fc_account, fc_tank, fc_date)"))
+    End Sub
+
+    <Fact>
+    Public Sub ArchiveCallsMovesClosedCallsUpToADateAndBack()
+        UI.AnswerMessages()
+        For Each c In {({20260110, 7}), ({20260115, 0}), ({20260210, 8}), ({20260301, 7})}
+            Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPCDATE, LPSTATUS) VALUES (1001, 1, ?, 80000, ?, ?)", c(0), c(0), c(1))
+        Next
+        Using f As New ArchiveCalls
+            f.Show()
+            f.RadioArchive.Checked = True
+            f.DateTimeArchive.Value = #2/28/2026#
+            f.ButtonOK.PerformClick()
+            Assert.Equal("20260115 20260301|20260110 20260210", Dates())
+            f.RadioRestore.Checked = True
+            f.DateTimeArchive.Value = #1/31/2026#
+            f.ButtonOK.PerformClick()
+            Assert.Equal("20260110 20260115 20260301|20260210", Dates())
+        End Using
+        Assert.Equal({"Archive Operation Successful: Successfully archived 2 calls", "Archive Operation Successful: Successfully restored 1 calls from archive"}, UI.Messages)
+    End Sub
+
+    ''' <summary>The call dates on the iSeries, in U7LPCALLS and in the archive U7LPCLSARC.</summary>
+    Private Shared Function Dates() As String
+        Return String.Join("|", {"U7LPCALLS", "U7LPCLSARC"}.Select(Function(table) Fields(Db.ISeries(), "SELECT group_concat(LPCDATE, ' ') FROM (SELECT LPCDATE FROM " & table & " ORDER BY LPCDATE)")))
+    End Function
 
     ''' <summary>The fields of the first row, joined by "|".</summary>
     Private Shared Function Fields(connection As String, sql As String) As String

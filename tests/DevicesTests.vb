@@ -197,6 +197,7 @@ Public Class DevicesTests
             .EnergyDriver = "7"
         End With
         Using f As New DriverDeliveries
+            f.TextBoxDriver.Text = "7"
             f.DateTimeStart.Value = #6/1/2024#
             f.DateTimeEnd.Value = #6/8/2024#
             f.PrintEDDR()

@@ -339,6 +339,8 @@ Partial Public Class Deliveries
         Finally
             ' Finally always filters and colors the grid, even when loading failed part way.
             bIsLoading = False
+            ' The list is bound by now. Mono raises no DataBindingComplete when the list is filled.
+            isLoaded = True
             If DataGridCalls.SelectedRows.Count = 1 Then
                 _prevRow = DataGridCalls.SelectedRows(0).Index
             End If

@@ -3440,7 +3440,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("9600")>  _
         Public Property NeptuneBaudRate() As Integer
             Get
                 Return CType(Me("NeptuneBaudRate"),Integer)
