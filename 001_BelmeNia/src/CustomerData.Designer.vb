@@ -28,6 +28,7 @@ Partial Class CustomerData
         '
         'TextDetails
         '
+        Me.TextDetails.TabStop = False
         Me.TextDetails.Font = New System.Drawing.Font("Courier New", 9.0!)
         Me.TextDetails.Multiline = True
         Me.TextDetails.ReadOnly = True

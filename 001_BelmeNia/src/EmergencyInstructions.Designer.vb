@@ -25,6 +25,7 @@ Partial Class EmergencyInstructions
         '
         'TextInstructions
         '
+        Me.TextInstructions.TabStop = False
         Me.TextInstructions.Multiline = True
         Me.TextInstructions.ReadOnly = True
         Me.TextInstructions.ScrollBars = System.Windows.Forms.ScrollBars.Vertical

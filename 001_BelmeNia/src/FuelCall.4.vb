@@ -329,7 +329,7 @@ Partial Public Class FuelCall
 
             ' Adding a column that already exists throws, so dtTM must not already contain these
             ' columns when the form loads.
-            dtTM.Columns.Add("tm_tank")
+            dtTM.Columns.Add("tm_tank", GetType(Integer))
             dtTM.Columns.Add("tm_desc")
             dtTM.PrimaryKey = New DataColumn() {dtTM.Columns("tm_tank")}
             With ComboTank

@@ -20,7 +20,7 @@ Partial Public Class FuelCall
         If r("SEQ") = 0 Then
             CheckNoTank.Checked = True
         Else
-            ComboTank.SelectedValue = CStr(r("SEQ"))
+            ComboTank.SelectedValue = CInt(r("SEQ"))
         End If
         Text = String.Format("Fuel Call - {0}", r("NAME"))
         type = If(IsDBNull(r("TYPE")), "", r("TYPE"))
@@ -93,7 +93,7 @@ Partial Public Class FuelCall
             cmd.Parameters.Add("CTCNO", OleDbType.BigInt).Value = account
             Dim rdr As OleDbDataReader = cmd.ExecuteReader
             While rdr.Read
-                dtTM.Rows.Add(CStr(rdr("CTSEQ")), Trim(rdr("CTTKDS")))
+                dtTM.Rows.Add(CInt(rdr("CTSEQ")), Trim(rdr("CTTKDS")))
             End While
             rdr.Close()
             ' One tank is the call's tank; with more, the tank is chosen.

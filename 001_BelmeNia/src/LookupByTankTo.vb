@@ -1,19 +1,20 @@
 ''' <summary>
 ''' The tank lookup as the call and invoicing screens open it: the tank chosen in LookupByTank,
-''' its account and the account it is billed to.
+''' its account and the account it is billed to. The account and tank are of the types the
+''' screens' account and tank lists hold, so the lists can select them.
 ''' </summary>
 Public Class LookupByTankTo
     Inherits LookupByTank
 
-    Public ReadOnly Property AcctNumber() As Long
+    Public ReadOnly Property AcctNumber() As Integer
         Get
-            Return acct
+            Return CInt(acct)
         End Get
     End Property
 
-    Public ReadOnly Property TankNumber() As Long
+    Public ReadOnly Property TankNumber() As Integer
         Get
-            Return tank
+            Return CInt(tank)
         End Get
     End Property
 
