@@ -3440,7 +3440,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("9600")>  _
         Public Property NeptuneBaudRate() As Integer
             Get
                 Return CType(Me("NeptuneBaudRate"),Integer)
@@ -3548,7 +3548,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("60")>  _
         Public Property OfficeUpdateFreq() As Integer
             Get
                 Return CType(Me("OfficeUpdateFreq"),Integer)
@@ -3800,7 +3800,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("01/01/2000 00:00:00")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
         Public Property scheduledDateFilter() As Date
             Get
                 Return CType(Me("scheduledDateFilter"),Date)
