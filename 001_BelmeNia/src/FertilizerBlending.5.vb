@@ -45,6 +45,19 @@ Partial Public Class FertilizerBlending
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono's grids raise DataBindingComplete only when first bound, not when their lines are
+    ''' filled again or added, so the grids' own handlers run here then, once the grid has its rows.
+    ''' </summary>
+    Private Sub BindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles Formula_detailBindingSource.ListChanged, Blend_BindingSource.ListChanged
+        If Not IsHandleCreated Or Not (e.ListChangedType = System.ComponentModel.ListChangedType.Reset Or e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded) Then Exit Sub
+        If sender Is Formula_detailBindingSource Then
+            BeginInvoke(New MethodInvoker(Sub() If Not IsDisposed Then DataGridFormula_DataBindingComplete(DataGridFormula, Nothing)))
+        Else
+            BeginInvoke(New MethodInvoker(Sub() If Not IsDisposed Then DataGridProducts_DataBindingComplete(DataGridProducts, Nothing)))
+        End If
+    End Sub
+
     Private Sub FertilizerBlending_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If My.Computer.Network.IsAvailable Then
             ' A new Thread is a foreground thread by default, so the process stays alive after the
