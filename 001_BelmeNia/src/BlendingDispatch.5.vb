@@ -17,19 +17,12 @@ Partial Public Class BlendingDispatch
             blends.Tables("operators").Rows.Add(0, "")
             blends.Tables("machines").Rows.Clear()
             blends.Tables("machines").Rows.Add("", "")
-            For Each query In {"SELECT LNLC, LNDESC FROM U4LOCN ORDER BY LNLC",
-                               "SELECT OPOPR, OPNAME FROM U6OPTR WHERE OPACT <> 'I' ORDER BY OPNAME",
-                               "SELECT MANUMB, MADESC FROM U4MACH WHERE MADEL <> 'I' ORDER BY MANUMB"}
-                Using command As New OleDbCommand(query, oLocalConn.Connection), reader As OleDbDataReader = command.ExecuteReader
+            For Each list In {New Object() {dtLC, "SELECT LNLC, LNDESC FROM U4LOCN ORDER BY LNLC"},
+                              New Object() {blends.Tables("operators"), "SELECT OPOPR, OPNAME FROM U6OPTR WHERE OPACT <> 'I' ORDER BY OPNAME"},
+                              New Object() {blends.Tables("machines"), "SELECT MANUMB, MADESC FROM U4MACH WHERE MADEL <> 'I' ORDER BY MANUMB"}}
+                Using command As New OleDbCommand(list(1), oLocalConn.Connection), reader As OleDbDataReader = command.ExecuteReader
                     While reader.Read
-                        Select Case query.Substring(7, 4)
-                            Case "LNLC"
-                                dtLC.Rows.Add(reader.Item(0), String.Format("{0} - {1}", reader.Item(0), Trim(reader.Item(1))))
-                            Case "OPOP"
-                                blends.Tables("operators").Rows.Add(reader.Item(0), Trim(reader.Item(1)))
-                            Case Else
-                                blends.Tables("machines").Rows.Add(Trim(reader.Item(0)), Trim(reader.Item(1)))
-                        End Select
+                        CType(list(0), DataTable).Rows.Add(Trim(CStr(reader.Item(0))), Trim(CStr(reader.Item(1))))
                     End While
                 End Using
             Next
