@@ -33,7 +33,7 @@ Partial Class ShowMap
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(228, 40)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "A map of today's deliveries was downloaded. Would you like to view it now?"
+        Me.Label1.Text = "A map of today's deliveries is available. Would you like to view it now?"
         '
         'OK_Button
         '

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Offers the downloaded delivery map when the synch window closes: View Map answers OK, No
+''' Offers the delivery map when the synch window closes: View Map answers OK, No
 ''' answers Cancel.
 ''' </summary>
 Public Class ShowMap

@@ -32,7 +32,7 @@ Module ISeriesXml
         End Using
         Dim activity = request.Descendants("Activity").Select(Function(a) a.Value).FirstOrDefault()
         Dim body As New XElement("AGVRESPONSE", New XElement("statusCode", "Processed"))
-        Using db As New SqliteConnection("Data Source=" & ISeriesDatabase & ";FailIfMissing=True")
+        Using db As New SqliteConnection("Data Source=" & ISeriesDatabase & ";FailIfMissing=True;Journal Mode=WAL")
             db.Open()
             Select Case activity
                 Case "MidcomInvoice"
