@@ -66,6 +66,11 @@ Public Class SynchTests
         Ticket(5001, 1001, Today, 1, 120.5, 52.25)
         Ticket(4999, 1002, Today.AddDays(-1), 1, 80)
         Inspection(Today, heater:=True, tires:=True, hose:=False)
+        Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS) VALUES (1001, 1, 'HOUSE TANK')")
+        Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_serial, tm_route, tm_lat, tm_long, tm_meter, tm_metercode, tm_montior, tm_control, tm_regserial1, tm_regserial2, tm_regserial3, tm_regserial4, " &
+                   "tm_oktank, tm_okpaint, tm_okgauge, tm_okfittings, tm_okpigtails, tm_okrelief, tm_okleaktest, tm_okanode, tm_sTank, tm_sPaint, tm_sGauge, tm_sFittings, tm_sPigtails, tm_sRelief, tm_sLeak, tm_sAnode, " &
+                   "tm_comment1, tm_comment2, tm_comment3, tm_comment4, tm_ins1, tm_ins2, tm_ins3, tm_ins4, tm_ins5, tm_kfactor, tm_hpread, tm_lpread, tm_nextfill, tm_modified) " &
+                   "VALUES (1001, 1, 'HOUSE TANK NORTH', 'S-101', '12', 42.03, -93.62, '', '0', '', '', '', '', '', '', 1, 1, 1, 1, 1, 1, 1, 1, '', '', '', '', '', '', '', '', 'Dog in yard', '', '', '', '', '', '', '', '', 25, '', '', #2027-01-15#, 1)")
         Using f As New iSeriesSynch
             f.Show()
             UI.Pump()
@@ -78,6 +83,8 @@ Public Class SynchTests
         Assert.Empty(UI.Messages)
         Assert.Equal("1001|5001|" & Day & "|1|LP|-120.5|Y;1001|5001|" & Day & "|2|SVC|-52.25|Y", ISeriesRows("SELECT XXCNO, XXINV, XXIVDT, XXSEQ, XXITEM, XXAMT, XXPAT FROM MIDCOM ORDER BY XXSEQ"))
         Assert.Equal("0;1", LocalRows("SELECT ih_modified FROM invoice_header ORDER BY ih_invoice DESC"))
+        Assert.Equal("HOUSE TANK NORTH|S-101|Dog in yard|20270115|Y", ISeriesRows("SELECT CTTKDS, CTTKSR, CTCMT1, CTDTNF, CTTANK FROM U7CSTNK"))
+        Assert.Equal("0", LocalRows("SELECT tm_modified FROM tank_master"))
         ' The inspection goes out with each item in its own column.
         Assert.Equal("Y|N|Y|N|N", ISeriesRows("SELECT HEATER, HORN, TIRES, WIPERS, HOSE FROM U7DIRPT WHERE TRUCK = 12"))
     End Sub
