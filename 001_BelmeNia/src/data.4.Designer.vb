@@ -363,7 +363,7 @@ Partial Public Class data
             Me.Columns.Add("id_lat", GetType(Double))
             Me.Columns.Add("id_loc", GetType(Integer))
             Me.Columns.Add("id_long", GetType(Double))
-            Me.Columns.Add("id_meter", GetType(String))
+            Me.Columns.Add("id_meter", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_moneydown", GetType(Double))
             Me.Columns.Add("id_paytype", GetType(String))
             Me.Columns.Add("id_percentfull", GetType(Double))
@@ -934,8 +934,8 @@ Partial Public Class data
             Me.Columns.Add("ih_comment1", GetType(String))
             Me.Columns.Add("ih_comment2", GetType(String))
             Me.Columns.Add("ih_comment3", GetType(String))
-            Me.Columns.Add("ih_delivery", GetType(Integer))
-            Me.Columns.Add("ih_status", GetType(Integer))
+            Me.Columns.Add("ih_delivery", GetType(Integer)).DefaultValue = 0
+            Me.Columns.Add("ih_status", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("ih_pulled", GetType(Integer))
             Me.Columns.Add("ih_runout", GetType(String))
             Me.Columns.Add("ih_modified", GetType(Integer))

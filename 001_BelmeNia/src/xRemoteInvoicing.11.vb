@@ -337,10 +337,11 @@ Partial Public Class xRemoteInvoicing
         Term_codesTableAdapter.Fill(Me.Data.term_codes)
         Term_codesBindingSource.Sort = "tc_code"
 
-        Tran_codesTableAdapter.Fill(Me.Data.tran_codes)
         Tran_typesTableAdapter.Fill(Me.Data.tran_types)
         Pay_typesTableAdapter.Fill(Me.Data.pay_types)
         PaytypesBindingSource.Sort = "pt_type"
+        ' The tran codes come after the types and pay types: the first code selected sets them.
+        Tran_codesTableAdapter.Fill(Me.Data.tran_codes)
 
         Discount_codesTableAdapter.Fill(Me.Data.discount_codes)
         Discount_codesBindingSource.Sort = "dc_discount"
@@ -370,4 +371,30 @@ Partial Public Class xRemoteInvoicing
         beg = Nothing
 
     End Function
+    ''' <summary>
+    ''' Fills the inventory tab with each tracked item's figures since the last end of day: what is
+    ''' on the truck (the end-of-day balance and what was received since), what came off it
+    ''' (deliveries and unloads), and the balance left.
+    ''' </summary>
+    Private Sub getInventoryBalances()
+        Dim items As New data.item_masterDataTable
+        Try
+            invBalances.Rows.Clear()
+            Item_masterTableAdapter.Fill_TrackedItems(items)
+            For Each item As data.item_masterRow In items.Rows
+                Dim inv As New EnergyItemInv(item.im_item, Today)
+                Dim row As DataRow = invBalances.NewRow
+                row("iritem") = item.im_item
+                row("description") = item.im_desc
+                row("loaded") = inv.InvBalance + inv.InvReceived
+                row("unloaded") = inv.InvDeliveries + inv.InvUnloaded
+                row("balance") = inv.InvBalance + inv.InvReceived - inv.InvDeliveries - inv.InvUnloaded
+                invBalances.Rows.Add(row)
+            Next
+        Catch ex As Exception
+            ShowEx(ex, False, Nothing)
+        Finally
+            items.Dispose()
+        End Try
+    End Sub
 End Class

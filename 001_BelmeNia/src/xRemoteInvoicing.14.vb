@@ -267,6 +267,9 @@ Partial Public Class xRemoteInvoicing
             ComboTranCode.SelectedValue = 2
             ComboTranType.SelectedValue = "R"
             ComboPayType.SelectedIndex = -1
+            ' Clearing the price's text above leaves Mono's combo on the price of the item the list
+            ' chose while it filled; the next item would take that price as its own.
+            ComboUPR.SelectedIndex = -1
             ComboTaxCode.SelectedIndex = -1
             ComboPayType.Enabled = False
             DateTimeInv.Value = DateTime.Now

@@ -523,6 +523,6 @@ Partial Public Class xRemoteInvoicing
             m = 2
         End If
 
-        MsgBox(IntE.GetStatus(m, c))
+        MsgBox(IntE.GetStatus())
     End Sub
 End Class

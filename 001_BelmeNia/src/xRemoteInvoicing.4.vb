@@ -239,7 +239,7 @@ Partial Public Class xRemoteInvoicing
             End If
 
             ' This part runs whether the dialog returned OK or not.
-            TranCodes()
+            TranCodes(a)
 
             ' A delivery with a pay type forces tran type "R" and code 1. _payTypeSet becomes True
             ' even when the pay type is not in the list and an error is shown.
@@ -415,7 +415,7 @@ Partial Public Class xRemoteInvoicing
             If Not newComms Then
                 IntE.StopTicket()
 
-                If My.Settings.MidcomInterface = "e:Count" Then
+                If My.Settings.MidcomInterface = "eCount" Then
                     EcountTimer.Stop()
                 End If
 
@@ -438,7 +438,7 @@ Partial Public Class xRemoteInvoicing
             Else
                 IntMS.StopTicket()
 
-                If My.Settings.MidcomInterface = "e:Count" Then
+                If My.Settings.MidcomInterface = "eCount" Then
                     EcountTimer.Stop()
                 End If
 

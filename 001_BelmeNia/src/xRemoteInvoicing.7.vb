@@ -544,7 +544,7 @@ Partial Public Class xRemoteInvoicing
             End If
         End If
     End Sub
-    Private Sub TextLocation_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TextLocation_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextLocation.Validating
 
         If Not IsNumeric(TextLocation.Text) Then
             ErrPro.SetError(TextLocation, "Location is required and must be a number.")
@@ -567,7 +567,7 @@ Partial Public Class xRemoteInvoicing
             ErrPro.SetError(TextQTY, Nothing)
         End If
     End Sub
-    Private Sub ComboUPR_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ComboUPR_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ComboUPR.Validating
     End Sub
     ''' <summary>
     ''' One panel lights for each satellite, up to eight. Any count outside 0 to 7, negative values

@@ -56,6 +56,11 @@ Partial Public Class xRemoteInvoicing
     Friend WithEvents truck As DataGridViewTextBoxColumn
 
     Dim a As AccountInfo
+    ''' <summary>
+    ''' The account a ticket is printed and its header read for: the bill-to while one is chosen,
+    ''' each split account while the tickets print.
+    ''' </summary>
+    Dim thisAccount As AccountInfo
 
     ''' <summary>
     ''' A String field starts as Nothing. In VB, Nothing compares equal to "" with = and

@@ -62,7 +62,8 @@ Namespace dataTableAdapters
                 TableAdapterHelper.CreateCommand(Me.Connection, "DELETE FROM contract_master"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM contract_master WHERE (cm_account = ?) ORDER BY cm_contract, cm_seq", "cm_account:Integer"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM contract_master WHERE (cm_account = ?) AND (cm_contract = ?)", "cm_account:Integer cm_contract:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT cm_upr FROM contract_master WHERE (cm_contract = ?) AND (cm_account = ?) AND (cm_item = ?)", "cm_contract:Integer cm_account:Integer cm_item:WChar")}
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT cm_upr FROM contract_master WHERE (cm_contract = ?) AND (cm_account = ?) AND (cm_item = ?)", "cm_contract:Integer cm_account:Integer cm_item:WChar"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM contract_master WHERE (cm_account = ?) AND (cm_active <= ?) AND (cm_expires >= ?) ORDER BY cm_contract, cm_seq", "cm_account:Integer cm_active:Date cm_expires:Date")}
         End Sub
 
         Public Overloads Overridable Function Fill(ByVal dataTable As data.contract_masterDataTable) As Integer
@@ -87,6 +88,14 @@ Namespace dataTableAdapters
 
         Public Overloads Overridable Function Fill_Account_Contract(ByVal dataTable As data.contract_masterDataTable, ByVal cm_account As Integer, ByVal cm_contract As Integer) As Integer
             Me.Adapter.SelectCommand = TableAdapterHelper.SetValues(Me.CommandCollection(3), cm_account, cm_contract)
+            If (Me.ClearBeforeFill = True) Then
+                dataTable.Clear()
+            End If
+            Return Me.Adapter.Fill(dataTable)
+        End Function
+
+        Public Overloads Overridable Function Fill_ActiveDate(ByVal dataTable As data.contract_masterDataTable, ByVal cm_account As Integer, ByVal activeOn As Date) As Integer
+            Me.Adapter.SelectCommand = TableAdapterHelper.SetValues(Me.CommandCollection(5), cm_account, activeOn, activeOn)
             If (Me.ClearBeforeFill = True) Then
                 dataTable.Clear()
             End If
