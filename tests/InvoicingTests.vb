@@ -76,6 +76,129 @@ Public Class InvoicingTests
         Assert.Equal("1002", Fields("SELECT ir_next FROM invoice_ranges WHERE ir_type = 'I'"))
     End Sub
 
+    <Fact>
+    Public Sub AChargeTicketIsDueByTheAccountsTerms()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            Assert.Equal(2, f.ComboTranCode.SelectedValue)
+            Assert.Equal("NET 30", f.ComboTerm.Text)
+            Assert.Equal(Today.AddDays(30), f.DateTimeDue.Value.Date)
+            AddLine(f, "OIL", "2")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Assert.Matches("AMOUNT DUE +.12\.60", ticket)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1002|12.6|" & Today.AddDays(30).ToString("yyyy-MM-dd"), Fields("SELECT ih_account, ih_amount, ih_duedate FROM invoice_header WHERE ih_invoice = 1001"))
+        Assert.Equal("2|2|" & Today.AddDays(30).ToString("yyyy-MM-dd"), Fields("SELECT id_trancode, id_term, id_duedate FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'OIL'"))
+    End Sub
+
+    <Fact>
+    Public Sub APaymentIsSavedAsACredit()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            f.ComboTranCode.SelectedValue = 3
+            UI.Pump()
+            Assert.False(f.ComboItem.Enabled)
+            f.ComboPayType.SelectedValue = "2"
+            f.TextAMT.Text = "150"
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            Assert.Equal("$ -150.00", f.TextTotal.Text)
+            OnDialog(Of CheckNumber)(Sub(check)
+                                         check.TextCheckNumber.Text = "4455"
+                                         check.OK_Button.PerformClick()
+                                     End Sub)
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            If failure IsNot Nothing Then Throw failure
+            Assert.Contains("PAYMENT", ticket)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1002|-150|4455", Fields("SELECT ih_account, ih_amount, ih_check FROM invoice_header WHERE ih_invoice = 1001"))
+        Assert.Equal("|3|2|-150|0", Fields("SELECT id_item, id_trancode, id_paytype, id_amt, id_qty FROM invoice_detail WHERE id_invoice = 1001"))
+    End Sub
+
+    <Fact>
+    Public Sub ANoteLineIsSavedAndPrintedWithTheItems()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            AddLine(f, "OIL", "2")
+            f.CheckNoteLine.Checked = True
+            f.ComboItem.Text = "LEFT BY THE SHOP DOOR"
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            Assert.Equal("$ 12.60", f.TextTotal.Text)
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Assert.Contains("LEFT BY THE SHOP DOOR", ticket)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("|LEFT BY THE SHOP DOOR|0|0", Fields("SELECT id_item, id_desc, id_qty, id_amt FROM invoice_detail WHERE id_invoice = 1001 AND id_seq = 2"))
+        Assert.Equal("12.6", Fields("SELECT ih_amount FROM invoice_header WHERE ih_invoice = 1001"))
+    End Sub
+
+    <Fact>
+    Public Sub ASplitTicketBillsEachAccountItsShare()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.UseSplits = True
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.CheckSplit.Checked = True
+            OnDialog(Of LookupAccount)(Sub(lookup)
+                                           lookup.TextFilter.Text = "carlson"
+                                           lookup.DataGridAccounts.Rows(0).Selected = True
+                                           lookup.ButtonSelect.PerformClick()
+                                       End Sub)
+            f.ButtonAddSplit.PerformClick()
+            UI.Pump()
+            Assert.Equal("100.0000", f.TextSplitTotal.Text)
+            OnDialog(Of SplitCustomer)(Sub(split) split.OK_Button.PerformClick())
+            AddLine(f, "LP", "100", "80")
+            If failure IsNot Nothing Then Throw failure
+            Assert.Equal({"1001|50", "1003|50"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("acct") & "|" & r("qty")))
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "CARL CARLSON")
+            Assert.Matches("INVOICE TOTAL .*131\.25", ticket)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1001|131.25|50", Fields("SELECT ih_account, ih_amount, is_percent FROM invoice_header, invoice_splits WHERE ih_invoice = 1001 AND ih_account = 1001 AND is_invoice = 1001 AND is_account = 1001"))
+        Assert.Equal("1003|131.25|50", Fields("SELECT ih_account, ih_amount, is_percent FROM invoice_header, invoice_splits WHERE ih_invoice = 1001 AND ih_account = 1003 AND is_invoice = 1001 AND is_account = 1003"))
+        Assert.Equal("50|1001", Fields("SELECT id_qty, id_ddcno FROM invoice_detail WHERE id_invoice = 1001 AND id_account = 1003 AND id_item = 'LP'"))
+    End Sub
+
+    <Fact>
+    Public Sub APrepaidContractIsDrawnDownAndTheRestSoldAtThePrice()
+        UI.AnswerMessages()
+        Db.Execute(Db.Local, "INSERT INTO contract_master (cm_contract, cm_account, cm_seq, cm_type, cm_desc, cm_item, cm_upr, cm_initial, cm_balance, cm_amtbalance, cm_deposit, cm_cap, cm_created, cm_active, cm_expires, cm_plevel, cm_multiLine, cm_bloc, cm_eloc, cm_bflc, cm_eflc, cm_tankseq) VALUES (501, 1001, 1, 'PP', 'PREPAID PROPANE', 'LP', 2, 60, 60, 120, 0, 0, ?, ?, ?, '', 'N', 0, 0, 0, 0, 0)", Today.AddMonths(-2), Today.AddMonths(-2), Today.AddMonths(10))
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            OnDialog(Of LookupContract)(Sub(lookup)
+                                            Assert.Equal(1, lookup.DataGridContracts.Rows.Count)
+                                            lookup.DataGridContracts.Rows(0).Selected = True
+                                            lookup.ButtonSelect.PerformClick()
+                                        End Sub)
+            AddLine(f, "LP", "100", "80")
+            If failure IsNot Nothing Then Throw failure
+            Assert.Equal({"60|2|PP|501|9", "40|2.5||0|2"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("qty") & "|" & r("upr") & "|" & r("ctype") & "|" & r("contract") & "|" & r("tran")))
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Assert.Contains("PREPAY CONTRACT # 501", ticket)
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("60|120|501|PP|9", Fields("SELECT id_qty, id_amt, id_contract, id_ctype, id_trancode FROM invoice_detail WHERE id_invoice = 1001 AND id_seq = 1"))
+        Assert.Equal("0|0", Fields("SELECT cm_balance, cm_amtbalance FROM contract_master WHERE cm_contract = 501"))
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)

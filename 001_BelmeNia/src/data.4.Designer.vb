@@ -356,13 +356,13 @@ Partial Public Class data
             Me.Columns.Add("id_downpmtunit", GetType(Double))
             Me.Columns.Add("id_driver", GetType(Integer))
             Me.Columns.Add("id_duedate", GetType(Date))
-            Me.Columns.Add("id_full", GetType(Double))
+            Me.Columns.Add("id_full", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_glloc", GetType(Integer))
             Me.Columns.Add("id_idate", GetType(Date))
             Me.Columns.Add("id_item", GetType(String))
-            Me.Columns.Add("id_lat", GetType(Double))
+            Me.Columns.Add("id_lat", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_loc", GetType(Integer))
-            Me.Columns.Add("id_long", GetType(Double))
+            Me.Columns.Add("id_long", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_meter", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_moneydown", GetType(Double))
             Me.Columns.Add("id_paytype", GetType(String))
