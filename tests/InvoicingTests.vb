@@ -199,6 +199,75 @@ Public Class InvoicingTests
         Assert.Equal("0|0", Fields("SELECT cm_balance, cm_amtbalance FROM contract_master WHERE cm_contract = 501"))
     End Sub
 
+    <Fact>
+    Public Sub DeletingALineTakesItOffTheTicket()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            AddLine(f, "OIL", "2")
+            AddLine(f, "LP", "10", "80")
+            Assert.Equal("$ 38.85", f.TextTotal.Text)
+            f.DataGridViewInvoice.Rows(0).Selected = True
+            f.ButtonDelete.PerformClick()
+            UI.Pump()
+            Assert.Equal({"LP"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("item"))))
+            Assert.Equal("$ 26.25", f.TextTotal.Text)
+            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("26.25", Fields("SELECT ih_amount FROM invoice_header WHERE ih_invoice = 1001"))
+        Assert.Null(Fields("SELECT id_seq FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'OIL'"))
+    End Sub
+
+    <Fact>
+    Public Sub DeletingOnASplitTicketVoidsTheTicketOfThatNumber()
+        ' A ticket already sent under the number the screen shows.
+        Db.Execute(Db.Local, "INSERT INTO invoice_header (ih_invoice, ih_account, ih_invdate, ih_amount, ih_balance, ih_status, ih_modified) VALUES (1001, 1001, ?, 50, 50, 0, 0)", Today)
+        BelmeNia.My.MySettings.Default.UseSplits = True
+        UI.AnswerMessages(DialogResult.Yes)
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.CheckSplit.Checked = True
+            OnDialog(Of LookupAccount)(Sub(lookup)
+                                           lookup.TextFilter.Text = "carlson"
+                                           lookup.DataGridAccounts.Rows(0).Selected = True
+                                           lookup.ButtonSelect.PerformClick()
+                                       End Sub)
+            f.ButtonAddSplit.PerformClick()
+            UI.Pump()
+            OnDialog(Of SplitCustomer)(Sub(split) split.OK_Button.PerformClick())
+            AddLine(f, "LP", "100", "80")
+            If failure IsNot Nothing Then Throw failure
+            f.DataGridViewInvoice.Rows(0).Selected = True
+            f.ButtonDelete.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Equal({"Split Transaction: This is a split transaction. If you proceede any completed tickets will be voided. Do you wish to continue voiding this split tansaction?"}, UI.Messages)
+        Assert.Equal("9|1", Fields("SELECT ih_status, ih_modified FROM invoice_header WHERE ih_invoice = 1001 AND ih_account = 1001"))
+    End Sub
+
+    <Fact>
+    Public Sub AddWithNoItemSaysSoAndAddsNothing()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.TextQTY.Text = "10"
+            f.ComboUPR.Text = "3"
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            Assert.Equal(0, f.invoice_detail.Rows.Count)
+            Assert.False(f.ButtonComplete.Enabled)
+        End Using
+        Assert.Equal({"BelmeNia: One or more entries are not valid. Please correct the marked fields and try again."}, UI.Messages)
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)

@@ -125,7 +125,8 @@ Partial Public Class xRemoteInvoicing
                     If isSplitInvoice Then
                         If MessageBox.Show("This is a split transaction. If you proceede any completed tickets will be voided. Do you wish to continue voiding this split tansaction?", "Split Transaction", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = Windows.Forms.DialogResult.Yes Then
                             Dim VoidITA As New dataTableAdapters.invoice_headerTableAdapter
-                            VoidITA.VoidTicket_Inv_Acct_Date(LabelInvoice.Text, ComboAccount.SelectedValue, DateTimeInv.Value.ToShortDateString)
+                            ' The label reads "Invoice # " and the number.
+                            VoidITA.VoidTicket_Inv_Acct_Date(LabelInvoice.Text.Replace("Invoice # ", ""), ComboAccount.SelectedValue, DateTimeInv.Value.ToShortDateString)
                         End If
                     Else
                         DeleteItem(DataGridViewInvoice.SelectedRows(0).Cells(0).Value)
