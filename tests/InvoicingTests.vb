@@ -6,6 +6,7 @@ Imports BelmeNia
 ''' each test.
 ''' </summary>
 Public Class InvoicingTests
+    Implements IClassFixture(Of DeviceLines)
 
     Public Sub New()
         Db.Reset()
@@ -268,6 +269,83 @@ Public Class InvoicingTests
         Assert.Equal({"BelmeNia: One or more entries are not valid. Please correct the marked fields and try again."}, UI.Messages)
     End Sub
 
+    <Fact>
+    Public Sub TheInventoryTabShowsTheTrucksBalanceAndPrintsIt()
+        UI.AnswerMessages()
+        Db.Execute(Db.Local, "INSERT INTO inventory_balance (ie_date, ie_item, ie_desc, ie_previous, ie_loaded, ie_unloaded, ie_delivered, ie_computed, ie_actual) VALUES (?, 'LP', 'PROPANE', 0, 0, 0, 0, 1000, 1000)", Today.AddDays(-1))
+        Db.Execute(Db.Local, "INSERT INTO inventory_received (ir_date, ir_transaction, ir_item, ir_seq, ir_desc, ir_invoice, ir_vendor, ir_qty, ir_balance) VALUES (?, 1, 'LP', 1, 'PROPANE', 'BOL-7', 'ACME GAS', 200, 1200)", Today)
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            AddLine(f, "LP", "100", "80")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            f.TabControl2.SelectedTab = f.Inventory
+            UI.Pump()
+            f.ButtonRefreshInventory.PerformClick()
+            Assert.Equal({"LP|PROPANE|1,200.00|100.00|1,100.00"}, f.DataGridViewInventory.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue))))
+            Dim report As String = Printed(Sub() f.ButtonPrintInventory.PerformClick(), "INVENTORY BALANCE REPORT")
+            Assert.Matches("PROPANE\s+LP\s+1,000\.00\s+200\.00\s+0\.00\s+100\.00\s+1,100\.00", report)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ADeliveryIsMeasuredByTheLcMeter()
+        UI.AnswerMessages()
+        Dim s = BelmeNia.My.MySettings.Default
+        s.EnableLC = True
+        s.LCMeters = 1
+        s.LCQtyType = "Net"
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            Assert.Same(f.TabLC, f.TabComponents.SelectedTab)
+            f.ButtonLCConnect.PerformClick()
+            ChooseAccount(f, "anderson")
+            f.ComboItem.SelectedValue = "LP"
+            f.TextPercentFull.Text = "85"
+            f.TextLCMax1.Text = "4"
+            f.ButtonLCStart1.PerformClick()
+            UI.Pump(6000)
+            Assert.Equal("4.0", f.TextLCQty1.Text)
+            f.ButtonLCStop1.PerformClick()
+            f.ButtonLCUse1.PerformClick()
+            Assert.Equal("4.0", f.TextQTY.Text)
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("4|4|10|85", Fields("SELECT id_qty, id_meter, id_amt, id_full FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
+        Assert.Contains("NET GALLONS          4.0", File.ReadAllText("LC1.prn"))
+    End Sub
+
+    <Fact>
+    Public Sub TheLinesCarryTheGpsPosition()
+        UI.AnswerMessages()
+        Dim s = BelmeNia.My.MySettings.Default
+        s.EnableGPS = True
+        s.GPSCommPort = DeviceLines.Gps
+        s.GPSBaudRate = 4800
+        s.GPSBuffer = 300
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            Dim until As Date = Now.AddSeconds(20)
+            Do While f.TextLat.Text = "" Or f.TextLat.Text = "0"
+                If Now > until Then Throw New Xunit.Sdk.XunitException("No position from the GPS: " & f.Text)
+                UI.Pump(500)
+            Loop
+            Assert.StartsWith("Delivery & Invoicing - GPS Connected | Lat: 43.073100", f.Text)
+            ChooseAccount(f, "anderson")
+            AddLine(f, "LP", "50", "70")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("43.0731|-89.4012", Fields("SELECT ROUND(id_lat, 4), ROUND(id_long, 4) FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)
@@ -338,8 +416,8 @@ Public Class InvoicingTests
 
     Private Shared failure As Exception
 
-    Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
-        f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+    Private Shared Sub Handler(ByVal f As Form, ByVal name As String, Optional e As EventArgs = Nothing)
+        f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>Runs act on the dialog of type T once it shows, from within its modal loop.</summary>
