@@ -346,6 +346,41 @@ Public Class InvoicingTests
         Assert.Equal("43.0731|-89.4012", Fields("SELECT ROUND(id_lat, 4), ROUND(id_long, 4) FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
     End Sub
 
+    <Fact>
+    Public Sub ACallPulledFromDeliveriesFillsTheTicket()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.EnergySynchCalls = True
+        Db.Execute(Db.Local, "INSERT INTO fuel_calls (fc_account, fc_tank, fc_date, fc_time, fc_date2, fc_status, fc_driver, fc_route, fc_name, fc_sdate, fc_fill, fc_quantity, fc_upr, fc_paytype, fc_poNumber, fc_billToOnFly, fc_newCall, fc_callID, " &
+                   "fc_modified, fc_pulled, fc_discount, fc_rdate, fc_scheduled, fc_sseq, fc_struck, fc_item1, fc_overrideCOD, fc_leak, fc_runout, fc_type, fc_dnot, fc_fuel, fc_use, fc_delivery, fc_pfull, fc_ouser, fc_address1, fc_address2, fc_city, fc_state, " &
+                   "fc_homephone, fc_cellphone, fc_ocomment1, fc_ocomment2, fc_ccomment1, fc_ccomment2, fc_armemo, fc_contact, fc_bigComment) VALUES (1001, 1, ?, 81500, ?, 0, 7, 'R1', 'ANDERSON FARMS', ?, 'N', 250, 2.4, '', '', 0, '', 'C81500', " &
+                   "0, 0, 0, ?, 'Y', 1, 3, 'LP', 'N', 'N', 'N', 'LP', 'Y', 'P', 'H', 'B', 30, 'KAREN', '12 ELM RD', '', 'AMES', 'IA', '5155550101', '', '', '', '', '', '', '', '')",
+                   CInt(Today.ToString("yyyyMMdd")), Today.ToString("yyyyMMdd"), Today, Today)
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            OnDialog(Of Deliveries)(Sub(calls)
+                                        UI.Pump()
+                                        Dim row = calls.DataGridCalls.Rows(0)
+                                        calls.DataGridCalls.CurrentCell = row.Cells("fc_name")
+                                        row.Selected = True
+                                        Handler(calls, "DataGridCalls_CellContentDoubleClick", New DataGridViewCellEventArgs(3, 0))
+                                    End Sub)
+            f.ButtonDeliveriesLookup.PerformClick()
+            UI.Pump()
+            If failure IsNot Nothing Then Throw failure
+            Assert.Equal("1001|1|LP|2.4", String.Join("|", f.ComboAccount.SelectedValue, f.ComboTank.SelectedValue, f.ComboItem.SelectedValue, f.ComboUPR.SelectedValue))
+            f.TextPercentFull.Text = "75"
+            f.TextQTY.Text = "100"
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("100|2.4|240", Fields("SELECT id_qty, id_upr, id_amt FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
+        Assert.Equal("1", Fields("SELECT ih_pulled FROM invoice_header WHERE ih_invoice = 1001"))
+        Assert.Equal(Today.ToString("yyyyMMdd") & "|81500", Fields("SELECT id_callDate, id_callTime FROM invoice_detail2 WHERE id_invoice = 1001 AND id_seq = 1"))
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)

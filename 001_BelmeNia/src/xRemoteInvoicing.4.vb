@@ -197,9 +197,11 @@ Partial Public Class xRemoteInvoicing
                     PO = Nothing
                 End If
 
-                ComboAccount.SelectedValue = .AcctNumber
+                ' The call's numbers are Long, the lists' Integer; Mono's lists select a value
+                ' of their own type only.
+                ComboAccount.SelectedValue = CInt(.AcctNumber)
                 GetCustomerinfo(.AcctNumber, False)
-                ComboTank.SelectedValue = .TankNumber
+                ComboTank.SelectedValue = CInt(.TankNumber)
 
                 If Not IsNothing(.ItemNumber) Then
                     If .ItemNumber.Trim <> "" Then
@@ -266,7 +268,7 @@ Partial Public Class xRemoteInvoicing
 
             If _callBillTo = True Then
                 CheckBill2.Checked = True
-                ComboBillTo.SelectedValue = BillToNumber
+                ComboBillTo.SelectedValue = CInt(BillToNumber)
             End If
 
         End With
@@ -535,7 +537,7 @@ Partial Public Class xRemoteInvoicing
         If lastCustomer = 0 Then Exit Sub
 
         ResetTicket(False)
-        ComboAccount.SelectedValue = lastCustomer
+        ComboAccount.SelectedValue = CInt(lastCustomer)
 
         GetCustomerinfo(lastCustomer, False)
 
