@@ -66,7 +66,7 @@ Public Class InvoicingTests
             AddLine(f, "OIL", "2")
             Assert.Equal("$ 275.10", f.TextTotal.Text)
             Assert.Equal("$ 13.10", f.TextTax.Text)
-            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
             Assert.Matches("INVOICE +1001", ticket)
             Assert.Matches("INVOICE TOTAL .*275\.10", ticket)
             Assert.Matches("AMOUNT DUE +.0\.00", ticket)
@@ -88,7 +88,7 @@ Public Class InvoicingTests
             Assert.Equal("NET 30", f.ComboTerm.Text)
             Assert.Equal(Today.AddDays(30), f.DateTimeDue.Value.Date)
             AddLine(f, "OIL", "2")
-            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "BEN BERG")
             Assert.Matches("AMOUNT DUE +.12\.60", ticket)
         End Using
         Assert.Empty(UI.Messages)
@@ -115,7 +115,7 @@ Public Class InvoicingTests
                                          check.TextCheckNumber.Text = "4455"
                                          check.OK_Button.PerformClick()
                                      End Sub)
-            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "BEN BERG")
             If failure IsNot Nothing Then Throw failure
             Assert.Contains("PAYMENT", ticket)
         End Using
@@ -137,7 +137,7 @@ Public Class InvoicingTests
             f.ButtonAdd.PerformClick()
             UI.Pump()
             Assert.Equal("$ 12.60", f.TextTotal.Text)
-            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "BEN BERG")
             Assert.Contains("LEFT BY THE SHOP DOOR", ticket)
         End Using
         Assert.Empty(UI.Messages)
@@ -167,7 +167,7 @@ Public Class InvoicingTests
             AddLine(f, "LP", "100", "80")
             If failure IsNot Nothing Then Throw failure
             Assert.Equal({"1001|50", "1003|50"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("acct") & "|" & r("qty")))
-            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "CARL CARLSON")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "CARL CARLSON")
             Assert.Matches("INVOICE TOTAL .*131\.25", ticket)
         End Using
         Assert.Empty(UI.Messages)
@@ -192,7 +192,7 @@ Public Class InvoicingTests
             AddLine(f, "LP", "100", "80")
             If failure IsNot Nothing Then Throw failure
             Assert.Equal({"60|2|PP|501|9", "40|2.5||0|2"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("qty") & "|" & r("upr") & "|" & r("ctype") & "|" & r("contract") & "|" & r("tran")))
-            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Dim ticket As String = Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
             Assert.Contains("PREPAY CONTRACT # 501", ticket)
         End Using
         Assert.Empty(UI.Messages)
@@ -215,7 +215,7 @@ Public Class InvoicingTests
             UI.Pump()
             Assert.Equal({"LP"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("item"))))
             Assert.Equal("$ 26.25", f.TextTotal.Text)
-            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("26.25", Fields("SELECT ih_amount FROM invoice_header WHERE ih_invoice = 1001"))
@@ -279,12 +279,12 @@ Public Class InvoicingTests
             UI.Pump()
             ChooseAccount(f, "anderson")
             AddLine(f, "LP", "100", "80")
-            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
             f.TabControl2.SelectedTab = f.Inventory
             UI.Pump()
             f.ButtonRefreshInventory.PerformClick()
             Assert.Equal({"LP|PROPANE|1,200.00|100.00|1,100.00"}, f.DataGridViewInventory.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue))))
-            Dim report As String = Printed(Sub() f.ButtonPrintInventory.PerformClick(), "INVENTORY BALANCE REPORT")
+            Dim report As String = Printed(Sub() f.ButtonPrintInventory.PerformClick(), "INVENTORY BALANCE REPORT", "1,100.00")
             Assert.Matches("PROPANE\s+LP\s+1,000\.00\s+200\.00\s+0\.00\s+100\.00\s+1,100\.00", report)
         End Using
         Assert.Empty(UI.Messages)
@@ -314,7 +314,7 @@ Public Class InvoicingTests
             Assert.Equal("4.0", f.TextQTY.Text)
             f.ButtonAdd.PerformClick()
             UI.Pump()
-            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("4|4|10|85", Fields("SELECT id_qty, id_meter, id_amt, id_full FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
@@ -340,7 +340,7 @@ Public Class InvoicingTests
             Assert.StartsWith("Delivery & Invoicing - GPS Connected | Lat: 43.073100", f.Text)
             ChooseAccount(f, "anderson")
             AddLine(f, "LP", "50", "70")
-            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("43.0731|-89.4012", Fields("SELECT ROUND(id_lat, 4), ROUND(id_long, 4) FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
@@ -373,7 +373,7 @@ Public Class InvoicingTests
             f.TextQTY.Text = "100"
             f.ButtonAdd.PerformClick()
             UI.Pump()
-            Printed(Sub() f.ButtonComplete.PerformClick(), "1001")
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "ANNA ANDERSON")
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("100|2.4|240", Fields("SELECT id_qty, id_upr, id_amt FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP'"))
@@ -420,9 +420,9 @@ Public Class InvoicingTests
 
     ''' <summary>
     ''' Runs print and gives the text, read back with tesseract, of the new PDF in the printer
-    ''' stand-in's folder (~/PDF) that shows mark; other prints may land there too.
+    ''' stand-in's folder (~/PDF) that shows every mark; other prints may land there too.
     ''' </summary>
-    Private Shared Function Printed(print As Action, mark As String) As String
+    Private Shared Function Printed(print As Action, ParamArray marks() As String) As String
         Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(folder)
         Dim seen As New HashSet(Of String)(Directory.GetFiles(folder, "*.pdf"))
@@ -435,10 +435,10 @@ Public Class InvoicingTests
                 Dim page As String = Path.Combine(Path.GetTempPath, "belmenia-invoicing")
                 Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
                 Dim text As String = Run("tesseract", page & ".png", "-", "--psm", "6")
-                If text.Contains(mark) Then Return text
+                If marks.All(Function(m) text.Contains(m)) Then Return text
             Next
         Loop
-        Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
+        Throw New Xunit.Sdk.XunitException("No PDF showing " & String.Join(", ", marks) & " came out of the printer.")
     End Function
 
     Private Shared Function Run(program As String, ParamArray args() As String) As String
