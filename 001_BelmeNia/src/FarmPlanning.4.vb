@@ -406,6 +406,15 @@ Partial Public Class FarmPlanning
             ' No price level or farm is preselected after the tables bind.
             ComboPriceLevel.SelectedIndex = -1
 
+            ' Load crop year data, which the first farm's first field reads as it is bound below
+            start = Date.Now.Year - 4
+            last = Date.Now.Year + 1
+            For year = start To last
+                ComboCropYear.Items.Add(year)
+            Next
+            ' Items were added as Integer, so an Integer selects the matching item.
+            ComboCropYear.SelectedItem = Date.Now.Year
+
             ' Get Farms
             Me.Farm_masterTableAdapter.Fill_Account(Me.Data.farm_master, acct)
             ComboFarm.SelectedIndex = -1
@@ -421,15 +430,6 @@ Partial Public Class FarmPlanning
             ' Get Account Name for display
             ai = New AccountInfo(acct)
             LabelAccount.Text = String.Format("{0}, {1} ({2})", ai.LastName.Trim, ai.FirstName.Trim, acct)
-
-            ' Load crop year data
-            start = Date.Now.Year - 4
-            last = Date.Now.Year + 1
-            For year = start To last
-                ComboCropYear.Items.Add(year)
-            Next
-            ' Items were added as Integer, so an Integer selects the matching item.
-            ComboCropYear.SelectedItem = Date.Now.Year
 
             ' Get plan if we have one
             If pid = 0 Then Exit Try
@@ -588,22 +588,22 @@ Partial Public Class FarmPlanning
     End Sub
 
     Private Sub TextNppm_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextNppm.TextChanged
-        Call CalcNeeds(ComboCrop.Text, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
+        Call CalcNeeds(ComboCrop.SelectedValue, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
     End Sub
 
     Private Sub TextPppm_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextPppm.TextChanged
-        Call CalcNeeds(ComboCrop.Text, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
+        Call CalcNeeds(ComboCrop.SelectedValue, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
     End Sub
 
     Private Sub TextKppm_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextKppm.TextChanged
-        Call CalcNeeds(ComboCrop.Text, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
+        Call CalcNeeds(ComboCrop.SelectedValue, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
     End Sub
 
     Private Sub TextYield_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextYield.TextChanged
         If IsNumeric(Me.TextYield.Text) Then
             ' CalcNeeds reruns only for a numeric yield; otherwise bushel falls back to 1.
             bushel = CType(TextYield.Text, Double)
-            Call CalcNeeds(ComboCrop.Text, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
+            Call CalcNeeds(ComboCrop.SelectedValue, TextNppm.Text, TextPppm.Text, TextKppm.Text, TextYield.Text, TextOM.Text)
         Else
             bushel = 1
 

@@ -229,6 +229,14 @@ Partial Module Helpers
     End Function
 
     ''' <summary>
+    ''' The description ItemDescription gives, passed where its length goes: InternalOnly (0) is
+    ''' the item master's own description, whole.
+    ''' </summary>
+    Public Enum ItemDescriptionType
+        InternalOnly = 0
+    End Enum
+
+    ''' <summary>
     ''' Returns 0 only when the query throws; otherwise it returns whatever the adapter gives back.
     ''' </summary>
     Public Function MaxInvoice()

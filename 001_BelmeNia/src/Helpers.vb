@@ -175,6 +175,7 @@ Public Class FieldInfo
             CalcAnalysisCredit(acct, farm, field, cropyear)
             CalcManureCredit(acct, farm, field, cropyear)
             CalcPrevCropCredit(acct, farm, field, cropyear)
+            CalcStarterCredit(acct, farm, field, cropyear)
 
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
@@ -270,6 +271,57 @@ Public Class FieldInfo
 
         pcN = FormatNumber(pcN, 1)
 
+    End Sub
+    Private Sub CalcStarterCredit(acct As Long, farm As String, field As String, cropyear As Integer)
+        sN = 0
+        sP = 0
+        sK = 0
+
+        Dim pmad As New dataTableAdapters.plan_masterTableAdapter
+        Dim pmdt As New data.plan_masterDataTable
+        Dim pdad As New dataTableAdapters.plan_detailTableAdapter
+        Dim pddt As New data.plan_detailDataTable
+        Dim smad As New dataTableAdapters.starter_masterTableAdapter
+        Dim smdt As New data.starter_masterDataTable
+        Dim uc As New UnitConversion
+        Dim smrow As data.starter_masterRow
+        Dim lbs As Double
+
+        Try
+            pmad.Fill_Account(pmdt, acct)
+            smad.Fill(smdt)
+
+            ' The starter lines of the account's saved plans for this field and crop year: pounds
+            ' an acre times the starter's analysis in percent, so 100 LBS an acre of a 10% N
+            ' starter gives 10 N.
+            For Each pmrow As data.plan_masterRow In pmdt.Rows
+                If Not IsDBNull(pmrow("pm_field")) AndAlso pmrow.pm_farm = farm AndAlso pmrow.pm_field = field AndAlso pmrow.pm_year = cropyear Then
+                    pdad.Fill_Account_Plan(pddt, acct, pmrow.pm_pid)
+                    For Each pdrow As data.plan_detailRow In pddt.Rows
+                        smrow = smdt.Rows.Find(pdrow.pd_item)
+                        If CBool(pdrow.pd_starter) And smrow IsNot Nothing Then
+                            lbs = uc.Convert(pdrow.pd_uom, "LBS", pdrow.pd_qty) / pmrow.pm_acres
+                            sN += smrow.sm_N / 100 * lbs
+                            sP += smrow.sm_P / 100 * lbs
+                            sK += smrow.sm_K / 100 * lbs
+                        End If
+                    Next
+                End If
+            Next
+
+        Catch ex As Exception
+            ShowEx(ex, False, Nothing)
+
+        Finally
+            pmad.Dispose()
+            pdad.Dispose()
+            smad.Dispose()
+
+        End Try
+
+        sN = FormatNumber(sN, 1)
+        sP = FormatNumber(sP, 1)
+        sK = FormatNumber(sK, 1)
     End Sub
     Private Sub CalcAnalysisCredit(acct As Long, farm As String, field As String, cropyear As Integer)
         aN = 0

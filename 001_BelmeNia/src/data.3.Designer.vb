@@ -528,6 +528,7 @@ Partial Public Class data
             Me.Columns.Add("fc_field", GetType(String))
             Me.Columns.Add("fc_year", GetType(Integer))
             Me.Columns.Add("fc_crop", GetType(String))
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("fc_account"), Me.Columns("fc_farm"), Me.Columns("fc_field"), Me.Columns("fc_year"), Me.Columns("fc_crop")}
         End Sub
     End Class
 

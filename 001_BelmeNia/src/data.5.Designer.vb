@@ -105,6 +105,7 @@ Partial Public Class data
             Me.Columns.Add("md_N", GetType(Double))
             Me.Columns.Add("md_P", GetType(Double))
             Me.Columns.Add("md_K", GetType(Double))
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("md_account"), Me.Columns("md_farm"), Me.Columns("md_field"), Me.Columns("md_year"), Me.Columns("md_manure")}
         End Sub
     End Class
 

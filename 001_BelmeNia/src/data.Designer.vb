@@ -16,6 +16,7 @@ Partial Public Class data
     Private tablediscount_lines As discount_linesDataTable
     Private tableDisplay_Accounts As Display_AccountsDataTable
     Private tablefarm_master As farm_masterDataTable
+    Private tablefield_crops As field_cropsDataTable
     Private tablefield_master As field_masterDataTable
     Private tableformula_detail As formula_detailDataTable
     Private tableformula_master As formula_masterDataTable
@@ -30,6 +31,8 @@ Partial Public Class data
     Private tableitem_master As item_masterDataTable
     Private tableitem_source As item_sourceDataTable
     Private tablemachines As machinesDataTable
+    Private tablemanure_detail As manure_detailDataTable
+    Private tablemanure_master As manure_masterDataTable
     Private tableoperators As operatorsDataTable
     Private tablepay_types As pay_typesDataTable
     Private tableplan_detail As plan_detailDataTable
@@ -110,6 +113,12 @@ Partial Public Class data
     Public ReadOnly Property farm_master() As farm_masterDataTable
         Get
             Return Me.tablefarm_master
+        End Get
+    End Property
+
+    Public ReadOnly Property field_crops() As field_cropsDataTable
+        Get
+            Return Me.tablefield_crops
         End Get
     End Property
 
@@ -194,6 +203,18 @@ Partial Public Class data
     Public ReadOnly Property machines() As machinesDataTable
         Get
             Return Me.tablemachines
+        End Get
+    End Property
+
+    Public ReadOnly Property manure_detail() As manure_detailDataTable
+        Get
+            Return Me.tablemanure_detail
+        End Get
+    End Property
+
+    Public ReadOnly Property manure_master() As manure_masterDataTable
+        Get
+            Return Me.tablemanure_master
         End Get
     End Property
 
@@ -310,6 +331,8 @@ Partial Public Class data
         MyBase.Tables.Add(Me.tableDisplay_Accounts)
         Me.tablefarm_master = New farm_masterDataTable()
         MyBase.Tables.Add(Me.tablefarm_master)
+        Me.tablefield_crops = New field_cropsDataTable()
+        MyBase.Tables.Add(Me.tablefield_crops)
         Me.tablefield_master = New field_masterDataTable()
         MyBase.Tables.Add(Me.tablefield_master)
         Me.tableformula_detail = New formula_detailDataTable()
@@ -338,6 +361,10 @@ Partial Public Class data
         MyBase.Tables.Add(Me.tableitem_source)
         Me.tablemachines = New machinesDataTable()
         MyBase.Tables.Add(Me.tablemachines)
+        Me.tablemanure_detail = New manure_detailDataTable()
+        MyBase.Tables.Add(Me.tablemanure_detail)
+        Me.tablemanure_master = New manure_masterDataTable()
+        MyBase.Tables.Add(Me.tablemanure_master)
         Me.tableoperators = New operatorsDataTable()
         MyBase.Tables.Add(Me.tableoperators)
         Me.tablepay_types = New pay_typesDataTable()
