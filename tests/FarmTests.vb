@@ -174,8 +174,23 @@ Public Class FarmTests
             f.ButtonCalc.PerformClick()
             UI.Pump()
             Assert.Equal(0, f.DataGridProducts.Rows.Count)
+            Assert.Equal("Conversion from string ""75 lbs"" to type 'Double' is not valid.", UI.Messages.Single.Substring(UI.Messages.Single.IndexOf(": ") + 2))
+            ' Saved with no farm or field and without the P test, the plan reopens whole, with the one
+            ' line that has a quantity.
+            f.TextRec0.Text = "75"
+            f.ButtonCalc.PerformClick()
+            f.TextPlanDesc.Text = "NO SOIL TEST"
+            f.ButtonSave.PerformClick()
         End Using
-        Assert.Equal("Conversion from string ""75 lbs"" to type 'Double' is not valid.", UI.Messages.Single.Substring(UI.Messages.Single.IndexOf(": ") + 2))
+        UI.AnswerMessages()
+        Using f As New FarmPlanning
+            f.Account = 2001
+            f.PlanID = 5
+            f.Show()
+            UI.Pump()
+            Assert.Equal("NO SOIL TEST||126|1", String.Join("|", f.TextPlanDesc.Text, f.ComboFarm.SelectedValue, f.TextNeededP.Text, f.DataGridProducts.Rows.Count))
+        End Using
+        Assert.Empty(UI.Messages)
     End Sub
 
     <Fact>

@@ -60,17 +60,17 @@ Partial Public Class FarmPlanning
             doc.Add("PLAN " & plan & "  " & rowMaster.pm_desc, fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
             doc.Add("CROP YEAR " & rowMaster.pm_year, fCN10b, Brushes.Black, 775, fCN10b.GetHeight, jR, True)
             ' Farm, field and crop are left out of a plan made without them.
-            If Not IsDBNull(rowMaster("pm_farm")) Then
+            If Not IsDBNull(rowMaster("pm_farm")) AndAlso rowMaster.pm_farm <> Nothing Then
                 taFarm.Fill_Account(dtFarm, account)
                 rowFarm = dtFarm.Rows.Find({rowMaster.pm_farm, account})
                 doc.Add("FARM   " & rowMaster.pm_farm & If(rowFarm Is Nothing, "", " " & rowFarm.fm_desc), fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)
-                If Not IsDBNull(rowMaster("pm_field")) Then
+                If Not IsDBNull(rowMaster("pm_field")) AndAlso rowMaster.pm_field <> Nothing Then
                     taField.Fill_Account_Farm(dtField, account, rowMaster.pm_farm)
                     rowField = dtField.Rows.Find({rowMaster.pm_field, rowMaster.pm_farm, account})
                     doc.Add("FIELD  " & rowMaster.pm_field & If(rowField Is Nothing, "", " " & rowField.fd_desc1), fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)
                 End If
             End If
-            If Not IsDBNull(rowMaster("pm_crop")) Then
+            If Not IsDBNull(rowMaster("pm_crop")) AndAlso rowMaster.pm_crop <> Nothing Then
                 taCrop.Fill(dtCrop)
                 rowCrop = dtCrop.Rows.Find(rowMaster.pm_crop)
                 doc.Add("CROP   " & If(rowCrop Is Nothing, rowMaster.pm_crop, rowCrop.cm_desc), fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)

@@ -601,6 +601,14 @@ Partial Public Class data
             Me.Columns.Add("pm_modified", GetType(Integer))
             Me.Columns.Add("pm_updated", GetType(Date))
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("pm_account"), Me.Columns("pm_pid")}
+            ' A plan saved without a farm, field, crop, soil test or need holds an empty text or 0 there,
+            ' which the screens that reopen it read as not given.
+            For Each name As String In New String() {"pm_crop", "pm_farm", "pm_field"}
+                Me.Columns(name).DefaultValue = ""
+            Next
+            For Each name As String In New String() {"pm_reqN", "pm_reqP", "pm_reqK", "pm_ssN", "pm_ssP", "pm_ssK"}
+                Me.Columns(name).DefaultValue = 0.0R
+            Next
         End Sub
     End Class
 
