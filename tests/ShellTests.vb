@@ -2,39 +2,49 @@ Imports System.Reflection
 Imports BelmeNia
 
 ''' <summary>
-''' The iSeries XML service's stand-in (stubs/Http) on a port of its own, started for these tests
-''' unless it answers already. Its user is DRIVER1, password truck1 (stubs/Http/users.txt).
+''' The iSeries XML service's stand-in (stubs/Http), started for these tests on a free port over a
+''' folder of their own that signs in DRIVER1 with the password truck1.
 ''' </summary>
 Public Class XMLServiceStandIn
     Implements IDisposable
 
-    Public Const Url As String = "http://127.0.0.1:10093/uwebxml/UXMLREQ.PGM"
-    Public Const Down As String = "http://127.0.0.1:10094/uwebxml/UXMLREQ.PGM"
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath, "shell-tests-" & Process.GetCurrentProcess.Id)
     Private ReadOnly standIn As Process
+    Public Shared Url As String
+    ''' <summary>A port nothing answers on: the service down.</summary>
+    Public Shared Down As String
 
     Public Sub New()
-        If Answers() Then Exit Sub
+        Dim port = FreePort()
+        Url = String.Format("http://127.0.0.1:{0}/uwebxml/UXMLREQ.PGM", port)
+        Down = String.Format("http://127.0.0.1:{0}/uwebxml/UXMLREQ.PGM", FreePort())
+        Directory.CreateDirectory(Path.Combine(folder, "uwebxml"))
+        File.WriteAllText(Path.Combine(folder, "uwebxml", "users"), "DRIVER1 truck1" & vbLf)
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Http", "bin", "Http.exe")
-        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 10093", exe)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", exe, port, folder)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         standIn.BeginOutputReadLine()
         Dim until = Date.Now.AddSeconds(20)
-        Do Until Answers() OrElse Date.Now > until
-            Threading.Thread.Sleep(100)
+        Do Until Date.Now > until
+            Try
+                Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
+                End Using
+                Exit Do
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
         Loop
     End Sub
 
-    Private Shared Function Answers() As Boolean
-        Try
-            Using client As New Net.Sockets.TcpClient("127.0.0.1", 10093)
-                Return True
-            End Using
-        Catch ex As Net.Sockets.SocketException
-            Return False
-        End Try
+    Private Shared Function FreePort() As Integer
+        Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        free.Start()
+        FreePort = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+        free.Stop()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If standIn IsNot Nothing Then standIn.Kill()
+        standIn.Kill()
+        Directory.Delete(folder, True)
     End Sub
 
 End Class

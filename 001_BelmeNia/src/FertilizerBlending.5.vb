@@ -45,6 +45,19 @@ Partial Public Class FertilizerBlending
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono's grids raise DataBindingComplete only when first bound, not when their lines are
+    ''' filled again or added, so the grids' own handlers run here then, once the grid has its rows.
+    ''' </summary>
+    Private Sub BindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles Formula_detailBindingSource.ListChanged, Blend_BindingSource.ListChanged
+        If Not IsHandleCreated Or Not (e.ListChangedType = System.ComponentModel.ListChangedType.Reset Or e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded) Then Exit Sub
+        If sender Is Formula_detailBindingSource Then
+            BeginInvoke(New MethodInvoker(Sub() If Not IsDisposed Then DataGridFormula_DataBindingComplete(DataGridFormula, Nothing)))
+        Else
+            BeginInvoke(New MethodInvoker(Sub() If Not IsDisposed Then DataGridProducts_DataBindingComplete(DataGridProducts, Nothing)))
+        End If
+    End Sub
+
     Private Sub FertilizerBlending_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If My.Computer.Network.IsAvailable Then
             ' A new Thread is a foreground thread by default, so the process stays alive after the
@@ -166,6 +179,15 @@ Partial Public Class FertilizerBlending
         ' reset.
         ResetTicket()   ' set up lists
 
+    End Sub
+
+    ''' <summary>
+    ''' Started at load when the Kahler blender is in use: each tick reads what it blended, then
+    ''' uploads, as the blend dispatch does.
+    ''' </summary>
+    Private Sub TimerKahler_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerKahler.Tick
+        AgronomyHelpers.ImportKahler()
+        AgronomyHelpers.UploadAgronomy()
     End Sub
 
     Private Sub TextLocation_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextLocation.TextChanged

@@ -125,7 +125,8 @@ Partial Public Class xRemoteInvoicing
                     If isSplitInvoice Then
                         If MessageBox.Show("This is a split transaction. If you proceede any completed tickets will be voided. Do you wish to continue voiding this split tansaction?", "Split Transaction", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = Windows.Forms.DialogResult.Yes Then
                             Dim VoidITA As New dataTableAdapters.invoice_headerTableAdapter
-                            VoidITA.VoidTicket_Inv_Acct_Date(LabelInvoice.Text, ComboAccount.SelectedValue, DateTimeInv.Value.ToShortDateString)
+                            ' The label reads "Invoice # " and the number.
+                            VoidITA.VoidTicket_Inv_Acct_Date(LabelInvoice.Text.Replace("Invoice # ", ""), ComboAccount.SelectedValue, DateTimeInv.Value.ToShortDateString)
                         End If
                     Else
                         DeleteItem(DataGridViewInvoice.SelectedRows(0).Cells(0).Value)
@@ -196,9 +197,11 @@ Partial Public Class xRemoteInvoicing
                     PO = Nothing
                 End If
 
-                ComboAccount.SelectedValue = .AcctNumber
+                ' The call's numbers are Long, the lists' Integer; Mono's lists select a value
+                ' of their own type only.
+                ComboAccount.SelectedValue = CInt(.AcctNumber)
                 GetCustomerinfo(.AcctNumber, False)
-                ComboTank.SelectedValue = .TankNumber
+                ComboTank.SelectedValue = CInt(.TankNumber)
 
                 If Not IsNothing(.ItemNumber) Then
                     If .ItemNumber.Trim <> "" Then
@@ -239,7 +242,7 @@ Partial Public Class xRemoteInvoicing
             End If
 
             ' This part runs whether the dialog returned OK or not.
-            TranCodes()
+            TranCodes(a)
 
             ' A delivery with a pay type forces tran type "R" and code 1. _payTypeSet becomes True
             ' even when the pay type is not in the list and an error is shown.
@@ -265,7 +268,7 @@ Partial Public Class xRemoteInvoicing
 
             If _callBillTo = True Then
                 CheckBill2.Checked = True
-                ComboBillTo.SelectedValue = BillToNumber
+                ComboBillTo.SelectedValue = CInt(BillToNumber)
             End If
 
         End With
@@ -415,7 +418,7 @@ Partial Public Class xRemoteInvoicing
             If Not newComms Then
                 IntE.StopTicket()
 
-                If My.Settings.MidcomInterface = "e:Count" Then
+                If My.Settings.MidcomInterface = "eCount" Then
                     EcountTimer.Stop()
                 End If
 
@@ -438,7 +441,7 @@ Partial Public Class xRemoteInvoicing
             Else
                 IntMS.StopTicket()
 
-                If My.Settings.MidcomInterface = "e:Count" Then
+                If My.Settings.MidcomInterface = "eCount" Then
                     EcountTimer.Stop()
                 End If
 
@@ -534,7 +537,7 @@ Partial Public Class xRemoteInvoicing
         If lastCustomer = 0 Then Exit Sub
 
         ResetTicket(False)
-        ComboAccount.SelectedValue = lastCustomer
+        ComboAccount.SelectedValue = CInt(lastCustomer)
 
         GetCustomerinfo(lastCustomer, False)
 
