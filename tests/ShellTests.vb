@@ -63,9 +63,16 @@ Public Class ShellTests
     Private main As Zuerst.MainForm
 
     Public Sub New()
+        Db.Reset()
         File.Delete(Path.Combine(Folder, "LSD.xml"))
         If Not File.Exists(Path.Combine(Folder, "settings.xml")) Then Call New Helpers.Settings().CreateDefaultSettings()
-        BelmeNia.My.MySettings.Default.iseriesXMLPath = XMLServiceStandIn.Url
+        ' Settings start at their defaults, whatever another run kept, with the truck's driver set.
+        Dim s = BelmeNia.My.MySettings.Default
+        For Each p As Configuration.SettingsProperty In s.Properties
+            s(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+        Next
+        s.iseriesXMLPath = XMLServiceStandIn.Url
+        s.EnergyDriver = "7"
         Helpers.PublicParms.isConnected = False
         ' The key the iSeries stand-in's passwords are encrypted with (stubs/iSeries/iseries.sql).
         Helpers.decryptHash = "<decrypt-key>"
