@@ -10,6 +10,20 @@ Namespace My
 
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
             SetConnectionStatus(My.Computer.Network.IsAvailable)
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf EndWithoutMainForm
+        End Sub
+
+        ''' <summary>
+        ''' Under Mono a dialog opened after Application.Exit (the login, once a first setup is
+        ''' cancelled) ends on the quit that Exit posted, and a quit posted later goes to the main
+        ''' form's closed window, so the program would wait with no window. Once the main form is
+        ''' gone, the program ends.
+        ''' </summary>
+        Private Sub EndWithoutMainForm(sender As Object, e As EventArgs)
+            If MainForm Is Nothing OrElse Not MainForm.IsDisposed Then Exit Sub
+            RemoveHandler System.Windows.Forms.Application.Idle, AddressOf EndWithoutMainForm
+            ApplicationContext.MainForm = Nothing
+            System.Windows.Forms.Application.ExitThread()
         End Sub
 
         Public Sub SetConnectionStatus(connstat As Boolean)
