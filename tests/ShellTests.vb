@@ -23,6 +23,7 @@ Public Class XMLServiceStandIn
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "stubs", "Http", "bin", "Http.exe")
         standIn = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", exe, port, folder)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         standIn.BeginOutputReadLine()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Dispose()
         Dim until = Date.Now.AddSeconds(20)
         Do Until Date.Now > until
             Try
@@ -43,7 +44,9 @@ Public Class XMLServiceStandIn
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        If standIn.HasExited Then Exit Sub
         standIn.Kill()
+        standIn.WaitForExit()
         Directory.Delete(folder, True)
     End Sub
 
