@@ -271,8 +271,10 @@ Public Class ShellTests
     Public Sub CtrlTShowsTheTestMenuAndPrintInvoiceFindsTheCachedInvoice()
         SaveLSD("transaction_master", {7L, 1001L, 55, #3/4/2026#, True})
         Dim printed As Boolean
+        Dim screens As New List(Of Form)
         Answers("InvoiceTest") = Sub(f)
                                      Dim screen = CType(f, Zuerst.InvoiceTest)
+                                     screens.Add(screen)
                                      screen.TextInvoice.Text = If(printed, "56", "55")
                                      screen.TextCustomer.Text = "1001"
                                      screen.DateTimeInvdate.Value = #3/4/2026 10:30:00 AM#
@@ -292,6 +294,8 @@ Public Class ShellTests
 
         Click("PrintInvoiceToolStripMenuItem_Click")
         Assert.Contains("Invoice Not Found: Invoice not found, please try again", UI.Messages)
+        ' A dialog that is only closed would be disposed by the finalizer after the display is gone.
+        screens.ForEach(Sub(f) f.Dispose())
     End Sub
 
     <Fact>
