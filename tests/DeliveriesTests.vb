@@ -297,6 +297,31 @@ Public Class DeliveriesTests
     End Sub
 
     <Fact>
+    Public Sub ACallDownloadedByCallTransferCanBePicked()
+        UI.AnswerMessages()
+        Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPUPDATED, LPSTATUS, LPNAME, LPDRVR, LPROUTE, LPSCHD, LPSDATE, LPFILL, LPQTY, LPITEM, LPUPR, LPEYN1, LPDSC1, LPDT1, LPOCMT1) VALUES (1002, 1, 20260304, 70000, 20260304093000, 0, 'BERG DAIRY', 7, 'R3', 'Y', 20260307, 'N', 300, 'LP', 1.95, 'CH', 'PO-77', 1001, 'BACK GATE')")
+        BelmeNia.My.MySettings.Default.OfficeLastUpdate = #3/1/2026 12:00:00 PM#
+        Using iSeries As New oConn, f As New CallTransfer
+            iSeries.Open()
+            f.Connection = iSeries
+            f.Show()
+            UI.Pump()
+            f.ButtonDownload.PerformClick()
+        End Using
+        BelmeNia.My.MySettings.Default.DriverDefaultRoute = "R3"
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            SelectCall(f, 1002, 1)
+            Assert.Equal("BACK GATE|300", f.TextComments1.Text & "|" & f.TextGallons.Text)
+            Handler(f, "DataGridCalls_CellContentDoubleClick", New DataGridViewCellEventArgs(3, 0))
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+            Assert.Equal("1002|1|LP|300|1.95|CH|True|1001|20260304|70000|PO-77", String.Join("|", f.AcctNumber, f.TankNumber, f.ItemNumber, f.MaxGallons, f.UnitPrice, f.Paytype, f.CallBillTo, f.BillToAccount, f.CallDate, f.CallTime, f.poNumber))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub ArchiveCallsMovesClosedCallsUpToADateAndBack()
         UI.AnswerMessages()
         For Each c In {({20260110, 7}), ({20260115, 0}), ({20260210, 8}), ({20260301, 7})}

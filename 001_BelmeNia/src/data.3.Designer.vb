@@ -1154,14 +1154,14 @@ Partial Public Class data
             Me.Columns.Add("fc_overrideCOD", GetType(String))
             Me.Columns.Add("fc_billTo", GetType(String))
             Me.Columns.Add("fc_routeSeq", GetType(Integer))
-            Me.Columns.Add("fc_newCall", GetType(String))
+            Me.Columns.Add("fc_newCall", GetType(String)).DefaultValue = ""
             Me.Columns.Add("fc_upr", GetType(Double))
             Me.Columns.Add("fc_pulled", GetType(Integer))
             Me.Columns.Add("fc_lastDeliberyDate", GetType(Date))
             Me.Columns.Add("fc_commentBack", GetType(String))
             Me.Columns.Add("fc_paytype", GetType(String))
             Me.Columns.Add("fc_poNumber", GetType(String))
-            Me.Columns.Add("fc_callID", GetType(String))
+            Me.Columns.Add("fc_callID", GetType(String)).DefaultValue = ""
             Me.Columns.Add("fc_invoiceNumber", GetType(Integer))
             Me.Columns.Add("fc_tankSize", GetType(Integer))
             Me.Columns.Add("fc_fixedDays", GetType(Integer))
