@@ -404,16 +404,20 @@ Public Class eCount
         Try
             Dim buffer As String
             Dim a() As String
+            s = Nothing
             comm.Write("J")
             logMidcom("J", "A")
             Thread.Sleep(500)
+            ' The reply reaches s on the timer's next tick, up to a second after it came.
+            If s Is Nothing Then Thread.Sleep(1000)
+            a = Split(s, vbCrLf, -1)
 
             If a.Length <> 0 Then
                 For Each item In a
                     If IsNothing(buffer) Then
                         buffer = item
                     Else
-                        buffer = String.Format("{0}{1}", buffer, vbCrLf)
+                        buffer = String.Format("{0}{1}{2}", buffer, vbCrLf, item)
                     End If
                 Next
             End If

@@ -240,6 +240,8 @@ Partial Public Class xRemoteInvoicing
         Try
             ' Only "G" and "N" send a request, and any other setting makes the tick do nothing.
             ' Write errors are swallowed, so the timer keeps ticking when the port is closed.
+            ' Mono never raises SerialPort.DataReceived: there the reply to the last request is read here.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso SerialPort.BytesToRead > 0 Then SerialPort_DataReceived(SerialPort, Nothing)
             Select Case My.Settings.NeptuneNorG
                 Case "G"
                     '-------------------Returns current total at values, positve cooresponds to gallons
