@@ -184,7 +184,11 @@ Partial Public Class InventoryMaintenance
         Dim rowIR As data.inventory_receivedRow
 
         Try
-            ' The port must already be open. Exiting here still runs Finally, which calls Close.
+            ' The Neptune register's port, as its setup saves it. Exiting here still runs Finally,
+            ' which calls Close.
+            SerialPort.PortName = "COM" & My.Settings.NeptuneCommPort
+            SerialPort.BaudRate = My.Settings.NeptuneBaudRate
+            SerialPort.Open()
             If Not SerialPort.IsOpen Then Exit Sub
             taIR.Fill_Date_Tran(tblIR, irdate, tran)
             printstring = "                         "
@@ -257,8 +261,7 @@ Partial Public Class InventoryMaintenance
         Catch ex As Exception
             Helpers.ShowEx(ex, False, Nothing)
         Finally
-            ' Closes the form-level port, so a later call exits at the IsOpen check unless the
-            ' port is opened again.
+            ' Closes the form-level port; the next call opens it again.
             SerialPort.Close()
             taIR.Dispose()
             tblIR.Dispose()
