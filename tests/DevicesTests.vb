@@ -18,6 +18,11 @@ Public Class DeviceLines
         Assert.Equal("ready", standIn.StandardOutput.ReadLine())
     End Sub
 
+    ' A command to the stand-in, such as "pump <n> <gallons>".
+    Public Sub Command(ByVal text As String)
+        standIn.StandardInput.WriteLine(text)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If standIn Is Nothing Then Exit Sub
         standIn.StandardInput.Close()
@@ -28,6 +33,12 @@ End Class
 
 Public Class DevicesTests
     Implements IClassFixture(Of DeviceLines)
+
+    Private ReadOnly lines As DeviceLines
+
+    Public Sub New(ByVal lines As DeviceLines)
+        Me.lines = lines
+    End Sub
 
     <Fact>
     Public Sub TestPortFindsTheStandInPortAndNotAMissingOne()
@@ -162,6 +173,19 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub ECountStatusShowsEachLineTheMeterAnswers()
+        UI.AnswerMessages()
+        Dim meter As New eCount With {.CommPort = DeviceLines.ECount, .BaudRate = 9600}
+        meter.Open()
+        Try
+            Assert.Matches("^J\r\nMETER \d\r\nSALE \d+\r\n(RUNNING|STOPPED)\r\nGALLONS [\d.]+\r\n$", CStr(meter.GetStatus()))
+        Finally
+            meter.Close()
+        End Try
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub MidcomSerialDeliveryGivesTheGallonsAndMeterBlock()
         UI.AnswerMessages()
         With BelmeNia.My.MySettings.Default
@@ -226,6 +250,61 @@ Public Class DevicesTests
         End Using
         Threading.Thread.Sleep(500)
         Assert.StartsWith("DRIVER DELIVERIES REPORT" & vbCrLf & #6/1/2024#.ToShortDateString & " to " & #6/8/2024#.ToShortDateString & vbCrLf, File.ReadAllText(printout))
+    End Sub
+
+    <Fact>
+    Public Sub NeptuneGallonsShowOnTheInvoicingScreen()
+        UI.AnswerMessages()
+        Db.Reset()
+        Dim s = BelmeNia.My.MySettings.Default
+        For Each p As Configuration.SettingsProperty In s.Properties
+            s(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+        Next
+        s.TermCode = "1"
+        s.FirstDay = "1"
+        s.EnableNeptune = True
+        s.NeptuneCommPort = DeviceLines.Neptune
+        s.NeptuneBaudRate = 9600
+        s.NeptuneNorG = "G"
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            f.ButtonStartNeptune.PerformClick()
+            lines.Command("pump " & DeviceLines.Neptune & " 2")
+            UI.Pump(4500)
+            Assert.Equal("2.0", f.TextNeptuneGallons.Text)
+            f.ButtonNeptuneUseGallons.PerformClick()
+            Assert.Equal("2.0", f.TextQTY.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub NeptuneBillOfLadingLandsInTheRegistersPrintout()
+        UI.AnswerMessages()
+        Db.Reset()
+        Dim printout As String = "COM" & DeviceLines.Neptune & ".txt"
+        File.Delete(printout)
+        With BelmeNia.My.MySettings.Default
+            .EnableLC = False
+            .EnableEpson = False
+            .EnableNeptune = True
+            .NeptuneCommPort = DeviceLines.Neptune
+            .NeptuneBaudRate = 9600
+            .EpsonPrintCompany = False
+        End With
+        Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc, im_display, im_dept, im_energy, im_service, im_track, im_transfer) VALUES ('LP', 'PROPANE', 'PROPANE', 'E', 1, 0, 1, '')")
+        Db.Execute(Db.Local, "INSERT INTO inventory_received (ir_date, ir_transaction, ir_item, ir_seq, ir_desc, ir_invoice, ir_vendor, ir_qty, ir_balance) VALUES (?, 1, 'LP', 1, 'PROPANE', 'INV-9', 'ACME GAS', 300, 1300)", Today)
+        Using f As New InventoryMaintenance
+            f.Show()
+            UI.Pump()
+            f.ComboTran.SelectedIndex = 0
+            f.ButtonPrintIR.PerformClick()
+        End Using
+        Threading.Thread.Sleep(500)
+        Assert.StartsWith("BILL OF LADING" & vbCrLf & Today.ToShortDateString & vbCrLf, File.ReadAllText(printout))
+        Assert.Contains("LOADED                    300.00", File.ReadAllText(printout))
+        Assert.Empty(UI.Messages)
     End Sub
 
     Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
