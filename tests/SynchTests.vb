@@ -272,6 +272,49 @@ Public Class SynchTests
     End Sub
 
     <Fact>
+    Public Sub ATicketCompletedOnTheScreenIsSent()
+        ' The accounts, items, tax and codes of the invoicing tests, and this run's XML service.
+        Dim invoicing As New InvoicingTests()
+        With BelmeNia.My.MySettings.Default
+            .iSeriesUser = "DRIVER"
+            .iSeriesPassword = "SECRET"
+            .iseriesXMLPath = HttpUrl & "/uwebxml/UXMLREQ.PGM"
+        End With
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            Dim poll As New Timer With {.Interval = 100}
+            AddHandler poll.Tick, Sub()
+                                      Dim d = Application.OpenForms.OfType(Of LookupAccount).FirstOrDefault
+                                      If d IsNot Nothing AndAlso d.Visible Then
+                                          poll.Stop()
+                                          d.DataGridAccounts.Rows(0).Selected = True
+                                          d.ButtonSelect.PerformClick()
+                                      End If
+                                  End Sub
+            poll.Start()
+            f.ButtonLookupAccount.PerformClick()
+            UI.Pump()
+            f.ComboTranCode.SelectedValue = 1
+            f.ComboPayType.SelectedValue = "1"
+            f.ComboItem.SelectedValue = "OIL"
+            UI.Pump()
+            f.TextQTY.Text = "2"
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            f.ButtonComplete.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Equal("", ISeriesRows("SELECT XXINV FROM MIDCOM"))
+        Dim transfer As New BackgroundTransfer
+        transfer.SendTransactions()
+        Assert.Empty(UI.Messages)
+        ' The item line and its tax line, which the screen leaves without a tax code, GL location or bill-to.
+        Assert.Equal("1001|1001|" & Day & "|1|OIL|-12|ST;1001|1001|" & Day & "|2|STAX|-0.6|", ISeriesRows("SELECT XXCNO, XXINV, XXIVDT, XXSEQ, XXITEM, XXAMT, XXTXCD FROM MIDCOM ORDER BY XXSEQ"))
+        Assert.Equal("0", LocalRows("SELECT ih_modified FROM invoice_header"))
+    End Sub
+
+    <Fact>
     Public Sub AWrongISeriesPasswordGivesTheProgramsMessage()
         Ticket(5001, 1001, Today, 1, 100)
         BelmeNia.My.MySettings.Default.iSeriesPassword = "WRONG"

@@ -40,7 +40,7 @@ Partial Module Helpers
     ''' </summary>
     Public Function DescEncode(ByVal s As String) As String
         Dim sb As New Text.StringBuilder
-        For Each c As Char In Replace(s, "&", "and")
+        For Each c As Char In s.Replace("&", "and")
             If AscW(c) >= 32 And AscW(c) < 127 Then sb.Append(c)
         Next
         Return sb.ToString
