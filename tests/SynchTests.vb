@@ -50,7 +50,6 @@ Public Class SynchTests
             .VertraxDeliveriesURL = HttpUrl & "/SmartConnect/servlet/extern/getDeliveries?uoid=ACME&selectedDate="
             .EnergyDriver = "7"
             .EnergyTruck = "12"
-            .FirstDay = "1"
         End With
         UI.AnswerMessages()
     End Sub
@@ -92,11 +91,11 @@ Public Class SynchTests
     <Fact>
     Public Sub DownloadCustomersItemsAndTanksFillsTheLocalTables()
         For Each statement In {
-            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSFRNM, CSLSNM, CSAD1, CSCITY, CSSTAT, CSZIP, CSPHON, CSTMCD, CSDSCD, CSACT) VALUES (1001, 'ANDERSON', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '12 Elm Rd', 'Ames', 'IA', '50010', '515-555-0101', '1', '0', '')",
-            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSCITY, CSZIP, CSTMCD, CSDSCD, CSACT) VALUES (1002, 'BERG', 'BERG DAIRY', 'Nevada', '50201', '1', '0', '')",
-            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSZIP, CSTMCD, CSDSCD, CSACT) VALUES (1003, 'CLOSED', 'CLOSED ACCOUNT', '50010', '1', '0', 'I')",
-            "INSERT INTO U4ITMMB2 (IMPROD, IMDESC, IMIMCD, IMDSCD, IMRSCD, IBPROD, IBLC, IBRETL, IBTXCD, IBUM, IBMS6) VALUES ('LP', 'PROPANE', '8', '0', '0', 'LP', 0, 1.899, 'ST', 'GAL', '0')",
-            "INSERT INTO U4ITMMB2 (IMPROD, IMDESC, IMIMCD, IMDSCD, IMRSCD, IBPROD, IBLC, IBRETL, IBTXCD, IBUM, IBMS6) VALUES ('SVC', 'SERVICE CALL', '9', '0', '0', 'SVC', 0, 85, '', 'EA', '0')",
+            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSFRNM, CSLSNM, CSAD1, CSCITY, CSSTAT, CSZIP, CSPHON, CSTMCD, CSACT) VALUES (1001, 'ANDERSON', 'ANDERSON FARMS', 'ERIK', 'ANDERSON', '12 Elm Rd', 'Ames', 'IA', '50010', '515-555-0101', '1', '')",
+            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSCITY, CSZIP, CSTMCD, CSACT) VALUES (1002, 'BERG', 'BERG DAIRY', 'Nevada', '50201', '1', '')",
+            "INSERT INTO U4CSTMR (CSCNO, CSLKNM, CSCONM, CSZIP, CSTMCD, CSACT) VALUES (1003, 'CLOSED', 'CLOSED ACCOUNT', '50010', '1', 'I')",
+            "INSERT INTO U4ITMMB2 (IMPROD, IMDESC, IMIMCD, IBPROD, IBLC, IBRETL, IBTXCD, IBUM) VALUES ('LP', 'PROPANE', 8, 'LP', 0, 1.899, 'ST', 'GAL')",
+            "INSERT INTO U4ITMMB2 (IMPROD, IMDESC, IMIMCD, IBPROD, IBLC, IBRETL, IBTXCD, IBUM) VALUES ('SVC', 'SERVICE CALL', 9, 'SVC', 0, 85, '', 'EA')",
             "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTTKSR, CTTAD1, CTCITY, CTST, CTZIP, CTTKSZ, CTKFC, CTDTNF, CTTANK, CTACT) VALUES (1001, 1, 'HOUSE TANK', 'S-100', '12 Elm Rd', 'Ames', 'IA', '50010', 500, 25, 20260115, 'Y', '')",
             "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTACT) VALUES (1001, 2, 'OLD SHOP TANK', 'I')"}
             Db.Execute(Db.ISeries(), statement)
@@ -333,17 +332,17 @@ Public Class SynchTests
 
     <Fact>
     Public Sub DownloadFuelCallsBringsTheOpenCallsIntoFuelCalls()
-        For Each c In {({1001, 1, 2230, 1}), ({1002, 1, 2245, 7})}
-            Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPSTATUS, LPNAME, LPFUEL, LPDAD1, LPDCITY, LPDSTATE, LPLAT, LPLONG, LPQTY, LPCDATE, LPRDATE, LPSDATE, LPLTDD, LPDRVR, LPSTRUCK, LPOUSR, LPUPR, LPDT1, LPMS2) " &
-                       "VALUES (?, ?, ?, ?, ?, 'ANDERSON FARMS', 'P', '12 Elm Rd', 'Ames', 'IA', 42.03, -93.62, 150, ?, ?, ?, 20261101, 7, 12, 'DISPATCH', 1.899, '0', '0')", c(0), c(1), Day, c(2), c(3), Day, Day, Day)
-            Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTRTSQ, CTCTNO, CTBCNO) VALUES (?, ?, 3, '0', 1001)", c(0), c(1))
+        For Each c In {({1001, 1, 2230, 1, 1001}), ({1002, 1, 2245, 7, 1001}), ({1003, 1, 2300, 1, 0})}
+            Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPSTATUS, LPNAME, LPFUEL, LPDAD1, LPDCITY, LPDSTATE, LPLAT, LPLONG, LPQTY, LPCDATE, LPRDATE, LPSDATE, LPLTDD, LPDRVR, LPSTRUCK, LPOUSR, LPUPR) " &
+                       "VALUES (?, ?, ?, ?, ?, 'ANDERSON FARMS', 'P', '12 Elm Rd', 'Ames', 'IA', 42.03, -93.62, 150, ?, ?, ?, 20261101, 7, 12, 'DISPATCH', 1.899)", c(0), c(1), Day, c(2), c(3), Day, Day, Day)
+            Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTRTSQ, CTBCNO) VALUES (?, ?, 3, ?)", c(0), c(1), c(4))
         Next
         Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
         Dim transfer As New BackgroundTransfer
         transfer.DownloadFuelCalls()
         Assert.Empty(UI.Messages)
-        ' Only the open call comes down; the closed one stays on the server.
-        Assert.Equal("1001|1|" & Day & "|2230|1|ANDERSON FARMS|Ames|150|7|3|ANDERSON (1001)", LocalRows("SELECT fc_account, fc_tank, fc_date, fc_time, fc_status, fc_name, fc_city, fc_quantity, fc_driver, fc_routeSeq, fc_billTo FROM fuel_calls"))
+        ' Only the open calls come down, the one whose tank has no bill-to with none; the closed one stays on the server.
+        Assert.Equal("1001|1|" & Day & "|2230|1|ANDERSON FARMS|Ames|150|7|3|ANDERSON (1001);1003|1|" & Day & "|2300|1|ANDERSON FARMS|Ames|150|7|3|", LocalRows("SELECT fc_account, fc_tank, fc_date, fc_time, fc_status, fc_name, fc_city, fc_quantity, fc_driver, fc_routeSeq, fc_billTo FROM fuel_calls ORDER BY fc_account"))
         Assert.NotEqual("", BelmeNia.My.MySettings.Default.lastCallSynch)
     End Sub
 

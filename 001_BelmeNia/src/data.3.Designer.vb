@@ -1152,7 +1152,7 @@ Partial Public Class data
             Me.Columns.Add("fc_bigComment", GetType(String))
             Me.Columns.Add("fc_percentfull", GetType(Integer))
             Me.Columns.Add("fc_overrideCOD", GetType(String))
-            Me.Columns.Add("fc_billTo", GetType(String))
+            Me.Columns.Add("fc_billTo", GetType(String)).DefaultValue = ""
             Me.Columns.Add("fc_routeSeq", GetType(Integer))
             Me.Columns.Add("fc_newCall", GetType(String))
             Me.Columns.Add("fc_upr", GetType(Double))

@@ -388,7 +388,7 @@ CREATE TABLE fuel_calls (
   fc_bigComment TEXT,
   fc_percentfull INT,
   fc_overrideCOD TEXT,
-  fc_billTo TEXT,
+  fc_billTo TEXT DEFAULT '',
   fc_routeSeq INT,
   fc_newCall TEXT,
   fc_upr DOUBLE,
