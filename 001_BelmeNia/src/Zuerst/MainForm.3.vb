@@ -623,7 +623,7 @@ Partial Public Class MainForm
 
         ' TLS 1.2
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-        Dim CheckVersionAPI As WebRequest = WebRequest.Create("https://server.example:10090/edgev81/prod/pub/apc.php?package=gui&type=version")
+        Dim CheckVersionAPI As WebRequest = WebRequest.Create(My.Settings.UpdateServer & "/edgev81/prod/pub/apc.php?package=gui&type=version")
 
         Dim VersionCheck As New CheckVersion
         Dim CheckVersionResponse As WebResponse
@@ -668,7 +668,7 @@ Partial Public Class MainForm
 
           'Updates found, update now?
           If MessageBox.Show("Updates are available for BelmeNia." & vbCrLf & "Would you like to download these updates now?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            System.Diagnostics.Process.Start(String.Format("{0}\Update.exe", My.Application.Info.DirectoryPath))
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "Update.exe"))
             UpdateExecuted = True
           End If
         End If
