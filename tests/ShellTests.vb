@@ -8,7 +8,7 @@ Imports BelmeNia
 Public Class XMLServiceStandIn
     Implements IDisposable
 
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath, "shell-tests-" & Process.GetCurrentProcess.Id)
+    Public Shared ReadOnly folder As String = Path.Combine(Path.GetTempPath, "shell-tests-" & Process.GetCurrentProcess.Id)
     Private ReadOnly standIn As Process
     Public Shared Url As String
     ''' <summary>A port nothing answers on: the service down.</summary>
@@ -330,5 +330,50 @@ Public Class ShellTests
         Assert.Equal("Closing in 29 seconds...", countdown)
         Assert.False(main.Visible)
     End Sub
+
+    <Fact>
+    Public Sub TheStartAsksToUpdateOnlyWhenTheServerHoldsANewerBuildAndYesStartsTheUpdater()
+        ' The server's gui build is the highest version of the files in its GUI/_release: the updater's 1.0.
+        Dim release = Path.Combine(XMLServiceStandIn.folder, "GUI", "_release")
+        Directory.CreateDirectory(release)
+        File.Copy(Path.Combine(Folder, "Update.exe"), Path.Combine(release, "Update.exe"), True)
+        Dim server = New Uri(XMLServiceStandIn.Url).GetLeftPart(UriPartial.Authority)
+        BelmeNia.My.MySettings.Default.UpdateServer = server
+        BelmeNia.My.MySettings.Default.CheckForUpdates = True
+        Db.Execute(Db.ISeries("server.example"), "UPDATE update_server2 SET us_server = ?", server & "/")
+        ' Mono gives the kernel's version as the OS version, which the check takes for an old Windows;
+        ' the trace it then sends names a second address of this host, which may have one.
+        Dim traced As New Helpers.Settings With {.MigrateDotNet = True}
+        Dim updater = Path.Combine(Folder, "Update.exe")
+        Dim updaters = Function() Process.GetProcesses().Where(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(updater)).ToList
+        Dim installed = InstallGUIVersion("9999.00")
+        Try
+            Start()
+            Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("Updates are available"))
+            main.Close()
+
+            InstallGUIVersion("0.00")
+            UI.AnswerMessages(DialogResult.Yes)
+            Start()
+            Assert.Contains(UI.Messages, Function(m) m.Contains("Updates are available for BelmeNia."))
+            Dim until = Date.Now.AddSeconds(10)
+            Do Until updaters().Any OrElse Date.Now > until
+                UI.Pump(100)
+            Loop
+            UI.Pump(3000)
+            Assert.Single(updaters(), Function(p) Not p.HasExited)
+        Finally
+            InstallGUIVersion(installed)
+            updaters().Where(Function(p) Not p.HasExited).ToList.ForEach(Sub(p) p.Kill())
+        End Try
+    End Sub
+
+    ''' <summary>Sets the gui version the program keeps in the registry, and gives the one it replaces.</summary>
+    Private Shared Function InstallGUIVersion(version As String) As String
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\AldeRia Software, Inc.")
+            InstallGUIVersion = CStr(key.GetValue("CurrentVersionGUI", "1406.00"))
+            key.SetValue("CurrentVersionGUI", version)
+        End Using
+    End Function
 
 End Class
