@@ -314,6 +314,49 @@ Public Class SynchTests
     End Sub
 
     <Fact>
+    Public Sub ATankCheckMadeOnTheScreenIsSent()
+        Dim invoicing As New InvoicingTests()
+        With BelmeNia.My.MySettings.Default
+            .iSeriesUser = "DRIVER"
+            .iSeriesPassword = "SECRET"
+            .iseriesXMLPath = HttpUrl & "/uwebxml/UXMLREQ.PGM"
+            .agvv81 = True
+        End With
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            Dim poll As New Timer With {.Interval = 100}
+            AddHandler poll.Tick, Sub()
+                                      Dim d = Application.OpenForms.OfType(Of LookupAccount).FirstOrDefault
+                                      If d IsNot Nothing AndAlso d.Visible Then
+                                          poll.Stop()
+                                          d.DataGridAccounts.Rows(0).Selected = True
+                                          d.ButtonSelect.PerformClick()
+                                      End If
+                                  End Sub
+            poll.Start()
+            f.ButtonLookupAccount.PerformClick()
+            UI.Pump()
+            f.ComboTranCode.SelectedValue = 1
+            f.TabControl2.SelectedTab = f.UpdatePercentFull
+            UI.Pump()
+            f.ComboPfullAcct.SelectedValue = 1001
+            f.ComboPfullTank.SelectedValue = 1
+            f.TextPfullPercent.Text = "60"
+            f.ButtonUpdatePercentFull.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Equal("T", LocalRows("SELECT id_trantype FROM invoice_detail"))
+        Assert.Equal("", ISeriesRows("SELECT XXINV FROM MIDCOM"))
+        Dim transfer As New BackgroundTransfer
+        transfer.SendTransactions()
+        Assert.Empty(UI.Messages)
+        ' The check's one line: its tank and percent full, with no item, pay type or amount.
+        Assert.Equal("1001|1001|" & Day & "|1|T|1|0.6|||0", ISeriesRows("SELECT XXCNO, XXINV, XXIVDT, XXSEQ, XXTYPE, XXU7SQ, XXU7PC, XXITEM, XXPYTP, XXAMT FROM MIDCOM"))
+        Assert.Equal("0", LocalRows("SELECT ih_modified FROM invoice_header"))
+    End Sub
+
+    <Fact>
     Public Sub AWrongISeriesPasswordGivesTheProgramsMessage()
         Ticket(5001, 1001, Today, 1, 100)
         BelmeNia.My.MySettings.Default.iSeriesPassword = "WRONG"

@@ -343,15 +343,15 @@ Partial Public Class data
             Me.Columns.Add("id_invdate", GetType(Date))
             Me.Columns.Add("id_seq", GetType(Integer))
             Me.Columns.Add("id_PO", GetType(String))
-            Me.Columns.Add("id_amt", GetType(Double))
+            Me.Columns.Add("id_amt", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_billto", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_code", GetType(String))
-            Me.Columns.Add("id_contract", GetType(Integer))
+            Me.Columns.Add("id_contract", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_ctype", GetType(String))
             Me.Columns.Add("id_ddcno", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_desc", GetType(String))
             Me.Columns.Add("id_discdate", GetType(Date))
-            Me.Columns.Add("id_discount", GetType(Integer))
+            Me.Columns.Add("id_discount", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_downpmtitem", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_downpmtunit", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_driver", GetType(Integer))
@@ -359,27 +359,27 @@ Partial Public Class data
             Me.Columns.Add("id_full", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_glloc", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_idate", GetType(Date))
-            Me.Columns.Add("id_item", GetType(String))
+            Me.Columns.Add("id_item", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_lat", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_loc", GetType(Integer))
             Me.Columns.Add("id_long", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_meter", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_moneydown", GetType(Double)).DefaultValue = 0.0
-            Me.Columns.Add("id_paytype", GetType(String))
+            Me.Columns.Add("id_paytype", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_percentfull", GetType(Double))
-            Me.Columns.Add("id_qty", GetType(Double))
+            Me.Columns.Add("id_qty", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_salesgl", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_tank", GetType(Integer))
             Me.Columns.Add("id_tax", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_taxcode", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_tdlodn", GetType(Integer)).DefaultValue = 0
-            Me.Columns.Add("id_term", GetType(Integer))
+            Me.Columns.Add("id_term", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_termcode", GetType(String))
             Me.Columns.Add("id_timestamp", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_trancode", GetType(String))
             Me.Columns.Add("id_transferitem", GetType(String))
             Me.Columns.Add("id_trantype", GetType(String))
-            Me.Columns.Add("id_upr", GetType(Double))
+            Me.Columns.Add("id_upr", GetType(Double)).DefaultValue = 0.0
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("id_invoice"), Me.Columns("id_account"), Me.Columns("id_invdate"), Me.Columns("id_seq")}
         End Sub
     End Class
