@@ -346,8 +346,8 @@ Public Class ShellTests
         Dim traced As New Helpers.Settings With {.MigrateDotNet = True}
         Dim updater = Path.Combine(Folder, "Update.exe")
         Dim updaters = Function() Process.GetProcesses().Where(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(updater)).ToList
-        Dim installed = InstallGUIVersion("9999.00")
         Try
+            InstallGUIVersion("9999.00")
             Start()
             Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("Updates are available"))
             main.Close()
@@ -363,17 +363,16 @@ Public Class ShellTests
             UI.Pump(3000)
             Assert.Single(updaters(), Function(p) Not p.HasExited)
         Finally
-            InstallGUIVersion(installed)
+            InstallGUIVersion(Nothing)
             updaters().Where(Function(p) Not p.HasExited).ToList.ForEach(Sub(p) p.Kill())
         End Try
     End Sub
 
-    ''' <summary>Sets the gui version the program keeps in the registry, and gives the one it replaces.</summary>
-    Private Shared Function InstallGUIVersion(version As String) As String
+    ''' <summary>Sets the gui version the program keeps in the registry; Nothing removes it, and the next start writes its own.</summary>
+    Private Shared Sub InstallGUIVersion(version As String)
         Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\AldeRia Software, Inc.")
-            InstallGUIVersion = CStr(key.GetValue("CurrentVersionGUI", "1406.00"))
-            key.SetValue("CurrentVersionGUI", version)
+            If version Is Nothing Then key.DeleteValue("CurrentVersionGUI", False) Else key.SetValue("CurrentVersionGUI", version)
         End Using
-    End Function
+    End Sub
 
 End Class
