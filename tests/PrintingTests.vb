@@ -114,4 +114,12 @@ Public Class PrintingTests
         Assert.Matches("0\.00 +150\.00 +-150\.00 +NA +NA", text)
     End Sub
 
+    <Fact>
+    Public Sub PageEndOfDayReportKeepsEachItemsColumnsOnOneLine()
+        SaveInvoice()
+        Dim text = Printed(Sub() EnergyHelpers.PrintSEOD(Day.Date, True), "END OF DAY")
+        Assert.Matches("ITEM +PREVIOUS +RECEIVED +UNLOADED +DELIVERED +COMPUTED +ACTUAL +OVER/ ?SHORT", text)
+        Assert.Matches("PROPANE +0\.00 +0\.00 +0\.00 +150\.00 +-150\.00 +NA +NA", text)
+    End Sub
+
 End Class

@@ -56,9 +56,9 @@ Partial Module EnergyHelpers
             document.Add(eoddate.ToShortDateString, fCN10, Brushes.Black, 25, 750, fCN10.GetHeight, jC)
             document.Add(15)
 
-            document.Add("DRIVER", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL)
+            document.Add("DRIVER", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
             document.Add(My.Settings.EnergyDriver, fCN10, Brushes.Black, 125, fCN10.GetHeight, jL, True)
-            document.Add("TRUCK", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL)
+            document.Add("TRUCK", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
             document.Add(My.Settings.EnergyTruck, fCN10, Brushes.Black, 125, fCN10.GetHeight, jL, True)
 
             document.Add(5)
@@ -67,15 +67,15 @@ Partial Module EnergyHelpers
             document.Add(5)
 
             document.Add("DESCRIPTION", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
-            document.Add("ITEM", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL)
+            document.Add("ITEM", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, False)
             ' Number columns are right-aligned at 100-point steps from 175 to 775. The final True
             ' ends the line.
-            document.Add("PREVIOUS", fCN10b, Brushes.Black, 175, fCN10b.GetHeight, jR)
-            document.Add("RECEIVED", fCN10b, Brushes.Black, 275, fCN10b.GetHeight, jR)
-            document.Add("UNLOADED", fCN10b, Brushes.Black, 375, fCN10b.GetHeight, jR)
-            document.Add("DELIVERED", fCN10b, Brushes.Black, 475, fCN10b.GetHeight, jR)
-            document.Add("COMPUTED", fCN10b, Brushes.Black, 575, fCN10b.GetHeight, jR)
-            document.Add("ACTUAL", fCN10b, Brushes.Black, 675, fCN10b.GetHeight, jR)
+            document.Add("PREVIOUS", fCN10b, Brushes.Black, 175, fCN10b.GetHeight, jR, False)
+            document.Add("RECEIVED", fCN10b, Brushes.Black, 275, fCN10b.GetHeight, jR, False)
+            document.Add("UNLOADED", fCN10b, Brushes.Black, 375, fCN10b.GetHeight, jR, False)
+            document.Add("DELIVERED", fCN10b, Brushes.Black, 475, fCN10b.GetHeight, jR, False)
+            document.Add("COMPUTED", fCN10b, Brushes.Black, 575, fCN10b.GetHeight, jR, False)
+            document.Add("ACTUAL", fCN10b, Brushes.Black, 675, fCN10b.GetHeight, jR, False)
             document.Add("OVER/SHORT", fCN10b, Brushes.Black, 775, fCN10b.GetHeight, jR, True)
 
             document.Add(5)
@@ -98,27 +98,27 @@ Partial Module EnergyHelpers
                 document.Add(itemRow.im_desc, fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
                 ' A saved balance row takes precedence over the live figures from EnergyItemInv.
                 If Not balanceRow Is Nothing Then
-                    document.Add(itemNumber, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL)
-                    document.Add(FormatNumber(balanceRow.ie_previous, 2), fCN10, Brushes.Black, 175, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(balanceRow.ie_loaded, 2), fCN10, Brushes.Black, 275, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(balanceRow.ie_unloaded, 2), fCN10, Brushes.Black, 375, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(balanceRow.ie_delivered, 2), fCN10, Brushes.Black, 475, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(balanceRow.ie_computed, 2), fCN10, Brushes.Black, 575, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(balanceRow.ie_actual, 2), fCN10, Brushes.Black, 675, fCN10.GetHeight, jR)
+                    document.Add(itemNumber, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
+                    document.Add(FormatNumber(balanceRow.ie_previous, 2), fCN10, Brushes.Black, 175, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(balanceRow.ie_loaded, 2), fCN10, Brushes.Black, 275, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(balanceRow.ie_unloaded, 2), fCN10, Brushes.Black, 375, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(balanceRow.ie_delivered, 2), fCN10, Brushes.Black, 475, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(balanceRow.ie_computed, 2), fCN10, Brushes.Black, 575, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(balanceRow.ie_actual, 2), fCN10, Brushes.Black, 675, fCN10.GetHeight, jR, False)
                     ' Over/short is actual minus computed. For example, actual 480 and computed
                     ' 500 print -20.00 (short), and actual 510 prints 10.00 (over).
                     document.Add(FormatNumber(balanceRow.ie_actual - balanceRow.ie_computed, 2), fCN10, Brushes.Black, 775, fCN10.GetHeight, jR, True)
                 Else
-                    document.Add(itemNumber, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL)
-                    document.Add(FormatNumber(eii.InvBalance, 2), fCN10, Brushes.Black, 175, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(eii.InvReceived, 2), fCN10, Brushes.Black, 275, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(eii.InvUnloaded, 2), fCN10, Brushes.Black, 375, fCN10.GetHeight, jR)
-                    document.Add(FormatNumber(eii.InvDeliveries, 2), fCN10, Brushes.Black, 475, fCN10.GetHeight, jR)
+                    document.Add(itemNumber, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
+                    document.Add(FormatNumber(eii.InvBalance, 2), fCN10, Brushes.Black, 175, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(eii.InvReceived, 2), fCN10, Brushes.Black, 275, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(eii.InvUnloaded, 2), fCN10, Brushes.Black, 375, fCN10.GetHeight, jR, False)
+                    document.Add(FormatNumber(eii.InvDeliveries, 2), fCN10, Brushes.Black, 475, fCN10.GetHeight, jR, False)
                     ' Computed is previous - delivered - unloaded + received. For example, 1000 -
                     ' 300 - 50 + 200 = 850.00. With no saved row there is no actual count, so
                     ' ACTUAL and OVER/SHORT print NA.
-                    document.Add(FormatNumber(eii.InvBalance - eii.InvDeliveries - eii.InvUnloaded + eii.InvReceived, 2), fCN10, Brushes.Black, 575, fCN10.GetHeight, jR)
-                    document.Add("NA", fCN10, Brushes.Black, 675, fCN10.GetHeight, jR)
+                    document.Add(FormatNumber(eii.InvBalance - eii.InvDeliveries - eii.InvUnloaded + eii.InvReceived, 2), fCN10, Brushes.Black, 575, fCN10.GetHeight, jR, False)
+                    document.Add("NA", fCN10, Brushes.Black, 675, fCN10.GetHeight, jR, False)
                     document.Add("NA", fCN10, Brushes.Black, 775, fCN10.GetHeight, jR, True)
                 End If
                 balanceRow = Nothing
