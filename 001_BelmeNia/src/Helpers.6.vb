@@ -280,8 +280,8 @@ Module Helpers
 
     Public Function UpdatePrinterSettings(ByVal fileName As String)
         Dim UserAppDataPath As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData
-        ' Keeps everything before the company folder name, so the path still ends in a backslash.
-        ' If that name is not in the path, IndexOf returns -1 and Substring throws.
+        ' Keeps everything before the company folder name (the program's Company), so the path
+        ' still ends in a backslash.
         UserAppDataPath = UserAppDataPath.Substring(0, UserAppDataPath.IndexOf("AldeRia Software, Inc"))
         UserAppDataPath += "PDF Writer\Bullzip PDF Printer"
         ' The second argument False overwrites any existing settings.ini. The folder must already
