@@ -43,7 +43,7 @@ Public Class HelpersTests
              "INSERT INTO item_balance (ib_item, ib_loc, ib_taxcode) VALUES ('FET', 1, 'ST')",
              "INSERT INTO item_master (im_item, im_desc) VALUES ('STAX', 'SALES TAX')",
              "INSERT INTO item_master (im_item, im_desc) VALUES ('FET', 'FEDERAL EXCISE')",
-             "INSERT INTO tax_codes (tc_code, tc_loc, tc_type, tc_rate, tc_code0, tc_code1, tc_code2, tc_code3, tc_code4, tc_code5, tc_code6, tc_code7, tc_code8, tc_code9) VALUES ('LPG', 1, 'A', 0, 'ST', 'FEX', '', '', '', '', '', '', '', '')",
+             "INSERT INTO tax_codes (tc_code, tc_loc, tc_type, tc_rate, tc_code0, tc_code1) VALUES ('LPG', 1, 'A', 0, 'ST', 'FEX')",
              "INSERT INTO tax_codes (tc_code, tc_loc, tc_type, tc_rate, tc_item) VALUES ('ST', 1, 'A', 6, 'STAX')",
              "INSERT INTO tax_codes (tc_code, tc_loc, tc_type, tc_rate, tc_item) VALUES ('FEX', 1, 'Q', 0.05, 'FET')",
              "INSERT INTO account_master (am_account, am_taxcode) VALUES (42, 'ST')")
@@ -64,6 +64,7 @@ Public Class HelpersTests
         Assert.Equal(2, lines.Rows.Count)
         Assert.Equal({"STAX", "SALES TAX", "200", "12", "0.06"}, Line(lines.Rows(0)))
         Assert.Equal({"FET", "FEDERAL EXCISE", "100", "5", "0.05"}, Line(lines.Rows(1)))
+        Assert.Empty(UI.Messages)
 
         ' An exempt component adds nothing; the account's own code replaces the item's.
         Assert.Equal(12, New oldTax(code, 100, 200, "FEX").TaxAmount, 6)

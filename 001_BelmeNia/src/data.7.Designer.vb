@@ -1649,9 +1649,11 @@ Partial Public Class data
             End Set
         End Property
 
+        ' A component code left NULL (as the back office's imports leave an unused one) reads as
+        ' empty, which the tax code's readers take for no component.
         Public Property tc_code0() As String
             Get
-                Return CType(GetValue(Me, "tc_code0"), String)
+                Return If(Me.Istc_code0Null, "", CType(Me("tc_code0"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code0") = value
@@ -1660,7 +1662,7 @@ Partial Public Class data
 
         Public Property tc_code1() As String
             Get
-                Return CType(GetValue(Me, "tc_code1"), String)
+                Return If(Me.Istc_code1Null, "", CType(Me("tc_code1"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code1") = value
@@ -1669,7 +1671,7 @@ Partial Public Class data
 
         Public Property tc_code2() As String
             Get
-                Return CType(GetValue(Me, "tc_code2"), String)
+                Return If(Me.Istc_code2Null, "", CType(Me("tc_code2"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code2") = value
@@ -1678,7 +1680,7 @@ Partial Public Class data
 
         Public Property tc_code3() As String
             Get
-                Return CType(GetValue(Me, "tc_code3"), String)
+                Return If(Me.Istc_code3Null, "", CType(Me("tc_code3"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code3") = value
@@ -1687,7 +1689,7 @@ Partial Public Class data
 
         Public Property tc_code4() As String
             Get
-                Return CType(GetValue(Me, "tc_code4"), String)
+                Return If(Me.Istc_code4Null, "", CType(Me("tc_code4"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code4") = value
@@ -1696,7 +1698,7 @@ Partial Public Class data
 
         Public Property tc_code5() As String
             Get
-                Return CType(GetValue(Me, "tc_code5"), String)
+                Return If(Me.Istc_code5Null, "", CType(Me("tc_code5"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code5") = value
@@ -1705,7 +1707,7 @@ Partial Public Class data
 
         Public Property tc_code6() As String
             Get
-                Return CType(GetValue(Me, "tc_code6"), String)
+                Return If(Me.Istc_code6Null, "", CType(Me("tc_code6"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code6") = value
@@ -1714,7 +1716,7 @@ Partial Public Class data
 
         Public Property tc_code7() As String
             Get
-                Return CType(GetValue(Me, "tc_code7"), String)
+                Return If(Me.Istc_code7Null, "", CType(Me("tc_code7"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code7") = value
@@ -1723,7 +1725,7 @@ Partial Public Class data
 
         Public Property tc_code8() As String
             Get
-                Return CType(GetValue(Me, "tc_code8"), String)
+                Return If(Me.Istc_code8Null, "", CType(Me("tc_code8"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code8") = value
@@ -1732,7 +1734,7 @@ Partial Public Class data
 
         Public Property tc_code9() As String
             Get
-                Return CType(GetValue(Me, "tc_code9"), String)
+                Return If(Me.Istc_code9Null, "", CType(Me("tc_code9"), String))
             End Get
             Set(ByVal value As String)
                 Me("tc_code9") = value
