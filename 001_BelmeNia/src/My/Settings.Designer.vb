@@ -2432,7 +2432,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("1")>  _
         Public Property FirstDay() As String
             Get
                 Return CType(Me("FirstDay"),String)
@@ -4023,6 +4023,18 @@ Namespace My
             End Get
             Set
                 Me("truckInInvoiceDetail") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:10090")>  _
+        Public Property UpdateServer() As String
+            Get
+                Return CType(Me("UpdateServer"),String)
+            End Get
+            Set
+                Me("UpdateServer") = value
             End Set
         End Property
         
