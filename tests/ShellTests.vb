@@ -77,8 +77,6 @@ Public Class ShellTests
         s.iseriesXMLPath = XMLServiceStandIn.Url
         s.EnergyDriver = "7"
         Helpers.PublicParms.isConnected = False
-        ' The key the iSeries stand-in's passwords are encrypted with (stubs/iSeries/iseries.sql).
-        Helpers.decryptHash = "<decrypt-key>"
         Answers("KeyCreator") = Sub(f) f.DialogResult = DialogResult.Cancel
         Answers("Login") = Sub(f) LogIn(f, "driver1", "truck1")
         UI.AnswerMessages()

@@ -19,7 +19,7 @@ Partial Module Helpers
     Public UpdateShown As Boolean
     Public NetworkConnected As Boolean
     Public msg As Boolean = False
-    Public decryptHash As String = "YOUR_DECRYPT_HASH"
+    Public decryptHash As String = "<decrypt-key>"
     Public crypt As New RijSimple
     ''' <summary>
     ''' Set to True only after ItemPriceLevels completes without error.
