@@ -270,6 +270,22 @@ Public Class SynchTests
         Assert.Equal(2, transfer.callCount)
     End Sub
 
+    ''' <summary>The screen's account lookup, answered with its first account.</summary>
+    Private Shared Sub PickTheFirstAccount(f As xRemoteInvoicing)
+        Dim poll As New Timer With {.Interval = 100}
+        AddHandler poll.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of LookupAccount).FirstOrDefault
+                                  If d IsNot Nothing AndAlso d.Visible Then
+                                      poll.Stop()
+                                      d.DataGridAccounts.Rows(0).Selected = True
+                                      d.ButtonSelect.PerformClick()
+                                  End If
+                              End Sub
+        poll.Start()
+        f.ButtonLookupAccount.PerformClick()
+        UI.Pump()
+    End Sub
+
     <Fact>
     Public Sub ATicketCompletedOnTheScreenIsSent()
         ' The accounts, items, tax and codes of the invoicing tests, and this run's XML service.
@@ -282,18 +298,7 @@ Public Class SynchTests
         Using f As New xRemoteInvoicing
             f.Show()
             UI.Pump()
-            Dim poll As New Timer With {.Interval = 100}
-            AddHandler poll.Tick, Sub()
-                                      Dim d = Application.OpenForms.OfType(Of LookupAccount).FirstOrDefault
-                                      If d IsNot Nothing AndAlso d.Visible Then
-                                          poll.Stop()
-                                          d.DataGridAccounts.Rows(0).Selected = True
-                                          d.ButtonSelect.PerformClick()
-                                      End If
-                                  End Sub
-            poll.Start()
-            f.ButtonLookupAccount.PerformClick()
-            UI.Pump()
+            PickTheFirstAccount(f)
             f.ComboTranCode.SelectedValue = 1
             f.ComboPayType.SelectedValue = "1"
             f.ComboItem.SelectedValue = "OIL"
@@ -325,18 +330,7 @@ Public Class SynchTests
         Using f As New xRemoteInvoicing
             f.Show()
             UI.Pump()
-            Dim poll As New Timer With {.Interval = 100}
-            AddHandler poll.Tick, Sub()
-                                      Dim d = Application.OpenForms.OfType(Of LookupAccount).FirstOrDefault
-                                      If d IsNot Nothing AndAlso d.Visible Then
-                                          poll.Stop()
-                                          d.DataGridAccounts.Rows(0).Selected = True
-                                          d.ButtonSelect.PerformClick()
-                                      End If
-                                  End Sub
-            poll.Start()
-            f.ButtonLookupAccount.PerformClick()
-            UI.Pump()
+            PickTheFirstAccount(f)
             f.ComboTranCode.SelectedValue = 1
             f.TabControl2.SelectedTab = f.UpdatePercentFull
             UI.Pump()
