@@ -464,22 +464,17 @@ Public Class SynchTests
     End Sub
 
     ''' <summary>The rows of a query on the iSeries stand-in, fields joined by "|" and rows by ";".</summary>
-    Private Shared Function ISeriesRows(sql As String, ParamArray values() As Object) As String
-        Return Rows(Db.ISeries(), sql, values)
+    Private Shared Function ISeriesRows(sql As String) As String
+        Return Rows(Db.ISeries(), sql)
     End Function
 
-    Private Shared Function LocalRows(sql As String, ParamArray values() As Object) As String
-        Return Rows(Db.Local, sql, values)
+    Private Shared Function LocalRows(sql As String) As String
+        Return Rows(Db.Local, sql)
     End Function
 
-    Private Shared Function Rows(connection As String, sql As String, values() As Object) As String
+    Private Shared Function Rows(connection As String, sql As String) As String
         Using conn = Db.Open(connection), cmd = conn.CreateCommand()
             cmd.CommandText = sql
-            For Each v In values
-                Dim p = cmd.CreateParameter()
-                p.Value = v
-                cmd.Parameters.Add(p)
-            Next
             Dim found As New List(Of String)
             Using r = cmd.ExecuteReader()
                 Do While r.Read()
