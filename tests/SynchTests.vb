@@ -42,16 +42,23 @@ Public Class SynchTests
         For Each setting As Configuration.SettingsProperty In BelmeNia.My.MySettings.Default.Properties
             BelmeNia.My.MySettings.Default(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
         Next
+        UseTheXmlService()
         With BelmeNia.My.MySettings.Default
             .iSeriesLib = "COADATA"
-            .iSeriesUser = "DRIVER"
-            .iSeriesPassword = "SECRET"
-            .iseriesXMLPath = HttpUrl & "/uwebxml/UXMLREQ.PGM"
             .VertraxDeliveriesURL = HttpUrl & "/SmartConnect/servlet/extern/getDeliveries?uoid=ACME&selectedDate="
             .EnergyDriver = "7"
             .EnergyTruck = "12"
         End With
         UI.AnswerMessages()
+    End Sub
+
+    ''' <summary>Points the settings at this run's XML service, signed in as DRIVER.</summary>
+    Private Shared Sub UseTheXmlService()
+        With BelmeNia.My.MySettings.Default
+            .iSeriesUser = "DRIVER"
+            .iSeriesPassword = "SECRET"
+            .iseriesXMLPath = HttpUrl & "/uwebxml/UXMLREQ.PGM"
+        End With
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -290,11 +297,7 @@ Public Class SynchTests
     Public Sub ATicketCompletedOnTheScreenIsSent()
         ' The accounts, items, tax and codes of the invoicing tests, and this run's XML service.
         Dim invoicing As New InvoicingTests()
-        With BelmeNia.My.MySettings.Default
-            .iSeriesUser = "DRIVER"
-            .iSeriesPassword = "SECRET"
-            .iseriesXMLPath = HttpUrl & "/uwebxml/UXMLREQ.PGM"
-        End With
+        UseTheXmlService()
         Using f As New xRemoteInvoicing
             f.Show()
             UI.Pump()
@@ -321,12 +324,8 @@ Public Class SynchTests
     <Fact>
     Public Sub ATankCheckMadeOnTheScreenIsSent()
         Dim invoicing As New InvoicingTests()
-        With BelmeNia.My.MySettings.Default
-            .iSeriesUser = "DRIVER"
-            .iSeriesPassword = "SECRET"
-            .iseriesXMLPath = HttpUrl & "/uwebxml/UXMLREQ.PGM"
-            .agvv81 = True
-        End With
+        UseTheXmlService()
+        BelmeNia.My.MySettings.Default.agvv81 = True
         Using f As New xRemoteInvoicing
             f.Show()
             UI.Pump()
