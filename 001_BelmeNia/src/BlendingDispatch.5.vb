@@ -151,24 +151,7 @@ Partial Public Class BlendingDispatch
     ''' does: one U6BLDSP row of that status for each order.
     ''' </summary>
     Private Sub MarkAsBlendedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MarkAsBlendedToolStripMenuItem.Click
-        Dim oConn As New oConn
-        oConn.Open()
-        For Each row As DataGridViewRow In DataGridBlends.SelectedRows
-            Try
-                For Each statement In {"DELETE FROM U6BLDSP WHERE BDCNO = ? AND BDORDR = ? AND BDSTAT = 1", "INSERT INTO U6BLDSP (BDCNO,BDORDR,BDSTAT) VALUES(?,?,1)"}
-                    Using todoCmd As New OleDbCommand(statement, oConn.Connection)
-                        todoCmd.Parameters.Add("BDCNO", OleDbType.BigInt).Value = row.Cells("bd_account").Value
-                        todoCmd.Parameters.Add("BDORDR", OleDbType.BigInt).Value = row.Cells("bd_order").Value
-                        todoCmd.ExecuteNonQuery()
-                    End Using
-                Next
-            Catch ex As Exception
-                Helpers.ShowEx(ex, False, Nothing)
-            End Try
-        Next
-        oConn.Close()
-        oConn.Dispose()
-        LoadBlends(ComboCreated.SelectedIndex, ComboStatus.SelectedIndex, ComboBlendType.SelectedIndex)
+        ForEachSelectedOrder("DELETE FROM U6BLDSP WHERE BDCNO = ? AND BDORDR = ? AND BDSTAT = 1", "INSERT INTO U6BLDSP (BDCNO,BDORDR,BDSTAT) VALUES(?,?,1)")
     End Sub
 
     ''' <summary>
@@ -178,12 +161,20 @@ Partial Public Class BlendingDispatch
     Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
         If DataGridBlends.SelectedRows.Count = 0 Then Exit Sub
         If MessageBox.Show(String.Format("Delete the {0} selected order(s)?", DataGridBlends.SelectedRows.Count), My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        ForEachSelectedOrder("DELETE FROM U6BLDSP WHERE BDCNO = ? AND BDORDR = ?", "DELETE FROM U6FRMXCMT WHERE CMCNO = ? AND CMORDR = ?",
+                             "DELETE FROM U6FRMXD WHERE MDCNO = ? AND MDORDR = ?", "DELETE FROM U6FRMXH WHERE MHCNO = ? AND MHORDR = ?")
+    End Sub
+
+    ''' <summary>
+    ''' Runs the statements in turn with the account and order of each selected row, a failure
+    ''' shown and the next row taken, then reloads the list.
+    ''' </summary>
+    Private Sub ForEachSelectedOrder(ParamArray statements() As String)
         Dim oConn As New oConn
         oConn.Open()
         For Each row As DataGridViewRow In DataGridBlends.SelectedRows
             Try
-                For Each statement In {"DELETE FROM U6BLDSP WHERE BDCNO = ? AND BDORDR = ?", "DELETE FROM U6FRMXCMT WHERE CMCNO = ? AND CMORDR = ?",
-                                 "DELETE FROM U6FRMXD WHERE MDCNO = ? AND MDORDR = ?", "DELETE FROM U6FRMXH WHERE MHCNO = ? AND MHORDR = ?"}
+                For Each statement In statements
                     Using todoCmd As New OleDbCommand(statement, oConn.Connection)
                         todoCmd.Parameters.Add("CNO", OleDbType.BigInt).Value = row.Cells("bd_account").Value
                         todoCmd.Parameters.Add("ORDR", OleDbType.BigInt).Value = row.Cells("bd_order").Value
