@@ -99,7 +99,7 @@ Partial Public Class BlendingDispatch
                 ba.Update(m)
 
                 bd.Delete_Blend_Account(blend(i), acct(i))
-                bd.Fill_Blend_Account(d, blend(i), acct(i))
+                d.Clear()
                 Using command As New OleDbCommand("SELECT MDSEQ, MDITM, MDQTY, MDUNIT, MDAMT, MDRCDE FROM U6FRMXD WHERE MDCNO = ? AND MDORDR = ? ORDER BY MDSEQ", c_Conn.Connection)
                     command.Parameters.Add("MDCNO", OleDbType.BigInt).Value = acct(i)
                     command.Parameters.Add("MDORDR", OleDbType.BigInt).Value = blend(i)
