@@ -25,9 +25,10 @@ Public Module AgronomyHelpers
             Dim uc As New UnitConversion
             Try
                 ba.Fill(m)
-                If m.Select("bm_modified = 1").Length = 0 Then Exit Sub
+                Dim modified() As DataRow = m.Select("bm_modified = 1")
+                If modified.Length = 0 Then Exit Sub
                 c_Conn.Open()
-                For Each mr As data.blend_masterRow In m.Select("bm_modified = 1")
+                For Each mr As data.blend_masterRow In modified
                     bd.Fill_Blend_Account(d, mr.bm_bid, mr.bm_account)
                     For Each statement In {"DELETE FROM U6FRMXD WHERE MDCNO = ? AND MDORDR = ?", "DELETE FROM U6FRMXCMT WHERE CMCNO = ? AND CMORDR = ?",
                                      "DELETE FROM U6FRMXH WHERE MHCNO = ? AND MHORDR = ?"}
