@@ -212,12 +212,7 @@ Partial Public Class FuelCall
                 body.AppendLine(My.Settings.CoPhone)
             End If
             mail.Body = body.ToString
-            Using smtp As New SmtpClient(My.Settings.EnergySMTPServer, If(My.Settings.EnergySMTPPort <> 0, My.Settings.EnergySMTPPort, 25))
-                smtp.Credentials = New NetworkCredential(My.Settings.EnergySMTPUsername, My.Settings.EnergySMTPPassword)
-                smtp.EnableSsl = My.Settings.EnergySMTPSSL
-                If smtp.EnableSsl Then ServicePointManager.ServerCertificateValidationCallback = AddressOf RemoteCertificateValidationCallback
-                smtp.Send(mail)
-            End Using
+            SendEmail(mail)
             mail.Dispose()
         Catch ex As Exception
             ShowEx(ex, False, Nothing)

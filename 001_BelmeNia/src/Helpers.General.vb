@@ -253,12 +253,7 @@ Partial Module Helpers
             If invoice <> 0 Then mail.Body &= String.Format("{0}Invoice # {1}", vbCrLf, invoice)
             mail.Body &= String.Format("{0}{0}{1}{0}{2}", vbCrLf, My.Settings.CoName, My.Settings.CoPhone)
             If attachment <> Nothing AndAlso File.Exists(attachment) Then mail.Attachments.Add(New Attachment(attachment))
-            Using smtp As New SmtpClient(My.Settings.EnergySMTPServer, If(My.Settings.EnergySMTPPort <> 0, My.Settings.EnergySMTPPort, 25))
-                smtp.Credentials = New NetworkCredential(My.Settings.EnergySMTPUsername, My.Settings.EnergySMTPPassword)
-                smtp.EnableSsl = My.Settings.EnergySMTPSSL
-                If smtp.EnableSsl Then ServicePointManager.ServerCertificateValidationCallback = AddressOf RemoteCertificateValidationCallback
-                smtp.Send(mail)
-            End Using
+            SendEmail(mail)
         End Using
     End Sub
 
