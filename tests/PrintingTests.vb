@@ -68,16 +68,6 @@ Public Class PrintingTests
         Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
     End Function
 
-    ''' <summary>Runs a program and gives what it writes, or Nothing when it fails.</summary>
-    Private Shared Function Run(program As String, ParamArray args() As String) As String
-        Dim line = String.Join(" ", args.Select(Function(a) """" & a & """"))
-        Using p = Process.Start(New ProcessStartInfo(program, line) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-            Dim text = p.StandardOutput.ReadToEnd
-            p.WaitForExit()
-            Return If(p.ExitCode = 0, text, Nothing)
-        End Using
-    End Function
-
     <Fact>
     Public Sub DeliveryTicketPrintsItsLinesAndTotals()
         SaveInvoice()

@@ -333,37 +333,6 @@ Public Class TanksTests
         f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs print and gives the text, read back with tesseract, of the new PDF in the printer
-    ''' stand-in's folder (~/PDF) that shows mark; other prints may land there too.
-    ''' </summary>
-    Private Shared Function Printed(print As Action, mark As String) As String
-        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Directory.CreateDirectory(folder)
-        Dim seen As New HashSet(Of String)(Directory.GetFiles(folder, "*.pdf"))
-        print()
-        Dim until As Date = Now.AddSeconds(30)
-        Do While Now < until
-            Threading.Thread.Sleep(500)
-            For Each pdf In Directory.GetFiles(folder, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
-                seen.Add(pdf)
-                Dim page As String = Path.Combine(Path.GetTempPath, "belmenia-tanks")
-                Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
-                Dim text As String = Run("tesseract", page & ".png", "-", "--psm", "6")
-                If text.Contains(mark) Then Return text
-            Next
-        Loop
-        Throw New Xunit.Sdk.XunitException("No PDF showing " & mark & " came out of the printer.")
-    End Function
-
-    Private Shared Function Run(program As String, ParamArray args() As String) As String
-        Using p = Process.Start(New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-            Dim text As String = p.StandardOutput.ReadToEnd
-            p.WaitForExit()
-            Return If(p.ExitCode = 0, text, Nothing)
-        End Using
-    End Function
-
     ''' <summary>Runs act on the dialog of type T once it shows, from within its modal loop.</summary>
     Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T))
         Dim poll As New Timer With {.Interval = 100}

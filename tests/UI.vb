@@ -63,7 +63,8 @@ Public Module UI
         Throw New Xunit.Sdk.XunitException("No PDF showing " & String.Join(", ", marks) & " came out of the printer.")
     End Function
 
-    Private Function Run(program As String, ParamArray args() As String) As String
+    ''' <summary>Runs a program and gives what it writes, or Nothing when it fails.</summary>
+    Public Function Run(program As String, ParamArray args() As String) As String
         Using p = Process.Start(New ProcessStartInfo(program, String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
             Dim text As String = p.StandardOutput.ReadToEnd
             p.WaitForExit()
