@@ -97,17 +97,26 @@ Namespace Global.System.Data.OleDb
             If create AndAlso Not (made AndAlso IO.File.Exists(script)) Then
                 Throw New OleDbException(String.Format("Could not find file '{0}'.", file))
             End If
+            If create Then
+                ' The file is made whole beside its place and then moved in, so that no other
+                ' connection meets it half made; the first one moved in stays.
+                Dim making = file & "." & Guid.NewGuid.ToString("N")
+                Using maker As New SqliteConnection("Data Source=" & making), cmd = maker.CreateCommand()
+                    maker.Open()
+                    cmd.CommandText = IO.File.ReadAllText(script)
+                    cmd.ExecuteNonQuery()
+                End Using
+                Try
+                    IO.File.Move(making, file)
+                Catch ex As IOException
+                    IO.File.Delete(making)
+                End Try
+            End If
             ' With a write-ahead log a reader left open does not hold off another connection's
             ' writes, as neither engine does.
             Inner = New SqliteConnection("Data Source=" & file & ";Journal Mode=WAL")
             Inner.Open()
             LibraryList = Nothing
-            If create Then
-                Using cmd = Inner.CreateCommand()
-                    cmd.CommandText = IO.File.ReadAllText(script)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End If
         End Sub
 
         Public Overrides Sub Close()
