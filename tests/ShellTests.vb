@@ -197,6 +197,14 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub ForceISeriesReauthenticationAsksForTheLoginAgain()
+        Start()
+        Click("ForceISeriesReauthenticationToolStripMenuItem_Click")
+
+        Assert.Equal(2, Seen.Where(Function(s) s = "Login").Count)
+    End Sub
+
+    <Fact>
     Public Sub AboutListsTheProgramsAssemblies()
         Dim files As New List(Of String)
         Answers("About") = Sub(f)
@@ -339,9 +347,6 @@ Public Class ShellTests
         BelmeNia.My.MySettings.Default.UpdateServer = server
         BelmeNia.My.MySettings.Default.CheckForUpdates = True
         Db.Execute(Db.ISeries("server.example"), "UPDATE update_server2 SET us_server = ?", server & "/")
-        ' Mono gives the kernel's version as the OS version, which the check takes for an old Windows;
-        ' the trace it then sends names a second address of this host, which may have one.
-        Dim traced As New Helpers.Settings With {.MigrateDotNet = True}
         Dim updater = Path.Combine(Folder, "Update.exe")
         Dim updaters = Function() Process.GetProcesses().Where(Function(p) File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(updater)).ToList
         Try
@@ -351,6 +356,9 @@ Public Class ShellTests
             main.Close()
 
             InstallGUIVersion("0.00")
+            ' Mono gives the kernel's version as the OS version, which the check takes for an old
+            ' Windows: from the default settings it first traces this host's address, of which it may have one.
+            Dim fresh As New Helpers.Settings With {.MigrateDotNet = False}
             UI.AnswerMessages(DialogResult.Yes)
             Start()
             Assert.Contains(UI.Messages, Function(m) m.Contains("Updates are available for BelmeNia."))

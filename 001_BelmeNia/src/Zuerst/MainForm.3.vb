@@ -659,7 +659,7 @@ Partial Public Class MainForm
             If Settings.MigrateDotNet = False Then
               Dim HostName As String = Dns.GetHostName()
               Dim IPEntry As IPHostEntry = Dns.GetHostEntry(HostName)
-              Dim IPAddress As String = IPEntry.AddressList(1).ToString()
+              Dim IPAddress As String = IPEntry.AddressList(0).ToString()
 
               Err.TraceOS("CompanyName: " & Settings.CoAddressLine1 & ";ComputerName: " & My.Computer.Name & ";SystemName: " & Settings.RequestAddress & ";DataLibrary: " & Settings.RequestLibrary.ToUpper & ";XMLPath: " & Settings.RequestXMLPost & ";WindowsOS: " & My.Computer.Info.OSFullName & ";InternalIP: " & IPAddress, Settings.SupportEmailAddress, Settings.SupportEmailPassword)
               Settings.MigrateDotNet = True
@@ -682,7 +682,7 @@ Partial Public Class MainForm
             If Settings.MigrateDotNet = False Then
               Dim HostName As String = Dns.GetHostName()
               Dim IPEntry As IPHostEntry = Dns.GetHostEntry(HostName)
-              Dim IPAddress As String = IPEntry.AddressList(1).ToString()
+              Dim IPAddress As String = IPEntry.AddressList(0).ToString()
 
               Err.TraceOS("CompanyName: " & Settings.CoAddressLine1 & ";ComputerName: " & My.Computer.Name & ";SystemName: " & Settings.RequestAddress & ";DataLibrary: " & Settings.RequestLibrary.ToUpper & ";XMLPath: " & Settings.RequestXMLPost & ";WindowsOS: " & My.Computer.Info.OSFullName & ";InternalIP: " & IPAddress, Settings.SupportEmailAddress, Settings.SupportEmailPassword)
               Settings.MigrateDotNet = True
