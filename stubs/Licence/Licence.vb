@@ -40,8 +40,15 @@ Partial Module Helpers
             End Get
         End Property
 
+        ''' <summary>
+        ''' Makes the licence's registry key. Where the machine's keys can't be written it makes none,
+        ''' and the licence stays unregistered all the same.
+        ''' </summary>
         Public Sub CreateSubKey()
-            My.Computer.Registry.LocalMachine.CreateSubKey(KeyPath).Close()
+            Try
+                My.Computer.Registry.LocalMachine.CreateSubKey(KeyPath).Close()
+            Catch ex As Exception
+            End Try
         End Sub
 
         ''' <summary>
