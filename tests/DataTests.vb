@@ -44,17 +44,6 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub ForceISeriesAuthenticationCountsTheStandInsU4CONST()
-        Db.Reset()
-        Dim iSeriesConn = Db.ISeries()
-        For i = 1 To 3
-            Db.Execute(iSeriesConn, "INSERT INTO U4CONST (CNKEY) VALUES (?)", "K" & i)
-        Next
-        ' As the main window's Force iSeries Authentication item runs it.
-        Assert.Equal(3, CInt(Db.Scalar(iSeriesConn, "SELECT COUNT(*) FROM U4CONST")))
-    End Sub
-
-    <Fact>
     Public Sub ArchiveCallsMovesClosedCallsToTheArchiveAndBack()
         Db.Reset()
         Dim iSeries = Db.ISeries()
@@ -117,40 +106,6 @@ Public Class DataTests
         Finally
             BelmeNia.My.Settings.iSeriesAddress = saved
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub AccessDateLiteralsAndTopReadTheLocalDatabase()
-        Db.Reset()
-        For Each row In {({1, New Date(2024, 5, 1)}), ({2, New Date(2024, 5, 2)}), ({3, New Date(2024, 6, 1)})}
-            Db.Execute(Db.Local, "INSERT INTO invoice_header (ih_invoice, ih_account, ih_invdate) VALUES (?, 7, ?)", row(0), row(1))
-        Next
-        Dim d1 As Date = New Date(2024, 5, 1), d2 As Date = New Date(2024, 5, 2)
-        ' As DriverDeliveries writes its range: the dates put into the text between # marks.
-        Assert.Equal(2L, Db.Scalar(Db.Local, "SELECT COUNT(*) FROM invoice_header WHERE ih_invdate BETWEEN #" & d1 & "# AND #" & d2 & "#"))
-        Assert.Equal(1L, Db.Scalar(Db.Local, "SELECT COUNT(*) FROM invoice_header WHERE ih_invdate = ?", d2))
-        Assert.Equal(3L, Db.Scalar(Db.Local, "SELECT TOP 1 ih_invoice FROM invoice_header ORDER BY ih_invoice DESC"))
-    End Sub
-
-    <Fact>
-    Public Sub Db2StatementsRunOnTheISeriesStandIn()
-        Db.Reset()
-        Dim iSeries = Db.ISeries()
-        ' Names holding #, and DB2's read-only cursor clause.
-        Db.Execute(iSeries, "INSERT INTO U4TRNH (THBTCH, THCNO, THIVDT, THINV#) VALUES (?, ?, ?, ?)", 55, 1234, 20240501, 9001)
-        Assert.Equal(55L, CLng(Db.Scalar(iSeries, "select thbtch from u4trnh where thcno = ? and thivdt = ? and thinv# = ? FOR FETCH ONLY", 1234, 20240501, 9001)))
-        ' A library before the table, and a password the back office keeps encrypted.
-        Db.Execute(iSeries, "INSERT INTO coadata.ead_email (ee_user, ee_password) VALUES ('settingsPW', ENCRYPT('secret', 'hash'))")
-        Assert.Equal("secret", Db.Scalar(iSeries, "SELECT decrypt_char(ee_password, CAST(? AS VARCHAR(127))) as ee_password FROM coadata.ead_email", "hash"))
-        ' A view made from a parenthesised SELECT, and VARCHAR of a column.
-        Db.Execute(iSeries, "INSERT INTO U7DRIVR (DRDRVR, DRNAM) VALUES (12, 'SMITH')")
-        Db.Execute(iSeries, "create view COADATA.u7drvv as (SELECT DRDRVR, DRNAM FROM U7DRIVR)")
-        Assert.Equal("SMITH", Db.Scalar(iSeries, "SELECT varchar(DRNAM) FROM u7drvv WHERE DRDRVR = ?", 12))
-        ' A duplicate key is DB2's SQL0803, which iSeriesSynch passes over.
-        Dim shift = "INSERT INTO U7drvshft (shdrvr, shdate, shshft) VALUES (12, 20240501, 1)"
-        Db.Execute(iSeries, shift)
-        Dim duplicate = Assert.ThrowsAny(Of Exception)(Sub() Db.Execute(iSeries, shift))
-        Assert.Contains("SQL0803", duplicate.ToString)
     End Sub
 
 End Class

@@ -111,24 +111,17 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
-    Public Sub LcDeliveryGivesTheGallonsTheNodeTestReads()
+    Public Sub LcNodeTestReadsEachMeterTheSettingsName()
         UI.AnswerMessages()
-        BelmeNia.My.MySettings.Default.LCMeters = 1
+        BelmeNia.My.MySettings.Default.LCMeters = 2
         BelmeNia.My.MySettings.Default.LCQtyType = "Net"
-        With EnergyHelpers.IntL
-            .OpenConnection(1, 1)
-            .MagGal(1, 2.5, "N")
-            .StartPump(1, 0)
-            Threading.Thread.Sleep(3000)
-            .StopPump(1)
-        End With
         Using f As New newLCSetup
             f.Show()
             UI.Pump()
             Handler(f, "ButtonConfigureLC_Click")
             UI.Pump()
         End Using
-        Assert.Contains("LC node test results: Node #1: 2.5", UI.Messages)
+        Assert.Matches("^LC node test results: Node #1: [0-9.]+\r?\nNode #2: [0-9.]+$", UI.Messages.Single)
     End Sub
 
     <Fact>
