@@ -337,6 +337,7 @@ Public Class DispatchTests
                                             End Sub)
             f.UploadMapsToolStripMenuItem.PerformClick()
             Check()
+            Assert.True(f.Enabled)
         End Using
         Assert.Empty(Said())
         Assert.Equal("12|1|route_12.pdf|7", Fields("SELECT DMDRVR, DMSEQ, DMFNAME, LENGTH(DMFILE) FROM U7DRVMAPS"))

@@ -24,7 +24,7 @@ Public Class DriverDeliveryMaps
 
     Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
 
-        Dispose()
+        Close()
 
     End Sub
     Private Sub ButtonDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDelete.Click
