@@ -308,6 +308,8 @@ Public Class DispatchTests
     Public Sub DriverStartsAreKeptForTheDriver()
         Using f = OpenBoard()
             OnDialog(Of DriverStarts)(Sub(d)
+                                          Pick(d.ComboDriver, "12")
+                                          Assert.Equal({"1 43.05 -89.35 YARD"}, d.DataGridDStarts.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", Enumerable.Range(1, 4).Select(Function(c) r.Cells(c).FormattedValue))))
                                           Pick(d.ComboDriver, "14")
                                           d.ST.Rows.Add("14", 43.5, -89.9, "SHOP", "1")
                                           d.ST.Rows.Add("14", 43.6, -89.8, "HOME", "2")

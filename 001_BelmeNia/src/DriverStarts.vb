@@ -36,6 +36,9 @@ Public Class DriverStarts
                 End If
                 Command.Prepare()
                 Dim DR As OleDbDataReader = Command.ExecuteReader
+                ' The grid's new row stays out while the table is refilled: under Mono the grid
+                ' would step onto it as the first row comes and show that row as a blank new one.
+                DataGridDStarts.AllowUserToAddRows = False
                 ' Clearing first keeps the previous driver's rows from showing or being saved
                 ' under this driver.
                 ST.Rows.Clear()
@@ -46,6 +49,7 @@ Public Class DriverStarts
                         ST.Rows.Add(DR("drvr"), DR("lat"), DR("lng"), DR("description"), DR("Seq"))
                     Loop
                 End If
+                DataGridDStarts.AllowUserToAddRows = True
             End If
         Catch ex As Exception
             Helpers.ShowEx(ex, False, Nothing)
