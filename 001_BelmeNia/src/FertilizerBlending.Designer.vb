@@ -3004,6 +3004,10 @@ Partial Class FertilizerBlending
         Me.GroupBox1.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        ' The screen binds its lists in a BindingContext of its own. Under Mono an MDI child takes
+        ' the main window's, and once that one is made (the screen opened before), the grids take it
+        ' unannounced and the lists on the tabs are never bound: they stayed empty.
+        Me.BindingContext = New System.Windows.Forms.BindingContext()
 
     End Sub
 
