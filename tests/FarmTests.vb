@@ -58,6 +58,8 @@ Public Class FarmTests
 
     <Fact>
     Public Sub ANewPlanTakesItsNeedsFromCropSoilAndYieldLessTheCreditsAndSavesAsTheNextPlan()
+        ' A second formula: the plan opens with the first chosen, the one its blend is made from.
+        Db.Execute(Db.Local, "INSERT INTO formula_master (fm_formula, fm_desc, fm_liquid) VALUES (2, 'LIQUID NPK', 1)")
         UI.AnswerMessages()
         Using f As New FarmPlanning
             f.Account = 2001

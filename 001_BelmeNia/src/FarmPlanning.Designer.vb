@@ -66,7 +66,7 @@ Partial Class FarmPlanning
         Me.TextKAC = New System.Windows.Forms.TextBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Label20 = New System.Windows.Forms.Label()
-        Me.ComboFormula = New System.Windows.Forms.ComboBox()
+        Me.ComboFormula = New xRemoteInvoicing.BoundComboBox()
         Me.ComboLD = New System.Windows.Forms.ComboBox()
         Me.ComboBlended = New System.Windows.Forms.ComboBox()
         Me.Label21 = New System.Windows.Forms.Label()
