@@ -383,15 +383,17 @@ Public Class SynchTests
     End Sub
 
     <Fact>
-    Public Sub AVertraxImportMakesTicketsOfTheDaysDeliveries()
+    Public Sub AVertraxImportMakesTicketsOfTheDaysDeliveriesThatAreSent()
         Dim day = Today.AddDays(-1)
         Dim listing = Path.Combine(HttpFolder, "vertrax", "ACME", day.ToString("yyyyMMdd") & ".xml")
         Directory.CreateDirectory(Path.GetDirectoryName(listing))
-        File.WriteAllText(listing, "<DELIVERIES><DELIVERY><TICKET_ID>9001</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
+        ' Two tickets: 9001 of the day, and 9002, which ended the day before.
+        Dim delivery = Function(ticket As Integer, ended As Date) "<DELIVERY><TICKET_ID>" & ticket & "</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
                           "<DRIVER_HOST_ID>7</DRIVER_HOST_ID><TRUCK_HOST_ID>TRK12</TRUCK_HOST_ID><PRODUCT_HOST_ID>LP</PRODUCT_HOST_ID><NET_GALLONS>150.5</NET_GALLONS>" &
                           "<PRICE_USED>2.399</PRICE_USED><SALES_TAX>0</SALES_TAX><DELIVERY_TOTAL>366.05</DELIVERY_TOTAL><DISCOUNT_CODE>0</DISCOUNT_CODE><PERCENTAFTER>80</PERCENTAFTER>" &
-                          "<DELIVERY_END_DATETIME>" & day.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME><DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC>" &
-                          "<DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total></DELIVERY></DELIVERIES>")
+                          "<DELIVERY_END_DATETIME>" & ended.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME><DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC>" &
+                          "<DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total></DELIVERY>"
+        File.WriteAllText(listing, "<DELIVERIES>" & delivery(9001, day) & delivery(9002, day.AddDays(-1)) & "</DELIVERIES>")
         Directory.CreateDirectory(Path.Combine(AppDir, "xml"))
         Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
         Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_billthru) VALUES (1001, 1, 'HOUSE TANK', 1001)")
@@ -415,11 +417,20 @@ Public Class SynchTests
             Assert.True(f.ButtonImportVertrax.Visible)
             f.ButtonImportVertrax.PerformClick()
             Assert.True(asked)
+            Assert.Equal({"BelmeNia: import complete"}, UI.Messages)
+            Dim d8 = day.ToString("yyyy-MM-dd")
+            Assert.Equal("9001|1001|" & d8 & "|366.05|1", LocalRows("SELECT ih_invoice, ih_account, ih_invdate, ih_amount, ih_modified FROM invoice_header WHERE ih_invoice = 9001"))
+            Assert.Equal("1|LP|PROPANE|150.5|2.399|361.05|1;2|HAZ||1|5|5|0", LocalRows("SELECT id_seq, id_item, id_desc, id_qty, id_upr, id_amt, id_tank FROM invoice_detail WHERE id_invoice = 9001 ORDER BY id_seq"))
+            ' The day's ticket goes up from the window, the other with the background transfer.
+            f.RadioUploadDate.Checked = True
+            f.DateTimeUpload.Value = day
+            f.ButtonUpload.PerformClick()
+            Assert.Equal("Upload Complete - 1 ticket was saved to the iSeries", f.LabelStatusUp.Text)
         End Using
-        Assert.Equal({"BelmeNia: import complete"}, UI.Messages)
-        Dim d8 = day.ToString("yyyy-MM-dd")
-        Assert.Equal("9001|1001|" & d8 & "|366.05|1", LocalRows("SELECT ih_invoice, ih_account, ih_invdate, ih_amount, ih_modified FROM invoice_header"))
-        Assert.Equal("1|LP|PROPANE|150.5|2.399|361.05|1;2|HAZ||1|5|5|0", LocalRows("SELECT id_seq, id_item, id_desc, id_qty, id_upr, id_amt, id_tank FROM invoice_detail ORDER BY id_seq"))
+        Dim transfer As New BackgroundTransfer
+        transfer.SendTransactions()
+        Assert.Single(UI.Messages)
+        Assert.Equal("9001|1|LP;9001|2|HAZ;9002|1|LP;9002|2|HAZ", ISeriesRows("SELECT XXINV, XXSEQ, XXITEM FROM MIDCOM ORDER BY XXINV, XXSEQ"))
     End Sub
 
     <Fact>

@@ -347,7 +347,7 @@ Partial Public Class data
             Me.Columns.Add("id_billto", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_code", GetType(String))
             Me.Columns.Add("id_contract", GetType(Integer)).DefaultValue = 0
-            Me.Columns.Add("id_ctype", GetType(String))
+            Me.Columns.Add("id_ctype", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_ddcno", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("id_desc", GetType(String))
             Me.Columns.Add("id_discdate", GetType(Date))
@@ -929,7 +929,7 @@ Partial Public Class data
             Me.Columns.Add("ih_amount", GetType(Double))
             Me.Columns.Add("ih_balance", GetType(Double))
             Me.Columns.Add("ih_billthru", GetType(Integer))
-            Me.Columns.Add("ih_check", GetType(String))
+            Me.Columns.Add("ih_check", GetType(String)).DefaultValue = "0"
             Me.Columns.Add("ih_po", GetType(String))
             Me.Columns.Add("ih_comment1", GetType(String))
             Me.Columns.Add("ih_comment2", GetType(String))
