@@ -367,7 +367,7 @@ Public Class SynchTests
     End Sub
 
     <Fact>
-    Public Sub DownloadFuelCallsBringsTheOpenCallsIntoFuelCalls()
+    Public Sub DownloadFuelCallsBringsTheOpenCallsIntoFuelCallsAndAClosedOneGoesBack()
         For Each c In {({1001, 1, 2230, 1, 1001}), ({1002, 1, 2245, 7, 1001}), ({1003, 1, 2300, 1, 0})}
             Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPSTATUS, LPNAME, LPFUEL, LPDAD1, LPDCITY, LPDSTATE, LPLAT, LPLONG, LPQTY, LPCDATE, LPRDATE, LPSDATE, LPLTDD, LPDRVR, LPSTRUCK, LPOUSR, LPUPR) " &
                        "VALUES (?, ?, ?, ?, ?, 'ANDERSON FARMS', 'P', '12 Elm Rd', 'Ames', 'IA', 42.03, -93.62, 150, ?, ?, ?, 20261101, 7, 12, 'DISPATCH', 1.899)", c(0), c(1), Day, c(2), c(3), Day, Day, Day)
@@ -380,6 +380,16 @@ Public Class SynchTests
         ' Only the open calls come down, the one whose tank has no bill-to with none; the closed one stays on the server.
         Assert.Equal("1001|1|" & Day & "|2230|1|ANDERSON FARMS|Ames|150|7|3|ANDERSON (1001);1003|1|" & Day & "|2300|1|ANDERSON FARMS|Ames|150|7|3|", LocalRows("SELECT fc_account, fc_tank, fc_date, fc_time, fc_status, fc_name, fc_city, fc_quantity, fc_driver, fc_routeSeq, fc_billTo FROM fuel_calls ORDER BY fc_account"))
         Assert.NotEqual("", BelmeNia.My.MySettings.Default.lastCallSynch)
+        ' The driver marks 1001's call delivered, and the next transfer closes it on the server.
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            f.DataGridCalls.Rows(0).Selected = True
+            f.ButtonDelivered.PerformClick()
+        End Using
+        transfer.SendTransactions()
+        Assert.Empty(UI.Messages)
+        Assert.Matches("^7\|Driver 7 Marked as Delivered on .+;1\|$", ISeriesRows("SELECT LPSTATUS, LPCCMT3 FROM U7LPCALLS WHERE LPCNO <> 1002 ORDER BY LPCNO"))
     End Sub
 
     <Fact>

@@ -1148,7 +1148,7 @@ Partial Public Class data
             Me.Columns.Add("fc_runout", GetType(String))
             Me.Columns.Add("fc_lastfill", GetType(Date))
             Me.Columns.Add("fc_contact", GetType(String))
-            Me.Columns.Add("fc_closingInfo", GetType(String))
+            Me.Columns.Add("fc_closingInfo", GetType(String)).DefaultValue = ""
             Me.Columns.Add("fc_bigComment", GetType(String))
             Me.Columns.Add("fc_percentfull", GetType(Integer))
             Me.Columns.Add("fc_overrideCOD", GetType(String))
@@ -1158,11 +1158,11 @@ Partial Public Class data
             Me.Columns.Add("fc_upr", GetType(Double))
             Me.Columns.Add("fc_pulled", GetType(Integer))
             Me.Columns.Add("fc_lastDeliberyDate", GetType(Date))
-            Me.Columns.Add("fc_commentBack", GetType(String))
+            Me.Columns.Add("fc_commentBack", GetType(String)).DefaultValue = ""
             Me.Columns.Add("fc_paytype", GetType(String))
             Me.Columns.Add("fc_poNumber", GetType(String))
             Me.Columns.Add("fc_callID", GetType(String)).DefaultValue = ""
-            Me.Columns.Add("fc_invoiceNumber", GetType(Integer))
+            Me.Columns.Add("fc_invoiceNumber", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("fc_tankSize", GetType(Integer))
             Me.Columns.Add("fc_fixedDays", GetType(Integer))
             Me.Columns.Add("fc_kfact", GetType(Integer))
