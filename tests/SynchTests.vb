@@ -183,10 +183,7 @@ Public Class SynchTests
 
     <Fact>
     Public Sub AgrisImportFromAnMdbFillsTheLocalTables()
-        Dim mdb = Path.Combine(AppDir, "agris.mdb")
-        File.WriteAllBytes(mdb, {})
-        Dim agris = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdb & ";Persist Security Info=True"
-        For Each statement In {
+        ImportFromAgris(False,
             "CREATE TABLE FuelData ([Acct#] INT, FName TEXT, LName TEXT, Name TEXT, Address1 TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT)",
             "INSERT INTO FuelData VALUES (1001, 'ERIK', 'ANDERSON', 'ANDERSON FARMS', '12 Elm Rd', '', 'Ames', 'IA', '50010')",
             "INSERT INTO FuelData VALUES (1002, '', '', 'BERG DAIRY', '40 Oak St', '', 'Nevada', 'IA', '50201-1234')",
@@ -200,20 +197,7 @@ Public Class SynchTests
             "INSERT INTO tax_codes VALUES ('ST', '', '', '', '', '', '', '', '', '', '', 'STATE TAX', 'TAX', 5, 'A')",
             "CREATE TABLE Contracts ([Acct#] INT, ContractID INT, StartDate DATETIME, EndDate DATETIME, Quantity DOUBLE, QtyRemain DOUBLE, ContractType INT, Prepaid BIT, FuelType TEXT, Price DOUBLE, Deposit DOUBLE, Expired BIT)",
             "INSERT INTO Contracts VALUES (1001, 77, #2026-06-01#, #2027-05-31#, 1000, 640, 1, 1, 'LP', 1.599, 0, 0)",
-            "INSERT INTO Contracts VALUES (1002, 78, #2025-06-01#, #2026-05-31#, 500, 0, 1, 0, 'LP', 1.699, 0, 1)"}
-            Db.Execute(agris, statement)
-        Next
-        Using f As New AgrisSynch
-            f.Show()
-            UI.Pump()
-            f.TabControl1.SelectedTab = f.TabPage2
-            UI.Pump()
-            f.TextFileImport.Text = mdb
-            f.RadioImportAll.Checked = True
-            f.ButtonImport.PerformClick()
-            WaitFor(Function() f.LabelStatusDown.Text = "Import Complete" OrElse UI.Messages.Count > 0)
-        End Using
-        File.Delete(mdb)
+            "INSERT INTO Contracts VALUES (1002, 78, #2025-06-01#, #2026-05-31#, 500, 0, 1, 0, 'LP', 1.699, 0, 1)")
         Assert.Empty(UI.Messages)
         Assert.Equal("1001|ANDERSON FARMS|50010;1002|BERG DAIRY|", LocalRows("SELECT am_account, am_display, am_zip FROM account_master ORDER BY am_account"))
         Assert.Equal("LP|PROPANE (LP)|1|1.899", LocalRows("SELECT im_item, im_display, im_energy, ib_upr FROM item_master, item_balance WHERE ib_item = im_item"))
@@ -222,6 +206,43 @@ Public Class SynchTests
         Assert.Equal("ST|0|5|A", LocalRows("SELECT tc_code, tc_loc, tc_rate, tc_type FROM tax_codes"))
         ' Only the contract that has not expired comes in.
         Assert.Equal("1001|77|PP|640", LocalRows("SELECT cm_account, cm_contract, cm_type, cm_balance FROM contract_master"))
+    End Sub
+
+    <Fact>
+    Public Sub AnAgrisContractOpensInDeliveryAndInvoicing()
+        ' The accounts, tank and items of the invoicing tests; 1001's contract comes from Agris alone.
+        Dim invoicing As New InvoicingTests()
+        ImportFromAgris(True,
+            "CREATE TABLE Contracts ([Acct#] INT, ContractID INT, StartDate DATETIME, EndDate DATETIME, Quantity DOUBLE, QtyRemain DOUBLE, ContractType INT, Prepaid BIT, FuelType TEXT, Price DOUBLE, Deposit DOUBLE, Expired BIT)",
+            "INSERT INTO Contracts VALUES (1001, 77, #2026-06-01#, #2027-05-31#, 1000, 640, 1, 1, 'LP', 1.599, 0, 0)")
+        Assert.Equal("1001|77|PP", LocalRows("SELECT cm_account, cm_contract, cm_type FROM contract_master"))
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            PickTheFirstAccount(f)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    ''' <summary>Imports an Agris mdb made of the statements, everything in it or its contracts only, on the import tab.</summary>
+    Private Shared Sub ImportFromAgris(contractsOnly As Boolean, ParamArray statements As String())
+        Dim mdb = Path.Combine(AppDir, "agris.mdb")
+        File.WriteAllBytes(mdb, {})
+        For Each statement In statements
+            Db.Execute("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdb & ";Persist Security Info=True", statement)
+        Next
+        Using f As New AgrisSynch
+            f.Show()
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage2
+            UI.Pump()
+            f.TextFileImport.Text = mdb
+            f.RadioImportAll.Checked = Not contractsOnly
+            f.RadioImportContract.Checked = contractsOnly
+            f.ButtonImport.PerformClick()
+            WaitFor(Function() f.LabelStatusDown.Text = "Import Complete" OrElse UI.Messages.Count > 0)
+        End Using
+        File.Delete(mdb)
     End Sub
 
     <Fact>

@@ -1640,13 +1640,13 @@ Partial Public Class data
             Me.Columns.Add("cm_upr", GetType(Double))
             Me.Columns.Add("cm_initial", GetType(Double))
             Me.Columns.Add("cm_balance", GetType(Double))
-            Me.Columns.Add("cm_amtbalance", GetType(Double))
+            Me.Columns.Add("cm_amtbalance", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("cm_deposit", GetType(Double))
             Me.Columns.Add("cm_cap", GetType(Double))
             Me.Columns.Add("cm_created", GetType(Date))
             Me.Columns.Add("cm_active", GetType(Date))
             Me.Columns.Add("cm_expires", GetType(Date))
-            Me.Columns.Add("cm_tankseq", GetType(Integer))
+            Me.Columns.Add("cm_tankseq", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("cm_plevel", GetType(String))
             Me.Columns.Add("cm_mditem", GetType(String))
             Me.Columns.Add("cm_mdpay", GetType(Double))
