@@ -183,10 +183,7 @@ Public Class SynchTests
 
     <Fact>
     Public Sub AgrisImportFromAnMdbFillsTheLocalTables()
-        Dim mdb = Path.Combine(AppDir, "agris.mdb")
-        File.WriteAllBytes(mdb, {})
-        Dim agris = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdb & ";Persist Security Info=True"
-        For Each statement In {
+        ImportFromAgris(False,
             "CREATE TABLE FuelData ([Acct#] INT, FName TEXT, LName TEXT, Name TEXT, Address1 TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT)",
             "INSERT INTO FuelData VALUES (1001, 'ERIK', 'ANDERSON', 'ANDERSON FARMS', '12 Elm Rd', '', 'Ames', 'IA', '50010')",
             "INSERT INTO FuelData VALUES (1002, '', '', 'BERG DAIRY', '40 Oak St', '', 'Nevada', 'IA', '50201-1234')",
@@ -200,20 +197,7 @@ Public Class SynchTests
             "INSERT INTO tax_codes VALUES ('ST', '', '', '', '', '', '', '', '', '', '', 'STATE TAX', 'TAX', 5, 'A')",
             "CREATE TABLE Contracts ([Acct#] INT, ContractID INT, StartDate DATETIME, EndDate DATETIME, Quantity DOUBLE, QtyRemain DOUBLE, ContractType INT, Prepaid BIT, FuelType TEXT, Price DOUBLE, Deposit DOUBLE, Expired BIT)",
             "INSERT INTO Contracts VALUES (1001, 77, #2026-06-01#, #2027-05-31#, 1000, 640, 1, 1, 'LP', 1.599, 0, 0)",
-            "INSERT INTO Contracts VALUES (1002, 78, #2025-06-01#, #2026-05-31#, 500, 0, 1, 0, 'LP', 1.699, 0, 1)"}
-            Db.Execute(agris, statement)
-        Next
-        Using f As New AgrisSynch
-            f.Show()
-            UI.Pump()
-            f.TabControl1.SelectedTab = f.TabPage2
-            UI.Pump()
-            f.TextFileImport.Text = mdb
-            f.RadioImportAll.Checked = True
-            f.ButtonImport.PerformClick()
-            WaitFor(Function() f.LabelStatusDown.Text = "Import Complete" OrElse UI.Messages.Count > 0)
-        End Using
-        File.Delete(mdb)
+            "INSERT INTO Contracts VALUES (1002, 78, #2025-06-01#, #2026-05-31#, 500, 0, 1, 0, 'LP', 1.699, 0, 1)")
         Assert.Empty(UI.Messages)
         Assert.Equal("1001|ANDERSON FARMS|50010;1002|BERG DAIRY|", LocalRows("SELECT am_account, am_display, am_zip FROM account_master ORDER BY am_account"))
         Assert.Equal("LP|PROPANE (LP)|1|1.899", LocalRows("SELECT im_item, im_display, im_energy, ib_upr FROM item_master, item_balance WHERE ib_item = im_item"))
@@ -222,6 +206,43 @@ Public Class SynchTests
         Assert.Equal("ST|0|5|A", LocalRows("SELECT tc_code, tc_loc, tc_rate, tc_type FROM tax_codes"))
         ' Only the contract that has not expired comes in.
         Assert.Equal("1001|77|PP|640", LocalRows("SELECT cm_account, cm_contract, cm_type, cm_balance FROM contract_master"))
+    End Sub
+
+    <Fact>
+    Public Sub AnAgrisContractOpensInDeliveryAndInvoicing()
+        ' The accounts, tank and items of the invoicing tests; 1001's contract comes from Agris alone.
+        Dim invoicing As New InvoicingTests()
+        ImportFromAgris(True,
+            "CREATE TABLE Contracts ([Acct#] INT, ContractID INT, StartDate DATETIME, EndDate DATETIME, Quantity DOUBLE, QtyRemain DOUBLE, ContractType INT, Prepaid BIT, FuelType TEXT, Price DOUBLE, Deposit DOUBLE, Expired BIT)",
+            "INSERT INTO Contracts VALUES (1001, 77, #2026-06-01#, #2027-05-31#, 1000, 640, 1, 1, 'LP', 1.599, 0, 0)")
+        Assert.Equal("1001|77|PP", LocalRows("SELECT cm_account, cm_contract, cm_type FROM contract_master"))
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            PickTheFirstAccount(f)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    ''' <summary>Imports an Agris mdb made of the statements, everything in it or its contracts only, on the import tab.</summary>
+    Private Shared Sub ImportFromAgris(contractsOnly As Boolean, ParamArray statements As String())
+        Dim mdb = Path.Combine(AppDir, "agris.mdb")
+        File.WriteAllBytes(mdb, {})
+        For Each statement In statements
+            Db.Execute("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & mdb & ";Persist Security Info=True", statement)
+        Next
+        Using f As New AgrisSynch
+            f.Show()
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage2
+            UI.Pump()
+            f.TextFileImport.Text = mdb
+            f.RadioImportAll.Checked = Not contractsOnly
+            f.RadioImportContract.Checked = contractsOnly
+            f.ButtonImport.PerformClick()
+            WaitFor(Function() f.LabelStatusDown.Text = "Import Complete" OrElse UI.Messages.Count > 0)
+        End Using
+        File.Delete(mdb)
     End Sub
 
     <Fact>
@@ -367,7 +388,7 @@ Public Class SynchTests
     End Sub
 
     <Fact>
-    Public Sub DownloadFuelCallsBringsTheOpenCallsIntoFuelCalls()
+    Public Sub DownloadFuelCallsBringsTheOpenCallsIntoFuelCallsAndAClosedOneGoesBack()
         For Each c In {({1001, 1, 2230, 1, 1001}), ({1002, 1, 2245, 7, 1001}), ({1003, 1, 2300, 1, 0})}
             Db.Execute(Db.ISeries(), "INSERT INTO U7LPCALLS (LPCNO, LPSEQ, LPDATE, LPTIME, LPSTATUS, LPNAME, LPFUEL, LPDAD1, LPDCITY, LPDSTATE, LPLAT, LPLONG, LPQTY, LPCDATE, LPRDATE, LPSDATE, LPLTDD, LPDRVR, LPSTRUCK, LPOUSR, LPUPR) " &
                        "VALUES (?, ?, ?, ?, ?, 'ANDERSON FARMS', 'P', '12 Elm Rd', 'Ames', 'IA', 42.03, -93.62, 150, ?, ?, ?, 20261101, 7, 12, 'DISPATCH', 1.899)", c(0), c(1), Day, c(2), c(3), Day, Day, Day)
@@ -380,18 +401,30 @@ Public Class SynchTests
         ' Only the open calls come down, the one whose tank has no bill-to with none; the closed one stays on the server.
         Assert.Equal("1001|1|" & Day & "|2230|1|ANDERSON FARMS|Ames|150|7|3|ANDERSON (1001);1003|1|" & Day & "|2300|1|ANDERSON FARMS|Ames|150|7|3|", LocalRows("SELECT fc_account, fc_tank, fc_date, fc_time, fc_status, fc_name, fc_city, fc_quantity, fc_driver, fc_routeSeq, fc_billTo FROM fuel_calls ORDER BY fc_account"))
         Assert.NotEqual("", BelmeNia.My.MySettings.Default.lastCallSynch)
+        ' The driver marks 1001's call delivered, and the next transfer closes it on the server.
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            f.DataGridCalls.Rows(0).Selected = True
+            f.ButtonDelivered.PerformClick()
+        End Using
+        transfer.SendTransactions()
+        Assert.Empty(UI.Messages)
+        Assert.Matches("^7\|Driver 7 Marked as Delivered on .+;1\|$", ISeriesRows("SELECT LPSTATUS, LPCCMT3 FROM U7LPCALLS WHERE LPCNO <> 1002 ORDER BY LPCNO"))
     End Sub
 
     <Fact>
-    Public Sub AVertraxImportMakesTicketsOfTheDaysDeliveries()
+    Public Sub AVertraxImportMakesTicketsOfTheDaysDeliveriesThatAreSent()
         Dim day = Today.AddDays(-1)
         Dim listing = Path.Combine(HttpFolder, "vertrax", "ACME", day.ToString("yyyyMMdd") & ".xml")
         Directory.CreateDirectory(Path.GetDirectoryName(listing))
-        File.WriteAllText(listing, "<DELIVERIES><DELIVERY><TICKET_ID>9001</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
+        ' Two tickets: 9001 of the day, and 9002, which ended the day before.
+        Dim delivery = Function(ticket As Integer, ended As Date) "<DELIVERY><TICKET_ID>" & ticket & "</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
                           "<DRIVER_HOST_ID>7</DRIVER_HOST_ID><TRUCK_HOST_ID>TRK12</TRUCK_HOST_ID><PRODUCT_HOST_ID>LP</PRODUCT_HOST_ID><NET_GALLONS>150.5</NET_GALLONS>" &
                           "<PRICE_USED>2.399</PRICE_USED><SALES_TAX>0</SALES_TAX><DELIVERY_TOTAL>366.05</DELIVERY_TOTAL><DISCOUNT_CODE>0</DISCOUNT_CODE><PERCENTAFTER>80</PERCENTAFTER>" &
-                          "<DELIVERY_END_DATETIME>" & day.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME><DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC>" &
-                          "<DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total></DELIVERY></DELIVERIES>")
+                          "<DELIVERY_END_DATETIME>" & ended.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME><DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC>" &
+                          "<DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total></DELIVERY>"
+        File.WriteAllText(listing, "<DELIVERIES>" & delivery(9001, day) & delivery(9002, day.AddDays(-1)) & "</DELIVERIES>")
         Directory.CreateDirectory(Path.Combine(AppDir, "xml"))
         Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
         Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_billthru) VALUES (1001, 1, 'HOUSE TANK', 1001)")
@@ -415,11 +448,20 @@ Public Class SynchTests
             Assert.True(f.ButtonImportVertrax.Visible)
             f.ButtonImportVertrax.PerformClick()
             Assert.True(asked)
+            Assert.Equal({"BelmeNia: import complete"}, UI.Messages)
+            Dim d8 = day.ToString("yyyy-MM-dd")
+            Assert.Equal("9001|1001|" & d8 & "|366.05|1", LocalRows("SELECT ih_invoice, ih_account, ih_invdate, ih_amount, ih_modified FROM invoice_header WHERE ih_invoice = 9001"))
+            Assert.Equal("1|LP|PROPANE|150.5|2.399|361.05|1;2|HAZ||1|5|5|0", LocalRows("SELECT id_seq, id_item, id_desc, id_qty, id_upr, id_amt, id_tank FROM invoice_detail WHERE id_invoice = 9001 ORDER BY id_seq"))
+            ' The day's ticket goes up from the window, the other with the background transfer.
+            f.RadioUploadDate.Checked = True
+            f.DateTimeUpload.Value = day
+            f.ButtonUpload.PerformClick()
+            Assert.Equal("Upload Complete - 1 ticket was saved to the iSeries", f.LabelStatusUp.Text)
         End Using
-        Assert.Equal({"BelmeNia: import complete"}, UI.Messages)
-        Dim d8 = day.ToString("yyyy-MM-dd")
-        Assert.Equal("9001|1001|" & d8 & "|366.05|1", LocalRows("SELECT ih_invoice, ih_account, ih_invdate, ih_amount, ih_modified FROM invoice_header"))
-        Assert.Equal("1|LP|PROPANE|150.5|2.399|361.05|1;2|HAZ||1|5|5|0", LocalRows("SELECT id_seq, id_item, id_desc, id_qty, id_upr, id_amt, id_tank FROM invoice_detail ORDER BY id_seq"))
+        Dim transfer As New BackgroundTransfer
+        transfer.SendTransactions()
+        Assert.Single(UI.Messages)
+        Assert.Equal("9001|1|LP;9001|2|HAZ;9002|1|LP;9002|2|HAZ", ISeriesRows("SELECT XXINV, XXSEQ, XXITEM FROM MIDCOM ORDER BY XXINV, XXSEQ"))
     End Sub
 
     <Fact>
