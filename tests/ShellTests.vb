@@ -85,6 +85,9 @@ Public Class ShellTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Helpers.PublicParms.isConnected = False
+        ' After the update's Application.Exit the window's connection check would go on ticking in
+        ' this process, and later log in on another class's service from a background thread.
+        main?.TimerConnCheck.Stop()
         If main IsNot Nothing AndAlso Not main.IsDisposed Then main.Close()
         main?.Dispose()
         UI.Pump()
