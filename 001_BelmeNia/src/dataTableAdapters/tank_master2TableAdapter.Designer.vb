@@ -59,7 +59,7 @@ Namespace dataTableAdapters
         Private Sub InitCommandCollection()
             Me._commandCollection = New Global.System.Data.OleDb.OleDbCommand() { _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT * FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer"), _
-                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tm_discount FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer"), _
+                TableAdapterHelper.CreateCommand(Me.Connection, "SELECT IIf(MAX(tm_discount) Is Null, 0, MAX(tm_discount)) FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer"), _
                 TableAdapterHelper.CreateCommand(Me.Connection, "SELECT tm_po FROM tank_master2 WHERE (tm_account = ?) AND (tm_tank = ?)", "tm_account:Integer tm_tank:Integer")}
         End Sub
 
