@@ -182,7 +182,7 @@ Public Class SynchTests
     End Sub
 
     <Fact>
-    Public Sub AgrisImportFromAnMdbFillsTheLocalTables()
+    Public Sub AgrisImportFromAnMdbFillsTheLocalTablesAndInvoicingOpensOnThem()
         ImportFromAgris(False,
             "CREATE TABLE FuelData ([Acct#] INT, FName TEXT, LName TEXT, Name TEXT, Address1 TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT)",
             "INSERT INTO FuelData VALUES (1001, 'ERIK', 'ANDERSON', 'ANDERSON FARMS', '12 Elm Rd', '', 'Ames', 'IA', '50010')",
@@ -206,6 +206,14 @@ Public Class SynchTests
         Assert.Equal("ST|0|5|A", LocalRows("SELECT tc_code, tc_loc, tc_rate, tc_type FROM tax_codes"))
         ' Only the contract that has not expired comes in.
         Assert.Equal("1001|77|PP|640", LocalRows("SELECT cm_account, cm_contract, cm_type, cm_balance FROM contract_master"))
+        ' Delivery & Invoicing opens on the imported account and its tank.
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            PickTheFirstAccount(f)
+            Assert.Equal(1, f.ComboTank.SelectedValue)
+        End Using
+        Assert.Empty(UI.Messages)
     End Sub
 
     <Fact>

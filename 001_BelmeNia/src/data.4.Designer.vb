@@ -1796,12 +1796,12 @@ Partial Public Class data
             Me.Columns.Add("im_item", GetType(String))
             Me.Columns.Add("im_desc", GetType(String))
             Me.Columns.Add("im_display", GetType(String))
-            Me.Columns.Add("im_discount", GetType(Integer))
+            Me.Columns.Add("im_discount", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("im_epa", GetType(String))
             Me.Columns.Add("im_dept", GetType(String))
             Me.Columns.Add("im_energy", GetType(Integer))
             Me.Columns.Add("im_service", GetType(Integer))
-            Me.Columns.Add("im_metered", GetType(Integer))
+            Me.Columns.Add("im_metered", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("im_track", GetType(Integer))
             Me.Columns.Add("im_flc", GetType(Integer))
             Me.Columns.Add("im_restricted", GetType(Integer))

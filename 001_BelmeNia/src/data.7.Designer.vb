@@ -325,9 +325,9 @@ Partial Public Class data
             Me.Columns.Add("tm_fuel", GetType(String))
             Me.Columns.Add("tm_fuse", GetType(String))
             Me.Columns.Add("tm_dtyp", GetType(String))
-            Me.Columns.Add("tm_full", GetType(Double))
+            Me.Columns.Add("tm_full", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("tm_pricecode", GetType(String))
-            Me.Columns.Add("tm_billthru", GetType(Integer))
+            Me.Columns.Add("tm_billthru", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("tm_lookup", GetType(String))
             Me.Columns.Add("tm_owned", GetType(String))
             Me.Columns.Add("tm_pricetype", GetType(String))
@@ -368,9 +368,9 @@ Partial Public Class data
             Me.Columns.Add("tm_hpdate", GetType(Date))
             Me.Columns.Add("tm_lpread", GetType(String))
             Me.Columns.Add("tm_lpdate", GetType(Date))
-            Me.Columns.Add("tm_contract", GetType(Integer))
-            Me.Columns.Add("tm_consumptive", GetType(Integer))
-            Me.Columns.Add("tm_budg", GetType(String))
+            Me.Columns.Add("tm_contract", GetType(Integer)).DefaultValue = 0
+            Me.Columns.Add("tm_consumptive", GetType(Integer)).DefaultValue = 0
+            Me.Columns.Add("tm_budg", GetType(String)).DefaultValue = ""
             Me.Columns.Add("tm_ctptype", GetType(String))
             Me.Columns.Add("tm_regdatem1", GetType(Date))
             Me.Columns.Add("tm_regdatem2", GetType(Date))
@@ -378,7 +378,7 @@ Partial Public Class data
             Me.Columns.Add("tm_regdatem4", GetType(Date))
             Me.Columns.Add("tm_days1", GetType(Integer))
             Me.Columns.Add("tm_days2", GetType(Integer))
-            Me.Columns.Add("tm_memo3", GetType(String))
+            Me.Columns.Add("tm_memo3", GetType(String)).DefaultValue = ""
             Me.Columns.Add("tm_sTank", GetType(String))
             Me.Columns.Add("tm_sGauge", GetType(String))
             Me.Columns.Add("tm_sPaint", GetType(String))
@@ -387,7 +387,7 @@ Partial Public Class data
             Me.Columns.Add("tm_sPigtails", GetType(String))
             Me.Columns.Add("tm_sRelief", GetType(String))
             Me.Columns.Add("tm_sAnode", GetType(String))
-            Me.Columns.Add("tm_termCode", GetType(Integer))
+            Me.Columns.Add("tm_termCode", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("tm_item", GetType(String))
             Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("tm_account"), Me.Columns("tm_tank")}
         End Sub
