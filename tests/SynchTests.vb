@@ -438,6 +438,8 @@ Public Class SynchTests
         Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_billthru) VALUES (1001, 1, 'HOUSE TANK', 1001)")
         Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc) VALUES ('LP', 'PROPANE')")
         BelmeNia.My.MySettings.Default.VertraxInvoice = True
+        ' The upload in the AgVV 8.1 layout.
+        BelmeNia.My.MySettings.Default.agvv81 = True
         Using f As New iSeriesSynch
             f.Show()
             UI.Pump()

@@ -936,7 +936,7 @@ Partial Public Class data
             Me.Columns.Add("ih_comment3", GetType(String))
             Me.Columns.Add("ih_delivery", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("ih_status", GetType(Integer)).DefaultValue = 0
-            Me.Columns.Add("ih_pulled", GetType(Integer))
+            Me.Columns.Add("ih_pulled", GetType(Integer)).DefaultValue = 0
             Me.Columns.Add("ih_runout", GetType(String))
             Me.Columns.Add("ih_modified", GetType(Integer))
             Me.Columns.Add("ih_updated", GetType(Date))

@@ -523,7 +523,7 @@ CREATE TABLE invoice_header (
   ih_comment3 TEXT,
   ih_delivery INT,
   ih_status INT,
-  ih_pulled INT,
+  ih_pulled INT DEFAULT 0,
   ih_runout TEXT,
   ih_modified INT,
   ih_updated DATETIME,
