@@ -381,6 +381,63 @@ Public Class InvoicingTests
         Assert.Equal(Today.ToString("yyyyMMdd") & "|81500", Fields("SELECT id_callDate, id_callTime FROM invoice_detail2 WHERE id_invoice = 1001 AND id_seq = 1"))
     End Sub
 
+    <Fact>
+    Public Sub AnItemPickedByNameIsAdded()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            f.ComboItem.Focus()
+            f.ComboItem.Text = "MOTOR OIL"
+            f.TextQTY.Focus()
+            UI.Pump()
+            f.TextQTY.Text = "2"
+            f.ButtonAdd.PerformClick()
+            UI.Pump()
+            Assert.Equal({"OIL|2"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("item") & "|" & r("qty")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ABillToAccountsInfoStaysLoadedWithTheTankOverridden()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.EnergyTankforBudget = True
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.CheckBill2.Checked = True
+            f.ComboBillTo.SelectedValue = 1002
+            f.CheckOverrideTank.Checked = True
+            UI.Pump()
+            Assert.Equal("NET 30", f.ComboTerm.Text)
+            Assert.Contains("40 Oak St", f.TextAIAddress.Text)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ASplitGroupKeepsTheTank()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.UseSplits = True
+        Db.Execute(Db.Local, "INSERT INTO splits_master (sm_account, sm_group, sm_desc) VALUES (1001, 1, 'FAMILY')")
+        Db.Execute(Db.Local, "INSERT INTO splits_detail (sd_group, sd_account, sd_name, sd_percent) VALUES (1, 1001, 'ANDERSON FARMS', 50), (1, 1003, 'CARLSON GRAIN', 50)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.CheckSplit.Checked = True
+            f.ComboItem.SelectedValue = "LP"
+            f.ComboSplitGroups.SelectedValue = 1
+            UI.Pump()
+            Assert.Equal({"1001|1", "1003|1"}, f.Invoice.Tables("split_detail").Rows.Cast(Of DataRow).Select(Function(r) r("sd_account") & "|" & r("sd_seq")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)

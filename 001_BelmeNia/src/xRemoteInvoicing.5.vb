@@ -314,7 +314,7 @@ Partial Public Class xRemoteInvoicing
                 ' is loaded with False.
                 If ComboAccount.SelectedValue <> ComboBillTo.SelectedValue Then
                     If Not IsNothing(ComboBillTo.SelectedValue) Then GetCustomerinfo(ComboBillTo.SelectedValue, True) _
-                    Else : GetCustomerinfo(ComboAccount.SelectedValue, False)
+                    Else GetCustomerinfo(ComboAccount.SelectedValue, False)
                 Else : GetCustomerinfo(ComboAccount.SelectedValue, False)
                 End If
             Else : GetCustomerinfo(ComboAccount.SelectedValue, False)
@@ -432,7 +432,7 @@ Partial Public Class xRemoteInvoicing
                             If ComboItem.SelectedValue <> Nothing Then
                                 Item_masterTableAdapter.Fill_item(_itemDr, ComboItem.SelectedValue)
                                 If _itemDr.Rows.Count Then GetItemData(ComboItem.SelectedValue, True) : ButtonAdd.Enabled = True _
-                                Else : ErrPro.SetError(ComboItem, "The item number you entered could not be found.") : ButtonAdd.Enabled = False
+                                Else ErrPro.SetError(ComboItem, "The item number you entered could not be found.") : ButtonAdd.Enabled = False
                             Else : ErrPro.SetError(ComboItem, "The item number you entered could not be found.") : ButtonAdd.Enabled = False
                             End If
                         End If
@@ -476,7 +476,7 @@ Partial Public Class xRemoteInvoicing
                     ' The tank sequence is used only when the tank combo is enabled with a
                     ' selection. Otherwise it is 0.
                     If ComboTank.Enabled And ComboTank.SelectedIndex <> -1 Then splitDtlRow("sd_seq") = ComboTank.SelectedValue _
-                    Else : splitDtlRow("sd_seq") = 0
+                    Else splitDtlRow("sd_seq") = 0
                     ' Each split row records the main account, not the bill-to.
                     splitDtlRow("sd_ddcno") = ComboAccount.SelectedValue
                     Invoice.Tables("split_detail").Rows.Add(splitDtlRow)
