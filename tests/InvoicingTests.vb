@@ -438,6 +438,19 @@ Public Class InvoicingTests
         Assert.Empty(UI.Messages)
     End Sub
 
+    <Fact>
+    Public Sub ClosingWithNoDriverSetLeavesTheProgramRunning()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.EnergyDriver = ""
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            f.Close()
+            Assert.True(f.IsDisposed)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)

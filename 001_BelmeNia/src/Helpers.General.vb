@@ -260,9 +260,11 @@ Partial Module Helpers
     ''' <summary>
     ''' The driver's shift for today in driver_shift. With start, returns True when the driver has
     ''' no shift today yet, so the shift details are asked for. Without it, ends today's open shift
-    ''' at the current time and returns True when one was ended.
+    ''' at the current time and returns True when one was ended. With no driver set there is no
+    ''' shift, and it returns False.
     ''' </summary>
     Public Function checkShift(ByVal start As Boolean) As Boolean
+        If My.Settings.EnergyDriver = "" Then Return False
         Using cn As New OleDbConnection(My.Settings.dataConnectionString)
             cn.Open()
             Dim cmd As OleDbCommand
