@@ -382,6 +382,22 @@ Public Class InvoicingTests
     End Sub
 
     <Fact>
+    Public Sub ATaxedCashTicketPrintsOnTheThermalPrinter()
+        BelmeNia.My.MySettings.Default.EnableIthaca = True
+        BelmeNia.My.MySettings.Default.ThermalPrinter = "Thermal"
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.ComboTranCode.SelectedValue = 1
+            f.ComboPayType.SelectedValue = "1"
+            AddLine(f, "OIL", "2")
+            Dim ticket As String = PrintingTests.Printed(Sub() f.ButtonComplete.PerformClick(), "1001", "Thermal")
+            Assert.Matches("STATE SALES TAX .*0\.60", ticket)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnItemPickedByNameIsAdded()
         UI.AnswerMessages()
         Using f As New xRemoteInvoicing

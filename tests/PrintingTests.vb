@@ -31,7 +31,7 @@ Public Class PrintingTests
             d.id_invoice = 4711 : d.id_account = 1001 : d.id_invdate = Day.Date : d.id_seq = line(0) : d.id_ddcno = 1001
             d.id_item = line(1) : d.id_desc = line(2) : d.id_qty = line(3) : d.id_upr = line(4) : d.id_amt = line(3) * line(4)
             d.id_code = "N" : d.id_term = 1 : d.id_paytype = "" : d.id_trancode = "2" : d.id_trantype = "R" : d.id_driver = 7
-            d.id_ctype = "" : d.id_contract = 0 : d.id_discount = 0 : d.id_tank = 0 : d.id_meter = "150.0" : d.id_full = 0
+            d.id_ctype = "" : d.id_contract = 0 : d.id_discount = 0 : d.id_tank = 0 : d.id_meter = 150.0 : d.id_full = 0
             d.id_duedate = h.ih_duedate : d.id_idate = Day
             lines.Rows.Add(d)
         Next
@@ -47,7 +47,7 @@ Public Class PrintingTests
     ''' Runs print and gives the text of the PDF that it adds to the stand-in's folder: the new one
     ''' that shows mark, as other prints may land there too.
     ''' </summary>
-    Private Shared Function Printed(print As Action, mark As String, Optional queue As String = "") As String
+    Friend Shared Function Printed(print As Action, mark As String, Optional queue As String = "") As String
         Dim pdfs = Path.Combine(Folder, queue)
         Directory.CreateDirectory(pdfs)
         Dim seen As New HashSet(Of String)(Directory.GetFiles(pdfs, "*.pdf"))

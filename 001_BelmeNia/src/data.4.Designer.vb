@@ -363,7 +363,7 @@ Partial Public Class data
             Me.Columns.Add("id_lat", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_loc", GetType(Integer))
             Me.Columns.Add("id_long", GetType(Double)).DefaultValue = 0.0
-            Me.Columns.Add("id_meter", GetType(String)).DefaultValue = ""
+            Me.Columns.Add("id_meter", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_moneydown", GetType(Double)).DefaultValue = 0.0
             Me.Columns.Add("id_paytype", GetType(String)).DefaultValue = ""
             Me.Columns.Add("id_percentfull", GetType(Double))
@@ -598,11 +598,11 @@ Partial Public Class data
             End Set
         End Property
 
-        Public Property id_meter() As String
+        Public Property id_meter() As Double
             Get
-                Return CType(GetValue(Me, "id_meter"), String)
+                Return CType(GetValue(Me, "id_meter"), Double)
             End Get
-            Set(ByVal value As String)
+            Set(ByVal value As Double)
                 Me("id_meter") = value
             End Set
         End Property

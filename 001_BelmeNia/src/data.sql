@@ -473,7 +473,7 @@ CREATE TABLE invoice_detail (
   id_lat DOUBLE,
   id_loc INT,
   id_long DOUBLE,
-  id_meter TEXT,
+  id_meter DOUBLE DEFAULT 0,
   id_moneydown DOUBLE DEFAULT 0,
   id_paytype TEXT DEFAULT '',
   id_percentfull DOUBLE,
