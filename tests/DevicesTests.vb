@@ -115,6 +115,11 @@ Public Class DevicesTests
         UI.AnswerMessages()
         BelmeNia.My.MySettings.Default.LCMeters = 2
         BelmeNia.My.MySettings.Default.LCQtyType = "Net"
+        ' The meter driver's install keeps its port and baud rate in this key, which the dialog reads as it loads.
+        Using driver = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Liquid Controls\LCR\Environment")
+            driver.SetValue("PortName", "COM1")
+            driver.SetValue("Baud", 9600, Microsoft.Win32.RegistryValueKind.DWord)
+        End Using
         Using f As New newLCSetup
             f.Show()
             UI.Pump()
