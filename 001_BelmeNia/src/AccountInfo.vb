@@ -418,8 +418,8 @@ Public Class AccountInfo
                         ' The period line needs both dates, because reading a null typed column
                         ' throws. Either one null skips the line.
                         If crow.Iscm_activeNull = False And crow.Iscm_expiresNull = False Then _contractData = _contractData & "Period: " & crow.cm_active.ToString("MM/dd/yyyy") & " - " & crow.cm_expires.ToString("MM/dd/yyyy") & vbCrLf
+                        _contractData = _contractData & vbCrLf
                     End If
-                    _contractData = _contractData & vbCrLf
                 Next
                 '
                 _contractData = _contractData & div & vbCrLf
@@ -450,8 +450,8 @@ Public Class AccountInfo
                         _contractData = _contractData & "Amount Balance $" & crow.cm_amtbalance & vbCrLf
                         If crow.Iscm_activeNull = False And crow.Iscm_expiresNull = False Then _contractData = _contractData & "Period: " & crow.cm_active.ToString("MM/dd/yyyy") & " - " & crow.cm_expires.ToString("MM/dd/yyyy") & vbCrLf
                         If Update Then _contractData = _contractData & "Moneydown Contract" & vbCrLf
+                        _contractData = _contractData & vbCrLf
                     End If
-                    _contractData = _contractData & vbCrLf
                 Next
                 '
                 _contractData = _contractData & div & vbCrLf
