@@ -17,6 +17,10 @@ Public Class AddDriver
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' SelectedValue is the Driver column, the trimmed driver number, converted to Integer
         ' here.
+        If ComboDriver.SelectedValue Is Nothing OrElse Not IsNumeric(ComboDriver.SelectedValue) Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         _driver = ComboDriver.SelectedValue
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
