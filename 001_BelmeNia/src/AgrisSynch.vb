@@ -26,10 +26,10 @@ Public Class AgrisSynch
         Try
 
             Me.SaveFileDialog.Filter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
-            ' The dialog's result is not checked. Cancelling still copies FileName, which is empty
-            ' until a file has been picked once.
-            Me.SaveFileDialog.ShowDialog()
-            Me.TextFileExport.Text = Me.SaveFileDialog.FileName
+            ' FileName is copied only when a file is picked. Cancelling keeps the current path.
+            If Me.SaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Me.TextFileExport.Text = Me.SaveFileDialog.FileName
+            End If
 
         Catch ex As Exception
 
@@ -44,8 +44,9 @@ Public Class AgrisSynch
         Try
 
             Me.OpenFileDialog.Filter = "MS Access files (*.mdb)|*.mdb|All files (*.*)|*.*"
-            Me.OpenFileDialog.ShowDialog()
-            Me.TextFileImport.Text = Me.OpenFileDialog.FileName
+            If Me.OpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                Me.TextFileImport.Text = Me.OpenFileDialog.FileName
+            End If
 
         Catch ex As Exception
 
@@ -83,12 +84,15 @@ Public Class AgrisSynch
 
         Try
 
-            ' The Import button is not disabled while this thread runs, so each click starts
-            ' another import against the same tables.
+            ' The Import button stays disabled while this thread runs and is enabled again when
+            ' the import ends.
+            Me.ButtonImport.Enabled = False
             Dim myThread As System.Threading.Thread = New System.Threading.Thread(AddressOf ImportData)
             myThread.Start()
 
         Catch ex As Exception
+
+            Me.ButtonImport.Enabled = True
 
             Helpers.ShowEx(ex, False, Nothing)
 
@@ -362,7 +366,7 @@ Public Class AgrisSynch
                     Next
 
                     ' IF NOT A SERVICE CHARGE WRITE INVOICED LINE ITEMS
-                    If Not dr1.id_trancode = 3 Then
+                    If Not CType(dt2.Rows(0), data.invoice_detailRow).id_trancode = 3 Then
 
                         ' WRITE INVOICES TO THE TEXT FILE
                         TextFileWriter.WriteLine(i0 & flc60 & Helpers.ssRight(Pad40 & dr.ih_invoice, 6) _
@@ -616,7 +620,7 @@ Public Class AgrisSynch
 
                         If .am_firstname.Length > 25 Then .am_firstname = .am_firstname.Substring(0, 25)
                         If .am_lastname.Length > 25 Then .am_lastname = .am_lastname.Substring(0, 25)
-                        If .am_display.Length > 150 Then .am_display = .am_display.Substring(0, 15)
+                        If .am_display.Length > 150 Then .am_display = .am_display.Substring(0, 150)
                         If .am_address1.Length > 25 Then .am_address1 = .am_address1.Substring(0, 25)
                         If .am_address2.Length > 25 Then .am_address2 = .am_address2.Substring(0, 25)
                         If .am_city.Length > 25 Then .am_city = .am_city.Substring(0, 25)
@@ -997,6 +1001,8 @@ Public Class AgrisSynch
             tc_da.Dispose()
             tc_dt.Dispose()
             tc_dr = Nothing
+
+            Me.ButtonImport.Enabled = True
 
         End Try
 
