@@ -149,10 +149,13 @@ Public Class AgronomySettings
             ' fails here and lands in the Catch.
             ftp = FtpWebRequest.Create(uri)
             ftp.Method = WebRequestMethods.Ftp.ListDirectory
-            Dim FtpAns As FtpWebResponse = ftp.GetResponse()
-            Dim s As IO.Stream = FtpAns.GetResponseStream()
-            Dim s_read As New System.IO.StreamReader(s, Encoding.UTF8)
-            Dim Contents As String = s_read.ReadToEnd()
+            Using FtpAns As FtpWebResponse = ftp.GetResponse()
+                Using s As IO.Stream = FtpAns.GetResponseStream()
+                    Using s_read As New System.IO.StreamReader(s, Encoding.UTF8)
+                        Dim Contents As String = s_read.ReadToEnd()
+                    End Using
+                End Using
+            End Using
             bln = True
             ' The success message is shown here, so callers need not report the result again.
             MessageBox.Show("An FTP connection was successful.", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
