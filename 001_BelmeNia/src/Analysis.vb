@@ -62,6 +62,7 @@ Public Class Analysis
                 If sel_source_rows.is_water <> 0 Then dH2O += lbs * (sel_source_rows.is_water / 100)
                 If sel_source_rows.is_clay <> 0 Then dCLAY += lbs * (sel_source_rows.is_clay / 100)
             End If
+            If sel_source_rows Is Nothing Then Exit Sub
             ' Each of the eight type and percent slot pairs adds its percentage to the nutrient
             ' its code names. An N, P or K slot adds on top of the direct is_N, is_P or is_K
             ' column. A code outside this list, including blank, adds nothing. Water and clay come
