@@ -27,6 +27,7 @@ Public Class ArchiveCalls
             If RadioArchive.Checked Then
                 'get the number of rows that will be moved
                 sql = "SELECT count(*) FROM U7LPCALLS WHERE LPCDATE <= ? and lpstatus >6"
+                cmd.Dispose()
                 cmd = New OleDbCommand(sql, conn.Connection)
                 ' OLE DB matches ? by position, so the parameter name is not used.
                 cmd.Parameters.AddWithValue("@date", CInt(strDate))
@@ -39,6 +40,7 @@ Public Class ArchiveCalls
                 ' SELECT * needs both tables to share the same columns in the same order. The copy
                 ' runs before the delete, so a failure between them leaves rows in both tables
                 ' rather than in neither.
+                cmd.Dispose()
                 cmd = New OleDbCommand(sql, conn.Connection)
                 cmd.Parameters.AddWithValue("@date", CInt(strDate))
                 cmd.Prepare()
@@ -48,6 +50,7 @@ Public Class ArchiveCalls
                 sql = "DELETE  FROM U7LPCALLS WHERE LPCDATE <= ? and lpstatus >6"
 
                 ' Same filter as the copy, so only the copied rows are removed.
+                cmd.Dispose()
                 cmd = New OleDbCommand(sql, conn.Connection)
                 cmd.Parameters.AddWithValue("@date", CInt(strDate))
                 cmd.Prepare()
@@ -60,6 +63,7 @@ Public Class ArchiveCalls
                 sql = "SELECT count(*) FROM U7LPCLSARC WHERE LPCDATE <= ?"
                 ' Restore has no lpstatus filter, so every archived call up to the date moves
                 ' back.
+                cmd.Dispose()
                 cmd = New OleDbCommand(sql, conn.Connection)
                 cmd.Parameters.AddWithValue("@date", CInt(strDate))
                 cmd.Prepare()
@@ -67,6 +71,7 @@ Public Class ArchiveCalls
                 'Insert into the active table archived calls with call date less or eq to the chosen date
                 sql = "INSERT INTO U7LPCALLS (SELECT * FROM U7LPCLSARC WHERE LPCDATE <= ?)"
 
+                cmd.Dispose()
                 cmd = New OleDbCommand(sql, conn.Connection)
                 cmd.Parameters.AddWithValue("@date", CInt(strDate))
                 cmd.Prepare()
@@ -75,6 +80,7 @@ Public Class ArchiveCalls
                 'delete records from the archive table with call date less or eq to the chosen date
                 sql = "DELETE  FROM U7LPCLSARC WHERE LPCDATE <= ?"
 
+                cmd.Dispose()
                 cmd = New OleDbCommand(sql, conn.Connection)
                 cmd.Parameters.AddWithValue("@date", CInt(strDate))
                 cmd.Prepare()
