@@ -99,9 +99,8 @@ Public Class BackgroundTransfer
                         If transactionHeaderRow.ih_check <> 0 Then
                             myWriter.WriteElementString("CheckNumber", transactionHeaderRow.ih_check)                       'Check NUMBER
                         End If
-                        ' "hh" is the 12-hour hour with no AM/PM marker: 14:05:09 is sent as
-                        ' 02:05:09.
-                        myWriter.WriteElementString("TransTime", transactionHeaderRow.ih_invdate.ToString("hh:mm:ss"))      'TRANSACTION TIME
+                        ' "HH" is the 24-hour hour: 14:05:09 is sent as 14:05:09.
+                        myWriter.WriteElementString("TransTime", transactionHeaderRow.ih_invdate.ToString("HH:mm:ss"))      'TRANSACTION TIME
                         myWriter.WriteEndElement() '-----------------------------------------------------------------------------end of invoice header section 
                         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                         'INVOICE LINE ITEM SECTION '----------------------------------------------------------
@@ -376,15 +375,17 @@ Public Class BackgroundTransfer
                 If responseCode = False Then
                     File.Copy(xmlFileName, $"{Helpers.XMLPath}\overbad\{responseFileName}")
                 End If
-                ' Modified flags are cleared on every header in dtIH, whether or not the server
+                ' Modified flags are cleared on every header in dtIH only when the server
                 ' answered Processed. This includes headers skipped earlier because they had no
                 ' detail rows. If this Update fails, the error is swallowed and the headers stay
                 ' flagged, so they are sent again on the next run.
                 Try
-                    For Each transactionHeaderRow In dtIH.Rows
-                        transactionHeaderRow.ih_modified = 0
-                    Next
-                    taIH.Update(dtIH)
+                    If responseCode Then
+                        For Each transactionHeaderRow In dtIH.Rows
+                            transactionHeaderRow.ih_modified = 0
+                        Next
+                        taIH.Update(dtIH)
+                    End If
                 Catch ex As Exception
                 End Try
             End If
@@ -699,6 +700,7 @@ Public Class BackgroundTransfer
                 ' below is advanced in every case.
                 taOrders.Update(dtOrders)
             End If
+            drSecondaryTanks.Close()
             ' The next run asks for changes with a timestamp at or after this maximum. The newest
             ' change is therefore fetched again, and Find above turns that repeat into an update
             ' rather than a second row.
@@ -710,6 +712,8 @@ Public Class BackgroundTransfer
 
         Catch ex As Exception
             Helpers.ShowEx(ex, True, Nothing)
+        Finally
+            oconn.Connection.Close()
         End Try
     End Sub
 
@@ -1122,8 +1126,9 @@ Public Class BackgroundTransfer
                         taID.Fill_Invoice_Account_Date_Seq(_mydata.invoice_detail, CType(invoiceNumber, Integer), CType(Account, Integer), CType(deliveryDateText, Date))
                         If _mydata.invoice_detail.Rows.Count = 0 Then
                         Else
-                            FuelDetailRow = CType(_mydata.invoice_detail.Rows(0), data.invoice_detailRow)
-                            FuelDetailRow.Delete()
+                            For Each FuelDetailRow In _mydata.invoice_detail.Rows
+                                FuelDetailRow.Delete()
+                            Next
                             taID.Update(_mydata.invoice_detail)
                         End If
                     Catch ex As Exception
@@ -1517,6 +1522,10 @@ Public Class BackgroundTransfer
                     pmt = False
                     mDiscount = 0
                     salesAmt = 0
+                    DeliveryMiscCharge1PC = ""
+                    DeliveryMiscCharge2PC = ""
+                    DeliveryMiscCharge3PC = ""
+                    DeliveryMiscCharge4PC = ""
                 Next
                 If Not autopull Then MsgBox("import complete")
             End If
@@ -1554,6 +1563,7 @@ Public Class BackgroundTransfer
                     httpres = CType(httpreq.GetResponse, Net.HttpWebResponse)
 
                     Dim sStatus As String = CType(CInt(httpres.StatusCode), String)
+                    httpres.Close()
                     fileContent = vertraxClient.DownloadString(vertraxUrl)
                     If fileContent.Trim = "" Then
                         MessageBox.Show(sStatus & " -  " & vertraxStatusDescs(sStatus), "Problem Getting Delivery Listing", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1579,7 +1589,7 @@ Public Class BackgroundTransfer
                 invoicefile.Write(fileContent)
                 invoicefile.Close()
                 Dim backWorker As New BackgroundTransfer
-                backWorker.importVertrax(fileName, False)
+                backWorker.importVertrax(fileName, True)
                 Dim iSeries As New iSeriesSynch
                 iSeries.uploadData()
             Else
