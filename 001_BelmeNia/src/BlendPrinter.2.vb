@@ -22,7 +22,7 @@ Partial Public Class BlendPrinter
                     ' VB treats a Nothing string as "", so an empty saved name also counts as
                     ' unset. This runs on every pass, so the saved printer name wins over the
                     ' system default.
-                    If My.Settings.AgronomyLastPrinter1 <> Nothing Then
+                    If My.Settings.AgronomyLastPrinter1 <> Nothing AndAlso Me.ComboPrinter.Items.Contains(My.Settings.AgronomyLastPrinter1) Then
                         Me.ComboPrinter.SelectedIndex = Me.ComboPrinter.Items.IndexOf(My.Settings.AgronomyLastPrinter1)
                     End If
                 Next vPrinter
@@ -32,7 +32,7 @@ Partial Public Class BlendPrinter
                     If vPrinter = tmpPrinter Then
                         Me.ComboPrinter2.SelectedIndex = Me.ComboPrinter2.Items.IndexOf(tmpPrinter)
                     End If
-                    If My.Settings.AgronomyLastPrinter2 <> Nothing Then
+                    If My.Settings.AgronomyLastPrinter2 <> Nothing AndAlso Me.ComboPrinter2.Items.Contains(My.Settings.AgronomyLastPrinter2) Then
                         Me.ComboPrinter2.SelectedIndex = Me.ComboPrinter2.Items.IndexOf(My.Settings.AgronomyLastPrinter2)
                     End If
                 Next vPrinter
