@@ -285,7 +285,7 @@ Partial Public Class BlendPrinter
                 ' the setting. With BlendRancoPPM 150: 30 * 200 / 150 = 40, and 6,000 / 40 = 150.
                 If ranco_lbsacre > My.Settings.BlendRancoPPM Then
                     ranco_liq = ranco_liq * ranco_lbsacre / My.Settings.BlendRancoPPM
-                Else
+                ElseIf ranco_lbsacre <> 0 Then
                     ' This gives back the same ranco_liq whenever both it and lbs are nonzero,
                     ' since lbs / (lbs / ranco_liq) = ranco_liq.
                     ranco_liq = lbs / ranco_lbsacre
@@ -434,7 +434,7 @@ Partial Public Class BlendPrinter
                                     ' ranco_liq 40, an item of 3,000 lbs and factor 1 shows 75.0.
                                     ' dtfinal_factor was filled in the BlendRanco block above,
                                     ' which runs under the same setting as this table.
-                                    doc.Add(FormatNumber((r.bd_qty * ranco_factor) / ranco_liq, 1), fCN12b, Brushes.Black, 475, fCN12b.GetHeight, jR, False)
+                                    doc.Add(FormatNumber(If(ranco_liq <> 0, (r.bd_qty * ranco_factor) / ranco_liq, 0), 1), fCN12b, Brushes.Black, 475, fCN12b.GetHeight, jR, False)
                                     doc.Add($"{FormatNumber(r.bd_rate / factor, 2)}{ua.PadLeft(4, " ")}", fCN12b, Brushes.Black, 625, fCN12b.GetHeight, jR, False)
                                     doc.Add(FormatNumber(r.bd_qty / factor, 1), fCN12, Brushes.Black, 775, fCN12b.GetHeight, jR, True)
 
@@ -952,7 +952,7 @@ Partial Public Class BlendPrinter
 
             If rowderived IsNot Nothing Then
                 With rowderived
-                    If .fr_derived01 <> Nothing Or .fr_derived02 <> Nothing Or .fr_derived03 <> Nothing Or .fr_derived04 <> Nothing Or .fr_derived06 <> Nothing Or .fr_derived07 <> Nothing Or .fr_derived08 <> Nothing Or .fr_derived09 <> Nothing Or .fr_derived10 <> Nothing Then
+                    If .fr_derived01 <> Nothing Or .fr_derived02 <> Nothing Or .fr_derived03 <> Nothing Or .fr_derived04 <> Nothing Or .fr_derived05 <> Nothing Or .fr_derived06 <> Nothing Or .fr_derived07 <> Nothing Or .fr_derived08 <> Nothing Or .fr_derived09 <> Nothing Or .fr_derived10 <> Nothing Then
                         doc.Add("DERIVED FROM", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
 
                         If .fr_derived01 <> Nothing Then doc.Add(.fr_derived01, fCN10, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
