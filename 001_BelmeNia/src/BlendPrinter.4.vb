@@ -700,9 +700,9 @@ Partial Public Class BlendPrinter
                     Select Case dr_m.bm_comment1.Length
                         Case Is > 255
                             sz = 4 * 16
-                        Case Is <= 255
+                        Case 171 To 255
                             sz = 3 * 16
-                        Case Is <= 170
+                        Case 86 To 170
                             sz = 2 * 16
                         Case Is <= 85
                             sz = 16
@@ -715,9 +715,9 @@ Partial Public Class BlendPrinter
                     Select Case dr_m.bm_comment4.Length
                         Case Is > 255
                             sz = 4 * 16
-                        Case Is <= 255
+                        Case 171 To 255
                             sz = 3 * 16
-                        Case Is <= 170
+                        Case 86 To 170
                             sz = 2 * 16
                         Case Is <= 85
                             sz = 16
