@@ -616,7 +616,7 @@ Partial Public Class BlendPrinter
                     If row.bd_qty <> 0 Then
                         d.Add(ItemDescription(row.bd_item, 0), fCN10, Brushes.Black, 25, fCN12b.GetHeight, jL, False)
                         d.Add(String.Format("{0}{1}", FormatNumber(row.bd_rate, 2), row.bd_ua.PadLeft(4)), fCN12b, Brushes.Black, 450, fCN12b.GetHeight, jR, False)
-                        ' Only A and C rows convert the total. The quantity goes from bd_ua to
+                        ' A and C rows, like the other-code rows below, convert the total. The quantity goes from bd_ua to
                         ' bd_us through lcu and is labelled with bd_us, while the rate stays in
                         ' bd_ua.
                         d.Add(String.Format("{0}{1}", FormatNumber(lcu.Convert(row.bd_ua, row.bd_us, row.bd_qty), 2), row.bd_us.PadLeft(4)), fCN12b, Brushes.Black, 650, fCN12b.GetHeight, jR, False)
@@ -631,7 +631,7 @@ Partial Public Class BlendPrinter
                         If row.bd_qty <> 0 Then
                             d.Add(ItemDescription(row.bd_item, 0), fCN10, Brushes.Black, 25, fCN12b.GetHeight, jL, False)
                             d.Add(String.Format("{0}{1}", FormatNumber(row.bd_rate, 2), row.bd_ua.PadLeft(4)), fCN12b, Brushes.Black, 450, fCN12b.GetHeight, jR, False)
-                            d.Add(String.Format("{0}{1}", FormatNumber(row.bd_qty, 2), row.bd_us.PadLeft(4)), fCN12b, Brushes.Black, 650, fCN12b.GetHeight, jR, False)
+                            d.Add(String.Format("{0}{1}", FormatNumber(lcu.Convert(row.bd_ua, row.bd_us, row.bd_qty), 2), row.bd_us.PadLeft(4)), fCN12b, Brushes.Black, 650, fCN12b.GetHeight, jR, False)
                             d.Add(String.Format("______", row.bd_ua.PadLeft(4)), fCN12, Brushes.Black, 775, fCN12b.GetHeight, jR, True)
                             d.Add(5)
                         End If
