@@ -181,7 +181,7 @@ Partial Public Class BlendPrinter
             For Each _bd_Row In bd.Rows
 
                 ' Both lookups use the item as key and return Nothing when no row exists. The A/C
-                ' block guards _is_Row, and the other blocks use it as found.
+                ' block and the gallons case guard _is_Row.
                 _im_Row = im.Rows.Find(_bd_Row.bd_item)
                 _is_Row = iss.Rows.Find(_bd_Row.bd_item)
                 ' PPEList is cleared for each row so a line shows only its own codes. PPECodes is
@@ -216,7 +216,7 @@ Partial Public Class BlendPrinter
                                 ' as 100 gallons.
                                 Case "G"
                                     'gallons
-                                    doc.Add(FormatNumber(_bd_Row.bd_qty / _is_Row.is_weight, , , , ), fCN12b, Brushes.Black, 625, fCN12b.GetHeight, jR, False)
+                                    doc.Add(FormatNumber(_bd_Row.bd_qty / If(_is_Row Is Nothing, 1, _is_Row.is_weight), , , , ), fCN12b, Brushes.Black, 625, fCN12b.GetHeight, jR, False)
                                 Case Else
                                     'all other units
                                     doc.Add(FormatNumber(_bd_Row.bd_qty, , , , ), fCN12b, Brushes.Black, 625, fCN12b.GetHeight, jR, False)
@@ -282,10 +282,10 @@ Partial Public Class BlendPrinter
                             If Placard = Nothing Then
                                 Placard = Trim(Placard & " " & hz.HazardClass)
                             Else
-                                ' Contains is a substring test, so a class whose text already
-                                ' appears anywhere in Placard is not appended again. Classes are
+                                ' A class already present in Placard as a whole space-separated
+                                ' entry is not appended again. Classes are
                                 ' kept in first-seen order, separated by single spaces.
-                                If Placard.Contains(hz.HazardClass) = False Then Placard = Trim(Placard & " " & hz.HazardClass)
+                                If (" " & Placard & " ").Contains(" " & hz.HazardClass & " ") = False Then Placard = Trim(Placard & " " & hz.HazardClass)
                             End If
                         End If
                         doc.Add(5)
@@ -349,7 +349,7 @@ Partial Public Class BlendPrinter
                             If Placard = Nothing Then
                                 Placard = Trim(Placard & " " & hz.HazardClass)
                             Else
-                                If Placard.Contains(hz.HazardClass) = False Then Placard = Trim(Placard & " " & hz.HazardClass)
+                                If (" " & Placard & " ").Contains(" " & hz.HazardClass & " ") = False Then Placard = Trim(Placard & " " & hz.HazardClass)
                             End If
                         End If
                         doc.Add(5)
@@ -399,7 +399,7 @@ Partial Public Class BlendPrinter
                             If Placard = Nothing Then
                                 Placard = Trim(Placard & " " & hz.HazardClass)
                             Else
-                                If Placard.Contains(hz.HazardClass) = False Then Placard = Trim(Placard & " " & hz.HazardClass)
+                                If (" " & Placard & " ").Contains(" " & hz.HazardClass & " ") = False Then Placard = Trim(Placard & " " & hz.HazardClass)
                             End If
                         End If
                         doc.Add(5)
@@ -421,12 +421,13 @@ Partial Public Class BlendPrinter
                 ppTableAdapter.Fill(pp)
                 For Each _pm_Row In pp.Rows
                     ' Output follows the ppe_master row order, not the order of the items. A code
-                    ' listed by several items matches once per occurrence, so its line repeats. A
+                    ' listed by several items prints its line only once. A
                     ' code that is not numeric makes CInt throw, which is reported by the Catch.
                     For x As Integer = 0 To UBound(Codes) - 1
                         If CInt(Codes(x)) = CInt(_pm_Row.pm_ppeid) Then
                             doc.Add("PPE Code " & _pm_Row.pm_ppeid & " - " & _pm_Row.pm_desc, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)
                             doc.Add(5)
+                            Exit For
                         End If
                     Next
                 Next
