@@ -20,8 +20,8 @@ Public Class Cache
     End Property
     ''' <summary>
     ''' Returns True whenever the status page downloads, whatever its contents. A WebException
-    ''' returns False with ConnErr set. Any other exception falls through to the default False with
-    ''' ConnErr left Nothing.
+    ''' returns False with ConnErr set. Any other exception also returns False with ConnErr set to
+    ''' its message.
     ''' </summary>
     Public Function CanConnectAsynch() As Boolean
 
@@ -48,6 +48,8 @@ Public Class Cache
             If e.Message.Contains("(404)") Then ConnErr = "Invalid URL"
             Return False
         Catch ex As Exception
+            ConnErr = ex.Message
+            Return False
         End Try
 
     End Function
