@@ -85,7 +85,7 @@ Public Class CallTransfer
 
     Private Sub SyncFiles()
         Dim oComm As OleDbCommand
-        Dim oRead As OleDbDataReader
+        Dim oRead As OleDbDataReader = Nothing
         Dim iStamp As Long
         Dim bNew As Boolean
         Dim oDR As data.fuel_callsRow
@@ -99,11 +99,13 @@ Public Class CallTransfer
             ' Whole seconds only, to match the yyyyMMddHHmmss stamp. Taken before any upload or
             ' download, so host changes made while this sync runs are still newer than the saved
             ' time and come down next time.
-            dNow = CDate(DateTime.Now.ToString("MM/dd/yyyy HH:mm:ss"))
+            dNow = DateTime.Now
+            dNow = dNow.AddTicks(-(dNow.Ticks Mod TimeSpan.TicksPerSecond))
 
             For Each oRow As data.fuel_callsRow In data.fuel_calls.Rows
                 ' A fresh command for each row keeps one row's parameters from carrying over to
                 ' the next.
+                oComm.Dispose()
                 oComm = New OleDbCommand
                 oComm.Connection = conn.Connection
                 If oRow.fc_modified = 1 Then
@@ -143,17 +145,20 @@ Public Class CallTransfer
 
                     End Select
 
-                    oComm.Prepare()
-                    oComm.ExecuteNonQuery()
+                    If oComm.CommandText <> "" Then
+                        oComm.Prepare()
+                        oComm.ExecuteNonQuery()
 
-                    ' Cleared so the row is not sent again; the cleared flag is only stored
-                    ' locally by the Update after the download.
-                    oRow.fc_modified = 0
+                        ' Cleared so the row is not sent again; the cleared flag is only stored
+                        ' locally by the Update after the download.
+                        oRow.fc_modified = 0
+                    End If
                 End If
             Next
 
             ' Uploads run first so pending local edits reach the host before downloaded rows
             ' overwrite them and reset fc_modified.
+            oComm.Dispose()
             oComm = New OleDbCommand
             oComm.Connection = conn.Connection
             oComm.CommandText = "SELECT * FROM U7LPCALLS WHERE LPUPDATED > ?"
@@ -267,6 +272,7 @@ Public Class CallTransfer
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         Finally
+            If oRead IsNot Nothing AndAlso Not oRead.IsClosed Then oRead.Close()
             oRead = Nothing
             oComm.Dispose()
 
