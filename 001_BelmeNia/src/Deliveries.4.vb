@@ -51,7 +51,7 @@ Partial Public Class Deliveries
                     ' The outer Trim drops the joining space when one part is empty. For example,
                     ' "" & " " & "X" gives " X", which prints as "X".
                     If actpay.FirstName <> Nothing Or actpay.LastName <> Nothing Then
-                        doc.Add(Trim(actpay.FirstName.Trim & " " & actpay.LastName.Trim), Helpers.fCN10, Brushes.Black, 200, Helpers.fCN10.GetHeight, Helpers.jL, True)
+                        doc.Add(Trim(Trim(actpay.FirstName) & " " & Trim(actpay.LastName)), Helpers.fCN10, Brushes.Black, 200, Helpers.fCN10.GetHeight, Helpers.jL, True)
                     End If
 
                     doc.Add("Phone #:", Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, False)
@@ -278,13 +278,13 @@ Partial Public Class Deliveries
                     item = DataGridCalls.SelectedRows.Item(0).Cells("fc_item1").Value
                 End If
                 ' gallons is taken from the text box only when this setting is on and the box
-                ' holds something other than "", "Fill" or zero. Otherwise the previous value
+                ' holds a number other than zero. Otherwise the previous value
                 ' stays.
                 If My.Settings.passGallonsToDriver Then
 
                     If Not TextGallons.Text = "" And Not TextGallons.Text = Nothing Then
                         If Not TextGallons.Text.Trim = "Fill" Then
-                            If Not TextGallons.Text.Trim = 0 Then
+                            If IsNumeric(TextGallons.Text.Trim) AndAlso Not TextGallons.Text.Trim = 0 Then
                                 gallons = TextGallons.Text.Trim
                             End If
                         End If
