@@ -37,10 +37,10 @@ Public Class Discount
                         Dim yr As Integer = invdate.AddMonths(1).Year
                         ' A day the month lacks falls back to its last day: term 31 on a January
                         ' invoice gives the end of February.
-                        If IsDate(String.Format("{0}/{1}/{2}", mo, day, yr)) Then
-                            duedate = String.Format("{0}/{1}/{2}", mo, day, yr)
+                        If day >= 1 AndAlso day <= Date.DaysInMonth(yr, mo) Then
+                            duedate = New Date(yr, mo, day)
                         Else
-                            duedate = String.Format("{0}/{1}/{2}", mo, Date.DaysInMonth(yr, mo), yr)
+                            duedate = New Date(yr, mo, Date.DaysInMonth(yr, mo))
                         End If
                         dd = duedate
                     Case "P"
@@ -59,10 +59,10 @@ Public Class Discount
                             mo = invdate.AddMonths(1).Month
                             yr = invdate.AddMonths(1).Year
                         End If
-                        If IsDate(String.Format("{0}/{1}/{2}", mo, day, yr)) Then
-                            duedate = String.Format("{0}/{1}/{2}", mo, day, yr)
+                        If day >= 1 AndAlso day <= Date.DaysInMonth(yr, mo) Then
+                            duedate = New Date(yr, mo, day)
                         Else
-                            duedate = String.Format("{0}/{1}/{2}", mo, Date.DaysInMonth(yr, mo), yr)
+                            duedate = New Date(yr, mo, Date.DaysInMonth(yr, mo))
                         End If
                         dd = duedate
                     Case "D"
