@@ -240,9 +240,9 @@ Public Class DriverDeliveryMaps
             ' Must build the same local name as the ftp get line above, or the wait below never
             ' sees the file.
             filename = String.Format("{0}_{2}_{1}", _driverNum, filename, sequence)
-            ' Waits for the downloaded file, checking every 500 ms. The name is relative, so it is
-            ' looked up in the current working directory.
-            While Not IO.File.Exists(filename)
+            ' Waits for the downloaded file, checking every 500 ms. It is looked up in the maps
+            ' folder, where the ftp script's lcd places it.
+            While Not IO.File.Exists(String.Format("{0}\{1}", outpath, filename))
                 Threading.Thread.Sleep(500)
             End While
 
