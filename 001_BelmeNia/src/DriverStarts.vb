@@ -18,6 +18,7 @@ Public Class DriverStarts
                     DT.Rows.Add(DR("DRDRVR"), String.Format("{0} - {1}", DR("DRDRVR"), DR("DRNAM")))
                 Loop
             End If
+            DR.Close()
             ' Starts with no driver chosen. The selection handler skips index -1.
             ComboDriver.SelectedIndex = -1
         Catch ex As Exception
@@ -49,6 +50,7 @@ Public Class DriverStarts
                         ST.Rows.Add(DR("drvr"), DR("lat"), DR("lng"), DR("description"), DR("Seq"))
                     Loop
                 End If
+                DR.Close()
                 DataGridDStarts.AllowUserToAddRows = True
             End If
         Catch ex As Exception
