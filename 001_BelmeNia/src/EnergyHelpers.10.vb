@@ -134,8 +134,8 @@ Partial Module EnergyHelpers
                 If acct.Address2.Trim <> Nothing Then doc.Add(acct.Address2.Trim, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)
                 If acct.City <> Nothing Or acct.State <> Nothing Or acct.Zip <> Nothing Then doc.Add(Trim(acct.City & " " & acct.State & " " & acct.Zip), fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)
                 doc.Add(10)
+                bp = bAccount
                 If bBill2 And bAccount <> Nothing And bp <> Nothing Then
-                    bp = bAccount
                     If My.Settings.NopBillTo = False Then
                         doc.Add("BILL-TO Account #" & bp, fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, True)
                         acct = New AccountInfo(bp)
