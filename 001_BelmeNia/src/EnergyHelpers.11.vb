@@ -673,6 +673,7 @@ Partial Module EnergyHelpers
             idt.Dispose()
             ihdt.Dispose()
             isp.Dispose()
+            tmTable.Dispose()
             payTypeTable.Dispose()
             termTable.Dispose()
             tempTable.Dispose()
