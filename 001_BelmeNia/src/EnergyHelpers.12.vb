@@ -19,8 +19,8 @@ Partial Module EnergyHelpers
         jC.Alignment = StringAlignment.Near
         jC.Alignment = StringAlignment.Center
         jR.Alignment = StringAlignment.Far
-        ' Every failure inside this block is swallowed with nothing shown: a non-numeric truck, no
-        ' inspection row, or a printer error. In each case the call simply produces no output.
+        ' Every failure inside this block is passed on to the caller: a non-numeric truck, no
+        ' inspection row, or a printer error. In each case nothing is printed.
         Try
             ' Horizontal centre used for the centred lines below the header. The header lines use
             ' the literal 175, so changing cx alone moves only the body.
@@ -415,7 +415,7 @@ Partial Module EnergyHelpers
                 mypage.Print(My.Settings.ThermalPrinter, 1, False, False)
             End If
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
