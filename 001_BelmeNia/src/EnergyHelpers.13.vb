@@ -12,8 +12,8 @@ Partial Module EnergyHelpers
 
     ''' <summary>
     ''' Prints one vehicle inspection report for a truck and date, or saves it as a PDF at end of
-    ''' day when the settings call for it. Exceptions raised inside stop the report and do not reach
-    ''' the caller.
+    ''' day when the settings call for it. Exceptions raised inside stop the report and are passed on
+    ''' to the caller.
     ''' </summary>
     Public Sub PrintVIR(ByVal idate As Date, ByVal truck As String, ByVal isEOD As Boolean)
 
@@ -33,7 +33,7 @@ Partial Module EnergyHelpers
             adp_vir.Fill_Date_Truck(vir, idate, CInt(truck))
 
             ' Only the first row filled for this date and truck is printed. With no match, Rows(0)
-            ' throws IndexOutOfRangeException and the Catch ends the call with nothing printed or
+            ' throws IndexOutOfRangeException and the Catch passes it on with nothing printed or
             ' saved.
             Dim vr As truck_inspectionRow = vir.Rows(0)
 
@@ -386,7 +386,7 @@ Partial Module EnergyHelpers
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
