@@ -5,8 +5,9 @@ Partial Module EnergyHelpers
 
     Sub PrintEVIR(ByVal idate As Date, ByVal truck As String, ByVal isEOD As Boolean)
         ' Prints the vehicle inspection report
+        Dim rs As Rs232 = Nothing
         Try
-            Dim rs As New Rs232
+            rs = New Rs232
             Dim dtInspection As New data.truck_inspectionDataTable
             Dim inspectionAdapter As New dataTableAdapters.truck_inspectionTableAdapter
             Dim myInspection As data.truck_inspectionRow
@@ -104,6 +105,8 @@ Partial Module EnergyHelpers
                 rs.Write("SIGNATURE" & vbNewLine)
             End If
         Catch ex As Exception
+        Finally
+            If rs IsNot Nothing AndAlso rs.IsOpen Then rs.Close()
         End Try
     End Sub
 
