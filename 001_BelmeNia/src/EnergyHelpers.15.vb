@@ -28,8 +28,8 @@ Partial Module EnergyHelpers
         jC.Alignment = StringAlignment.Center
         jR.Alignment = StringAlignment.Far
 
-        ' Any exception from here on lands in the Catch at the end, which does nothing. The caller
-        ' gets no error, and because Print is the last step, a failure anywhere before it means
+        ' Any exception from here on lands in the Catch at the end, which passes it on to the
+        ' caller. Because Print is the last step, a failure anywhere before it means
         ' nothing is printed or saved.
         Try
             ' Both tables are loaded in full before any lookups, and every Find below runs against
@@ -1046,9 +1046,9 @@ Partial Module EnergyHelpers
             ' string counts as Nothing in this comparison.
             If viaRow.vi_Remarks <> Nothing Then
                 d.Add("Remarks", fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
-                ' Unlike the single-line calls, the remarks get a width of 775 and a fixed height
+                ' Unlike the single-line calls, the remarks get a width of 750 and a fixed height
                 ' of 30 in place of the font height.
-                d.Add(viaRow.vi_Remarks, fCN10, Brushes.Black, 25, 775, 30, jL)
+                d.Add(viaRow.vi_Remarks, fCN10, Brushes.Black, 25, 750, 30, jL)
             End If
 
             '' print signature
@@ -1090,6 +1090,7 @@ Partial Module EnergyHelpers
                 d.Print(My.Settings.EnergyPrintCopies, Not My.Settings.EnergyPrintDefault)
             End If
         Catch ex As Exception
+            Throw
 
         End Try
     End Sub
