@@ -32,8 +32,8 @@ Partial Module EnergyHelpers
         jC.Alignment = StringAlignment.Center
         jR.Alignment = StringAlignment.Far
 
-        ' Every exception raised below lands in the empty Catch, whether from a missing question
-        ' row, a missing answer row or printing. The caller then gets neither output nor an error.
+        ' Every exception raised below lands in the Catch, whether from a missing question
+        ' row, a missing answer row or printing. The Catch passes it on to the caller.
         Try
 
             ' xLavel and xAnsw are both 175, so checked and unchecked items centre on the same
@@ -758,7 +758,7 @@ Partial Module EnergyHelpers
                 pr.Print(My.Settings.ThermalPrinter, 1, False, False)
             End If
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
