@@ -110,23 +110,27 @@ Partial Module EnergyHelpers
           msg += "Discount Code:" & swk.tm_discount
           msg += NEWLINE
         End If
-        If Not rw.Istm_ins1Null And rw.tm_ins1 <> Nothing Then msg += rw.tm_ins1 & NEWLINE
-        If Not rw.Istm_ins2Null And rw.tm_ins2 <> Nothing Then msg += rw.tm_ins2 & NEWLINE
-        If Not rw.Istm_ins3Null And rw.tm_ins3 <> Nothing Then msg += rw.tm_ins3 & NEWLINE
-        If Not rw.Istm_ins4Null And rw.tm_ins4 <> Nothing Then msg += rw.tm_ins4 & NEWLINE
-        If Not rw.Istm_ins5Null And rw.tm_ins5 <> Nothing Then msg += rw.tm_ins5 & NEWLINE
-        If Not rw.Istm_comment1Null And rw.tm_comment1 <> Nothing Then msg += rw.tm_comment1 & NEWLINE
-        If Not rw.Istm_comment2Null And rw.tm_comment2 <> Nothing Then msg += rw.tm_comment2 & NEWLINE
-        If Not rw.Istm_comment3Null And rw.tm_comment3 <> Nothing Then msg += rw.tm_comment3 & NEWLINE
-        If Not rw.Istm_comment4Null And rw.tm_comment4 <> Nothing Then msg += rw.tm_comment4 & NEWLINE
-        If Not swk.Istm_memo1Null And swk.tm_memo1 <> Nothing Then msg += swk.tm_memo1 & NEWLINE
-        If Not swk.Istm_memo2Null And swk.tm_memo2 <> Nothing Then msg += swk.tm_memo2 & NEWLINE
-        If Not rw.Istm_memo3Null And rw.tm_memo3 <> Nothing Then msg += rw.tm_memo3 & NEWLINE
-        If Not rw.Istm_contractNull And rw.tm_contract <> Nothing Then msg += "Contract#: " & rw.tm_contract & NEWLINE
+        If Not rw.Istm_ins1Null AndAlso rw.tm_ins1 <> Nothing Then msg += rw.tm_ins1 & NEWLINE
+        If Not rw.Istm_ins2Null AndAlso rw.tm_ins2 <> Nothing Then msg += rw.tm_ins2 & NEWLINE
+        If Not rw.Istm_ins3Null AndAlso rw.tm_ins3 <> Nothing Then msg += rw.tm_ins3 & NEWLINE
+        If Not rw.Istm_ins4Null AndAlso rw.tm_ins4 <> Nothing Then msg += rw.tm_ins4 & NEWLINE
+        If Not rw.Istm_ins5Null AndAlso rw.tm_ins5 <> Nothing Then msg += rw.tm_ins5 & NEWLINE
+        If Not rw.Istm_comment1Null AndAlso rw.tm_comment1 <> Nothing Then msg += rw.tm_comment1 & NEWLINE
+        If Not rw.Istm_comment2Null AndAlso rw.tm_comment2 <> Nothing Then msg += rw.tm_comment2 & NEWLINE
+        If Not rw.Istm_comment3Null AndAlso rw.tm_comment3 <> Nothing Then msg += rw.tm_comment3 & NEWLINE
+        If Not rw.Istm_comment4Null AndAlso rw.tm_comment4 <> Nothing Then msg += rw.tm_comment4 & NEWLINE
+        If Not swk.Istm_memo1Null AndAlso swk.tm_memo1 <> Nothing Then msg += swk.tm_memo1 & NEWLINE
+        If Not swk.Istm_memo2Null AndAlso swk.tm_memo2 <> Nothing Then msg += swk.tm_memo2 & NEWLINE
+        If Not rw.Istm_memo3Null AndAlso rw.tm_memo3 <> Nothing Then msg += rw.tm_memo3 & NEWLINE
+        If Not rw.Istm_contractNull AndAlso rw.tm_contract <> Nothing Then msg += "Contract#: " & rw.tm_contract & NEWLINE
         msg += NEWLINE & "-----------------------------------" & NEWLINE & NEWLINE
       Next
     Catch ex As Exception
+    Finally
       ap.Dispose()
+      stock.Dispose()
+      rm.Dispose()
+      dm.Dispose()
     End Try
     Return msg
   End Function
