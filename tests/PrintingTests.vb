@@ -60,7 +60,7 @@ Public Class PrintingTests
             For Each pdf In Directory.GetFiles(pdfs, "*.pdf").Where(Function(f) Not seen.Contains(f) AndAlso Run("pdfinfo", f) IsNot Nothing)
                 seen.Add(pdf)
                 Dim page = Path.Combine(Path.GetTempPath, "belmenia-printed")
-                Run("pdftoppm", "-r", "200", "-gray", "-png", "-singlefile", pdf, page)
+                Run("pdftoppm", "-r", "250", "-gray", "-png", "-singlefile", pdf, page)
                 Dim text = Run("tesseract", page & ".png", "-", "--psm", "6")
                 If text.Contains(mark) Then Return text
             Next
@@ -98,7 +98,15 @@ Public Class PrintingTests
     <Fact>
     Public Sub EndOfDayReportPrintsTheDaysItems()
         SaveInvoice()
-        Dim text = Printed(Sub() EnergyHelpers.PrintTEOD(Day.Date, True), Day.ToShortDateString)
+        Dim company = BelmeNia.My.MySettings.Default.CoName
+        BelmeNia.My.MySettings.Default.CoName = "VERONA COOP"
+        Dim text As String
+        Try
+            text = Printed(Sub() EnergyHelpers.PrintTEOD(Day.Date, True), Day.ToShortDateString)
+        Finally
+            BelmeNia.My.MySettings.Default.CoName = company
+        End Try
+        Assert.StartsWith("VERONA COOP", text)
         Assert.Contains("END OF DAY INVENTORY REPORT", text)
         Assert.Contains("PROPANE - PROPANE BULK", text)
         Assert.Matches("0\.00 +150\.00 +-150\.00 +NA +NA", text)

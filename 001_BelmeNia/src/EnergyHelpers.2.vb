@@ -93,7 +93,7 @@ Partial Module EnergyHelpers
                 eii = New EnergyItemInv(itemNumber, eoddate)
                 ' Find needs inventory_balance to have a primary key of (date, item) in that
                 ' order. It returns Nothing when no saved balance exists for this item and date.
-                balanceRow = CType(itemBalanceDt.Rows.Find(New Object() {eoddate, itemNumber}), data.inventory_balanceRow)
+                balanceRow = CType(itemBalanceDt.Rows.Find(New Object() {eoddate.Date, itemNumber}), data.inventory_balanceRow)
 
                 document.Add(itemRow.im_desc, fCN10b, Brushes.Black, 25, fCN10b.GetHeight, jL, True)
                 ' A saved balance row takes precedence over the live figures from EnergyItemInv.
@@ -234,37 +234,39 @@ Partial Module EnergyHelpers
                 ''add company information
                 With My.Settings
                     'Add Company Name and Address
-                    printer.AddText(.CoName, fCN6b, Brushes.Black, 175, pageY, jC)
+                    document.Add(.CoName, fCN6b, Brushes.Black, 175, fCN6b.GetHeight, jC, True)
                     pageY += 10
                     If .CoLocation <> Nothing Then
-                        printer.AddText(.CoLocation, fCN6b, Brushes.Black, 175, pageY, jC)
+                        document.Add(.CoLocation, fCN6b, Brushes.Black, 175, fCN6b.GetHeight, jC, True)
                         pageY += 10
                     End If
                     If .CoAddress1 <> Nothing Then
-                        printer.AddText(.CoAddress1, fCN6b, Brushes.Black, 175, pageY, jC)
+                        document.Add(.CoAddress1, fCN6b, Brushes.Black, 175, fCN6b.GetHeight, jC, True)
                         pageY += 10
                     End If
                     If .CoAddress2 <> Nothing Then
-                        printer.AddText(.CoAddress2, fCN6b, Brushes.Black, 175, pageY, jC)
+                        document.Add(.CoAddress2, fCN6b, Brushes.Black, 175, fCN6b.GetHeight, jC, True)
                         pageY += 10
                     End If
                     If .CoCity <> Nothing Or .CoState <> Nothing Or .CoZip <> Nothing Then
-                        printer.AddText(Trim(.CoCity & " " & .CoState & " " & .CoZip), fCN6b, Brushes.Black, 175, pageY, jC)
+                        document.Add(Trim(.CoCity & " " & .CoState & " " & .CoZip), fCN6b, Brushes.Black, 175, fCN6b.GetHeight, jC, True)
                         pageY += 10
                     End If
                     If .CoPhone <> Nothing Then
-                        printer.AddText(.CoPhone, fCN6b, Brushes.Black, 175, pageY, jC)
+                        document.Add(.CoPhone, fCN6b, Brushes.Black, 175, fCN6b.GetHeight, jC, True)
                         pageY += 10
                     End If
                 End With
 
                 ''move down a little for picture
                 If My.Settings.LogoPath <> Nothing Then
-                    'add company picture
-                    printer.AddImage(My.Settings.LogoPath, 85, pageY, 200, 150)
+                    'add company picture below the lines above, which start at the document's top margin of 25
+                    document.AddImage(My.Settings.LogoPath, 85, pageY + 25, 200, 150)
                     pageY += 90
+                    document.Add(90)
                 Else
                     pageY += 15
+                    document.Add(15)
                 End If
 
             End If
@@ -303,7 +305,7 @@ Partial Module EnergyHelpers
                 eii = New EnergyItemInv(itemRow.im_item, eoddate)
                 ' Find needs inventory_balance to have a primary key of (date, item) in that
                 ' order. It returns Nothing when no saved balance exists.
-                balanceRow = CType(itemBalanceDt.Rows.Find(New Object() {eoddate, itemRow.im_item}), data.inventory_balanceRow)
+                balanceRow = CType(itemBalanceDt.Rows.Find(New Object() {eoddate.Date, itemRow.im_item}), data.inventory_balanceRow)
 
                 ' Padding to 12 before Substring prevents an exception on short descriptions. Trim
                 ' then drops the padding, so "DIESEL" stays "DIESEL" and "KEROSENE DYED RED"
