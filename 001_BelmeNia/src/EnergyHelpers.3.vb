@@ -114,6 +114,7 @@ Partial Module EnergyHelpers
                             End If
                         End If
                     End If
+                    a = New AccountInfo(account)
                     If My.Settings.printSlimBillTo Then
                         IntE.AddLine("ACCT:" & account & " " & a.LookupName, 2)
                     Else
@@ -158,17 +159,17 @@ Partial Module EnergyHelpers
                 ' detail line has trancode "3".
                 If My.Settings.MidcomPrintSiteAddress = True And detail.id_trancode <> "3" Then ' print address for tank accounts
 
+                    For Each detail In invoicedetail.Rows
+                        If detail.id_tank <> Nothing Then
+                            Exit For
+                        End If
+                    Next
+
                     tank_masteradapter.Fill_SiteAddress(tank_master, detail.id_account, detail.id_tank)
                     ' Nothing as an Integer is 0, so this means at least one site row was found.
                     If tank_master.Rows.Count <> Nothing Then
                         IntE.AddLine("SITE ADDRESS", 2)
                         IntE.AddLine(Nothing, 2)
-
-                        For Each detail In invoicedetail.Rows
-                            If detail.id_tank <> Nothing Then
-                                Exit For
-                            End If
-                        Next
 
 
                         thistankmaster = CType(tank_master.Rows(0), data.tank_masterRow)
