@@ -123,10 +123,10 @@ Partial Module EnergyHelpers
                     a = New AccountInfo(account)
                     If a.CompanyName <> "" Then
                         Dim cname As String = a.CompanyName
-                        ' A name of 29 or more characters prints only its first 27. A name of
+                        ' A name of 29 or more characters prints only its first 28. A name of
                         ' exactly 28 prints in full.
                         If cname.Length > 28 Then
-                            cname = cname.Substring(0, 27)
+                            cname = cname.Substring(0, 28)
                             Rs232.Write(cname & vbCrLf)
                         Else
                             Rs232.Write(a.CompanyName & vbCrLf)
