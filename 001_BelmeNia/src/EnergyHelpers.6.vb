@@ -47,6 +47,7 @@ RePrint:
                 invoiceTotal = 0
                 dueTotal = 0
                 prepaidTotal = 0
+                truckShown = False
                 sd.Clear()
 
                 detailAdapter.Fill_Invoice_Account_Date_Seq(detailTable, invoice, account, invdate)
@@ -111,9 +112,9 @@ RePrint:
 
                     If a.CompanyName <> "" Then
                         Dim nn = a.CompanyName
-                        ' Names over 28 characters are cut to their first 27.
+                        ' Names over 28 characters are cut to their first 28.
                         If nn.Length > 28 Then
-                            nn = nn.Substring(0, 27)
+                            nn = nn.Substring(0, 28)
                             IntL.PrintLine(meter, nn)
                         Else
                             IntL.PrintLine(meter, a.CompanyName)
@@ -186,7 +187,7 @@ RePrint:
                             detail2Row = detail2Table.Rows(0)
                             If truckShown = False And My.Settings.truckInInvoiceDetail Then
                                 IntL.PrintLine(meter, "Truck#: " & detail2Row.id_truck)
-                                truckShown = False
+                                truckShown = True
                             End If
                         End If
 
@@ -338,7 +339,7 @@ RePrint:
                         Do While sx.Length > 32
                             sy = sx.Substring(0, 32).Trim
                             IntL.PrintLine(meter, sy)
-                            sx = sx.Replace(sy, "").Trim
+                            sx = sx.Remove(0, 32).Trim
                         Loop
                         If sx.Trim <> "" Then IntL.PrintLine(meter, Trim(sx))
                     End If
