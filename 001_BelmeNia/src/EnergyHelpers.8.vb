@@ -227,7 +227,7 @@ Partial Module EnergyHelpers
 
                             If Not i And My.Settings.truckInInvoiceDetail Then
                                 IntM.PrintLine("Truck#: " & invd2row.id_truck)
-                                i = False
+                                i = True
                             End If
                         End If
 
