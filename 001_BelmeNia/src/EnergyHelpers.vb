@@ -161,7 +161,7 @@ Partial Module EnergyHelpers
                     ' in this order, or it throws. A stored row for the date means a count was
                     ' recorded, so actual and variance are printed. Otherwise a computed balance
                     ' is printed.
-                    invBalanceRow = dtInvBalance.Rows.Find(New Object() {eoddate, bvar})
+                    invBalanceRow = dtInvBalance.Rows.Find(New Object() {eoddate.Date, bvar})
                     If Not invBalanceRow Is Nothing Then
                         ePort.Write(ItemDescription(bvar, 0) & vbNewLine)
                         ' FormatNumber uses the regional settings, so group separators count
@@ -282,7 +282,7 @@ Partial Module EnergyHelpers
                         End If
                     End If
                     ItemInv = New EnergyItemInv(bvar, CDate(eoddate))
-                    invBalanceRow = dtInvBalance.Rows.Find(New Object() {eoddate, bvar})
+                    invBalanceRow = dtInvBalance.Rows.Find(New Object() {eoddate.Date, bvar})
                     If Not invBalanceRow Is Nothing Then
                         IntL.PrintLine(1, ItemDescription(bvar, 0))
                         sprint = sline & FormatNumber(invBalanceRow.ie_actual, 2)
