@@ -94,6 +94,9 @@ Public Class EnergyItemInv
             PT.Dispose()
             STAD.Dispose()
             IRTA.Dispose()
+            BTA.Dispose()
+            PTA.Dispose()
+            IMTA.Dispose()
         End Try
     End Sub
 
