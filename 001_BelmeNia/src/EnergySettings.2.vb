@@ -37,6 +37,7 @@ Partial Class EnergySettings
             If .DialogResult = DialogResult.OK Then
                 TextCashDisc.Text = .ItemNumber
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -55,6 +56,7 @@ Partial Class EnergySettings
             If .DialogResult = DialogResult.OK Then
                 TextDiscItem.Text = .ItemNumber
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -140,29 +142,34 @@ Partial Class EnergySettings
         Dim emhSetup As New SetupEMH
 
         emhSetup.ShowDialog()
+        emhSetup.Dispose()
     End Sub
     Private Sub ButtonEpson_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEpson.Click
         Dim epsonSetup As New SetupEpson
 
         epsonSetup.ShowDialog()
+        epsonSetup.Dispose()
     End Sub
 
     Private Sub ButtonGPS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGPS.Click
         Dim gpsSetup As New SetupGPS
 
         gpsSetup.ShowDialog()
+        gpsSetup.Dispose()
     End Sub
 
     Private Sub ButtonIthaca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim ithacaSetup As New SetupIthaca
 
         ithacaSetup.ShowDialog()
+        ithacaSetup.Dispose()
     End Sub
 
     Private Sub ButtonLC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLC.Click
         Dim setupLC As New newLCSetup
 
         setupLC.ShowDialog()
+        setupLC.Dispose()
     End Sub
 
     Private Sub ButtonLookupItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLookupItem.Click
@@ -173,6 +180,7 @@ Partial Class EnergySettings
             If .DialogResult = DialogResult.OK Then
                 TextSpecialUseTax.Text = .ItemNumber
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -184,6 +192,7 @@ Partial Class EnergySettings
             If .DialogResult = DialogResult.OK Then
                 TextDepositItem.Text = .ItemNumber
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -195,6 +204,7 @@ Partial Class EnergySettings
             If .DialogResult = DialogResult.OK Then
                 TextDefaultItem.Text = .ItemNumber
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -202,12 +212,14 @@ Partial Class EnergySettings
         Dim midcomSetup As New SetupMidcom
 
         midcomSetup.ShowDialog()
+        midcomSetup.Dispose()
     End Sub
 
     Private Sub ButtonNeptune_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNeptune.Click
         Dim neptuneSetup As New SetupNeptune
 
         neptuneSetup.ShowDialog()
+        neptuneSetup.Dispose()
     End Sub
 
     ''' <summary>
@@ -225,6 +237,7 @@ Partial Class EnergySettings
             If .DialogResult = DialogResult.OK Then
                 TextSurchargeItem.Text = .ItemNumber
             End If
+            .Dispose()
         End With
     End Sub
 
