@@ -149,7 +149,9 @@ Partial Public Class EnergySettings
     Private Sub TextFarmPlanPayType_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextFarmPlanPayType.TextChanged
         ' Reassigning Text can re-enter this handler. The uppercase result does not change on a
         ' second pass, so it stops there.
+        Dim caret As Integer = TextFarmPlanPayType.SelectionStart
         TextFarmPlanPayType.Text = TextFarmPlanPayType.Text.ToUpper
+        TextFarmPlanPayType.SelectionStart = caret
     End Sub
 
     Private Sub TextSurchargeItem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextSurchargeItem.TextChanged
