@@ -420,11 +420,11 @@ Partial Public Class EnergySettings
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 DiscountFileName = .FileName
 
-                Dim F As New System.IO.StreamReader(DiscountFileName)
+                Using F As New System.IO.StreamReader(DiscountFileName)
 
                 Dim d As data.discount_linesRow
 
-                For Each d In Data.discount_lines.Rows
+                For Each d In Data.discount_lines.Select()
                     d.Delete()
                 Next
                 Discount_linesTableAdapter.Update(Data.discount_lines)
@@ -461,6 +461,7 @@ Partial Public Class EnergySettings
                     .Close()
 
                 End With
+                End Using
 
                 ' The delete button is enabled only while there are lines to delete.
                 Me.ButtonDiscountDelete.Enabled = (Data.discount_lines.Rows.Count <> 0)
