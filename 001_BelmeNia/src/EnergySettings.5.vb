@@ -17,24 +17,35 @@ Partial Public Class EnergySettings
 
         Dim mail As New MailMessage()
         mail.From = New MailAddress(TextEmailFromAddress.Text, TextEmailFromAddress.Text)
-        mail.To.Add(My.Settings.EODEmailTo)
+        mail.To.Add(TextEODEmailTo.Text)
         mail.Subject = "AldeRia PC Energy Test Email"
         mail.Body = "AldeRia PC Energy Testing Email Settings"
 
         Dim SmtpMail As New SmtpClient(TextSMTPServer.Text)
 
-        SmtpMail.DeliveryMethod = SmtpDeliveryMethod.Network
-        SmtpMail.Credentials = New NetworkCredential(TextSMTPUsername.Text, TextSMTPPassword.Text)
-        SmtpMail.Port = CInt(TextSMTPPort.Text)
-        SmtpMail.EnableSsl = CheckSMTPUseSSL.Checked
+        Try
+            SmtpMail.DeliveryMethod = SmtpDeliveryMethod.Network
+            SmtpMail.Credentials = New NetworkCredential(TextSMTPUsername.Text, TextSMTPPassword.Text)
+            SmtpMail.Port = CInt(TextSMTPPort.Text)
+            SmtpMail.EnableSsl = CheckSMTPUseSSL.Checked
 
-        If CheckSMTPUseSSL.Checked Then
-            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-            ServicePointManager.Expect100Continue = True
-            ServicePointManager.ServerCertificateValidationCallback = AddressOf Helpers.RemoteCertificateValidationCallback
-        End If
+            If CheckSMTPUseSSL.Checked Then
+                ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+                ServicePointManager.Expect100Continue = True
+                ServicePointManager.ServerCertificateValidationCallback = AddressOf Helpers.RemoteCertificateValidationCallback
+            End If
 
-        SmtpMail.SendAsync(mail, New Object)
+            AddHandler SmtpMail.SendCompleted, Sub(s As Object, ev As System.ComponentModel.AsyncCompletedEventArgs)
+                                                   If ev.Error IsNot Nothing Then System.Windows.Forms.MessageBox.Show("Test email failed: " & ev.Error.Message)
+                                                   mail.Dispose()
+                                                   SmtpMail.Dispose()
+                                               End Sub
+            SmtpMail.SendAsync(mail, New Object)
+        Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show("Test email failed: " & ex.Message)
+            mail.Dispose()
+            SmtpMail.Dispose()
+        End Try
 
     End Sub
 
