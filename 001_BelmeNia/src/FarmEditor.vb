@@ -33,7 +33,9 @@ Public Class FarmEditor
 
         If Not err Then
             Me.SaveFarm()
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If Not isnew Then
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+            End If
         End If
 
 
