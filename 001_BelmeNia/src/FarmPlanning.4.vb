@@ -71,10 +71,8 @@ Partial Public Class FarmPlanning
                     pid = Me.Plan_masterTableAdapter.MaxPlanID(acct).Value + 1
                 End If
             Else
-                ' An existing plan is replaced, not edited: detail rows are deleted before the
-                ' master row, and every row is rebuilt below under the same pid.
-                Me.Plan_detailTableAdapter.Delete_Account_PlanID(acct, pid)
-                Me.Plan_masterTableAdapter.Delete_Account_PlanID(acct, pid)
+                ' An existing plan is replaced, not edited: every row is rebuilt below under the
+                ' same pid, and the stored rows are deleted just before the rebuilt rows are written.
                 ' Clearing the local tables removes their rows outright rather than marking them
                 ' deleted, so the Update calls below only insert the rebuilt rows.
                 Me.Data.plan_detail.Rows.Clear()
@@ -141,6 +139,10 @@ Partial Public Class FarmPlanning
             Me.Data.plan_master.Rows.Add(pm)
 
             ' Update Database
+            If Not essential Then
+                Me.Plan_detailTableAdapter.Delete_Account_PlanID(acct, pid)
+                Me.Plan_masterTableAdapter.Delete_Account_PlanID(acct, pid)
+            End If
             Me.Plan_masterTableAdapter.Update(Me.Data.plan_master)
             Me.Plan_detailTableAdapter.Update(Me.Data.plan_detail)
             ' Printing needs a saved pid, so it is enabled only after the save succeeds.
@@ -444,6 +446,8 @@ Partial Public Class FarmPlanning
             If pm.pm_field <> vbNullString Then ComboField.SelectedValue = pm.pm_field
             Call GetFieldData()
             TextPlanDesc.Text = pm.pm_desc
+            If Not ComboCropYear.Items.Contains(CType(pm.pm_year, Integer)) Then ComboCropYear.Items.Add(CType(pm.pm_year, Integer))
+            ComboCropYear.SelectedItem = CType(pm.pm_year, Integer)
             ComboCrop.SelectedValue = pm.pm_crop
             ' Setting these texts fires their TextChanged handlers, which update acres and bushel
             ' and rerun CalcNeeds and CalcNeedsAfterCredits.
@@ -550,7 +554,7 @@ Partial Public Class FarmPlanning
 
         Try
             ' Present
-            se.MdiParent = Me.MdiParent
+            se.Owner = Me
             se.ShowDialog()
 
             ' Reload starter data if we changed anything
