@@ -34,7 +34,7 @@ Partial Public Class FarmPlanning
                             qty_lbs += br.Item("bd_QB") * br.Item("bd_density")
                         End If
                     Else
-                        If br.Item("bd_US") = "GAL" Or br.Item("bd_US") = "Ga" Then
+                        If br.Item("bd_US") = "GAL" Or br.Item("bd_US") = "Ga" Or br.Item("bd_US") = "GA" Then
                             qty_gal += br.Item("bd_QS")
                             lbs_ac += br.Item("bd_QS") * br.Item("bd_weight")
                         Else
@@ -341,9 +341,9 @@ Partial Public Class FarmPlanning
             res(20) = "ZN" : res(21) = "L" : res(22) = "L1" : res(23) = "L2"
             res(24) = "L3" : res(25) = "W"
 
-            ' f rows are added only for formula rows whose type is in res, so f row positions
-            ' match the TextRec slots only while every earlier formula row has a recognised type;
-            ' CalculateBlend relies on that position to place r0 to r11.
+            ' Each formula row adds one f row, a row whose type is not in res included, so f row
+            ' positions match the TextRec slots; CalculateBlend relies on that position to place
+            ' r0 to r11.
             i0.Text = Nothing : TextRec0.Text = Nothing : TextRec0.Enabled = False
             i1.Text = Nothing : TextRec1.Text = Nothing : TextRec1.Enabled = False
             i2.Text = Nothing : TextRec2.Text = Nothing : TextRec2.Enabled = False
@@ -369,6 +369,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec0.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 1 Then
                     fd_r = .Rows(1)
@@ -380,6 +381,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec1.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 2 Then
                     fd_r = .Rows(2)
@@ -391,6 +393,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec2.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 3 Then
                     fd_r = .Rows(3)
@@ -402,6 +405,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec3.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 4 Then
                     fd_r = .Rows(4)
@@ -413,6 +417,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec4.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 5 Then
                     fd_r = .Rows(5)
@@ -424,6 +429,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec5.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 6 Then
                     fd_r = .Rows(6)
@@ -435,6 +441,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec6.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 7 Then
                     fd_r = .Rows(7)
@@ -446,6 +453,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec7.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 8 Then
                     fd_r = .Rows(8)
@@ -457,6 +465,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec8.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 9 Then
                     fd_r = .Rows(9)
@@ -468,6 +477,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec9.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 10 Then
                     fd_r = .Rows(10)
@@ -479,6 +489,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec10.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
                 If .Rows.Count > 11 Then
                     fd_r = .Rows(11)
@@ -490,6 +501,7 @@ Partial Public Class FarmPlanning
                             f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                         End If
                     Next I
+                    If Not TextRec11.Enabled Then f.Rows.Add(fd_r.fd_ftype, fd_r.fd_item, 0, fd_r.fd_seqM)
                 End If
             End With
 
@@ -531,6 +543,7 @@ Partial Public Class FarmPlanning
             For Each br As DataRow In Blend.Tables("blend_detail").Rows
                 If br!bd_code = "F" Then fert_qty += br!bd_QB
             Next br
+            If fert_qty = 0 Then Exit Sub
             For Each br As DataRow In Blend.Tables("blend_detail").Rows
                 ratio = br!bd_QR / fert_qty
                 br!bd_QR = total_qty * ratio
