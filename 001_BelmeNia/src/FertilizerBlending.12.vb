@@ -20,13 +20,6 @@ Partial Public Class FertilizerBlending
 
             bid = TextBlendNumber.Text
 
-            ' Saving rewrites the blend: both tables are cleared for this blend number and
-            ' account, and every used grid line is then written again as a new row.
-            ba.Delete_Blend_Account(bid, ComboAccount.SelectedValue)
-            bd.Delete_Blend_Account(bid, ComboAccount.SelectedValue)
-            ba.Fill_Blend_Account(m, bid, ComboAccount.SelectedValue)
-            bd.Fill_Blend_Account(d, bid, ComboAccount.SelectedValue)
-
             ' update the detail
             For Each r As DataRow In Blend.Tables("blend_detail").Rows
 
@@ -43,7 +36,7 @@ Partial Public Class FertilizerBlending
                     rd.bd_item = r("bd_item")
                     rd.bd_code = r("bd_code")
                     If (r("bd_code") = "F" And r("bd_rollup") = False) Then
-                        r("bd_code") = "R"
+                        rd.bd_code = "R"
                     End If
                     rd.bd_price = r("bd_price")
                     ' dFactor scales amount, rate, quantity, master quantity, weight and batches
@@ -264,6 +257,10 @@ Partial Public Class FertilizerBlending
             mr.bm_updated = Date.Now
             m.Rows.Add(mr)
 
+            ' Saving rewrites the blend: both tables are cleared for this blend number and
+            ' account, and every used grid line is then written again as a new row.
+            ba.Delete_Blend_Account(bid, ComboAccount.SelectedValue)
+            bd.Delete_Blend_Account(bid, ComboAccount.SelectedValue)
 
             ba.Update(m)
             bd.Update(d)
