@@ -76,7 +76,7 @@ Partial Public Class FertilizerBlending
                If ComboSplitGroups.SelectedIndex <> -1 Then
                   Doc.Add(5)
                   Doc.Add("Split #" & ComboSplitGroups.SelectedValue, Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, True)
-                  Doc.Add(ComboSplitGroups.SelectedText, Helpers.fCN10b, Brushes.Black, 25, Helpers.fCN10b.GetHeight, Helpers.jL, True)
+                  Doc.Add(ComboSplitGroups.Text, Helpers.fCN10b, Brushes.Black, 25, Helpers.fCN10b.GetHeight, Helpers.jL, True)
                End If
 
             End If
@@ -117,7 +117,7 @@ Partial Public Class FertilizerBlending
             If ComboSplitGroups.SelectedIndex <> -1 Then
                Doc.Add(5)
                Doc.Add("Split #" & ComboSplitGroups.SelectedValue, Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, True)
-               Doc.Add(ComboSplitGroups.SelectedText, Helpers.fCN10b, Brushes.Black, 25, Helpers.fCN10b.GetHeight, Helpers.jL, True)
+               Doc.Add(ComboSplitGroups.Text, Helpers.fCN10b, Brushes.Black, 25, Helpers.fCN10b.GetHeight, Helpers.jL, True)
             End If
 
          End If
