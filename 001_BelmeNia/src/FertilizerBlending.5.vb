@@ -378,7 +378,7 @@ Partial Public Class FertilizerBlending
                 ' qty is applied after rate, so when both are passed, qty sets the final rate.
                 ' TON/TN scale by bd_convert and GAL/GA by bd_weight; other units are taken as
                 ' they are. For example, 2 TON with convert 2000 over 40 acres gives 100.
-                If qty <> 0 Then
+                If qty <> 0 AndAlso acres <> 0 Then
                     Select Case dr("bd_US")
                         Case "TON"
                             dr("bd_rate") = (qty * dr("bd_convert")) / acres
@@ -403,7 +403,7 @@ Partial Public Class FertilizerBlending
                     dr("bd_QR") = rate * acres
                     dr("bd_QB") = rate * acres
                 End If
-                If qty <> 0 Then
+                If qty <> 0 AndAlso acres <> 0 Then
                     dr("bd_rate") = uc.Convert(dr("bd_US"), dr("bd_UA"), qty / acres)
                     dr("bd_QR") = dr("bd_rate") * acres
                     dr("bd_QB") = dr("bd_rate") * acres
