@@ -84,6 +84,8 @@ Partial Public Class FertilizerBlending
                                 c = 1
                                 batches = 1
                                 ReDim factors(batches - 1)
+                                factors(0) = c
+                                batchsize = lbs
                             Else
                                 'number of batches
                                 batches = RoundDown(lbs / batchsize)
@@ -178,6 +180,8 @@ Partial Public Class FertilizerBlending
                                 c = 1
                                 batches = 1
                                 ReDim factors(batches - 1)
+                                factors(0) = c
+                                batchsize = galls
                             Else
                                 'number of batches
                                 batches = RoundDown(galls / batchsize)
@@ -463,8 +467,8 @@ Partial Public Class FertilizerBlending
             LabelTotalCost.Text = String.Format("${0}", FormatNumber(total_cost, 2, , , ))
             LabelPricePerAcre.Text = String.Format("${0}", FormatNumber(ppag, 2, , , ))
             LabelPricePerTon.Text = String.Format("${0}", FormatNumber(ptag, 2, , , ))
-            ' The divisor here is LabelTT, the same total used for the per-ton price.
-            LabelCostPerAcre.Text = String.Format("${0}", FormatNumber(totalCost / CDbl(LabelTT.Text), 2, , , ))
+            ' The divisor here is acres, the same total used for the per-acre price.
+            LabelCostPerAcre.Text = String.Format("${0}", FormatNumber(totalCost / acres, 2, , , ))
 
             LabelFertCost.Text = String.Format("${0}", FormatNumber(total_fert, 2, , , ))
             LabelFertCostPerAcre.Text = String.Format("${0}", FormatNumber(fpag, 2, , , ))
