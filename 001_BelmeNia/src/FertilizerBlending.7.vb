@@ -49,7 +49,7 @@ Partial Public Class FertilizerBlending
                             tw = tw + row.Item("bd_QB") * row.Item("bd_density")
                         End If
                     Else
-                        If row.Item("bd_US") = "GAL" Or row.Item("bd_US") = "Ga" Then
+                        If row.Item("bd_US") = "GAL" Or row.Item("bd_US") = "Ga" Or row.Item("bd_US") = "GA" Then
                             tg = tg + row.Item("bd_QS")
                             tp = tp + row.Item("bd_QS") * row.Item("bd_weight")
                         Else
