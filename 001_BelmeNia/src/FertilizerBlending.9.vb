@@ -11,7 +11,7 @@ Partial Public Class FertilizerBlending
         Dim RowBal As data.item_balanceRow
         Dim RowLOI As data.item_sourceRow
         ' If anything below throws, the exception is passed to ShowEx and the function returns
-        ' this 0.
+        ' Infinity in place of this 0.
         CostPerUnit = 0
 
         Try
@@ -49,6 +49,7 @@ Partial Public Class FertilizerBlending
             CostPerUnit = dbCost / (2000 * dbTypeValue)
 
         Catch ex As Exception
+            CostPerUnit = Double.PositiveInfinity
             ShowEx(ex, False, Nothing)
         Finally
         End Try
