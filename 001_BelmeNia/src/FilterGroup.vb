@@ -27,7 +27,8 @@ Public Class FilterGroup
         Dim ListString As String = Nothing
         For i As Integer = 0 To ListFilters.SelectedItems.Count - 1
             Dim valueString As String = ListFilters.SelectedItems(i)
-            valueString = valueString.Replace("-", ":")
+            Dim dashIdx As Integer = valueString.IndexOf("-"c)
+            If dashIdx >= 0 Then valueString = valueString.Remove(dashIdx, 1).Insert(dashIdx, ":")
             If Not IsNothing(ListString) Then
                 ListString += String.Format(",{0}", valueString)
             Else
