@@ -59,11 +59,13 @@ Partial Public Class FuelCall
     Private Sub ButtonInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonInfo.Click
         ' The current acct and conn are passed as they stand. No check is made here that an
         ' account has been loaded.
-        With New CustomerData()
-            .Account = acct
-            .Connection = conn
-            .ShowDialog()
-        End With
+        Using cd As New CustomerData()
+            With cd
+                .Account = acct
+                .Connection = conn
+                .ShowDialog()
+            End With
+        End Using
     End Sub
 
     Private Sub ButtonLookupAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLookupAccount.Click
