@@ -22,6 +22,8 @@ Partial Public Class FuelDispatch
             ' A failure in the dialog or in AddDriver is reported through ShowEx rather than
             ' leaving the click handler.
             ShowEx(ex, False, Nothing)
+        Finally
+            objOptForm.Dispose()
         End Try
 
     End Sub
