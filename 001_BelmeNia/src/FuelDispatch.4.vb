@@ -69,6 +69,7 @@ Partial Public Class FuelDispatch
                 End If
             End With
         Catch ex As Exception
+            ShowEx(ex, False, Nothing)
         Finally
             ' Runs even when the dialog or SendCalls fails, so Edit is enabled only while rows
             ' exist.
@@ -122,7 +123,7 @@ Partial Public Class FuelDispatch
 
     Private Sub ButtonFilterGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFilterGroup.Click
         Dim command As New OleDb.OleDbCommand
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Dim filterList As String
         Try
             DataGridLPCalls.ScrollBars = System.Windows.Forms.ScrollBars.Both
@@ -147,6 +148,7 @@ Partial Public Class FuelDispatch
                                                reader.Item("FLDESC"))
                 End If
             End While
+            reader.Close()
 
             With New FilterGroup
                 .filterList = filterList
@@ -171,6 +173,9 @@ Partial Public Class FuelDispatch
 
         Catch ex As Exception
             Helpers.ShowEx(ex, False, Nothing)
+        Finally
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
+            command.Dispose()
         End Try
 
     End Sub
@@ -496,6 +501,7 @@ Partial Public Class FuelDispatch
                 End If
             End With
         Catch ex As Exception
+            ShowEx(ex, False, Nothing)
         Finally
             ' The row count converts to Boolean, so any nonzero count enables Edit.
             ButtonEditLPCall.Enabled = DataGridLPCalls.RowCount
