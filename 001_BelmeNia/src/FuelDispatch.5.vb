@@ -80,7 +80,7 @@ Partial Public Class FuelDispatch
 
             cmd.Prepare()
             Dim da As OleDbDataReader = cmd.ExecuteReader
-
+            Try
             If da.HasRows Then
                 Do While da.Read
 
@@ -101,9 +101,10 @@ Partial Public Class FuelDispatch
                     MapArray.Rows.Add(cslsnm, latValue, lng)
                 Loop
             End If
-
+            Finally
             cmd.Dispose()
             da.Close()
+            End Try
 
             Dim iret As String = OfficeHelpers.CreateDriverMap(c, MapArray)
 
@@ -278,7 +279,7 @@ Partial Public Class FuelDispatch
                 Do While da.Read
                     ' The lookup by number and name keeps a repeated load from adding duplicate
                     ' drivers. The displayed name reads like "SMITH - 12".
-                    Dim nRow As DataRow = dataset.Tables("EnergyDrivers").Rows.Find(New Object() {da.Item("DRDRVR"), da.Item("DRNAM")})
+                    Dim nRow As DataRow = dataset.Tables("EnergyDrivers").Rows.Find(New Object() {da.Item("DRDRVR"), String.Format("{0} - {1}", da.Item("DRNAM"), da.Item("DRDRVR"))})
                     If IsNothing(nRow) Then
                         nRow = dataset.Tables("EnergyDrivers").NewRow
                         nRow("DriverNumber") = da.Item("DRDRVR")
@@ -335,7 +336,8 @@ Partial Public Class FuelDispatch
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         Finally
-            ' The outer Finally always restores the button, even after an error.
+            ' The outer Finally always restores the button and the timer, even after an error.
+            Timer.Start()
             ButtonEditLPCall.Text = "&Edit"
             ButtonEditLPCall.Enabled = True
         End Try
