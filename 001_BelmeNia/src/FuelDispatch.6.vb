@@ -32,15 +32,16 @@ Partial Public Class FuelDispatch
             For Each drow As DataRow In dataset.Tables("U7LPCALLS").Rows
                 If drow("MODIFIED") = True Then
 
-                    ' first delete the call from the table
+                    ' first delete the call from the table; the delete runs only once the insert
+                    ' below is built, so a value that fails there leaves the stored call in place
 
-                    cmd = New OleDbCommand()
-                    cmd.Connection = conn.Connection
+                    Dim del As New OleDbCommand()
+                    del.Connection = conn.Connection
                     ' A call is identified by number, sequence, date and time. The delete finds
                     ' the stored row only if LPDATE and LPTIME are built exactly as the insert
                     ' builds them.
-                    cmd.CommandText = "DELETE FROM U7LPCALLS WHERE LPCNO = ? AND LPSEQ = ? AND LPDATE = ? AND LPTIME = ?"
-                    With cmd.Parameters
+                    del.CommandText = "DELETE FROM U7LPCALLS WHERE LPCNO = ? AND LPSEQ = ? AND LPDATE = ? AND LPTIME = ?"
+                    With del.Parameters
                         .Add("LPCNO", OleDbType.Integer).Value = drow("CNO")
                         .Add("LPSEQ", OleDbType.Integer).Value = drow("SEQ")
                         ' The call's single DATE value is split into two numeric columns. A time
@@ -51,8 +52,6 @@ Partial Public Class FuelDispatch
                     End With
                     ' Prepare needs a size on variable-length types such as Char. The Integer and
                     ' BigInt parameters carry no size.
-                    cmd.Prepare()
-                    cmd.ExecuteNonQuery()
 
                     ' then insert it back into the table
 
@@ -371,13 +370,13 @@ Partial Public Class FuelDispatch
                             End If
 
                             ' new fields
-                            If Not IsNothing(drow("contact")) Then
+                            If Not IsDBNull(drow("contact")) Then
                                 .Add("LPCONTACT", OleDbType.Char, 50).Value = Trim(drow("contact"))
                             Else
                                 .Add("LPCONTACT", OleDbType.Char, 50).Value = ""
                             End If
 
-                            If Not IsNothing(drow("bigComment")) Then
+                            If Not IsDBNull(drow("bigComment")) Then
                                 .Add("LPCMMNT", OleDbType.Char, 512).Value = Trim(drow("bigComment"))
                             Else
                                 .Add("LPCMMNT", OleDbType.Char, 512).Value = ""
@@ -388,6 +387,9 @@ Partial Public Class FuelDispatch
 
                     ' Any exception from the delete or the insert stops the loop. Rows after the
                     ' failing one keep MODIFIED = True and stay unsaved.
+                    del.Prepare()
+                    del.ExecuteNonQuery()
+                    del.Dispose()
                     cmd.Prepare()
                     cmd.ExecuteNonQuery()
                     ' The flag is cleared only after the insert succeeds. A row whose insert threw
