@@ -481,8 +481,8 @@ Public Class GeneralSettings
         ButtonApply.Focus()
 
         Dim xmlGood = True
-        ' Only the numeric test is made here. The value is then converted with CLng at 1461.
-        If Not IsNumeric(TextXMLSynch.Text) Then xmlGood = False
+        ' The value must be numeric and at least 10. It is then converted with CLng at 1461.
+        If Not IsNumeric(TextXMLSynch.Text) OrElse CDbl(TextXMLSynch.Text) < 10 Then xmlGood = False
 
         If xmlGood = False Then
             MessageBox.Show("XML Synch must be a numeric value, and must be 10 or greater.", "XML Synch Timer", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -519,11 +519,13 @@ Public Class GeneralSettings
                 .EnableXML = CheckEnableXML.Checked
                 .XMLSynch = CLng(TextXMLSynch.Text)
                 .downloadOnUpload = CheckUpAndDown.Checked
-                ' The default path is never stored. Entering it leaves the previously saved
-                ' iseriesXMLPath unchanged, and LoadSettings shows the default whenever the stored
+                ' The default path is never stored. Entering it clears the stored
+                ' iseriesXMLPath, and LoadSettings shows the default whenever the stored
                 ' path is empty.
                 If TextXMLPath.Text <> "http://server/uwebxml/UXMLREQ.PGM" Then
                     .iseriesXMLPath = TextXMLPath.Text.Trim
+                Else
+                    .iseriesXMLPath = ""
                 End If
 
                 .iSeriesLib = TextLib.Text
