@@ -26,11 +26,11 @@ Public Class GeocodeTanks
         Label1.Text = "Starting to Geocode tanks"
 
         taT.Fill(dtT)
-        ProgressBar1.Value += 1
-
-        Label1.Text = " Geocoding tank " & ProgressBar1.Value & " of " & ProgressBar1.Maximum
+        ProgressBar1.Maximum = dtT.Rows.Count
 
         For Each drt In dtT
+            ProgressBar1.Value += 1
+            Label1.Text = " Geocoding tank " & ProgressBar1.Value & " of " & ProgressBar1.Maximum
             With drt
                 ' Parts are joined with single spaces in this order, e.g. "12 Elm Rd", "Ames",
                 ' "IA", 50010 gives "12 Elm Rd Ames IA 50010".
@@ -77,6 +77,7 @@ Public Class GeocodeTanks
         'get file contents into varbinary field in u7pcset
         Dim comm As OleDbCommand = New OleDbCommand
         Dim reader As OleDbDataReader
+        Try
         With comm
             'id existing driver
             Dim energydriver As Integer = My.Settings.EnergyDriver
@@ -86,9 +87,11 @@ Public Class GeocodeTanks
             .Connection = conn.Connection
             reader = .ExecuteReader()
         End With
+        Dim found As Boolean = reader.HasRows
+        reader.Close()
         ' If a row for this driver already exists, its stored file is replaced; otherwise a new
         ' row is inserted.
-        If reader.HasRows Then
+        If found Then
             ' OleDb binds ? placeholders by position, not by name, so parameters must be added in
             ' the order the ? marks appear: file first here, driver first in the INSERT.
             Dim co1 As New OleDb.OleDbCommand("UPDATE U7PCSET SET PCFILE = ? WHERE PCDRVR = ?")
@@ -112,6 +115,9 @@ Public Class GeocodeTanks
             End With
             conn.Close()
         End If
+        Finally
+            If conn.IsOpen Then conn.Close()
+        End Try
     End Sub
 
     Private Sub GeocodeTanks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
