@@ -135,9 +135,8 @@ Public Class HazardousItem
         Dim hazards As New dataTableAdapters.item_hazardTableAdapter
         Dim items As New dataTableAdapters.item_masterTableAdapter
 
-        ' These defaults remain if the lookup throws, because the Catch below is empty, or if the
-        ' item has no restricted-use value: not hazardous, not restricted, and PrintWarnings
-        ' False.
+        ' These defaults remain if the item has no restricted-use value: not hazardous, not
+        ' restricted, and PrintWarnings False.
         ishazard = False
         isrestricted = False
         print = False
@@ -168,20 +167,20 @@ Public Class HazardousItem
             End If
 
             ' Find searches by primary key. If no row matches, dr is Nothing and the reads below
-            ' throw into the empty Catch, leaving the hazard fields unset.
+            ' throw, and the Catch passes the exception on to the caller.
             If dsHazards.Rows.Count <> 0 Then
                 dr = dsHazards.Rows.Find(item)
-                ' Unlike the class columns below, these columns are read with no null check.
-                h1 = dr.ih_hazard1
-                h2 = dr.ih_hazard2
-                h3 = dr.ih_hazard3
-                pp1 = dr.ih_ppe1
-                pp2 = dr.ih_ppe2
-                pp3 = dr.ih_ppe3
-                pp4 = dr.ih_ppe4
-                pp5 = dr.ih_ppe5
-                pp6 = dr.ih_ppe6
-                ri = dr.ih_rei
+                ' Like the class columns below, a null column leaves its field unset.
+                If Not dr.IsNull("ih_hazard1") Then h1 = dr.ih_hazard1
+                If Not dr.IsNull("ih_hazard2") Then h2 = dr.ih_hazard2
+                If Not dr.IsNull("ih_hazard3") Then h3 = dr.ih_hazard3
+                If Not dr.IsNull("ih_ppe1") Then pp1 = dr.ih_ppe1
+                If Not dr.IsNull("ih_ppe2") Then pp2 = dr.ih_ppe2
+                If Not dr.IsNull("ih_ppe3") Then pp3 = dr.ih_ppe3
+                If Not dr.IsNull("ih_ppe4") Then pp4 = dr.ih_ppe4
+                If Not dr.IsNull("ih_ppe5") Then pp5 = dr.ih_ppe5
+                If Not dr.IsNull("ih_ppe6") Then pp6 = dr.ih_ppe6
+                If Not dr.IsNull("ih_rei") Then ri = dr.ih_rei
 
                 ' hc starts as "", so HazardClass is "" for a null class. The other class fields
                 ' stay Nothing when their column is null.
@@ -194,7 +193,7 @@ Public Class HazardousItem
             End If
 
         Catch ex As System.Exception
-
+            Throw
         Finally
             items.Dispose()
             hazards.Dispose()
