@@ -154,13 +154,14 @@ Partial Module Helpers
         Try
             Dim dt As Date = Date.Now
             Dim stemp As String
-            ' Expects yyyyMMdd and rebuilds it as MM/dd/yyyy for parsing under the current
+            ' Expects yyyyMMdd and rebuilds it as MM/dd/yyyy for parsing under the invariant
             ' culture. Any other length, or text that fails to parse, returns the current date and
             ' time.
             If s.Length = 8 Then
                 stemp = Mid(s, 5, 2) & "/" & Mid(s, 7) & "/" & Mid(s, 1, 4)
-                If IsDate(stemp) Then
-                    dt = CDate(stemp)
+                Dim parsed As Date
+                If Date.TryParseExact(stemp, "MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, parsed) Then
+                    dt = parsed
                 End If
             End If
             Return dt
@@ -301,7 +302,7 @@ Partial Module Helpers
                 dt = ta.PriceLevels_IL(item)
             End If
 
-            dr = dtP.Rows.Find({"RT", 0, item})
+            dr = dt.Rows.Find({"RT", 0, item})
 
             If dr Is Nothing Then
                 ' The synthetic retail row is built when no "RT" price level exists for the item
@@ -317,6 +318,9 @@ Partial Module Helpers
                         ' outside the inner Try and ends the whole call through the outer handler.
                         Dim lc As Integer = ss
                         Try
+                            dr = dt.NewRow
+                            dr("pi_item") = item
+                            dr("pi_loc") = lc
                             t = lc
                             dr("pi_upr") = tt.ItemPrice(item, lc)
                             dr("pi_display") = String.Format("{0} - {1}", tt.ItemPrice(item, lc), "Retail Price")
@@ -328,8 +332,9 @@ Partial Module Helpers
                         Catch ex As Exception
                         End Try
                     Next
-                    ' t holds the last location parsed from the range, so the LocInv retail row is
-                    ' added here only when LocInv is that last entry.
+                    ' t holds the last location parsed from the range. When LocInv is that last
+                    ' entry, dr is the loop's row for it, and the Add below only succeeds if the
+                    ' loop failed to add that row.
                     If loc = t Then
                         Try
                             dr("pi_upr") = tt.ItemPrice(item, loc)
