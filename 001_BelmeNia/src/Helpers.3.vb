@@ -90,9 +90,9 @@ Partial Module Helpers
                         newtaxln("item") = taxdr.tc_item
                         ' desc is left unset when the item has no description.
                         If Not IsDBNull(ItemDescription(taxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(taxdr.tc_item, 0)
-                        ' In this branch upr is rate/100 for both types, for example rate 6 gives
-                        ' 0.06. The component rows below store a Q rate without dividing.
-                        newtaxln("upr") = taxdr.tc_rate / 100
+                        ' In this branch upr is the per-unit rate for Q and rate/100 otherwise,
+                        ' for example rate 6 gives 0.06, matching the component rows below.
+                        newtaxln("upr") = If(taxdr.tc_type = "Q", taxdr.tc_rate, taxdr.tc_rate / 100)
                         Select Case taxdr.tc_type
                             Case "Q"
                                 newtaxln("type") = "Q"
@@ -655,9 +655,9 @@ Partial Module Helpers
             ' branch, whatever the main code's rate.
             If splitCount > 1 Then
                 If My.Settings.EnergyCalcTaxOnTax = True Then
-                    ' noadd is not reset before this loop. It still holds the result of the last
-                    ' exemption check above: tc_code9 when the rate was zero, or the main code's
-                    ' own check otherwise.
+                    ' noadd is reset before this loop, so earlier exemption checks do not carry
+                    ' over to component 0.
+                    noadd = False
                     For checkit = 0 To UBound(exemptamt)
                         If exemptamt(checkit) = taxdr.tc_code0 Then noadd = True
                     Next
