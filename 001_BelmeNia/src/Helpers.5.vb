@@ -264,7 +264,7 @@ Partial Module Helpers
                 ' one.
                 DetailTbTmp.Rows.Clear()
 
-                If My.Settings.EnergyDriver = My.Settings.EnergyDriver Then
+                If My.Settings.EnergyDriver = vbNullString Then
                     detailTa.Fill_invoice_Account_Date(DetailTbTmp, invoicerow.ih_invoice, invoicerow.ih_account, invoicerow.ih_invdate)
                 Else
                     If My.Settings.EnergyDriver <> "0" Then
@@ -275,8 +275,9 @@ Partial Module Helpers
                 End If
 
                 ' Only the last detail row's pay type and transaction code are kept. With no
-                ' detail rows the values from the previous invoice stay. For the first invoice
-                ' that means paytype Nothing and trancode 0.
+                ' detail rows paytype is Nothing and trancode 0.
+                paytype = Nothing
+                trancode = 0
                 For Each detailrow In DetailTbTmp.Rows
                     paytype = detailrow.id_paytype
                     trancode = detailrow.id_trancode
@@ -288,7 +289,7 @@ Partial Module Helpers
                 ' "ACME" becomes "ACME" plus 18 spaces. Longer names are cut to 22 characters
                 ' to stay left of the BILL TO column at 400.
                 pd.Add(acctTa.LookupName(invoicerow.ih_account).ToString.PadRight(50, CType(" ", Char)).Substring(0, 22), fCN10, Brushes.Black, 200, fCN10.GetHeight, jL, False)
-                If invoicerow.ih_billthru <> 0 And invoicerow.Isih_billthruNull = False Then
+                If invoicerow.Isih_billthruNull = False AndAlso invoicerow.ih_billthru <> 0 Then
                     pd.Add(invoicerow.ih_billthru, fCN10, Brushes.Black, 400, fCN10b.GetHeight, jL, False)
                 End If
                 pd.Add(trancode, fCN10, Brushes.Black, 475, fCN10b.GetHeight, jL, False)
