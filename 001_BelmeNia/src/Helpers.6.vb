@@ -82,6 +82,7 @@ Module Helpers
                     dadapter.SelectCommand.Parameters.Add("@date2", OleDbType.Date).Value = Today
                     dadapter.Fill(dt)
                 Catch ex As Exception
+                    Throw
                 End Try
             End If
 
@@ -218,8 +219,8 @@ Module Helpers
         Try
             ' The window runs from the first to the last second of today, so deliveries stamped
             ' with a time of day are still counted.
-            dat1 = CDate(Today.ToString("MM/dd/yyyy 00:00:00"))
-            dat2 = CDate(Today.ToString("MM/dd/yyyy 23:59:59"))
+            dat1 = Today
+            dat2 = Today.Add(New TimeSpan(23, 59, 59))
 
             dt.Columns.Add("tm_fuel", Type.GetType("System.String"))
             dt.Columns.Add("id_desc", Type.GetType("System.String"))
@@ -257,6 +258,7 @@ Module Helpers
     Private Function SetInvoiceTotals()
         Dim invTot As InvoiceTotals
         Dim totalAmount, totalCash, totalOnAccount, totalDiscounts, totalPrepay, totalCharges As Double
+        Dim totalInvoices As Object = 0, totalVoids As Object = 0
         Try
             'uses date saved when transaction is added to tank
             invTot = New InvoiceTotals(CDate(Today.ToShortDateString), My.Settings.EnergyDriver)
@@ -267,13 +269,15 @@ Module Helpers
             totalCharges = CDbl(FormatNumber(invTot.TotalCharge, 2))
             totalPrepay = CDbl(FormatNumber(invTot.TotalPrepay, 2))
             totalOnAccount = CDbl(FormatNumber(invTot.TotalROA, 2))
+            totalInvoices = invTot.TotalInvoices
+            totalVoids = invTot.TotalVoids
 
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         End Try
 
         Return String.Format("{0} - {1} - {2} - {3} - {4} - {5} - {6} - {7}",
-            totalAmount, totalCash, totalDiscounts, totalCharges, totalPrepay, totalOnAccount, invTot.TotalInvoices, invTot.TotalVoids)
+            totalAmount, totalCash, totalDiscounts, totalCharges, totalPrepay, totalOnAccount, totalInvoices, totalVoids)
 
     End Function
 
