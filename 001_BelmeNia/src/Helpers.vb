@@ -13,7 +13,7 @@ Public Class WorkOrderBarcode
         Dim sDir As String = String.Format("{0}\barcodes", sPath)
 
         Dim bc As Object
-        Dim img As Bitmap
+        Dim img As Bitmap = Nothing
 
         Dim sBarcode As String
 
@@ -50,7 +50,9 @@ Public Class WorkOrderBarcode
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         Finally
-
+            If img IsNot Nothing Then
+                img.Dispose()
+            End If
         End Try
 
         Return sFile
@@ -262,6 +264,9 @@ Public Class FieldInfo
             Next
 
         Catch ex As Exception
+            ShowEx(ex, False, Nothing)
+
+        Finally
             fcad.Dispose()
             fcdt.Dispose()
             cmad.Dispose()
