@@ -4,10 +4,13 @@
 ''' turns unticked boxes back into keys, so the two key lists must stay in step.
 ''' </summary>
 Public Class HideDeliveries
+    Private savedColumns As String
+
     Private Sub ButtonCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
 
-        ' This closes the form without touching dispatchColumns, so the stored list stays as it
-        ' was.
+        ' This puts back the dispatchColumns value read at load and closes the form, so the stored
+        ' list stays as it was.
+        My.Settings.dispatchColumns = savedColumns
         Me.Dispose()
     End Sub
 
@@ -28,6 +31,7 @@ Public Class HideDeliveries
 
     Private Sub HideDispatch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.ForeColor = Color.Red
+        savedColumns = My.Settings.dispatchColumns
         Try
             ' Everything starts ticked and the saved list only unticks, so a box whose key is
             ' absent shows as visible. This and the Reset loop walk only the form's direct
@@ -37,14 +41,14 @@ Public Class HideDeliveries
                     DirectCast(C, CheckBox).Checked = True
                 End If
             Next
-            Dim strFields As String = My.Settings.dispatchColumns
-            Dim FieldList() As String
-            FieldList = strFields.Split(","c)
             ' These boxes are only hidden, not skipped. They were ticked above and may be unticked
             ' below from the saved list, and ButtonOK writes back whatever state they hold.
             CheckLeak.Visible = My.Settings.AgVV8 Or My.Settings.agvv81
             CheckRunOut.Visible = My.Settings.AgVV8 Or My.Settings.agvv81
             CheckContact.Visible = My.Settings.AgVV8 Or My.Settings.agvv81
+            Dim strFields As String = My.Settings.dispatchColumns
+            Dim FieldList() As String
+            FieldList = strFields.Split(","c)
 
             Dim e2 As String
             ' Each token must equal a key written by ButtonOK exactly, including case as written
@@ -104,7 +108,7 @@ Public Class HideDeliveries
         Catch r As NullReferenceException
             ' This is reached when dispatchColumns is Nothing, which ButtonOK stores when every
             ' box is ticked, so Split throws. All boxes are already ticked by the first loop. The
-            ' three Visible lines after the Split are not reached on this path. The " " written
+            ' three Visible lines run before the Split, so they are set on this path too. The " " written
             ' here splits into one token that matches no key.
             My.Settings.dispatchColumns = " "
         Catch ex As Exception
