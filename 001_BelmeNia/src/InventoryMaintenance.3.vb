@@ -37,6 +37,7 @@ Partial Public Class InventoryMaintenance
                 End If
             End If
         Catch ex As Exception
+            e.Cancel = True
             ShowEx(ex, False, Nothing)
         End Try
     End Sub
@@ -225,9 +226,10 @@ Partial Public Class InventoryMaintenance
             ' when the query fails.
             iseq = getNextSeq()
             If My.Settings.InventoryTransferItems Then
-                ' With transfer items on, the key uses the mapped transfer item. An existing row
-                ' for date, transaction and item is overwritten rather than duplicated.
-                irow = Data.inventory_received.Rows.Find(New Object() {DateTimeIR.Value.ToShortDateString, ComboTran.Text, taIM.TransferItem(ComboItemIR.SelectedValue)})
+                ' With transfer items on, the key uses the mapped transfer item, or the item itself
+                ' when it has none. An existing row for date, transaction and item is overwritten
+                ' rather than duplicated.
+                irow = Data.inventory_received.Rows.Find(New Object() {DateTimeIR.Value.ToShortDateString, ComboTran.Text, IIf(taIM.TransferItem(ComboItemIR.SelectedValue) <> "", taIM.TransferItem(ComboItemIR.SelectedValue), ComboItemIR.SelectedValue)})
                 If irow Is Nothing Then
                     irow = Data.inventory_received.NewRow
                     add = True
@@ -258,7 +260,7 @@ Partial Public Class InventoryMaintenance
                 If unload Then
                     ' Unloads are stored as negative quantities so they subtract in the balance
                     ' and in totals.
-                    .ir_qty = CInt(TextQtyIR1.Text) * -1
+                    .ir_qty = CDbl(TextQtyIR1.Text) * -1
                 Else
                     If Not My.Settings.EnergyEODPercent Then
                         .ir_qty = CDbl(TextQtyIR1.Text)
