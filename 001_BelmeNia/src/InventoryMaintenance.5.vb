@@ -416,7 +416,7 @@ Partial Public Class InventoryMaintenance
                     tp.AddText(x, fCN8b, Brushes.Black, 25, y, jL)
 
                     y += 15
-                    txt1 = txt1.Replace(x, "")
+                    txt1 = txt1.Substring(54)
                     Debug.Print(txt1)
 
                 Loop
@@ -438,7 +438,7 @@ Partial Public Class InventoryMaintenance
                     tp.AddText(x, fCN8b, Brushes.Black, 25, y, jL)
 
                     y += 15
-                    txt1 = txt1.Replace(x, "")
+                    txt1 = txt1.Substring(54)
                     Debug.Print(txt1)
 
                 Loop
