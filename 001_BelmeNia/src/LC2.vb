@@ -12,6 +12,7 @@ Public Sub CloseLC(ByVal device As Integer)
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
 
 End Sub
 Public Function GetGallons(ByVal device As Integer, ByVal NorG As String) As Double
@@ -22,6 +23,7 @@ Public Function GetGallons(ByVal device As Integer, ByVal NorG As String) As Dou
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
     Return gallons
 End Function
 
@@ -32,6 +34,7 @@ Public Sub OpenLC(ByVal device As Integer)
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
 End Sub
 Public Sub PresetGallons(ByVal device As Integer, ByVal Gallons As Integer, ByVal NorG As String)
     Dim StartInfo As ProcessStartInfo
@@ -41,6 +44,7 @@ Public Sub PresetGallons(ByVal device As Integer, ByVal Gallons As Integer, ByVa
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
 
 End Sub
 Public Sub PrintTextLine(ByVal device As Integer, ByVal line As String)
@@ -56,6 +60,7 @@ Public Sub PrintTextLine(ByVal device As Integer, ByVal line As String)
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
 
 End Sub
 Public Sub StartPump(ByVal device As Integer)
@@ -66,6 +71,7 @@ Public Sub StartPump(ByVal device As Integer)
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
 End Sub
 
 Public Sub StopPump(ByVal device As Byte)
@@ -76,5 +82,6 @@ Public Sub StopPump(ByVal device As Byte)
     process.StartInfo = StartInfo
     process.Start()
     process.WaitForExit()
+    process.Dispose()
 End Sub
 End Class
