@@ -325,7 +325,7 @@ Public Class LookupContract
 
             loadContracts()
             DataGridContracts.Sort(Me.DataGridContracts.Columns("cm_acctType"), System.ComponentModel.ListSortDirection.Descending)
-            CheckDeposit.Enabled = True
+            CheckDeposit.Enabled = My.Settings.DepositItem <> Nothing And My.Settings.InterfaceType <> "Agris 9"
 
             Dim halp As Integer = Data.Tables(0).Rows.Count
 
@@ -345,15 +345,17 @@ Public Class LookupContract
     End Sub
     Private Sub LookupContract_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Try
-            ' A nonzero preset contract number is selected in the grid and chosen at once, which
-            ' closes the dialog.
+            ' A nonzero preset contract number, when listed, is selected in the grid and chosen at
+            ' once, which closes the dialog.
             If contract Then
+                Dim matched As Boolean = False
                 For Each r As DataGridViewRow In DataGridContracts.Rows
                     If r.Cells("cm_contract").Value = contract Then
                         r.Selected = True
+                        matched = True
                     End If
                 Next
-                SelectContract()
+                If matched Then SelectContract()
             End If
             ' Toggling the only row's selection raises SelectionChanged, so the money-down check
             ' runs for it.
@@ -400,7 +402,7 @@ Public Class LookupContract
                                 End If
                             Else
                                 CheckDeposit.Checked = False
-                                CheckDeposit.Enabled = True
+                                CheckDeposit.Enabled = My.Settings.DepositItem <> Nothing And My.Settings.InterfaceType <> "Agris 9"
                                 moneydown = False
                                 deposit = False
                             End If
@@ -422,9 +424,8 @@ Public Class LookupContract
             ' unless Show All has already been pressed. The invoice item is kept in _oldItem so
             ' ButtonShowAll can put it back.
             If _isTax And Not _overrideTax Then
-
+                _oldItem = item
                 If Trim(My.Settings.ppTaxItem) <> "" Then
-                    _oldItem = item
                     item = My.Settings.ppTaxItem
                     showall = False
                 End If
@@ -452,7 +453,7 @@ Public Class LookupContract
                         End If
                     End If
                     Dim exists As Boolean
-                    If item_master.ItemExists(r.cm_item) = 1 Then
+                    If item_master.ItemExists(r.cm_item) = 1 AndAlso item_master.ItemExists(item) = 1 Then
                         ItemLocation = item_master.ItemFLC(item).Value
                         exists = True
                     Else
@@ -572,7 +573,7 @@ Public Class LookupContract
 
                         Dim ContractZeroed As Boolean = False
 
-                        Dim BookedItem As Boolean = False
+                        Dim BookedItem As Boolean = (r.cm_item = item)
                         Dim CurrentBalance As Double = 0
 
 
@@ -616,12 +617,12 @@ Public Class LookupContract
                                             resx("cm_balance") = CurrentBalance
 
                                             If Not IsNothing(_rUC) Then
-                                                resx("cm_balance") = r.cm_balance + (_rUC("qty") * -1)
+                                                resx("cm_balance") = CurrentBalance + (_rUC("qty") * -1)
                                                 resx("cm_amtbalance") = r.cm_amtbalance + (_rUC("amt") * -1)
                                                 If resx("cm_balance") < 0 Then resx("cm_balance") = 0
                                                 If resx("cm_amtbalance") < 0 Then resx("cm_amtbalance") = 0
                                             Else
-                                                resx("cm_balance") = r.cm_balance
+                                                resx("cm_balance") = CurrentBalance
                                                 resx("cm_amtbalance") = r.cm_amtbalance
                                             End If
 
@@ -671,12 +672,12 @@ Public Class LookupContract
                                     resx("cm_balance") = CurrentBalance
 
                                     If Not IsNothing(_rUC) Then
-                                        resx("cm_balance") = r.cm_balance + (_rUC("qty") * -1)
+                                        resx("cm_balance") = CurrentBalance + (_rUC("qty") * -1)
                                         resx("cm_amtbalance") = r.cm_amtbalance + (_rUC("amt") * -1)
                                         If resx("cm_balance") < 0 Then resx("cm_balance") = 0
                                         If resx("cm_amtbalance") < 0 Then resx("cm_amtbalance") = 0
                                     Else
-                                        resx("cm_balance") = r.cm_balance
+                                        resx("cm_balance") = CurrentBalance
                                         resx("cm_amtbalance") = r.cm_amtbalance
                                     End If
                                     If resx("cm_balance") > 0 Then
