@@ -57,6 +57,7 @@ Public Class Printer
         Catch Ex As Exception
             MessageBox.Show(Ex.ToString)
         Finally
+            DisposeImages()
             _doc = Nothing
             p.Dispose()
         End Try
@@ -92,8 +93,8 @@ Public Class Printer
             p.DefaultPageSettings.Landscape = landscape
             ' 850x1100 is a letter page at 100 pixels per inch, so the coordinates used for
             ' printing, in hundredths of an inch, map one to one.
-            Dim b As New Bitmap(850, 1100)
-            Dim gr As Graphics = Graphics.FromImage(b)
+            Using b As New Bitmap(850, 1100)
+            Using gr As Graphics = Graphics.FromImage(b)
             gr.Clear(Color.White)
             Dim v As Object(), i As Integer
             For i = 1 To _doc.Count
@@ -109,12 +110,20 @@ Public Class Printer
             b.RotateFlip(RotateFlipType.Rotate270FlipNone)
             Dim path As String = $"{My.Computer.FileSystem.SpecialDirectories.Temp}/{account}_{batch}_{invoice}_{invoiceDate.ToString("yyyyMMdd")}.bmp"
             b.Save(path, Imaging.ImageFormat.Jpeg)
-            gr.Dispose()
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "New 2 up test")
         Finally
+            DisposeImages()
             _doc = Nothing
             p.Dispose()
         End Try
+    End Sub
+    Private Sub DisposeImages()
+        If _doc Is Nothing Then Return
+        For Each item As Object() In _doc
+            If CStr(item(0)) = "image" Then CType(item(1), Image).Dispose()
+        Next
     End Sub
 End Class
