@@ -56,7 +56,14 @@ Public Class PrinterBrowser
     End Sub
 
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
-        _meterBlockLength = TextMeterBlockLength.Text
+        Try
+            _meterBlockLength = TextMeterBlockLength.Text
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            MessageBox.Show("Please enter a valid whole number for the meter block length.", Me.Text)
+            TextMeterBlockLength.Focus()
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Return
+        End Try
         _selectedPrinter = ComboPrinter.SelectedValue
         _blaster = CheckBlaster.Checked
         _eod = CheckEOD.Checked
