@@ -77,7 +77,7 @@ ReDo:
                     row.id_desc = desc
                 End If
 
-                Dim contractRow As data.contract_masterRow = Data.contract_master.Rows.Find(New Object() {ComboAccount.SelectedValue, .ContractNumber})
+                Dim contractRow As data.contract_masterRow = Data.contract_master.Rows.Find(New Object() {.AcctNumber, .ContractNumber})
 
                 ' .Amount is what the dialog reports for the picked contract. When it cannot cover
                 ' all of amt, it is used up and the loop asks for another contract for the rest.
@@ -280,10 +280,10 @@ exit1:
                     End If
                 End If
 
-                itotal += row1.id_amt
-
                 Data.invoice_detail.Rows.Add(row1)
                 id.Update(row1)
+
+                itotal += row1.id_amt
 
                 seq += 1
 exit2:
