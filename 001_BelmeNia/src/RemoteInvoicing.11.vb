@@ -86,6 +86,7 @@ Partial Public Class RemoteInvoicing
                         ComboUPR.ValueMember = "pi_upr"
                     Else
                         hasPriceLevels = False
+                        DS1.Tables("DT2").Rows.Clear()
                         Dim nit1 As DataRow = DS1.Tables("DT2").NewRow
                         nit1("upr") = UPR
 
@@ -99,6 +100,7 @@ Partial Public Class RemoteInvoicing
 
                 Else
 
+                    DS1.Tables("DT2").Rows.Clear()
                     Dim nit1 As DataRow = DS1.Tables("DT2").NewRow
                     nit1("upr") = UPR
                     DS1.Tables("DT2").Rows.Add(nit1)
