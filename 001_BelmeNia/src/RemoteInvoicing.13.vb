@@ -167,7 +167,7 @@ Partial Public Class RemoteInvoicing
                                                 "item"))
                             End If
                         End If
-                        ' Tax-on-tax amounts accumulate over every line and are later added to the
+                        ' Tax-on-tax amounts accumulate over the account's lines and are later added to the
                         ' tax line whose item equals taxiname. taxiname holds the last name seen.
                         If Not IsDBNull(R.Item("taxontaxItem")) Then
                             taxiname = R.Item("taxontaxItem")
@@ -696,8 +696,11 @@ Partial Public Class RemoteInvoicing
                     Data.invoice_splits.Rows.Add(ISR)
                     ISA.Update(ISR)
                 End If
-                ' The total is cleared so the next split account's header starts from zero.
+                ' The totals are cleared so the next split account starts from zero.
                 itotal = 0
+                itaxsave = 0
+                depQty = 0
+                depUPR = 0
             Next
             ' Printing starts only after every account has been saved. bFound spans all accounts,
             ' so once any device prints, PrintSEI is skipped for every later account as well.
