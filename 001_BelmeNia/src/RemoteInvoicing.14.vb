@@ -6,12 +6,14 @@ Partial Public Class RemoteInvoicing
         Dim Total As Double
         Dim Row As DataRow
 
-        ' Any failure, such as a null sd_percent, is swallowed, and the previous total and error
-        ' stay on screen.
+        ' Deleted rows and null sd_percent values are skipped; any other failure is swallowed,
+        ' and the previous total and error stay on screen.
         Try
 
             For Each Row In Invoice.Tables("split_detail").Rows
-                Total += Row("sd_percent")
+                If Row.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(Row("sd_percent")) Then
+                    Total += Row("sd_percent")
+                End If
             Next
 
             Me.TextSplitTotal.Text = FormatNumber(Total, 4)
