@@ -133,9 +133,10 @@ Partial Public Class RemoteInvoicing
 
     Private Sub ButtonECountConnect_Click(sender As Object, e As EventArgs) Handles ButtonECountConnect.Click
         Try
-            ' Connection errors are swallowed here, and no message is shown.
+            ' Connection errors are reported to the user.
             EnableECountInterface()
         Catch ex As Exception
+            ShowEx(ex)
         End Try
     End Sub
 
@@ -149,6 +150,7 @@ Partial Public Class RemoteInvoicing
                 TextQTY.Text = IntE.QuantityNet
             End If
         Catch ex As Exception
+            ShowEx(ex)
         End Try
     End Sub
 
@@ -194,6 +196,7 @@ Partial Public Class RemoteInvoicing
                 GPS_End()
             End If
         Catch ex As Exception
+            ShowEx(ex)
         End Try
     End Sub
 
@@ -250,6 +253,7 @@ Partial Public Class RemoteInvoicing
             IntL.OpenConnection(1, My.Settings.LCMeters)
             EnableLCInterface()
         Catch ex As Exception
+            ShowEx(ex)
         End Try
     End Sub
 
@@ -420,6 +424,7 @@ Partial Public Class RemoteInvoicing
         Try
             EnableMidcomInterface()
         Catch ex As Exception
+            ShowEx(ex)
         End Try
     End Sub
 
