@@ -186,7 +186,7 @@ Partial Public Class RemoteInvoicing
          ErrPro.SetError(ComboBillTo, "")
 
          If IsNumeric(ComboBillTo.Text) Then
-            Account_masterBindingSource1.Filter = String.Format(" am_account = {0}", ComboBillTo.SelectedValue)
+            Account_masterTableAdapter.Fill_Account(dt, ComboBillTo.Text)
             If dt.Rows.Count = 0 Then
                ErrPro.SetError(ComboBillTo, "The account number you entered could not be found.")
             Else
@@ -222,15 +222,17 @@ Partial Public Class RemoteInvoicing
                If My.Settings.EnergyEnableBillThru Then
                   ' Bill-thru prefixes: the leading digits of the bill-to number are compared with
                   ' each ci_billthru. For example, ci_billthru 12 checks two digits, so bill-to
-                  ' 12345 matches and is not loaded, while 45678 is loaded. The load repeats once
-                  ' per company row that does not match.
+                  ' 12345 matches and is not loaded, while 45678 is loaded. The load runs once,
+                  ' only when no company row matches.
+                  Dim isBillThru As Boolean = False
                   For Each drci As data.company_infoRow In dtCI
                      Dim ciBT As Integer = drci.ci_billthru
                      Dim l As Integer = ciBT.ToString.Length
-                     If ComboBillTo.SelectedValue.ToString.Substring(0, l) <> ciBT Then
-                        GetCustomerinfo(ComboBillTo.SelectedValue, True)
+                     If ComboBillTo.SelectedValue.ToString.Length >= l AndAlso ComboBillTo.SelectedValue.ToString.Substring(0, l) = ciBT Then
+                        isBillThru = True
                      End If
                   Next
+                  If Not isBillThru Then GetCustomerinfo(ComboBillTo.SelectedValue, True)
                Else
                   GetCustomerinfo(ComboBillTo.SelectedValue, True)
                End If
