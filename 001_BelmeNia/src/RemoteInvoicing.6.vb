@@ -60,7 +60,7 @@ Partial Public Class RemoteInvoicing
     Private Sub DiscountList_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DiscountList.CellDoubleClick
 
         ' Double-clicking column 1 toggles the check box in column 0 of the same row.
-        If e.ColumnIndex = 1 Then
+        If e.ColumnIndex = 1 AndAlso e.RowIndex >= 0 Then
             If DiscountList(0, e.RowIndex).Value = True Then
                 DiscountList(0, e.RowIndex).Value = False
             Else
@@ -585,7 +585,7 @@ Partial Public Class RemoteInvoicing
                 If ComboUPR.Text.Length > 1 Then
                     If Not ComboUPR.Text.Contains("-") Then
                         i = ComboUPR.SelectedIndex
-                        CalcItemAMT(TextQTY.Text, ComboUPR.SelectedIndex)
+                        CalcItemAMT(TextQTY.Text, ComboUPR.Text)
                     Else
                         ' A selected level found in pl is priced at its value and clears
                         ' PriceLevelOverride. Finishing the loop without a match means a typed
