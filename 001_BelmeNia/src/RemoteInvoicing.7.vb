@@ -244,7 +244,7 @@ Partial Public Class RemoteInvoicing
 #Region "eCount Methods"
     Private Sub EnableECountInterface()
         Try
-            ButtonMidcomConnect.Enabled = False
+            ButtonECountConnect.Enabled = False
             With IntE
                 .BaudRate = My.Settings.MidcomBaudRate
                 .CommPort = My.Settings.MidcomCommPort
@@ -364,7 +364,10 @@ Partial Public Class RemoteInvoicing
         ' The reading is only taken while isPrinting is False. While printing, ReadExisting is not
         ' called, so the bytes stay in the receive buffer and show up on the next DataReceived
         ' after printing ends. Each read replaces the box text rather than adding to it.
-        If isPrinting = False Then TextNeptuneGallons.Text = SerialPort.ReadExisting()
+        If isPrinting = False Then
+            Dim data As String = SerialPort.ReadExisting()
+            Me.BeginInvoke(Sub() TextNeptuneGallons.Text = data)
+        End If
     End Sub
 #End Region
 
