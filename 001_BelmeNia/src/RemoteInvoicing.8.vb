@@ -355,10 +355,11 @@ ContractCheck:
 
                             If contractfound = True Then
                                 'LOOKUP CONTRACT
-                                Dim ContractForm As New LookupContract
+                                Using ContractForm As New LookupContract
 
                                 With ContractForm
                                     .TankContract = tankContract
+                                    Dim billToContracts As Boolean = False
                                     ' EnergyEnableBillThru decides whose contracts the lookup
                                     ' lists. Fill_Account replaces contract_master with the chosen
                                     ' account's contracts. tankRow is later found by account and
@@ -413,6 +414,7 @@ ContractCheck:
                                                         .AcctNumber = ComboBillTo.SelectedValue
                                                         .AcctName = ComboBillTo.Text
                                                         Contract_masterTableAdapter.Fill_Account(Data.contract_master, ComboBillTo.SelectedValue)
+                                                        billToContracts = True
 
                                                         Contract_masterBindingSource.Sort = "cm_item, cm_created"
                                                     Else
@@ -469,8 +471,9 @@ ContractCheck:
 
                                         ' The key must use the same account whose contracts
                                         ' Fill_Account loaded above. With bill-thru enabled, the
-                                        ' delivery account is always used.
-                                        If ComboAccount.SelectedValue <> ComboBillTo.SelectedValue And ComboBillTo.SelectedValue <> Nothing And Not My.Settings.EnergyEnableBillThru Then
+                                        ' delivery account is used unless the bill-to contracts
+                                        ' were loaded.
+                                        If (ComboAccount.SelectedValue <> ComboBillTo.SelectedValue And ComboBillTo.SelectedValue <> Nothing And Not My.Settings.EnergyEnableBillThru) Or billToContracts Then
                                             tankRow = Data.contract_master.Rows.Find(New Object() {ComboBillTo.SelectedValue, .ContractNumber})
                                         Else
                                             tankRow = Data.contract_master.Rows.Find(New Object() {ComboAccount.SelectedValue, .ContractNumber})
@@ -525,8 +528,8 @@ ContractCheck:
                                         ' entered price when capping applies. Example: a contract
                                         ' at 3.00 with 2.80 entered under a cap gives 2.80, while
                                         ' 3.20 entered keeps 3.00.
-                                        If My.Settings.InterfaceType = "Agris 9" And .CapContract = True And ComboUPR.SelectedValue < tankRow.cm_upr Then
-                                            UPR = ComboUPR.SelectedValue
+                                        If My.Settings.InterfaceType = "Agris 9" And .CapContract = True And If(ComboUPR.SelectedValue Is Nothing, ComboUPR.Text, ComboUPR.SelectedValue) < tankRow.cm_upr Then
+                                            UPR = If(ComboUPR.SelectedValue Is Nothing, ComboUPR.Text, ComboUPR.SelectedValue)
                                         Else
                                             If PriceChanged = True And bMoneyDown = False Then
                                                 ' SelectedValue is empty when no price level is
@@ -649,16 +652,16 @@ ContractCheck:
                                                         Else
                                                             TaxCode = ComboTaxCode.SelectedValue
                                                             ' When a row has both a rate and a percent, the
-                                                            ' percent calculation runs last, and its tax values
-                                                            ' are the ones passed to both discount lines.
+                                                            ' percent tax is computed just before its own line
+                                                            ' below.
                                                             If row.Cells("dl_rate").Value <> 0 Then
                                                                 Dim otax As New oldTax(TaxCode, 0, Quantity * row.Cells("dl_rate").Value * -1, ExemptCodes, False, 0, 0, Nothing)
                                                                 TaxAmount = otax.TaxAmount
                                                                 taxontax = otax.TaxOnTaxItem
                                                                 taxontaxamount = otax.TaxOnTaxAmount
                                                             End If
-                                                            If row.Cells("dl_percent").Value <> 0 Then
-                                                                Dim otax As New oldTax(TaxCode, 0, Quantity * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
+                                                            If row.Cells("dl_percent").Value <> 0 And row.Cells("dl_rate").Value = 0 Then
+                                                                Dim otax As New oldTax(TaxCode, 0, Amount * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
                                                                 TaxAmount = otax.TaxAmount
                                                                 taxontax = otax.TaxOnTaxItem
                                                                 taxontaxamount = otax.TaxOnTaxAmount
@@ -676,6 +679,12 @@ ContractCheck:
 
                                                             End If
                                                             If row.Cells("dl_percent").Value <> 0 Then
+                                                                If row.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
+                                                                    Dim otax As New oldTax(TaxCode, 0, Amount * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
+                                                                    TaxAmount = otax.TaxAmount
+                                                                    taxontax = otax.TaxOnTaxItem
+                                                                    taxontaxamount = otax.TaxOnTaxAmount
+                                                                End If
                                                                 AddItem(row.Cells("dl_item").Value, row.Cells("dl_desc").Value, 0, 0,
                                                                         FormatNumber(Amount * (row.Cells("dl_percent").Value / 100) * -1, 2),
                                                                         0, "", TaxCode, taxauth, TaxAmount, Tran_cd, iReceiptType, PayType, InvDate, DueDate, iTerm, iLocation, 0, iDriver, 0, 0, False,
@@ -850,6 +859,7 @@ ContractCheck:
                                     End If
 
                                 End With
+                                End Using
                                 ' The contract path has already added its own item, deposit and
                                 ' discount lines, so the plain pricing and discount block is
                                 ' skipped.
@@ -948,7 +958,7 @@ FormatLine:
                                         taxontaxamount = otax.TaxOnTaxAmount
                                     End If
                                     If row.Cells("dl_percent").Value <> 0 Then
-                                        Dim otax As New oldTax(TaxCode, 0, Quantity * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
+                                        Dim otax As New oldTax(TaxCode, 0, Amount * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
                                         TaxAmount = otax.TaxAmount
                                         taxontax = otax.TaxOnTaxItem
                                         taxontaxamount = otax.TaxOnTaxAmount
@@ -1233,6 +1243,7 @@ bkcontract:
 
                                 With ContractForm
                                     .TankContract = tankContract
+                                    Dim billToContracts As Boolean = False
                                     Select Case My.Settings.EnergyEnableBillThru
                                         Case False
                                             If My.Settings.EnergyAllowBillToOnFly Then
@@ -1275,6 +1286,7 @@ bkcontract:
                                                         .AcctNumber = ComboBillTo.SelectedValue
                                                         .AcctName = ComboBillTo.Text
                                                         Contract_masterTableAdapter.Fill_Account(Data.contract_master, ComboBillTo.SelectedValue)
+                                                        billToContracts = True
 
                                                         Contract_masterBindingSource.Sort = "cm_item, cm_created"
                                                     Else
@@ -1313,7 +1325,7 @@ bkcontract:
                                             PriceChanged = Item <> .ItemNumber
                                         End If
 
-                                        If ComboAccount.SelectedValue <> ComboBillTo.SelectedValue And ComboBillTo.SelectedValue <> Nothing And Not My.Settings.EnergyEnableBillThru Then
+                                        If (ComboAccount.SelectedValue <> ComboBillTo.SelectedValue And ComboBillTo.SelectedValue <> Nothing And Not My.Settings.EnergyEnableBillThru) Or billToContracts Then
                                             tankRow = Data.contract_master.Rows.Find(New Object() {ComboBillTo.SelectedValue, .ContractNumber})
                                         Else
                                             tankRow = Data.contract_master.Rows.Find(New Object() {ComboAccount.SelectedValue, .ContractNumber})
@@ -1346,8 +1358,8 @@ bkcontract:
                                             End If
                                         End If
 
-                                        If My.Settings.InterfaceType = "Agris 9" And .CapContract = True And ComboUPR.SelectedValue < tankRow.cm_upr Then
-                                            UPR = ComboUPR.SelectedValue
+                                        If My.Settings.InterfaceType = "Agris 9" And .CapContract = True And If(ComboUPR.SelectedValue Is Nothing, ComboUPR.Text, ComboUPR.SelectedValue) < tankRow.cm_upr Then
+                                            UPR = If(ComboUPR.SelectedValue Is Nothing, ComboUPR.Text, ComboUPR.SelectedValue)
                                         Else
                                             If PriceChanged = True And bMoneyDown = False Then
                                                 If ComboUPR.SelectedValue = Nothing Then
@@ -1543,8 +1555,14 @@ bkcontract:
                                                             End If
                                                         End If
                                                         ' Inside the contract balance in this branch, bank
-                                                        ' discount lines carry the computed tax whatever
-                                                        ' DiscountsInvokingItemTax is set to.
+                                                        ' discount lines carry the computed tax only when
+                                                        ' DiscountsInvokingItemTax is set.
+                                                        If Not My.Settings.DiscountsInvokingItemTax Then
+                                                            TaxCode = ""
+                                                            taxontax = ""
+                                                            TaxAmount = 0
+                                                            taxontaxamount = 0
+                                                        End If
                                                         If row.Cells("dl_rate").Value <> 0 Then
                                                             AddItem(row.Cells("dl_item").Value, row.Cells("dl_desc").Value, 0, 0, _
                                                             FormatNumber(Quantity * row.Cells("dl_rate").Value * -1, 2), 0, "", TaxCode, taxauth, TaxAmount, Tran_cd, iReceiptType, PayType, InvDate, DueDate, iTerm, iLocation, 0, iDriver, 0, 0, False, _
@@ -1654,7 +1672,7 @@ FormatLine2:
                                         taxontaxamount = otax.TaxOnTaxAmount
                                     End If
                                     If row.Cells("dl_percent").Value <> 0 Then
-                                        Dim otax As New oldTax(TaxCode, 0, Quantity * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
+                                        Dim otax As New oldTax(TaxCode, 0, Amount * (row.Cells("dl_percent").Value / 100) * -1, ExemptCodes, False, 0, 0, Nothing)
                                         TaxAmount = otax.TaxAmount
                                         taxontax = otax.TaxOnTaxItem
                                         taxontaxamount = otax.TaxOnTaxAmount
