@@ -161,6 +161,7 @@ Partial Public Class RemoteInvoicing
                 'add the discount line
                 Dim d As New Discount(discount, invdate, duedate, qty, amt, My.Settings.FirstDay)
                 item = Item_balanceTableAdapter.DiscountItem(item, My.Settings.LocSales)
+                desc = Nothing
                 If item <> Nothing Then
                     desc = Item_masterTableAdapter.ItemDescription(item)
                 End If
@@ -184,7 +185,7 @@ Partial Public Class RemoteInvoicing
                 ' its seq is reused and that row is updated instead of adding another. Rows.Find
                 ' depends on seq being the table's primary key.
                 For Each r In Invoice.Tables(0).Rows
-                    If r("item") = item Then
+                    If item <> Nothing AndAlso r("item") = item Then
                         L = r("seq")
                         r = Invoice.Tables.Item(0).Rows.Find(L)
                         newitem = False
@@ -206,12 +207,16 @@ Partial Public Class RemoteInvoicing
                     If CheckNoTax.Checked Then
                         taxcode = ""
                         tax = 0
+                        taxontaxI = ""
+                        taxonTaxA = 0
                     Else
                         taxcode = ComboTaxCode.SelectedValue
                         ' Tax is figured on the negative amount, so the discount row lowers the
                         ' invoice tax.
                         Dim salestax As New oldTax(taxcode, 0, r.Item(5), exempt, False, 0, 0, Nothing)
                         tax = salestax.TaxAmount
+                        taxontaxI = salestax.TaxOnTaxItem
+                        taxonTaxA = salestax.TaxOnTaxAmount
                     End If
                     r.Item(8) = taxcode
                     r.Item(9) = taxitem
@@ -234,8 +239,8 @@ Partial Public Class RemoteInvoicing
                     r.Item(26) = 0 'meter
                     r.Item(27) = gl
                     r.Item(28) = exempt
-                    r.Item(29) = ""
-                    r.Item(30) = 0
+                    r.Item(29) = taxontaxI
+                    r.Item(30) = taxonTaxA
                     r.Item(31) = depUPR
                     Invoice.Tables.Item(0).Rows.Add(r)
                     invseq += 1
@@ -338,7 +343,7 @@ Partial Public Class RemoteInvoicing
                                      My.Settings.FirstDay)
                     iDiscount += FormatNumber(dDiscount.DiscountAmt, 2)
                     If My.Settings.AllowTaxDiscounts Then
-                        If iTax <> 0 Then
+                        If r.Item("tax") <> 0 Then
                             dDiscount = _
                                 New Discount(r.Item("discount"), DateTimeInv.Value.ToShortDateString,
                                              DateTimeDue.Value.ToShortDateString, r.Item("amt") / r.Item("tax"),
