@@ -16,10 +16,6 @@ Public Class SetupLC
         Try
 
 
-            IntL.CloseConnection()
-
-            IntL.OpenConnection(1, CByte(My.Settings.LCMeters))
-
             With My.Settings
                 ' If no meter count is selected, Text is empty and CInt throws; no setting is
                 ' saved and the dialog stays open.
@@ -31,6 +27,10 @@ Public Class SetupLC
                 .LCOKIDATA = CheckOkidata.Checked
 
             End With
+
+            IntL.CloseConnection()
+
+            IntL.OpenConnection(1, CByte(My.Settings.LCMeters))
 
 
             Me.Close()
