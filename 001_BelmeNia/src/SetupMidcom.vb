@@ -3,18 +3,18 @@ Public Class SetupMidcom
     Private Comm As New Rs232
 
     ''' <summary>
-    ''' Any conversion failure is shown and the form stays open. Settings assigned before the
-    ''' failing line keep their new values.
+    ''' Any conversion failure is shown and the form stays open. The buffer is converted first, so
+    ''' an empty or non-numeric buffer leaves every setting unchanged.
     ''' </summary>
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
         Try
 
             With My.Settings
 
-                ' With nothing selected, SelectedValue is Nothing and CInt gives 0.
-                .MidcomBaudRate = CInt(ComboMidcomBaud.SelectedValue)
                 ' Empty or non-numeric text throws here.
                 .MidcomBuffer = CInt(TextMidcomBuffer.Text)
+                ' With nothing selected, SelectedValue is Nothing and CInt gives 0.
+                .MidcomBaudRate = CInt(ComboMidcomBaud.SelectedValue)
                 .MidcomCommPort = CInt(ComboMidcomComm.SelectedValue)
                 .MidcomInterface = ComboInterface.Text
                 .MidcomQtyType = ComboMidcomQty.Text
