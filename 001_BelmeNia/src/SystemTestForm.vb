@@ -27,6 +27,7 @@ Public Class SystemTestForm
                 Me.ComboAccount.SelectedValue = .AcctNumber
             End If
         End With
+        frm.Dispose()
 
     End Sub
 
@@ -118,7 +119,7 @@ Public Class SystemTestForm
             enabled = False
         End If
 
-        If Me.ComboTank.SelectedIndex <> -1 Then
+        If enabled AndAlso Me.ComboTank.SelectedIndex <> -1 Then
             enabled = True
         Else
             enabled = False
