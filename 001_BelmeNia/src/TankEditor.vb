@@ -4,6 +4,7 @@ Public Class TankEditor
     Private tank As Integer
     Private r As data.tank_masterRow
     Private r2 As data.tank_master2Row
+    Private nextFillShown As Date
 
     Public WriteOnly Property AccountNumber() As Long
         Set(ByVal value As Long)
@@ -56,6 +57,7 @@ Public Class TankEditor
                 TextIns4.Text = r.tm_ins4
                 TextIns5.Text = r.tm_ins5
                 If Not r.Istm_nextfillNull Then DateNextFill.Value = r.tm_nextfill
+                nextFillShown = DateNextFill.Value
                 If Not r2.Istm_holdDateNull Then DateTimeHoldDate.Value = r2.tm_holdDate
             End If
         Catch ex As Exception
@@ -84,7 +86,7 @@ Public Class TankEditor
             ' Non-numeric text keeps the old K-factor. CInt rounds decimals to the nearest even
             ' integer, so "2.5" stores 2 and "3.5" stores 4.
             If IsNumeric(TextKFactor.Text) Then r.tm_kfactor = CInt(TextKFactor.Text)
-            r.tm_nextfill = DateNextFill.Value
+            If Not r.Istm_nextfillNull OrElse DateNextFill.Value <> nextFillShown Then r.tm_nextfill = DateNextFill.Value
             r.tm_updated = Date.Now
             r.tm_modified = 1
 
@@ -124,6 +126,7 @@ Public Class TankEditor
     Private Sub ButtonEdit_Click(sender As Object, e As EventArgs) Handles ButtonEdit.Click
         Dim ApplianceEditor As New ApplianceEditor
         ' This needs a selected grid row.
+        If DataGridAppliances.SelectedRows.Count = 0 Then Exit Sub
         ApplianceEditor.TankApplianceRow = CType(data.tank_appliances.Rows.Find(New Object() {acct, tank, DataGridAppliances.SelectedRows(0).Cells("ta_appliance").Value}), data.tank_appliancesRow)
         ApplianceEditor.ApplianceMaster = data.appliance_master
         ApplianceEditor.EnableApplianceSelection = False
@@ -142,8 +145,12 @@ Public Class TankEditor
             ApplianceEditor.TankApplianceRow.ta_account = r.tm_account
             ApplianceEditor.TankApplianceRow.ta_tank = r.tm_tank
             ' The row stays detached until this Add, and account and tank are set just before it.
-            ' A code already listed for this tank breaks the three-column key, so Add throws.
-            data.tank_appliances.Rows.Add(ApplianceEditor.TankApplianceRow)
+            ' A code already listed for this tank breaks the three-column key; the error is shown.
+            Try
+                data.tank_appliances.Rows.Add(ApplianceEditor.TankApplianceRow)
+            Catch ex As Exception
+                ShowEx(ex, False, Nothing)
+            End Try
         End If
     End Sub
 
