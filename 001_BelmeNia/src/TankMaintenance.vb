@@ -34,6 +34,7 @@ Public Class TankMaintenance
                 Me.ComboAccount.SelectedValue = .AcctNumber
             End If
         End With
+        x.Dispose()
     End Sub
 
     Private Sub ButtonTankCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTankCheck.Click
@@ -93,6 +94,8 @@ Public Class TankMaintenance
                     EnableButtons()
                 Else
                     Me.ComboTank.SelectedIndex = -1
+                    Me.ButtonTankCheck.Enabled = False
+                    Me.ButtonEditTank.Enabled = False
                 End If
             End If
         Catch ex As Exception
