@@ -98,6 +98,8 @@ Public Class UpdateAvailable
 
     Catch ex As Exception
       Call ShowEx(ex, False, Nothing)
+      ButtonUpdate.Enabled = True
+      ButtonContinue.Enabled = True
     End Try
 
   End Sub
@@ -183,6 +185,7 @@ Public Class UpdateAvailable
     Call ExportFieldImages()
     Call ExportFieldMaster()
     Call ExportFinalFactor()
+    Call ExportFormulaDerived()
     Call ExportFormulaDetail()
     Call ExportFormulaMaster()
     Call ExportFuelCalls()
@@ -266,6 +269,7 @@ Public Class UpdateAvailable
     Finally
       T1.Dispose()
       DT1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -297,6 +301,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -328,6 +333,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -359,6 +365,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -390,6 +397,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -421,6 +429,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -452,6 +461,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -483,6 +493,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -514,6 +525,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -545,6 +557,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -576,6 +589,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -607,6 +621,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -638,6 +653,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -668,6 +684,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -699,6 +716,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -730,6 +748,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -761,6 +780,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -792,6 +812,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -820,6 +841,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -851,6 +873,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -882,6 +905,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -913,6 +937,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -944,6 +969,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -975,6 +1001,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1006,6 +1033,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1037,6 +1065,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1068,6 +1097,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1099,6 +1129,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1130,6 +1161,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1161,6 +1193,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1192,6 +1225,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1223,6 +1257,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1254,6 +1289,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1285,6 +1321,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1316,6 +1353,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1347,6 +1385,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1378,6 +1417,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1409,6 +1449,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1440,6 +1481,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1471,6 +1513,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1502,6 +1545,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1533,6 +1577,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1565,6 +1610,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1596,6 +1642,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1627,6 +1674,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1658,6 +1706,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1689,6 +1738,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1720,6 +1770,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1751,6 +1802,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1782,6 +1834,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1813,6 +1866,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1844,6 +1898,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1875,6 +1930,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1906,6 +1962,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1937,6 +1994,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1968,6 +2026,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -1999,6 +2058,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -2030,6 +2090,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
@@ -2061,6 +2122,7 @@ Public Class UpdateAvailable
     Finally
       t1.Dispose()
       dt1.Dispose()
+      If xw IsNot Nothing Then xw.Close()
       xw = Nothing
       tmp = Nothing
     End Try
