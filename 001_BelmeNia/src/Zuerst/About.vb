@@ -30,10 +30,14 @@ Public Class About
                     If UCase(fi.Name).Contains("WEBVIEW") Then doFile = False
                     If doFile Then
                         Dim vi As FileVersionInfo = FileVersionInfo.GetVersionInfo(fi.FullName)
-                        ' GetAssemblyName throws for a DLL that is not a .NET assembly, which
-                        ' jumps to the outer Catch and skips the scale and last-update steps
-                        ' below.
-                        Dim an As System.Reflection.AssemblyName = System.Reflection.AssemblyName.GetAssemblyName(fi.FullName)
+                        ' GetAssemblyName throws for a DLL that is not a .NET assembly; such a
+                        ' file is left out of the list.
+                        Dim an As System.Reflection.AssemblyName
+                        Try
+                            an = System.Reflection.AssemblyName.GetAssemblyName(fi.FullName)
+                        Catch ex As BadImageFormatException
+                            Continue For
+                        End Try
                         Dim dr As DataRow = Data.Tables("file_master").NewRow()
                         dr("fm_filename") = fi.Name
                         dr("fm_version") = vi.FileVersion
@@ -77,12 +81,16 @@ Public Class About
                 Dim RK As Microsoft.Win32.RegistryKey
                 Dim RKName As String = "SOFTWARE\AldeRia Software, Inc."
                 Try
-                    ' OpenSubKey returns Nothing when the key is missing, so GetValue then throws
-                    ' and the inner Catch shows the message.
+                    ' OpenSubKey returns Nothing when the key is missing, and the label then
+                    ' keeps its designer text.
                     RK = My.Computer.Registry.LocalMachine.OpenSubKey(RKName, False)
-                    ' This appends to the designer's "Last Updated: " text, and a missing value
-                    ' adds an empty string.
-                    LabelLastUpdate.Text += RK.GetValue("LastUpdated", "")
+                    If RK IsNot Nothing Then
+                        Using RK
+                            ' This appends to the designer's "Last Updated: " text, and a missing value
+                            ' adds an empty string.
+                            LabelLastUpdate.Text += RK.GetValue("LastUpdated", "")
+                        End Using
+                    End If
                 Catch ex As Exception
                     MsgBox(ex.ToString)
                 End Try
