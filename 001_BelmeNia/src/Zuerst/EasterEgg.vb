@@ -10,6 +10,7 @@ Public Class EasterEgg
 
     Dim t As Thread
     Dim c As Boolean
+    Dim plySimpleSound As New SoundPlayer
     'where is the ball?
     Dim X As Integer = 1
     Dim Y As Integer = 1
@@ -51,6 +52,8 @@ Public Class EasterEgg
         c = True
         'Kill any waiting...
         t.Abort()
+        plySimpleSound.Stop()
+        plySimpleSound.Dispose()
     End Sub
 
     Private Sub EasterEgg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -67,11 +70,11 @@ Public Class EasterEgg
         bR = True
         xy = 10
 
-        t = New Thread(New ThreadStart(AddressOf Me.drawBall))
-        t.Start()
-
         ' Lets drawBall set pic and label1 from its worker thread without the cross-thread check.
         CheckForIllegalCrossThreadCalls = False
+
+        t = New Thread(New ThreadStart(AddressOf Me.drawBall))
+        t.Start()
 
         CheckForIllegalCrossThreadCalls = False
 
@@ -86,6 +89,7 @@ Public Class EasterEgg
 
         myGraphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
+        Try
         Do
             'get my events so pause does not block execution...
             Application.DoEvents()
@@ -182,7 +186,7 @@ Public Class EasterEgg
             End If
 
             'change the color...
-            Brush.Color = Color.FromArgb(255, cR, cB, cG)
+            Brush.Color = Color.FromArgb(255, cR, cG, cB)
 
             'count the balls drawn on screen...
             Dim BallCount As Integer = label1.Text
@@ -207,11 +211,16 @@ Public Class EasterEgg
             pic.Refresh()
 
         Loop While c = False
+        Finally
+            pic.Image = Nothing
+            myGraphics.Dispose()
+            Brush.Dispose()
+            BallBuffer.Dispose()
+        End Try
 
     End Sub
 
     Private Sub LoadMusic()
-        Dim plySimpleSound As New SoundPlayer
         'play the sound from a remote source...
         plySimpleSound.SoundLocation = "http://media.example/portal.wav"
 
