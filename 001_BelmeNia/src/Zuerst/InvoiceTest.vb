@@ -11,9 +11,18 @@ Public Class InvoiceTest
     End Sub
 
     Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
-        ' The text boxes are converted implicitly to Integer and Long, so empty or non-numeric
-        ' input throws InvalidCastException here.
-        getKey(TextInvoice.Text, TextCustomer.Text, DateTimeInvdate.Value)
+        ' The text boxes are converted to Integer and Long; empty or non-numeric
+        ' input shows a message instead.
+        Dim inv As Integer
+        Dim acct As Long
+        Try
+            inv = CInt(TextInvoice.Text)
+            acct = CLng(TextCustomer.Text)
+        Catch ex As InvalidCastException
+            MessageBox.Show("Please enter a numeric invoice and customer number", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        getKey(inv, acct, DateTimeInvdate.Value)
     End Sub
 
     Private Sub getKey(inv As Integer, acct As Long, invdate As Date)
@@ -30,9 +39,8 @@ Public Class InvoiceTest
         Dim PaymentDT As New LSD.payment_masterDataTable
         Dim PaymentRW As LSD.payment_masterRow
 
-        ' Rebuilding the date from its parts drops the picker's time of day; the string is parsed
-        ' back under the current culture.
-        invdate = invdate.Month & "/" & invdate.Day & "/" & invdate.Year
+        ' Taking the date part drops the picker's time of day.
+        invdate = invdate.Date
 
         If Not CheckPayment.Checked Then
             Key = TransactionTA.Key_Invoice_InvoiceDate_Account(inv, invdate, acct)
