@@ -153,6 +153,7 @@ Partial Public Class MainForm
             .MySettings = Settings
             .ProcessLog = procLog
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub EndShiftToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndShiftToolStripMenuItem.Click
@@ -195,6 +196,7 @@ Partial Public Class MainForm
             .MySettings = Settings
             .ProcessLog = procLog
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub EnergyRestartTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnergyRestartTransferToolStripMenuItem.Click
@@ -802,6 +804,7 @@ Partial Public Class MainForm
             .ErrorWriter = Err
             .MySettings = Settings
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub ActiveLoadsPitMonitorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActiveLoadsPitMonitorToolStripMenuItem.Click
@@ -823,6 +826,7 @@ Partial Public Class MainForm
             .MySettings = Settings
             .ProcessLog = procLog
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
     Private Sub ResetInvoiceKeyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetInvoiceKeyToolStripMenuItem.Click
