@@ -52,6 +52,7 @@ Partial Public Class MainForm
         Try
             Dim source As String = String.Format("{0}\Update.exe", My.Computer.FileSystem.SpecialDirectories.Temp)
             Dim dest As String = String.Format("{0}\Update.exe", My.Application.Info.DirectoryPath)
+            If e.Error IsNot Nothing OrElse e.Cancelled Then Exit Sub
             Dim fi As New FileInfo(source)
             If fi.Length = 0 Then Exit Sub
             If File.Exists(dest) Then
@@ -69,6 +70,7 @@ Partial Public Class MainForm
         Try
             Dim source As String = String.Format("{0}\apc-file-structure.xml", My.Computer.FileSystem.SpecialDirectories.Temp)
             Dim dest As String = String.Format("{0}\apc-file-structure.xml", My.Application.Info.DirectoryPath)
+            If e.Error IsNot Nothing OrElse e.Cancelled OrElse Not File.Exists(source) Then Exit Sub
 
             If File.Exists(dest) Then
                 File.Delete(dest)
@@ -278,6 +280,8 @@ Partial Public Class MainForm
                 End While
                 DBRdr.Close()
             Catch ex As Exception
+                Err.Trap(ex, False)
+                If DBRdr IsNot Nothing AndAlso Not DBRdr.IsClosed Then DBRdr.Close()
             End Try
 
             Try
@@ -293,13 +297,16 @@ Partial Public Class MainForm
                 DBRdr.Close()
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
+                DBConn.Dispose()
+                Exit Sub
             End Try
 
+            DBConn.Dispose()
             DownloadUpdateProgram()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
