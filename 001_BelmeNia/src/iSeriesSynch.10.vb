@@ -40,11 +40,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            item_sourceAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             item_sourceAdapter.Fill(item_sourceTable)
+            item_sourceTable.Clear()
 
             ' The custom-source setting picks U6SURCE2 over U6SURCE. The count query and the
             ' select below must test the same setting so they read the same table.
@@ -141,12 +139,18 @@ Partial Public Class iSeriesSynch
                     End If
                 Loop
 
+                'kill the old table
+                item_sourceAdapter.DeleteAll()
+
                 'save the data to the db
                 LabelStatusData.Text = "Saving Item Source..."
                 ' Update runs once, after every row has been read. An exception partway through
-                ' skips it, which leaves the local table cleared and saves none of the new rows.
+                ' skips it, which leaves the local table as it was and saves none of the new rows.
                 item_sourceAdapter.Update(item_sourceTable)
 
+            Else
+                'kill the old table
+                item_sourceAdapter.DeleteAll()
             End If
 
             reader.Close()
@@ -198,11 +202,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            machinesAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             machinesAdapter.Fill(machinesTable)
+            machinesTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(MANUMB) FROM U4MACH WHERE MADEL <> 'I'"
@@ -241,8 +243,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving Machines..."
+                machinesAdapter.DeleteAll()
                 machinesAdapter.Update(machinesTable)
 
+            Else
+                machinesAdapter.DeleteAll()
             End If
 
             reader.Close()
@@ -294,11 +299,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            plevel_itemAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             plevel_itemAdapter.Fill(plevel_itemTable)
+            plevel_itemTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(PLITEM) FROM U4PLEVL WHERE (PLLC = " & My.Settings.LocSales & " OR PLLC BETWEEN " & My.Settings.LocInv & " AND " & My.Settings.LocInv & " OR PLLC = 0) AND PLDEL = ''"
@@ -363,8 +366,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving Price Level Items..."
+                plevel_itemAdapter.DeleteAll()
                 plevel_itemAdapter.Update(plevel_itemTable)
 
+            Else
+                plevel_itemAdapter.DeleteAll()
             End If
 
             ' The reader must be closed before dlgCMD runs the next query, because an OleDb
@@ -376,11 +382,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            plevel_masterAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             plevel_masterAdapter.Fill(plevel_masterTable)
+            plevel_masterTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(PDPTYP) FROM U4PDLVL"
@@ -426,8 +430,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving Price Levels..."
+                plevel_masterAdapter.DeleteAll()
                 plevel_masterAdapter.Update(plevel_masterTable)
 
+            Else
+                plevel_masterAdapter.DeleteAll()
             End If
 
             reader.Close()
@@ -479,11 +486,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            item_hazardAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             item_hazardAdapter.Fill(item_hazardTable)
+            item_hazardTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(HZPROD) FROM U4ITHZD"
@@ -540,8 +545,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving Hazardous Item Data..."
+                item_hazardAdapter.DeleteAll()
                 item_hazardAdapter.Update(item_hazardTable)
 
+            Else
+                item_hazardAdapter.DeleteAll()
             End If
 
             reader.Close()
@@ -588,11 +596,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            ppe_masterAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             ppe_masterAdapter.Fill(ppe_masterTable)
+            ppe_masterTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(MSMSG#) FROM U6MSGTB WHERE MSACT = ''"
@@ -630,8 +636,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving PPE Data..."
+                ppe_masterAdapter.DeleteAll()
                 ppe_masterAdapter.Update(ppe_masterTable)
 
+            Else
+                ppe_masterAdapter.DeleteAll()
             End If
 
             reader.Close()
@@ -678,11 +687,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            operatorsAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             operatorsAdapter.Fill(operatorsTable)
+            operatorsTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(OPOPR) FROM U6OPTR WHERE OPACT <> 'I'"
@@ -725,8 +732,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving Operators..."
+                operatorsAdapter.DeleteAll()
                 operatorsAdapter.Update(operatorsTable)
 
+            Else
+                operatorsAdapter.DeleteAll()
             End If
 
             reader.Close()
@@ -776,11 +786,9 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'kill the old table
-            route_masterAdapter.DeleteAll()
-
             'pull down the stuff from agcustomer
             route_masterAdapter.Fill(route_masterTable)
+            route_masterTable.Clear()
 
             sql = "SELECT COUNT(rorout) FROM u7route "
             dlgCMD.CommandText = sql
@@ -827,8 +835,11 @@ Partial Public Class iSeriesSynch
 
                 'save the data to the db
                 LabelStatusData.Text = "Saving Routes..."
+                route_masterAdapter.DeleteAll()
                 route_masterAdapter.Update(route_masterTable)
 
+            Else
+                route_masterAdapter.DeleteAll()
             End If
 
             reader.Close()
