@@ -21,10 +21,15 @@ Partial Public Class iSeriesSynch
 
             If CheckGetSettings.Checked Then
                 If CheckGetSettings.Checked Then
-                    ' Settings and deliveries download on separate threads at the same time, with
-                    ' no order between them, and both write LabelDeliveries.
-                    Dim thrd2 As New Thread(AddressOf DownloadSettings)
+                    ' Settings download first; the deliveries thread starts only after it ends,
+                    ' so the two never write LabelDeliveries at the same time.
+                    Dim thrd2 As New Thread(Sub()
+                                                DownloadSettings()
+                                                Dim thrd3 As New Thread(AddressOf DownloadTickets)
+                                                thrd3.Start()
+                                            End Sub)
                     thrd2.Start()
+                    Exit Sub
                 End If
             End If
 
@@ -272,7 +277,7 @@ Partial Public Class iSeriesSynch
             Dim reader As OleDbDataReader = cmd.ExecuteReader()
             ' With no rows, the label stays unchanged and no import runs.
             If reader.HasRows Then
-                LabelDeliveries.Text = "Downloading Settings File..."
+                LabelDeliveries.Invoke(Sub() LabelDeliveries.Text = "Downloading Settings File...")
                 While reader.Read
                     ' Each row overwrites settings.xml in the current working directory, so only
                     ' the last row's file is imported.
@@ -280,7 +285,7 @@ Partial Public Class iSeriesSynch
                 End While
                 msg = True
                 ImportMySettings(False)
-                LabelDeliveries.Text = "Download Complete"
+                LabelDeliveries.Invoke(Sub() LabelDeliveries.Text = "Download Complete")
             End If
 
         Catch ex As Exception
