@@ -52,9 +52,12 @@ Partial Public Class iSeriesSynch
                     stadapter2.Fill_Account_Tank(sttable2, strow.tm_account, strow.tm_tank)
                     If sttable2.Rows.Count <> 0 Then
                         strow2 = sttable2.Rows(0)
+                    Else
+                        strow2 = Nothing
                     End If
                     ' A fresh command for each tank keeps parameters from the previous tank out of
                     ' this statement.
+                    cmd.Dispose()
                     cmd = New OleDbCommand
                     cmd.Connection = daq
                     ' These changes are only made in memory until stadapter.Update runs after the
@@ -82,6 +85,15 @@ Partial Public Class iSeriesSynch
                     dtank = 0
                     dthp = 0
                     dtlp = 0
+                    dtSigns = 0
+                    dmon1 = 0
+                    dmon2 = 0
+                    dmon3 = 0
+                    dmon4 = 0
+                    tmpDateUg = 0
+                    tmpDateDOT = 0
+                    dtPilotCheck = 0
+                    sSign = "N"
 
 
                     stank = "N"
@@ -239,8 +251,9 @@ Partial Public Class iSeriesSynch
 
 
                     ' There are three statement shapes. With neither setting on, CTDSDT1 is left
-                    ' out. AgVV8 adds CTDSDT1. agvv81 also adds clauses for each optional value
-                    ' that is present, and appends WHERE only after those clauses.
+                    ' out. AgVV8 adds CTDSDT1, and CTDSDT4 for an underground date. agvv81 also
+                    ' adds clauses for each optional value that is present. WHERE comes after
+                    ' those clauses.
                     If Not (My.Settings.AgVV8 Or My.Settings.agvv81) Then
                         cmd.CommandText = "UPDATE U7CSTNK SET CTROUT = ?, CTLAT = ?, CTLONG = ?, CTDTLC = ?, CTMTR# = ?, " &
                                 " CTMTCD = ?, CTMON# = ?, CTCONT# = ?, CTREGC = ?, CTREG2 = ?, CTREG3 = ?, CTREG4 = ?, CTDTRG = ?, " &
@@ -258,11 +271,11 @@ Partial Public Class iSeriesSynch
                                 " CTGCDT = ?, CTFITT = ?, CTTOCD = ?, CTPGTL = ?, CTPCDT = ?, CTRVOK = ?, CTDTRV = ?, CTLTOK = ?, " &
                                 " CTLTDT = ?, CTACOK = ?, CTACD = ?, CTCMT1 =  ?, CTCMT2 = ?, CTCMT3 = ?, CTCMT4 = ?, CTINS1 = ?, " &
                                 " CTINS2 = ?, CTINS3 = ?, CTINS4 = ?, CTINS5 = ?, CTTKDS = ?, CTTKSR = ?, CTKFC = ?, CTDTNF = ?, " &
-                                " CTHPR = ?, CTLPR = ?, CTHPDT = ?, CTLPDT = ?, CTDSDT1 = ?, CTDT1 = ?, CTMS1 =?, CTMS2 =?, CTMS3 =?, CTMS4 =? " &
-                                " WHERE CTCNO = ? AND CTSEQ = ?"
-                        If strow2.Istm_undergroundDateNull() = False Then
+                                " CTHPR = ?, CTLPR = ?, CTHPDT = ?, CTLPDT = ?, CTDSDT1 = ?, CTDT1 = ?, CTMS1 =?, CTMS2 =?, CTMS3 =?, CTMS4 =? "
+                        If IsNothing(strow2) = False AndAlso strow2.Istm_undergroundDateNull() = False Then
                             cmd.CommandText &= ", CTDSDT4 =? "
                         End If
+                        cmd.CommandText &= " WHERE CTCNO = ? AND CTSEQ = ?"
                     Else
                         cmd.CommandText = "UPDATE U7CSTNK SET CTROUT = ?, CTLAT = ?, CTLONG = ?, CTDTLC = ?, CTMTR# = ?, " &
                                 " CTMTCD = ?, CTMON# = ?, CTCONT# = ?, CTREGC = ?, CTREG2 = ?, CTREG3 = ?, CTREG4 = ?, CTDTRG = ?, " &
@@ -271,6 +284,7 @@ Partial Public Class iSeriesSynch
                                 " CTLTDT = ?, CTACOK = ?, CTACD = ?, CTCMT1 =  ?, CTCMT2 = ?, CTCMT3 = ?, CTCMT4 = ?, CTINS1 = ?, " &
                                 " CTINS2 = ?, CTINS3 = ?, CTINS4 = ?, CTINS5 = ?, CTTKDS = ?, CTTKSR = ?, CTKFC = ?, CTDTNF = ?, " &
                                 " CTHPR = ?, CTLPR = ?, CTHPDT = ?, CTLPDT = ?, CTDSDT1 = ?, CTDT1 = ?, CTMS1 =?, CTMS2 =?, CTMS3 =?, CTMS4 =? "
+                        If IsNothing(strow2) = False Then
                         If strow2.Istm_undergroundDateNull() = False Then
                             cmd.CommandText &= ", CTDSDT4 =? "
                         End If
@@ -289,6 +303,7 @@ Partial Public Class iSeriesSynch
                         End If
                         If strow2.tm_Pheld.Trim <> "" Then
                             cmd.CommandText &= ", cteyn9=?"
+                        End If
                         End If
 
                         cmd.CommandText &= " WHERE CTCNO = ? AND CTSEQ = ?"
@@ -380,9 +395,14 @@ Partial Public Class iSeriesSynch
                         .Add("?CTMS3", OleDbType.BigInt, 8).Value = dmon3
                         .Add("?CTMS4", OleDbType.BigInt, 8).Value = dmon4
                         ' These optional parameters must use the same conditions, in the same
-                        ' order, as the optional SET clauses appended in the agvv81 statement.
-                        ' Otherwise the placeholder count and the parameter count no longer match.
-                        If My.Settings.agvv81 Then
+                        ' order, as the optional SET clauses appended in the AgVV8 and agvv81
+                        ' statements. Otherwise the placeholder count and the parameter count no
+                        ' longer match.
+                        If My.Settings.AgVV8 Then
+                            If IsNothing(strow2) = False AndAlso strow2.Istm_undergroundDateNull = False Then
+                                .Add("?CTDSDT4", OleDbType.BigInt, 8).Value = tmpDateUg
+                            End If
+                        ElseIf My.Settings.agvv81 AndAlso IsNothing(strow2) = False Then
                             If strow2.Istm_undergroundDateNull = False Then
                                 .Add("?CTDSDT4", OleDbType.BigInt, 8).Value = tmpDateUg
                             End If
@@ -439,6 +459,8 @@ Partial Public Class iSeriesSynch
             daq.Dispose()
             stadapter.Dispose()
             sttable.Dispose()
+            stadapter2.Dispose()
+            sttable2.Dispose()
         End Try
 
     End Sub
