@@ -22,6 +22,8 @@ Partial Public Class iSeriesSynch
         Dim cmdString As String
         Dim rows As Integer
         Dim tickSent, tickupd As Integer
+        Dim tickSaved As Integer = 0
+        Dim uploadFailed As Boolean = False
         Dim seq As Long
 
         Try
@@ -42,6 +44,9 @@ Partial Public Class iSeriesSynch
             Me.LabelStatusUp.Text = "Connection Established!"
         Catch ex As Exception
             Helpers.ShowEx(ex, False, Nothing)
+            Me.ButtonUpload.Enabled = True
+            Me.ButtonDone.Enabled = True
+            Me.ComboiSeries.Enabled = True
             Return
         End Try
 
@@ -131,6 +136,8 @@ Partial Public Class iSeriesSynch
                                     Dim di As Int64 = tmTableAdapter.BillThru(dr.ih_account, tdr.id_tank)
                                     If di = dr.ih_account Then
                                         billto = 0
+                                    Else
+                                        billto = CInt(di)
                                     End If
                                 Catch ex As Exception
 
@@ -220,7 +227,7 @@ Partial Public Class iSeriesSynch
                         Else
                             comm400.Parameters.Add("XXLC", OleDbType.Char, 5).Value = tdr.id_loc
                         End If
-                        comm400.Parameters.Add("XXITEM", OleDbType.Char, 14).Value = tdr.id_item.Replace("'", "''")
+                        comm400.Parameters.Add("XXITEM", OleDbType.Char, 14).Value = tdr.id_item
 
                         comm400.Parameters.Add("XXU7SQ", OleDbType.Integer).Value = tdr.id_tank
 
@@ -367,6 +374,7 @@ Partial Public Class iSeriesSynch
                     Next
                     ' Update changes in invoice header
                     thTableAdapter.Update(th)
+                    tickSaved = tickSaved + 1
 
                     If Me.ProgressUp.Value <> Me.ProgressUp.Maximum Then Me.ProgressUp.Value = Me.ProgressUp.Value + 1
                     ' The text box is treated as a number and incremented, so "4" becomes 5.
@@ -382,12 +390,15 @@ Partial Public Class iSeriesSynch
             conn400.Close()
 
         Catch ex As Exception
+            uploadFailed = True
             Helpers.ShowEx(ex, False, Nothing)
 
         Finally
-            ' tickupd counts tickets that were started, so a failure part way through still counts
-            ' the ticket that failed.
-            If tickupd = 1 Then
+            ' tickupd counts tickets that were started; tickSaved counts those whose header was
+            ' written back after their details were sent.
+            If uploadFailed Then
+                Me.LabelStatusUp.Text = "Upload Stopped - " & tickSaved & " ticket(s) were saved to the iSeries"
+            ElseIf tickupd = 1 Then
                 Me.LabelStatusUp.Text = "Upload Complete - 1 ticket was saved to the iSeries"
             Else
                 Me.LabelStatusUp.Text = "Upload Complete - " & tickupd & " tickets were saved to the iSeries"
@@ -453,6 +464,7 @@ Partial Public Class iSeriesSynch
 
                 taTableAdapter.Fill_Modified(td)
             Catch
+                Throw
             End Try
 
             If td.Rows.Count <> 0 Then
@@ -532,7 +544,7 @@ Partial Public Class iSeriesSynch
                             End If
                         Else
                             .Add("?LPCCMT3", OleDbType.Char, 50).Value = dr.fc_closingInfo.Trim
-                            If call2open Then
+                            If call2open AndAlso comm400.CommandText.Contains("LPCMMN2") Then
                                 .Add("?LPCMMN2", OleDbType.Char, 512).Value = dr.fc_commentBack.Trim.PadRight(512, " ").Substring(0, 512).Trim
                             ElseIf comm400.CommandText.Contains("LPCMMN2") Then
                                 .Add("?LPCMMN2", OleDbType.Char, 512).Value = ""
