@@ -424,7 +424,7 @@ Partial Public Class iSeriesSynch
         Dim aconn As New OleDbConnection
         Dim cmd As New System.Data.OleDb.OleDbCommand
 
-        Dim reader As System.Data.OleDb.OleDbDataReader
+        Dim reader As System.Data.OleDb.OleDbDataReader = Nothing
         Dim drvr As Integer = My.Settings.EnergyDriver
 
         Try
@@ -494,7 +494,11 @@ Partial Public Class iSeriesSynch
         Catch ex As Exception
             Helpers.ShowEx(ex, False, Nothing)
         Finally
+            If reader IsNot Nothing Then
+                reader.Close()
+            End If
             cmd.Dispose()
+            aconn.Dispose()
         End Try
     End Sub
 
@@ -600,6 +604,7 @@ Partial Public Class iSeriesSynch
             ' text is set on every exit.
             LabelStatusUp.Text = "Upload Complete"
             cmd.Dispose()
+            aconn.Dispose()
         End Try
     End Sub
 
