@@ -286,9 +286,10 @@ Partial Public Class iSeriesSynch
                             .im_epa = dbreader.Item("IMASUB")
 
                             'Replace items with value 
+                            If Not .Isim_energyNull Then .im_energy = 0
                             Select Case dbreader.Item("IMIMCD")
-                                ' Codes other than 8 and 9 leave im_energy and im_service as they
-                                ' were on an existing row.
+                                ' Codes other than 8 and 9 leave im_service as it was on an
+                                ' existing row.
                                 Case 8
                                     .im_energy = 1
                                 Case 9
@@ -397,7 +398,7 @@ Partial Public Class iSeriesSynch
 
 
                 'Reset the datatables and adapters
-                If Not _autoSynchVertrax Then
+                If Not _autoSynchVertrax AndAlso loc = 0 Then
                     ' The balance table is wiped only outside Vertrax sync and only when
                     ' SynchClearFiles is on.
                     If My.Settings.SynchClearFiles Then
@@ -473,9 +474,9 @@ Partial Public Class iSeriesSynch
                     If My.Settings.EnergyItemsOnly Then
                         ' The outer join to u8icost brings in ICCOST for each item and location
                         ' when one exists.
-                        dbcom = "SELECT IBPROD,IBLC,IBTXCD,IBRETL,IBUM,IBCOST,IMFLCD,IBEYN4,IBMS6,ICCOST FROM " & LogicTableName & " full outer join u8icost on IMPROD = IBPROD and ibprod = icprod and iblc = iclc where IBLC BETWEEN " & locinv & " AND " & locinv & " AND IBDEL = '' AND IBEYN3 in(" & ItemList & ")" & fetch
+                        dbcom = "SELECT IBPROD,IBLC,IBTXCD,IBRETL,IBUM,IBCOST,IMFLCD,IBEYN4,IBMS6,ICCOST FROM " & LogicTableName & " full outer join u8icost on ibprod = icprod and iblc = iclc where IMPROD = IBPROD AND IBLC BETWEEN " & locinv & " AND " & locinv & " AND IBDEL = '' AND IBEYN3 in(" & ItemList & ")" & fetch
                     Else
-                        dbcom = "Select IBPROD,IBLC,IBTXCD,IBRETL,IBUM,IBCOST,IMFLCD,IBEYN4,IBMS6,ICCOST FROM " & LogicTableName & " full outer join u8icost on IMPROD = IBPROD and ibprod = icprod and iblc = iclc where IBLC BETWEEN " & locinv & " And " & locinv & " And IBDEL = ''" & fetch
+                        dbcom = "Select IBPROD,IBLC,IBTXCD,IBRETL,IBUM,IBCOST,IMFLCD,IBEYN4,IBMS6,ICCOST FROM " & LogicTableName & " full outer join u8icost on ibprod = icprod and iblc = iclc where IMPROD = IBPROD And IBLC BETWEEN " & locinv & " And " & locinv & " And IBDEL = ''" & fetch
                     End If
 
                 Else
