@@ -30,20 +30,19 @@ Public Class nDiscount
                         sMonBefore = dInvPlusMonth.Month
                         iMonthBefore = dInvPlusMonth.Month
                         iYr = dInvPlusMonth.Year
-                        ' The date is built as month/day/year text, so IsDate and the Date
-                        ' conversion rely on the current culture reading that order. A term day
+                        ' The date is built from its year, month and day parts. A term day
                         ' missing from next month (e.g. invoice 15 Jan, term 30 gives "2/30")
                         ' falls back to the last day of the month before, 31 Jan.
-                        If IsDate(sMonBefore & "/" & CStr(drDisc.dc_term) & "/" & dInvPlusMonth.Year) = False Then
+                        If IsValidDay(dInvPlusMonth.Year, iMonthBefore, CInt(drDisc.dc_term)) = False Then
 
                             If iMonthBefore - 1 = 0 Then
-                                dd = "12/" & CStr(Date.DaysInMonth(iYr - 1, dInvPlusMonth.Month)) & "/" & iYr - 1
+                                dd = New Date(iYr - 1, 12, Date.DaysInMonth(iYr - 1, dInvPlusMonth.Month))
 
                             Else
-                                dd = CStr(dInvPlusMonth.Month - 1) & "/" & CStr(Date.DaysInMonth(dInvPlusMonth.Year, dInvPlusMonth.Month - 1)) & "/" & iYr
+                                dd = New Date(iYr, dInvPlusMonth.Month - 1, Date.DaysInMonth(dInvPlusMonth.Year, dInvPlusMonth.Month - 1))
                             End If
                         Else
-                            dd = sMonBefore & "/" & drDisc.dc_term & "/" & dInvPlusMonth.Year
+                            dd = New Date(dInvPlusMonth.Year, iMonthBefore, CInt(drDisc.dc_term))
                         End If
                     Case "P"
                         'this is pay by 2/10 net 30 or 5/10 net 30 or similar
@@ -52,16 +51,16 @@ Public Class nDiscount
                             ' With the default period of 1, invoice day is never below 1, so this
                             ' always gives the end of next month.
                             If invdate.Day < period Then dd2 = invdate.AddMonths(2) Else dd2 = invdate.AddMonths(1)
-                            dd = dd2.Month & "/" & CStr(Date.DaysInMonth(dd2.Year, dd2.Month)) & "/" & dd2.Year
+                            dd = New Date(dd2.Year, dd2.Month, Date.DaysInMonth(dd2.Year, dd2.Month))
                         Else
                             If drDisc.dc_term < 10 Then sDisc = "0" & CStr(drDisc.dc_term) Else sDisc = CStr(drDisc.dc_term)
-                            ' This compares the term itself, not the invoice day, with the cutoff.
-                            If drDisc.dc_term < period Then dd2 = invdate.AddMonths(2) Else dd2 = invdate.AddMonths(1)
+                            ' This compares the invoice day with the cutoff.
+                            If invdate.Day < period Then dd2 = invdate.AddMonths(2) Else dd2 = invdate.AddMonths(1)
 
-                            If IsDate(dd2.Month & "/" & sDisc & "/" & dd2.Year) = False Then
-                                dd = dd2.Month & "/" & CStr(Date.DaysInMonth(dd2.Year, dd2.Month)) & "/" & dd2.Year
+                            If IsValidDay(dd2.Year, dd2.Month, CInt(drDisc.dc_term)) = False Then
+                                dd = New Date(dd2.Year, dd2.Month, Date.DaysInMonth(dd2.Year, dd2.Month))
                             Else
-                                dd = dd2.Month & "/" & sDisc & "/" & dd2.Year
+                                dd = New Date(dd2.Year, dd2.Month, CInt(drDisc.dc_term))
                             End If
 
                         End If
@@ -83,4 +82,8 @@ Public Class nDiscount
 
         End Try
     End Sub
+
+    Private Shared Function IsValidDay(yr As Integer, mon As Integer, dy As Integer) As Boolean
+        Return dy >= 1 AndAlso dy <= Date.DaysInMonth(yr, mon)
+    End Function
 End Class
