@@ -36,11 +36,6 @@ Public Class newLCSetup
 
     Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles ButtonOK.Click
         Try
-            ' 1 July 2020: Moving toward new Intelligent Liquid module...
-            EnergyHelpers.IntL.CloseConnection()
-            ' This reopens with the meter count saved before the assignments below.
-            EnergyHelpers.IntL.OpenConnection(1, My.Settings.LCMeters)
-
             With My.Settings
                 .LCMeters = ComboLCMeters.Text
                 .LCPrint = CheckLCPrint.Checked
@@ -52,6 +47,11 @@ Public Class newLCSetup
                 .lcThermalLineFeeds = TextThermalLineFeeds.Text
                 .lcThermalPrinter = CheckLCThermal.Checked
             End With
+
+            ' 1 July 2020: Moving toward new Intelligent Liquid module...
+            EnergyHelpers.IntL.CloseConnection()
+            ' This reopens with the meter count assigned above.
+            EnergyHelpers.IntL.OpenConnection(1, My.Settings.LCMeters)
 
             ' Settings are assigned before the registry write, so a registry failure still keeps
             ' them.
@@ -161,15 +161,19 @@ Public Class newLCSetup
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If reg IsNot Nothing Then reg.Close()
         End Try
     End Sub
 
     Private Sub updateRegistry()
         Try
-            If My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True) Is Nothing Then
-                My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Liquid Controls\LCR\Environment")
+            Dim existing As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
+            If existing Is Nothing Then
+                My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Liquid Controls\LCR\Environment").Close()
                 reg = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
             Else
+                existing.Close()
                 reg = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
             End If
 
@@ -187,6 +191,8 @@ Public Class newLCSetup
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If reg IsNot Nothing Then reg.Close()
         End Try
     End Sub
 End Class
