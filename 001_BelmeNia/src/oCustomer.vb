@@ -195,6 +195,7 @@ Public Class oCustomer
             ShowEx(ex, False, Nothing)
         Finally
             cmd.Dispose()
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
             rdr = Nothing
         End Try
 
@@ -227,6 +228,7 @@ Public Class oCustomer
             rdr.Close()
 
             ' The second query gets its own command with its own parameter.
+            cmd.Dispose()
             cmd = New OleDb.OleDbCommand
             cmd.Connection = conn.Connection
             cmd.CommandText = "SELECT UTCNO, SUM(UTPRPAID) AS PPBAL FROM U4PCAGE WHERE UTCNO = ? GROUP BY UTCNO " & fetch
@@ -245,6 +247,7 @@ Public Class oCustomer
             ShowEx(ex, False, Nothing)
         Finally
             cmd.Dispose()
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
             rdr = Nothing
         End Try
 
