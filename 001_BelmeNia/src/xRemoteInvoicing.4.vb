@@ -324,7 +324,7 @@ Partial Public Class xRemoteInvoicing
                 End If
             End If
         Catch ex As Exception
-
+            Helpers.ShowEx(ex, False, Nothing)
         End Try
 
     End Sub
@@ -469,7 +469,8 @@ Partial Public Class xRemoteInvoicing
 
             ButtonECountStart.Enabled = True
             ButtonECountEnd.Enabled = False
-        Catch
+        Catch ex As Exception
+            Helpers.ShowEx(ex, False, Nothing)
         Finally
             ' The beginning percent prompt runs even if stopping failed.
             If My.Settings.requireBeginPercent Then
@@ -555,7 +556,7 @@ Partial Public Class xRemoteInvoicing
 
             EnableLCInterface()
         Catch ex As Exception
-
+            Helpers.ShowEx(ex, False, Nothing)
         End Try
 
     End Sub
