@@ -331,7 +331,7 @@ Partial Public Class xRemoteInvoicing
 
     Private Sub DiscountList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DiscountList.CellDoubleClick
         'toggle checkbox
-        If e.ColumnIndex = 1 Then
+        If e.ColumnIndex = 1 AndAlso e.RowIndex >= 0 Then
             If DiscountList(0, e.RowIndex).Value = True Then DiscountList(0, e.RowIndex).Value = False _
             Else DiscountList(0, e.RowIndex).Value = True
         End If
