@@ -110,7 +110,7 @@ Partial Public Class xRemoteInvoicing
 
     Private Sub EnableECountInterface()
         Try
-            ButtonMidcomConnect.Enabled = False
+            ButtonECountConnect.Enabled = False
 
             ' newComms picks the driver. IntE is configured from the Midcom settings and kept
             ' open, while IntMS is opened as is and closed again below.
@@ -259,7 +259,10 @@ Partial Public Class xRemoteInvoicing
         ' While printing, ReadExisting is not called, so incoming bytes stay in the port buffer
         ' and are read by the next DataReceived event. Each read replaces the box with only the
         ' chunk that arrived, which may not be a full reply.
-        If isPrinting = False Then TextNeptuneGallons.Text = SerialPort.ReadExisting
+        If isPrinting = False Then
+            Dim data As String = SerialPort.ReadExisting()
+            Me.BeginInvoke(Sub() TextNeptuneGallons.Text = data)
+        End If
     End Sub
 
 #End Region
