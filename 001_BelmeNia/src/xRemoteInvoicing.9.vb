@@ -90,7 +90,7 @@ Partial Public Class xRemoteInvoicing
                 ' share one discount line. Rows.Find needs seq as the table's primary key; without
                 ' one it throws.
                 For Each rowAdd In Invoice.Tables(0).Rows
-                    If rowAdd("item") = item Then
+                    If item <> Nothing AndAlso rowAdd("item") = item Then
                         itemSeq = rowAdd("seq")
                         rowAdd = Invoice.Tables(0).Rows.Find(itemSeq)
                         ItemNew = False
@@ -101,16 +101,17 @@ Partial Public Class xRemoteInvoicing
                     rowAdd = Invoice.Tables(0).NewRow
                     If My.Settings.AllowTaxDiscounts Then
                         If CheckNoTax.Checked Then
-                            taxcode = "" : tax = 0
+                            taxcode = "" : tax = 0 : taxontaxI = "" : taxonTaxA = 0
                         Else
                             taxcode = ComboTaxCode.SelectedValue
                             ' The negative discount amount is taxed, so the tax on this line is a
                             ' reduction.
                             Dim oTax As New oldTax(taxcode, 0, amt, exempt, False, ttamt, ttqty, taxontax_data)
                             tax = oTax.TaxAmount
+                            taxontaxI = oTax.TaxOnTaxItem : taxonTaxA = oTax.TaxOnTaxAmount
                         End If
                     Else
-                        taxcode = "" : tax = 0
+                        taxcode = "" : tax = 0 : taxontaxI = "" : taxonTaxA = 0
                     End If
                     rowAdd.Item(0) = itemSeq
                     rowAdd.Item(1) = item
@@ -140,8 +141,8 @@ Partial Public Class xRemoteInvoicing
                     rowAdd.Item(26) = 0
                     rowAdd.Item(27) = gl
                     rowAdd.Item(28) = exempt
-                    rowAdd.Item(29) = ""
-                    rowAdd.Item(30) = 0
+                    rowAdd.Item(29) = taxontaxI
+                    rowAdd.Item(30) = taxonTaxA
                     rowAdd.Item(31) = depUPR  '#001 AVI-102
                     rowAdd.Item("acct") = acct
                     rowAdd.Item("contractAcct") = _contractAcct
@@ -395,7 +396,7 @@ Partial Public Class xRemoteInvoicing
                     nDiscObj = New Discount(CStr(row("discount")), CDate(DateTimeInv.Value.ToShortDateString), CDate(DateTimeDue.Value.ToShortDateString), CDbl(row("qty")), CDbl(row("amt")), My.Settings.FirstDay)
                     discTotal += FormatNumber(nDiscObj.DiscountAmt, 2)
                     If My.Settings.AllowTaxDiscounts Then
-                        If tax <> 0 Then
+                        If row("tax") <> 0 Then
                             nDiscObj = New Discount(CStr(row("discount")), CDate(DateTimeInv.Value.ToShortDateString), CDate(DateTimeDue.Value.ToShortDateString), CDbl(row("amt") / row("tax")), CDbl(row("tax")), My.Settings.FirstDay)
                             discTotal += FormatNumber(nDiscObj.DiscountAmt, 2)
                         End If
