@@ -346,8 +346,6 @@ tag1:       Data.contract_master.Rows.Clear()
                             _contractAcct = ComboAccount.SelectedValue
                         End If
 
-                        itotal = itotal + .id_amt
-
                         ' _foundPPContract was just cleared, so a code 9 chosen in the combo is
                         ' turned into 2. Code 9 is kept only on contract-applied rows.
                         If .id_trancode = "9" And Not _foundPPContract Then
@@ -357,6 +355,7 @@ tag1:       Data.contract_master.Rows.Clear()
 
                         Data.invoice_detail.Rows.Add(invoiceDetailRow)
                         id.Update(invoiceDetailRow)
+                        itotal = itotal + .id_amt
 
                         seq += 1
                     End With
