@@ -361,7 +361,7 @@ New_Item:
                     ' prompt to use contract or other item
                     ' NOTE use of oldCheckCount to get the exact item, loc and flc of the tank
                     ' the way it is in the database otherwise, the test may not find it
-                    Dim dLookup As New LookupContract
+                    Using dLookup As New LookupContract
 
                     ' Keep track of the contracts being used
                     Call CreateUsedContracts()
@@ -839,12 +839,12 @@ New_Item:
                                                 ttqty += tx.TaxOnTaxQty
                                                 taxontax_data = tx.TaxOnTaxTable
                                             End If
-                                            If rowx.Cells("dl_percent").Value <> 0 Then
+                                            If rowx.Cells("dl_percent").Value <> 0 And rowx.Cells("dl_rate").Value = 0 Then
                                                 'discs have to apply to the amount in invoice line item becuase   
                                                 '100 sold at 5.00 tax exempt setup as cap contract, passed upr from invoice becuse it was larger
                                                 'upr from contract...promo disc is .10 per gal but real unit price on invoice was 4.5
                                                 'since disc amt/gals*qty could be larger than amt sold on ticket this will provide a discount amount that applies to the invoice item and not the contract item
-                                                Dim tx As New oldTax(taxCode, 0, qty * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -865,6 +865,15 @@ New_Item:
                                                 pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                             End If
                                             If rowx.Cells("dl_percent").Value <> 0 Then
+                                                If rowx.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
+                                                    Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                    tax = tx.TaxAmount
+                                                    otherTaxCode = tx.TaxOnTaxItem
+                                                    taxontax = tx.TaxOnTaxAmount
+                                                    ttamt += tx.TaxOnTaxAmount
+                                                    ttqty += tx.TaxOnTaxQty
+                                                    taxontax_data = tx.TaxOnTaxTable
+                                                End If
                                                 AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, 2), _
                                                         0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
                                                         pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
@@ -1004,8 +1013,8 @@ New_Item:
                                                 ttqty += tx.TaxOnTaxQty
                                                 taxontax_data = tx.TaxOnTaxTable
                                             End If
-                                            If rowx.Cells("dl_percent").Value <> 0 Then
-                                                Dim tx As New oldTax(taxCode, 0, qty * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                            If rowx.Cells("dl_percent").Value <> 0 And rowx.Cells("dl_rate").Value = 0 Then
+                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -1014,15 +1023,24 @@ New_Item:
                                                 taxontax_data = tx.TaxOnTaxTable
                                             End If
                                         End If
-                                        ' In this branch, discount lines always carry the computed
-                                        ' tax and pass the price level. DiscountsInvokingItemTax
-                                        ' is not consulted here.
+                                        ' In this branch, discount lines carry the computed tax only when
+                                        ' DiscountsInvokingItemTax is set, and pass the price level.
+                                        If Not My.Settings.DiscountsInvokingItemTax Then taxCode = "" : otherTaxCode = "" : tax = 0 : taxontax = 0
                                         If rowx.Cells("dl_rate").Value <> 0 Then
                                             AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(qty * rowx.Cells("dl_rate").Value * -1, 2), _
                                                     0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
                                                     pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
                                         End If
                                         If rowx.Cells("dl_percent").Value <> 0 Then
+                                            If rowx.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False And My.Settings.DiscountsInvokingItemTax Then
+                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                tax = tx.TaxAmount
+                                                otherTaxCode = tx.TaxOnTaxItem
+                                                taxontax = tx.TaxOnTaxAmount
+                                                ttamt += tx.TaxOnTaxAmount
+                                                ttqty += tx.TaxOnTaxQty
+                                                taxontax_data = tx.TaxOnTaxTable
+                                            End If
                                             AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, 2), _
                                                     0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
                                                     pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
@@ -1032,6 +1050,7 @@ New_Item:
                             End If
                         End If
                     End With
+                    End Using
                 Else
 ' This label is reached from several places. It is reached when no contract matches, for
 ' consumptive sales, when the contract dialog is cancelled, and as the Else of the contract check.
@@ -1198,12 +1217,12 @@ no_contract_for_item:
                                         ttqty += tx.TaxOnTaxQty
                                         taxontax_data = tx.TaxOnTaxTable
                                     End If
-                                    If rowy.Cells("dl_percent").Value <> 0 Then
+                                    If rowy.Cells("dl_percent").Value <> 0 And rowy.Cells("dl_rate").Value = 0 Then
                                         'discs have to apply to the amount in invoice line item becuase   
                                         '100 sold at 5.00 tax exempt setup as cap contract, passed upr from invoice becuse it was larger upr 
                                         'from contract...promo disc is .10 per gal but real unit price on invoice was 4.5
                                         'since disc amt/gals*qty could be larger than amt sold on ticket this will provide a discount amount that applies to the invoice item and not the contract item
-                                        Dim tx As New oldTax(taxCode, 0, qty * (rowy.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                        Dim tx As New oldTax(taxCode, 0, prevamt * (rowy.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                         tax = tx.TaxAmount
                                         otherTaxCode = tx.TaxOnTaxItem
                                         taxontax = tx.TaxOnTaxAmount
@@ -1219,6 +1238,15 @@ no_contract_for_item:
                                                 pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                     End If
                                     If rowy.Cells("dl_percent").Value <> 0 Then
+                                        If rowy.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
+                                            Dim tx As New oldTax(taxCode, 0, prevamt * (rowy.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                            tax = tx.TaxAmount
+                                            otherTaxCode = tx.TaxOnTaxItem
+                                            taxontax = tx.TaxOnTaxAmount
+                                            ttamt += tx.TaxOnTaxAmount
+                                            ttqty += tx.TaxOnTaxQty
+                                            taxontax_data = tx.TaxOnTaxTable
+                                        End If
                                         AddItem(rowy.Cells("dl_item").Value, rowy.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowy.Cells("dl_percent").Value / 100) * -1, 2), _
                                             0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
                                             pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
