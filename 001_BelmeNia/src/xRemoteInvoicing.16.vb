@@ -26,9 +26,9 @@ Partial Public Class xRemoteInvoicing
     ''' <summary>
     ''' Sums sd_percent over every split_detail row and flags the total unless it is exactly 100.
     ''' The check reads back the four-place text, so 33.33333 + 33.33333 + 33.33334 shows "100.0000"
-    ''' and passes. An empty table totals 0 and is flagged. Any error, such as a null percent, is
-    ''' swallowed and leaves the previous total and flag in place. Nothing runs before the form is
-    ''' loaded.
+    ''' and passes. An empty table totals 0 and is flagged. Deleted rows and null percents are
+    ''' skipped; any other error is swallowed and leaves the previous total and flag in place.
+    ''' Nothing runs before the form is loaded.
     ''' </summary>
     Private Sub TotalSplits()
         Dim total As Double
@@ -36,7 +36,7 @@ Partial Public Class xRemoteInvoicing
             Try
                 Try
                     For Each r As DataRow In Invoice.Tables("split_detail").Rows
-                        total += r.Item("sd_percent")
+                        If r.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(r.Item("sd_percent")) Then total += r.Item("sd_percent")
                     Next
 
                     TextSplitTotal.Text = FormatNumber(total, 4)
