@@ -80,9 +80,8 @@ Partial Module EnergyHelpers
                     mval = a.CompanyName
                     leng = mval.Length
                     If leng > 28 Then
-                        ' Names longer than 28 characters are cut to 27. A name of exactly 28
-                        ' characters prints whole.
-                        mval = mval.Substring(0, 27)
+                        ' Names longer than 28 characters are cut to 28.
+                        mval = mval.Substring(0, 28)
                         IntL2.PrintTextLine(meter, mval)
                     Else
                         IntL2.PrintTextLine(meter, a.CompanyName)

@@ -122,10 +122,9 @@ Partial Module EnergyHelpers
                 Threading.Thread.Sleep(100)
                 If a.CompanyName <> "" Then
                     header = a.CompanyName
-                    ' Company names longer than 28 characters print as their first 27. A name of
-                    ' exactly 28 prints whole.
+                    ' Company names longer than 28 characters print as their first 28.
                     If header.Length > 28 Then
-                        header = header.Substring(0, 27)
+                        header = header.Substring(0, 28)
                         sp1.Write(vbCr & "D01M1019" & header & vbCr)
                         Threading.Thread.Sleep(100)
                     Else
