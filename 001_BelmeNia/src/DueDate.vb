@@ -44,9 +44,9 @@ Public Class DueDate
                         If CStr(drtc.tc_fixed).Length < 8 Then
                             Select Case CStr(drtc.tc_fixed).Length
                                 Case 3
-                                    dd = CDate(Mid(CStr(drtc.tc_fixed), 1, 1) & "/" & Mid(CStr(drtc.tc_fixed), 2) & "/" & CStr(Date.Now.Year))
+                                    dd = New Date(Date.Now.Year, CInt(Mid(CStr(drtc.tc_fixed), 1, 1)), CInt(Mid(CStr(drtc.tc_fixed), 2)))
                                 Case 4
-                                    dd = CDate(Mid(CStr(drtc.tc_fixed), 1, 2) & "/" & Mid(CStr(drtc.tc_fixed), 3) & "/" & CStr(Date.Now.Year))
+                                    dd = New Date(Date.Now.Year, CInt(Mid(CStr(drtc.tc_fixed), 1, 2)), CInt(Mid(CStr(drtc.tc_fixed), 3)))
                             End Select
                             ' A fixed day already past rolls on a year, so a 315 term on a
                             ' November invoice lands next March.
@@ -54,7 +54,7 @@ Public Class DueDate
                         Else
                             ' Eight or more digits read as year (first four), month (next two),
                             ' then day.
-                            dd = CDate(Mid(CStr(drtc.tc_fixed), 5, 2) & "/" & Mid(CStr(drtc.tc_fixed), 7) & "/" & Mid(CStr(drtc.tc_fixed), 1, 4))
+                            dd = New Date(CInt(Mid(CStr(drtc.tc_fixed), 1, 4)), CInt(Mid(CStr(drtc.tc_fixed), 5, 2)), CInt(Mid(CStr(drtc.tc_fixed), 7)))
                         End If
                     Case "N"
                         dd = invdate.AddDays(drtc.tc_term)
@@ -62,10 +62,10 @@ Public Class DueDate
                         Dim day As Integer = drtc.tc_term
                         Dim mo As Integer = invdate.AddMonths(1).Month
                         Dim yr As Integer = invdate.AddMonths(1).Year
-                        If IsDate(String.Format("{0}/{1}/{2}", mo, day, yr)) Then
-                            dd = String.Format("{0}/{1}/{2}", mo, day, yr)
+                        If day >= 1 AndAlso day <= Date.DaysInMonth(yr, mo) Then
+                            dd = New Date(yr, mo, day)
                         Else
-                            dd = String.Format("{0}/{1}/{2}", mo, Date.DaysInMonth(yr, mo), yr)
+                            dd = New Date(yr, mo, Date.DaysInMonth(yr, mo))
                         End If
                     Case "P"
                         Dim d As Date
@@ -84,10 +84,10 @@ Public Class DueDate
                                 d = invdate.AddMonths(1)
                             End If
                             ' A day the month lacks falls back to its last day.
-                            If Not IsDate(d.Month & "/" & day & "/" & d.Year) Then
-                                dd = CStr(d.Month) & "/" & CStr(Date.DaysInMonth(d.Year, d.Month)) & "/" & CStr(d.Year)
+                            If Not (CInt(day) >= 1 AndAlso CInt(day) <= Date.DaysInMonth(d.Year, d.Month)) Then
+                                dd = New Date(d.Year, d.Month, Date.DaysInMonth(d.Year, d.Month))
                             Else
-                                dd = CStr(d.Month) & "/" & CStr(day) & "/" & CStr(d.Year)
+                                dd = New Date(d.Year, d.Month, CInt(day))
                             End If
                         Else
                             If drtc.tc_term < 10 Then
@@ -102,10 +102,10 @@ Public Class DueDate
                             Else
                                 d = invdate.AddMonths(1)
                             End If
-                            If Not IsDate(d.Month & "/" & day & "/" & d.Year) Then
-                                dd = CStr(d.Month) & "/" & CStr(Date.DaysInMonth(d.Year, d.Month)) & "/" & CStr(d.Year)
+                            If Not (CInt(day) >= 1 AndAlso CInt(day) <= Date.DaysInMonth(d.Year, d.Month)) Then
+                                dd = New Date(d.Year, d.Month, Date.DaysInMonth(d.Year, d.Month))
                             Else
-                                dd = CStr(d.Month) & "/" & CStr(day) & "/" & CStr(d.Year)
+                                dd = New Date(d.Year, d.Month, CInt(day))
                             End If
                         End If
                 End Select
