@@ -231,6 +231,8 @@ Public Class BackgroundTransfer
                                             billtoAcct = energyTm.BillThru(transactionHeaderRow.ih_account, .id_tank).Value
                                             If billtoAcct = transactionHeaderRow.ih_account Then
                                                 currentBilltoOtf = 0
+                                            Else
+                                                currentBilltoOtf = billtoAcct
                                             End If
                                         Catch ex As Exception
                                             'Nothing to do if billtoAcct cannot be found.
