@@ -5,8 +5,8 @@
 Public Class AccountInfo
 
     Private cName As String
-    Private aFName As String
-    Private aLName As String
+    Private aFName As String = ""
+    Private aLName As String = ""
     Private aAddress1 As String
     Private aAddress2 As String
     Private aCity As String
