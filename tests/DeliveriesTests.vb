@@ -182,6 +182,7 @@ Public Class DeliveriesTests
     <Fact>
     Public Sub PrintAFuelCall()
         UI.AnswerMessages()
+        Db.Execute(Db.Local, "UPDATE account_master SET am_firstname = NULL WHERE am_account = 1001")
         Using f As New Deliveries
             f.Show()
             UI.Pump()
@@ -200,6 +201,7 @@ Public Class DeliveriesTests
             Assert.Contains("ANDERSON FARMS", text)
             Assert.Contains("GATE CODE 4455", text)
             Assert.Contains("CALL AHEAD", text)
+            Assert.Matches("(?m)^ANDERSON$", text)
         End Using
         Assert.Empty(UI.Messages)
     End Sub

@@ -188,6 +188,9 @@ Public Class DispatchTests
         Using f = OpenBoard()
             SelectCalls(f, {1001, 1}, {1001, 2})
             OnDialog(Of AddDriver)(Sub(d)
+                                       d.ComboDriver.SelectedIndex = -1
+                                       d.OK_Button.PerformClick()
+                                       Assert.Equal(DialogResult.None, d.DialogResult)
                                        Pick(d.ComboDriver, "14")
                                        d.OK_Button.PerformClick()
                                    End Sub)

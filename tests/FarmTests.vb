@@ -121,6 +121,7 @@ Public Class FarmTests
     <Fact>
     Public Sub ASavedPlanReopensAndSavesInItsPlace()
         SavePlan()
+        Db.Execute(Db.Local, "UPDATE plan_master SET pm_year = ? WHERE pm_pid = 5", Year - 1)
         UI.AnswerMessages()
         Using f As New FarmPlanning
             f.Account = 2001
@@ -139,6 +140,7 @@ Public Class FarmTests
         Assert.Empty(UI.Messages)
         Assert.Equal("5|SPRING CORN, SPLIT N|5700", Fields("SELECT pm_pid, pm_desc, pm_amt FROM plan_master WHERE pm_account = 2001 AND pm_pid > 4"))
         Assert.Equal("0|STARTER;1|UREA", Fields("SELECT pd_seq, pd_item FROM plan_detail WHERE pd_account = 2001 AND pd_pid = 5 ORDER BY pd_seq"))
+        Assert.Equal(CStr(Year - 1), Fields("SELECT pm_year FROM plan_master WHERE pm_account = 2001 AND pm_pid = 5"))
     End Sub
 
     <Fact>

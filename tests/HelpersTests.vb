@@ -64,6 +64,8 @@ Public Class HelpersTests
         Assert.Equal(2, lines.Rows.Count)
         Assert.Equal({"STAX", "SALES TAX", "200", "12", "0.06"}, Line(lines.Rows(0)))
         Assert.Equal({"FET", "FEDERAL EXCISE", "100", "5", "0.05"}, Line(lines.Rows(1)))
+        ' The per-gallon code charged on its own keeps its rate as the unit price.
+        Assert.Equal({"FET", "FEDERAL EXCISE", "100", "5", "0.05"}, Line(Helpers.TaxLineData(TaxLines(), "FEX", 100, 200, "", TaxOnTax(), 1, 1).Rows(0)))
         Assert.Empty(UI.Messages)
 
         ' An exempt component adds nothing; the account's own code replaces the item's.
@@ -77,6 +79,7 @@ Public Class HelpersTests
     <Fact>
     Public Sub PriceComesFromTheAccountsPriceLevel()
         Rows("INSERT INTO item_balance (ib_item, ib_loc, ib_upr, ib_transferCost) VALUES ('PROPANE', 1, 2.00, 1.40)",
+             "INSERT INTO item_balance (ib_item, ib_loc, ib_upr) VALUES ('PROPANE', 2, 2.10)",
              "INSERT INTO account_master (am_account, am_pricetype) VALUES (42, 'P1')",
              "INSERT INTO account_master (am_account, am_pricetype) VALUES (43, 'P2')",
              "INSERT INTO plevel_master (pm_pricetype, pm_description, pm_percent, pm_amount) VALUES ('P1', 'FIVE OFF', 0.95, 0)",
@@ -96,6 +99,11 @@ Public Class HelpersTests
         ' The levels for the item, with the retail price added as a level of its own.
         Dim levels As DataTable = Helpers.ItemPriceLevels("PROPANE", New DataTable)
         Assert.Equal({"1.75 - CONTRACT", "2 - Retail Price"}, levels.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("pi_display"))).OrderBy(Function(x) x).ToArray)
+        ' With a range of inventory locations each location gets a retail level of its own.
+        S.Default.LocInvRange = "1,2"
+        levels = Helpers.ItemPriceLevels("PROPANE", New DataTable)
+        Assert.Equal({"1.75 - CONTRACT", "2 - Retail Price", "2.1 - Retail Price"}, levels.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("pi_display"))).OrderBy(Function(x) x).ToArray)
+        S.Default.LocInvRange = "1"
     End Sub
 
     <Fact>

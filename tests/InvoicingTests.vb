@@ -284,8 +284,27 @@ Public Class InvoicingTests
             UI.Pump()
             f.ButtonRefreshInventory.PerformClick()
             Assert.Equal({"LP|PROPANE|1,200.00|100.00|1,100.00"}, f.DataGridViewInventory.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue))))
+            Db.Execute(Db.Local, "INSERT INTO inventory_balance (ie_date, ie_item, ie_desc, ie_previous, ie_loaded, ie_unloaded, ie_delivered, ie_computed, ie_actual) VALUES (?, 'LP', 'PROPANE', 1000, 200, 0, 100, 1100, 900)", Today)
             Dim report As String = Printed(Sub() f.ButtonPrintInventory.PerformClick(), "INVENTORY BALANCE REPORT", "1,100.00")
+            Assert.Matches("1,100\.00\s+900\.00\s+-200\.00", report)
             Assert.Matches("PROPANE\s+LP\s+1,000\.00\s+200\.00\s+0\.00\s+100\.00\s+1,100\.00", report)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub APercentDiscountIsTaxedOnItsAmount()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.DiscountsInvokingItemTax = True
+        Db.Execute(Db.Local, "INSERT INTO discount_lines (dl_item, dl_desc, dl_percent, dl_rate) VALUES ('DISC', 'PROMPT PAY', 10, 0)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            f.DiscountList.Rows(0).Cells("dl_checked").Value = True
+            AddLine(f, "OIL", "20")
+            Assert.Equal({"OIL|120|6", "DISC|-12|-0.6"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("item") & "|" & r("amt") & "|" & r("tax")))
+            Assert.Equal("$ 5.40", f.TextTax.Text)
         End Using
         Assert.Empty(UI.Messages)
     End Sub

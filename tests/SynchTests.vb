@@ -93,6 +93,16 @@ Public Class SynchTests
         Assert.Equal("0", LocalRows("SELECT tm_modified FROM tank_master"))
         ' The inspection goes out with each item in its own column.
         Assert.Equal("Y|N|Y|N|N", ISeriesRows("SELECT HEATER, HORN, TIRES, WIPERS, HOSE FROM U7DIRPT WHERE TRUCK = 12"))
+        ' In the AgVV 8.1 layout a changed tank without a tank_master2 row goes up too.
+        BelmeNia.My.MySettings.Default.agvv81 = True
+        Db.Execute(Db.Local, "UPDATE tank_master SET tm_desc = 'HOUSE TANK SOUTH', tm_modified = 1")
+        Using f As New iSeriesSynch
+            f.Show()
+            UI.Pump()
+            f.ButtonUpload.PerformClick()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("HOUSE TANK SOUTH", ISeriesRows("SELECT CTTKDS FROM U7CSTNK"))
     End Sub
 
     <Fact>
@@ -427,12 +437,12 @@ Public Class SynchTests
         Dim listing = Path.Combine(HttpFolder, "vertrax", "ACME", day.ToString("yyyyMMdd") & ".xml")
         Directory.CreateDirectory(Path.GetDirectoryName(listing))
         ' Two tickets: 9001 of the day, and 9002, which ended the day before.
-        Dim delivery = Function(ticket As Integer, ended As Date) "<DELIVERY><TICKET_ID>" & ticket & "</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
+        Dim haz = "<DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC><DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total>"
+        Dim delivery = Function(ticket As Integer, ended As Date, misc As String) "<DELIVERY><TICKET_ID>" & ticket & "</TICKET_ID><ACCOUNT_ID>1001</ACCOUNT_ID><BRANCH>1</BRANCH><LOCATION_ID>1</LOCATION_ID>" &
                           "<DRIVER_HOST_ID>7</DRIVER_HOST_ID><TRUCK_HOST_ID>TRK12</TRUCK_HOST_ID><PRODUCT_HOST_ID>LP</PRODUCT_HOST_ID><NET_GALLONS>150.5</NET_GALLONS>" &
                           "<PRICE_USED>2.399</PRICE_USED><SALES_TAX>0</SALES_TAX><DELIVERY_TOTAL>366.05</DELIVERY_TOTAL><DISCOUNT_CODE>0</DISCOUNT_CODE><PERCENTAFTER>80</PERCENTAFTER>" &
-                          "<DELIVERY_END_DATETIME>" & ended.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME><DELIVERY_MISC_CHARGE1PC>HAZ</DELIVERY_MISC_CHARGE1PC>" &
-                          "<DELIVERY_MISC_CHARGE1NET>5</DELIVERY_MISC_CHARGE1NET><DELIVERY_MISC_CHARGE1Total>5</DELIVERY_MISC_CHARGE1Total></DELIVERY>"
-        File.WriteAllText(listing, "<DELIVERIES>" & delivery(9001, day) & delivery(9002, day.AddDays(-1)) & "</DELIVERIES>")
+                          "<DELIVERY_END_DATETIME>" & ended.ToString("yyyy-MM-dd") & "T10:15:00</DELIVERY_END_DATETIME>" & misc & "</DELIVERY>"
+        File.WriteAllText(listing, "<DELIVERIES>" & delivery(9001, day, haz) & delivery(9002, day.AddDays(-1), haz) & "</DELIVERIES>")
         Directory.CreateDirectory(Path.Combine(AppDir, "xml"))
         Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
         Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_billthru) VALUES (1001, 1, 'HOUSE TANK', 1001)")
@@ -472,6 +482,10 @@ Public Class SynchTests
         transfer.SendTransactions()
         Assert.Single(UI.Messages)
         Assert.Equal("9001|1|LP;9001|2|HAZ;9002|1|LP;9002|2|HAZ", ISeriesRows("SELECT XXINV, XXSEQ, XXITEM FROM MIDCOM ORDER BY XXINV, XXSEQ"))
+        ' A ticket without misc charges after one with them gets no charge line.
+        File.WriteAllText(listing, "<DELIVERIES>" & delivery(9003, day, haz) & delivery(9004, day, "") & "</DELIVERIES>")
+        transfer.importVertrax(listing, True)
+        Assert.Equal("1|LP", LocalRows("SELECT id_seq, id_item FROM invoice_detail WHERE id_invoice = 9004"))
     End Sub
 
     <Fact>

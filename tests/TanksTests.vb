@@ -80,6 +80,20 @@ Public Class TanksTests
     End Sub
 
     <Fact>
+    Public Sub ATankWithoutANextFillDateIsSavedWithoutOne()
+        UI.AnswerMessages()
+        Db.Execute(Db.Local, "UPDATE tank_master SET tm_nextfill = NULL WHERE tm_account = 1001 AND tm_tank = 1")
+        Using editor As New TankEditor With {.AccountNumber = 1001, .TankNumber = 1}
+            editor.Show()
+            UI.Pump()
+            editor.TextSerial.Text = "S-102"
+            editor.ButtonSave.PerformClick()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("S-102", Fields("SELECT tm_serial FROM tank_master WHERE tm_account = 1001 AND tm_tank = 1 AND tm_nextfill IS NULL"))
+    End Sub
+
+    <Fact>
     Public Sub LookupAccountPicksTheAccountForTankMaintenance()
         UI.AnswerMessages()
         Using f As New TankMaintenance
@@ -195,6 +209,22 @@ Public Class TanksTests
         Assert.Empty(UI.Messages)
         Assert.Equal("1|PROPANE|300|1300|ACME GAS|INV-9", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance, ir_vendor, ir_invoice FROM inventory_received WHERE ir_item = 'LP'"))
         Assert.Equal("1|DIESEL|-50|450", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance FROM inventory_received WHERE ir_item = 'DSL'"))
+    End Sub
+
+    <Fact>
+    Public Sub AnUnloadKeepsItsFraction()
+        UI.AnswerMessages()
+        Using f As New InventoryMaintenance
+            f.Show()
+            UI.Pump()
+            f.ComboItemIR.SelectedValue = "DSL"
+            f.TextQtyIR1.Text = "50.5"
+            f.ButtonUnload.PerformClick()
+            f.ButtonSaveIR.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("-50.5|449.5", Fields("SELECT ir_qty, ir_balance FROM inventory_received WHERE ir_item = 'DSL'"))
     End Sub
 
     <Fact>
