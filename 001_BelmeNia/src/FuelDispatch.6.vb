@@ -50,9 +50,6 @@ Partial Public Class FuelDispatch
                         .Add("LPDATE", OleDbType.BigInt).Value = CDate(drow("DATE")).ToString("yyyyMMdd")
                         .Add("LPTIME", OleDbType.BigInt).Value = CDate(drow("DATE")).ToString("HHmmss")
                     End With
-                    ' Prepare needs a size on variable-length types such as Char. The Integer and
-                    ' BigInt parameters carry no size.
-
                     ' then insert it back into the table
 
                     cmd = New OleDbCommand
@@ -387,6 +384,8 @@ Partial Public Class FuelDispatch
 
                     ' Any exception from the delete or the insert stops the loop. Rows after the
                     ' failing one keep MODIFIED = True and stay unsaved.
+                    ' Prepare needs a size on variable-length types such as Char. The Integer and
+                    ' BigInt parameters carry no size.
                     del.Prepare()
                     del.ExecuteNonQuery()
                     del.Dispose()

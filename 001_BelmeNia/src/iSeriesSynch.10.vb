@@ -40,10 +40,6 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'pull down the stuff from agcustomer
-            item_sourceAdapter.Fill(item_sourceTable)
-            item_sourceTable.Clear()
-
             ' The custom-source setting picks U6SURCE2 over U6SURCE. The count query and the
             ' select below must test the same setting so they read the same table.
             If Not My.Settings.AgronomyCustomSource Then
@@ -202,10 +198,6 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'pull down the stuff from agcustomer
-            machinesAdapter.Fill(machinesTable)
-            machinesTable.Clear()
-
             'find out how many records we are dealing with
             sql = "SELECT COUNT(MANUMB) FROM U4MACH WHERE MADEL <> 'I'"
             dlgCMD.CommandText = sql
@@ -299,10 +291,6 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'pull down the stuff from agcustomer
-            plevel_itemAdapter.Fill(plevel_itemTable)
-            plevel_itemTable.Clear()
-
             'find out how many records we are dealing with
             sql = "SELECT COUNT(PLITEM) FROM U4PLEVL WHERE (PLLC = " & My.Settings.LocSales & " OR PLLC BETWEEN " & My.Settings.LocInv & " AND " & My.Settings.LocInv & " OR PLLC = 0) AND PLDEL = ''"
             dlgCMD.CommandText = sql
@@ -381,10 +369,6 @@ Partial Public Class iSeriesSynch
 
             'setup the progress bar
             ProgressData.Value = 0
-
-            'pull down the stuff from agcustomer
-            plevel_masterAdapter.Fill(plevel_masterTable)
-            plevel_masterTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(PDPTYP) FROM U4PDLVL"
@@ -485,10 +469,6 @@ Partial Public Class iSeriesSynch
 
             'setup the progress bar
             ProgressData.Value = 0
-
-            'pull down the stuff from agcustomer
-            item_hazardAdapter.Fill(item_hazardTable)
-            item_hazardTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(HZPROD) FROM U4ITHZD"
@@ -596,10 +576,6 @@ Partial Public Class iSeriesSynch
             'setup the progress bar
             ProgressData.Value = 0
 
-            'pull down the stuff from agcustomer
-            ppe_masterAdapter.Fill(ppe_masterTable)
-            ppe_masterTable.Clear()
-
             'find out how many records we are dealing with
             sql = "SELECT COUNT(MSMSG#) FROM U6MSGTB WHERE MSACT = ''"
             dlgCMD.CommandText = sql
@@ -686,10 +662,6 @@ Partial Public Class iSeriesSynch
 
             'setup the progress bar
             ProgressData.Value = 0
-
-            'pull down the stuff from agcustomer
-            operatorsAdapter.Fill(operatorsTable)
-            operatorsTable.Clear()
 
             'find out how many records we are dealing with
             sql = "SELECT COUNT(OPOPR) FROM U6OPTR WHERE OPACT <> 'I'"
@@ -785,10 +757,6 @@ Partial Public Class iSeriesSynch
 
             'setup the progress bar
             ProgressData.Value = 0
-
-            'pull down the stuff from agcustomer
-            route_masterAdapter.Fill(route_masterTable)
-            route_masterTable.Clear()
 
             sql = "SELECT COUNT(rorout) FROM u7route "
             dlgCMD.CommandText = sql

@@ -168,14 +168,8 @@ Public Class newLCSetup
 
     Private Sub updateRegistry()
         Try
-            Dim existing As RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
-            If existing Is Nothing Then
-                My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Liquid Controls\LCR\Environment").Close()
-                reg = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
-            Else
-                existing.Close()
-                reg = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
-            End If
+            reg = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Liquid Controls\LCR\Environment", True)
+            If reg Is Nothing Then reg = My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Liquid Controls\LCR\Environment")
 
             reg.SetValue("Baud", ComboMidcomBaud.SelectedValue, RegistryValueKind.DWord)
             ' Stored as the index, so No is 0 and Yes is 1, which readRegistry expects.
