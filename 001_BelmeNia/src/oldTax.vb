@@ -154,6 +154,7 @@ Public Class oldTax
 
             Finally
                 ta.Dispose()
+                ta_tc.Dispose()
             End Try
         End If
 
