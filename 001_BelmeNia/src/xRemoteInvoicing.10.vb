@@ -180,9 +180,9 @@ tag1:       Data.contract_master.Rows.Clear()
                             .id_tax = 1
                             .id_tdlodn = _contractAcct
                             ' For tax codes of type "Q", when EnergyReplaceTaxGL is on, the sales
-                            ' GL is the item's GL. The special use tax item is excluded when that
-                            ' setting is filled in.
-                            If Tax_codesTableAdapter.TaxCodeType(.id_taxcode) = "Q" Then
+                            ' GL is the item's GL. This needs the special use tax item filled in
+                            ' (the caller looks up itemGL only then) and excludes that item.
+                            If Not .Isid_taxcodeNull AndAlso Tax_codesTableAdapter.TaxCodeType(.id_taxcode) = "Q" Then
                                 If My.Settings.EnergyReplaceTaxGL = True Then
                                     If My.Settings.EnergySpecialUseTaxItem <> Nothing And item <> My.Settings.EnergySpecialUseTaxItem Then
                                         .id_salesgl = itemGL
@@ -205,6 +205,7 @@ tag1:       Data.contract_master.Rows.Clear()
                                 Contract_masterTableAdapter.Update(contractRow)
                             End If
                             amt = amt - ppContracts.Amount
+                            ppContracts.Dispose()
                             GoTo tag1
                         Else
                             .id_amt = FormatNumber(amt, 2)
@@ -361,6 +362,7 @@ tag1:       Data.contract_master.Rows.Clear()
                     End With
                 End If
             End With
+            ppContracts.Dispose()
             ppContracts = Nothing
         Catch ex As Exception
             ' seq still advances after a failure, so the next line does not reuse the number.
