@@ -56,19 +56,19 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_rate <> 0 Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
                             ' A row with ae_verifyDate = 0 applies with no date check. Otherwise
                             ' the expiry date is compared with today, so an exemption dated today
                             ' still counts.
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 ' With ae_prompt = 1 the operator decides. Any answer other than
                                 ' Yes, including closing the box, records the code as exempt, so
                                 ' No means the tax is not charged.
                                 If ae.ae_prompt = 1 Then
-                                    ' The prompt always names the main tax code's description,
-                                    ' whichever code is being tested.
+                                    ' The prompt names the description of the code being
+                                    ' tested.
                                     If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
@@ -86,12 +86,12 @@ Partial Public Class xRemoteInvoicing
                     ' matching row. Callers may therefore see the same code repeated.
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code0 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -104,12 +104,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code1 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code1 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -122,12 +122,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code2 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code2 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -140,12 +140,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code3 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code3 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -158,12 +158,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code4 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code4 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -176,12 +176,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code5 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code5 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -194,12 +194,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code6 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code6 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -212,12 +212,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code7 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code7 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -230,12 +230,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code8 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code8 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -248,12 +248,12 @@ Partial Public Class xRemoteInvoicing
                 If tc.tc_code9 <> Nothing Then
                     For Each ae As data.account_exemptRow In Me.Data.account_exempt.Rows
                         If tc.tc_code9 = ae.ae_taxcode Then
-                            If ae.ae_verifyDate = 1 And Not IsDBNull(ae.ae_expDate) Then
+                            If ae.ae_verifyDate = 1 AndAlso Not IsDBNull(ae("ae_expDate")) Then
                                 ET_Prompt = True
                             End If
-                            If (ET_Prompt = True And ae.ae_expDate >= Today()) Or ae.ae_verifyDate = 0 Then
+                            If (ET_Prompt = True AndAlso Not IsDBNull(ae("ae_expDate")) AndAlso ae.ae_expDate >= Today()) OrElse ae.ae_verifyDate = 0 Then
                                 If ae.ae_prompt = 1 Then
-                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(tc.tc_code, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
+                                    If MessageBox.Show("Do you want to charge " & Tax_codesTableAdapter.TaxDescription(ae.ae_taxcode, My.Settings.LocSales), "Charge Tax?", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then
                                         et &= ae.ae_taxcode & " "
                                     End If
                                 Else
@@ -368,6 +368,7 @@ Partial Public Class xRemoteInvoicing
                 _beginPercent = ._beginTankPercent
             End If
         End With
+        beg.Dispose()
         beg = Nothing
 
     End Function
