@@ -63,13 +63,13 @@ Partial Public Class xRemoteInvoicing
                         If ComboTank.Enabled And ComboTank.SelectedIndex >= 0 Then
                             price = CDbl(Helpers.ItemPrice(item, CLng(ComboAccount.SelectedValue), CInt(ComboTank.SelectedValue), _isTransfer))
                         Else
-                            price = CDbl(Helpers.ItemPrice(item, CLng(ComboAccount.SelectedValue), CInt(_isTransfer), False))
+                            price = CDbl(Helpers.ItemPrice(item, CLng(ComboAccount.SelectedValue), 0, _isTransfer))
                         End If
                     Else
                         If ComboTank.Enabled And ComboTank.SelectedIndex >= 0 Then
                             price = CDbl(Helpers.ItemPrice(item, CLng(ComboAccount.SelectedValue), CInt(ComboTank.SelectedValue), _isTransfer))
                         Else
-                            price = CDbl(Helpers.ItemPrice(item, CLng(ComboAccount.SelectedValue), CInt(_isTransfer), False))
+                            price = CDbl(Helpers.ItemPrice(item, CLng(ComboAccount.SelectedValue), 0, _isTransfer))
                         End If
                     End If
                     ' This runs after pricing, so a tank discount overrides the item, account and
