@@ -22,9 +22,6 @@ Partial Public Class xRemoteInvoicing
 #Region "Ticket"
 
     Private Sub ResetItem()
-        ' Does nothing while bReset is set; ResetTicket sets it before clearing the screen and
-        ' clears it in its Finally block.
-        If bReset Then Exit Sub
         Try
             ComboItem.Enabled = True
             _ItemAdd = False
@@ -34,7 +31,7 @@ Partial Public Class xRemoteInvoicing
             _lastItemHasTank = False
             ' Clearing pl and priceLevelsLoaded together makes findPriceLevel return an empty
             ' string until price levels are loaded again.
-            pl.Rows.Clear()
+            If pl IsNot Nothing Then pl.Rows.Clear()
             priceLevelsLoaded = False
             CheckOverrideTank.Checked = My.Settings.EnergyOverrideTank
             ' A lone tank is preselected; with none or several, no tank is selected.
@@ -352,8 +349,8 @@ Partial Public Class xRemoteInvoicing
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         Finally
-            ' Runs even after an error, so the account combo is usable again and ResetItem is no
-            ' longer blocked by bReset.
+            ' Runs even after an error, so the account combo is usable again and the handlers that
+            ' skip a reset run again.
             ComboAccount.Enabled = True
             bReset = False
         End Try
