@@ -50,6 +50,7 @@ Partial Public Class xRemoteInvoicing
         Dim newDesc As String
         Dim SalesDesc As String
         Dim TaxDesc As String
+        Dim primarySeq As Long = 0
 
         Try
             TaxOnTaxData.Columns.Add("item")
@@ -94,8 +95,8 @@ Partial Public Class xRemoteInvoicing
                         Dim ra As data.invoice_rangesRow = dtb(0)
                         If Not IsNothing(ra) Then
                             ra.ir_next = inv
-                            ra.AcceptChanges()
                             bta.Update(ra)
+                            ra.AcceptChanges()
                         End If
 
                     Else
@@ -135,8 +136,9 @@ Partial Public Class xRemoteInvoicing
                 depUPR = 0 : depUPR2 = 0
                 ' An account other than the bill-to that has a budget balance or budget payment
                 ' marks its rows as budget billing "B", unless EnergyTankforBudget is set.
-                ' isBudgetBill is not cleared between passes, so once it is True it stays True for
-                ' the later split accounts.
+                ' isBudgetBill is cleared at the start of each pass, so it applies only to the
+                ' current split account.
+                isBudgetBill = False
                 If ComboBillTo.SelectedValue <> Nothing Then
                     If newAcct <> ComboBillTo.SelectedValue Then
                         Dim defaultAccount As New AccountInfo(newAcct)
@@ -793,10 +795,8 @@ Partial Public Class xRemoteInvoicing
                         itaxUpr = xr.Item("upr")
 
                         If Data.contract_master.Rows.Count <> 0 And intaxonTax = True Then
-                            ' SalesDesc still holds the description from the previous tax line. A
-                            ' lookup happens only when that value was "TAX" or this line's desc is
-                            ' null.
-                            If SalesDesc = "TAX" Or IsDBNull(xr.Item("desc")) = True Then
+                            ' A lookup happens when this line's desc is "TAX" or null.
+                            If IsDBNull(xr.Item("desc")) = True OrElse xr.Item("desc") = "TAX" Then
                                 Try
                                     SalesDesc = Item_masterTableAdapter.ItemDescLocation(id.id_item, id.id_loc)
                                     If IsNothing(SalesDesc) Then : SalesDesc = "TAX" : End If
@@ -822,8 +822,8 @@ Partial Public Class xRemoteInvoicing
                                     id.id_transferitem = Item_masterTableAdapter.TransferItem(xr.Item("item"))
                                 End If
                             End If
-                            ' TaxDesc likewise carries over from the previous tax line.
-                            If TaxDesc = "TAX" Or IsDBNull(xr.Item("desc")) = True Then
+                            ' TaxDesc is likewise looked up when this line's desc is "TAX" or null.
+                            If IsDBNull(xr.Item("desc")) = True OrElse xr.Item("desc") = "TAX" Then
                                 Try
 
                                     TaxDesc = Item_masterTableAdapter.ItemDescLocation(id.id_item, id.id_loc)
@@ -1078,6 +1078,7 @@ Partial Public Class xRemoteInvoicing
                     End If
                     Data.invoice_detail.Rows.Add(id)
                     ta.Update(id)
+                    seq += 1
 
                     ' Adds the matching positive deposit row at fixed seq 900, so it prints below
                     ' the other lines. It is not added to Itotal, so the header amount includes
@@ -1254,6 +1255,7 @@ Partial Public Class xRemoteInvoicing
 
                 ' Per-account totals are cleared before the next split pass. Used contracts are
                 ' updated for each account.
+                If newAcct = acct Then primarySeq = seq
                 itotal = 0
                 ProductsRowCount = 0
                 UpdateUsedContracts(newAcct)
@@ -1266,7 +1268,7 @@ Partial Public Class xRemoteInvoicing
                     Dim xseq As Int64 = 1000
                     Dim dList As String() = _meterBlock.Split(",")
                     For Each s In dList
-                        If s.Trim = "," Then
+                        If s.Trim = "" Then
 
                         Else
                             id = Data.invoice_detail.Newinvoice_detailRow
@@ -1318,7 +1320,7 @@ Partial Public Class xRemoteInvoicing
                 id.id_loc = TextLocation.Text
                 id.id_invdate = DateTimeInv.Value.ToShortDateString
                 id.id_duedate = DateTimeDue.Value.ToShortDateString
-                id.id_seq = seq + 1
+                id.id_seq = primarySeq + 1
                 id.id_desc = s1
                 If id.id_trancode = "9" And _foundPPContract = False Then
                     id.id_trancode = "2"
