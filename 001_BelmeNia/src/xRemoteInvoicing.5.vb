@@ -387,7 +387,7 @@ Partial Public Class xRemoteInvoicing
             ' keeps non-numeric text out of the filter expression.
             If IsNumeric(ComboBillTo.Text) And ComboBillTo.SelectedValue <> ComboAccount.SelectedValue Then
                 Account_masterBindingSource1.Filter = String.Format(" am_account = {0}", ComboBillTo.Text)
-                If dt2.Rows.Count Then
+                If Account_masterBindingSource1.Count Then
                     If IsNumeric(ComboBillTo.Text) Then ComboBillTo.SelectedValue = ComboBillTo.Text
                 Else
                     ErrPro.SetError(ComboBillTo, "The account number you entered could not be found.")
@@ -399,7 +399,7 @@ Partial Public Class xRemoteInvoicing
             ' This always runs, even after an error, so thisAccount and the AR memo follow the
             ' bill-to selection. A Nothing memo shows as empty.
             thisAccount = New AccountInfo(ComboBillTo.SelectedValue)
-            If Not IsNothing(thisAccount) Then
+            If Not IsNothing(thisAccount) And ErrPro.GetError(ComboBillTo) = "" Then
                 If IsNumeric(ComboBillTo.Text) Then ComboBillTo.SelectedValue = ComboBillTo.Text
                 ErrPro.SetError(ComboBillTo, "")
             End If
