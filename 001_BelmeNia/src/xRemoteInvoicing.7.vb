@@ -274,6 +274,7 @@ Partial Public Class xRemoteInvoicing
                 ci.ShowDialog()
             End If
         End If
+        ci.Dispose()
 
     End Sub
 
@@ -356,15 +357,15 @@ Partial Public Class xRemoteInvoicing
             Dim roa As Double = ComboUPR.SelectedValue
             Dim UPR As Double
 
-            If ComboUPR.Text.Contains("-") Then
-                ' IndexOf("-") - 1 also drops the space before the dash. For example, "2.15000 -
-                ' Retail Price" gives "2.15000".
-                Dim str As String = ComboUPR.Text.Substring(0, ComboUPR.Text.IndexOf("-") - 1)
+            If ComboUPR.Text.Contains("-") And Not IsNumeric(ComboUPR.Text) Then
+                ' IndexOf("-", 1) - 1 also drops the space before the dash, and a leading minus stays
+                ' with the price. For example, "2.15000 - Retail Price" gives "2.15000".
+                Dim str As String = ComboUPR.Text.Substring(0, Math.Max(ComboUPR.Text.IndexOf("-", 1) - 1, 0))
 
                 If Not IsNothing(str) Then
-                    str = ComboUPR.Text.Substring(0, ComboUPR.Text.IndexOf("-") - 1)
+                    str = ComboUPR.Text.Substring(0, Math.Max(ComboUPR.Text.IndexOf("-", 1) - 1, 0))
                 End If
-                UPR = str
+                If IsNumeric(str) Then UPR = str
             Else
                 If IsNumeric(ComboUPR.Text) Then
                     UPR = ComboUPR.Text
@@ -426,7 +427,7 @@ Partial Public Class xRemoteInvoicing
                             ' matches a pi_upr in pl. Otherwise PriceLevelOverride is set to True.
                             For Each row As DataRow In pl.Rows
                                 Dim pl_upr As String = row.Item("pi_upr")
-                                If pl_upr = ComboUPR.SelectedValue.ToString Then
+                                If ComboUPR.SelectedValue IsNot Nothing AndAlso pl_upr = ComboUPR.SelectedValue.ToString Then
                                     If TextQTY.Text <> Nothing Then
                                         CalcItemAMT(TextQTY.Text, ComboUPR.SelectedValue)
                                     End If
@@ -516,9 +517,8 @@ Partial Public Class xRemoteInvoicing
     Private Sub TextAMT_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextAMT.Validating
         Try
             ' The first character is skipped, as with a leading currency sign. For example,
-            ' "$12.50" checks "12.50". On empty text, Substring throws, and the earlier error
-            ' state is left unchanged.
-            If Not IsNumeric(TextAMT.Text.Substring(1, TextAMT.Text.Trim.Length - 1)) Then
+            ' "$12.50" checks "12.50". Empty text also sets the error.
+            If TextAMT.Text.Trim.Length < 2 OrElse Not IsNumeric(TextAMT.Text.Substring(1, TextAMT.Text.Trim.Length - 1)) Then
                 ErrPro.SetError(TextAMT, "Amount is required and must be a number.")
             Else
                 ErrPro.SetError(TextAMT, Nothing)
