@@ -107,7 +107,11 @@ Public Class FormUpdate2
                     _maxFiles = 0
                     Me.ButtonUpdate.Enabled = False
                     getUpdatesHTTP()
-                    DownloadFile(_currentFile)
+                    If _maxFiles > 0 Then
+                        DownloadFile(_currentFile)
+                    Else
+                        Me.ButtonUpdate.Enabled = True
+                    End If
                     copySettingsFile()
                     If _autoUpdate = False Then
                         MessageBox.Show("Updates successfully downloaded", "Updates Successful", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -129,7 +133,11 @@ Public Class FormUpdate2
         _maxFiles = 0
         Me.ButtonUpdate.Enabled = False
         getUpdatesHTTP()
-        DownloadFile(_currentFile)
+        If _maxFiles > 0 Then
+            DownloadFile(_currentFile)
+        Else
+            Me.ButtonUpdate.Enabled = True
+        End If
         copySettingsFile()
     End Sub
 
@@ -142,6 +150,7 @@ Public Class FormUpdate2
         Dim client As New WebClient
         Try
             GetUpdateServer()
+            If String.IsNullOrEmpty(_host) Then Exit Sub
             LabelStatus.Text = "Getting database file..."
             My.Application.DoEvents()
 
@@ -184,6 +193,7 @@ Public Class FormUpdate2
                 Me.ProgressBar.Value = 0
                 Me.LabelStatus.Text = "Could not download files..."
                 Me.ButtonUpdate.Enabled = True
+                client.Dispose()
                 Exit Sub
             End If
             client.Credentials = New NetworkCredential(_username, _password)
@@ -208,6 +218,7 @@ Public Class FormUpdate2
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            client.Dispose()
         Finally
         End Try
     End Sub
@@ -219,6 +230,10 @@ Public Class FormUpdate2
     End Function
 
     Private Sub DownloadComplete(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        Dim wc As WebClient = DirectCast(sender, WebClient)
+        RemoveHandler wc.DownloadProgressChanged, AddressOf DownloadProgressChanged
+        RemoveHandler wc.DownloadFileCompleted, AddressOf DownloadComplete
+        wc.Dispose()
         Try
             Me.ProgressBar.Value = 0
             Me.LabelStatus.Text = String.Format("Updating {0}...", _filename)
@@ -227,7 +242,7 @@ Public Class FormUpdate2
             Dim DL As String = String.Format("{0}\{1}", My.Computer.FileSystem.SpecialDirectories.Temp, _filename)
             Dim UD As String = String.Format("{0}\{1}", My.Application.Info.DirectoryPath, _filename)
             Dim fi As New FileInfo(DL)
-            If fi.Length <= 0 Then
+            If e.Error IsNot Nothing OrElse e.Cancelled OrElse fi.Length <= 0 Then
                 Me.ProgressBar.Value = 0
                 Me.LabelStatus.Text = "Could not download files..."
                 Me.ButtonUpdate.Enabled = True
@@ -285,6 +300,7 @@ Public Class FormUpdate2
             conn.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            _host = Nothing
             LabelStatus.Text = "Ready"
         Finally
             cmd.Dispose()
@@ -293,8 +309,8 @@ Public Class FormUpdate2
     End Sub
 
     Private Sub getUpdatesHTTP()
+        Dim data As New OleDb.OleDbConnection(c2)
         Try
-            Dim data As New OleDb.OleDbConnection(c2)
             Dim cmd As New OleDb.OleDbCommand
             DataSet.Tables("update_master").Rows.Clear()
             DataSet.Tables("update_scripts").Rows.Clear()
@@ -309,6 +325,7 @@ Public Class FormUpdate2
                 response = request.GetResponse()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "An error has occurred", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
             Dim httpResponse As HttpWebResponse = response
@@ -319,7 +336,8 @@ Public Class FormUpdate2
                 Dim responseFromServer As String = reader.ReadToEnd()
                 cv = JSON.Deserialize(Of CheckVersion)(responseFromServer)
                 reader.Close()
-                If cv.build > String.Format("{0}.{1}", My.Application.Info.Version.Major, My.Application.Info.Version.Minor) Then
+                Dim served As Version = Nothing
+                If If(Version.TryParse(cv.build, served), served > New Version(My.Application.Info.Version.Major, My.Application.Info.Version.Minor), cv.build > String.Format("{0}.{1}", My.Application.Info.Version.Major, My.Application.Info.Version.Minor)) Then
                     If _autoUpdate Then
                         requestURL = My.Settings.UpdateServer & "/edgev81/prod/pub/apc.php?package=eadi&type=files"
                     Else
@@ -331,6 +349,7 @@ Public Class FormUpdate2
                         response = request.GetResponse()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "An error has occurred", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
                     End Try
 
                     httpResponse = response
@@ -415,7 +434,7 @@ Public Class FormUpdate2
             MessageBox.Show(ex.ToString, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Finally
-
+            data.Dispose()
         End Try
     End Sub
 
@@ -433,7 +452,7 @@ Public Class FormUpdate2
             If result = Windows.Forms.DialogResult.OK Then
                 cn.ConnectionString = String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0}\data.mdb;Persist Security Info=True;Jet OLEDB:Database Password=<password>", My.Application.Info.DirectoryPath)
                 cn.Open()
-                Dim sr As StreamReader = New StreamReader(OpenFileDialog.FileName)
+                Using sr As StreamReader = New StreamReader(OpenFileDialog.FileName)
                 While sr.EndOfStream = False
                     Dim StatementLine = sr.ReadLine
                     cmd = New OleDb.OleDbCommand
@@ -445,6 +464,7 @@ Public Class FormUpdate2
                         MsgBox(ex.ToString)
                     End Try
                 End While
+                End Using
 
 
 
