@@ -188,7 +188,7 @@ Public Class FormMain
         fInfo = New FileInfo(String.Format("{0}\{1}", My.Computer.FileSystem.SpecialDirectories.Temp, "BelmeNia.exe"))
 
         'confirm it has data inside of it
-        If fInfo.Length = 0 Then
+        If e.Error IsNot Nothing OrElse e.Cancelled OrElse fInfo.Length = 0 Then
           LabelStatus.Text = "Could not download files...."
           MessageBox.Show("There was an issue downloading the file. Please try the update again.", "Update BelmeNia", MessageBoxButtons.OK, MessageBoxIcon.Information)
           Exit Sub
