@@ -49,6 +49,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DownloadComplete(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        DirectCast(sender, System.Net.WebClient).Dispose()
         Try
             Dim source As String = String.Format("{0}\Update.exe", My.Computer.FileSystem.SpecialDirectories.Temp)
             Dim dest As String = String.Format("{0}\Update.exe", My.Application.Info.DirectoryPath)
@@ -67,6 +68,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DownloadXMLComplete(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        DirectCast(sender, System.Net.WebClient).Dispose()
         Try
             Dim source As String = String.Format("{0}\apc-file-structure.xml", My.Computer.FileSystem.SpecialDirectories.Temp)
             Dim dest As String = String.Format("{0}\apc-file-structure.xml", My.Application.Info.DirectoryPath)
