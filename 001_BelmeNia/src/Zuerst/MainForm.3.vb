@@ -598,6 +598,8 @@ Partial Public Class MainForm
       rdrEncryptedPassword.Close()
     Catch ex As Exception
 
+    Finally
+      cnSQL.Dispose()
     End Try
 
     If Settings.DoNotCheckForUpdates Then Return False
