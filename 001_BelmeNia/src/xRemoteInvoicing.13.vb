@@ -831,7 +831,7 @@ New_Item:
                                                 '100 sold at 5.00 tax exempt setup as cap contract, passed upr from invoice becuse it was larger
                                                 'upr from contract...promo disc is .10 per gal but real unit price on invoice was 4.5
                                                 'since disc amt/gals*qty could be larger than amt sold on ticket this will provide a discount amount that applies to the invoice item and not the contract item
-                                                Dim tx As New oldTax(taxCode, 0, qty * rowx.Cells("dl_rate").Value * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                Dim tx As New oldTax(taxCode, 0, qty * rowx.Cells("dl_rate").Value * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -844,7 +844,7 @@ New_Item:
                                                 '100 sold at 5.00 tax exempt setup as cap contract, passed upr from invoice becuse it was larger
                                                 'upr from contract...promo disc is .10 per gal but real unit price on invoice was 4.5
                                                 'since disc amt/gals*qty could be larger than amt sold on ticket this will provide a discount amount that applies to the invoice item and not the contract item
-                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -866,7 +866,7 @@ New_Item:
                                             End If
                                             If rowx.Cells("dl_percent").Value <> 0 Then
                                                 If rowx.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
-                                                    Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                    Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                     tax = tx.TaxAmount
                                                     otherTaxCode = tx.TaxOnTaxItem
                                                     taxontax = tx.TaxOnTaxAmount
@@ -1005,7 +1005,7 @@ New_Item:
                                         Else
                                             taxCode = ComboTaxCode.SelectedValue
                                             If rowx.Cells("dl_rate").Value <> 0 Then
-                                                Dim tx As New oldTax(taxCode, 0, qty * rowx.Cells("dl_rate").Value * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                Dim tx As New oldTax(taxCode, 0, qty * rowx.Cells("dl_rate").Value * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -1014,7 +1014,7 @@ New_Item:
                                                 taxontax_data = tx.TaxOnTaxTable
                                             End If
                                             If rowx.Cells("dl_percent").Value <> 0 And rowx.Cells("dl_rate").Value = 0 Then
-                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -1033,7 +1033,7 @@ New_Item:
                                         End If
                                         If rowx.Cells("dl_percent").Value <> 0 Then
                                             If rowx.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False And My.Settings.DiscountsInvokingItemTax Then
-                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                                Dim tx As New oldTax(taxCode, 0, prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                                 tax = tx.TaxAmount
                                                 otherTaxCode = tx.TaxOnTaxItem
                                                 taxontax = tx.TaxOnTaxAmount
@@ -1189,7 +1189,7 @@ no_contract_for_item:
                                     GLNo = GLNumber(item)
                                 End If
                                 ' if called from Multi-Cash OR Pick Ups
-                                If Not IsNothing(baseTaxCode) Then
+                                If Not String.IsNullOrEmpty(baseTaxCode) Then
                                     CheckNoTax.Checked = False
                                     ComboTaxCode.SelectedValue = baseTaxCode
                                 End If
@@ -1209,7 +1209,7 @@ no_contract_for_item:
                                         '100 sold at 5.00 tax exempt setup as cap contract, passed upr from invoice becuse it was larger upr 
                                         'from contract...promo disc is .10 per gal but real unit price on invoice was 4.5
                                         'since disc amt/gals*qty could be larger than amt sold on ticket this will provide a discount amount that applies to the invoice item and not the contract item
-                                        Dim tx As New oldTax(taxCode, 0, qty * rowy.Cells("dl_rate").Value * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                        Dim tx As New oldTax(taxCode, 0, qty * rowy.Cells("dl_rate").Value * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                         tax = tx.TaxAmount
                                         otherTaxCode = tx.TaxOnTaxItem
                                         taxontax = tx.TaxOnTaxAmount
@@ -1222,7 +1222,7 @@ no_contract_for_item:
                                         '100 sold at 5.00 tax exempt setup as cap contract, passed upr from invoice becuse it was larger upr 
                                         'from contract...promo disc is .10 per gal but real unit price on invoice was 4.5
                                         'since disc amt/gals*qty could be larger than amt sold on ticket this will provide a discount amount that applies to the invoice item and not the contract item
-                                        Dim tx As New oldTax(taxCode, 0, prevamt * (rowy.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                        Dim tx As New oldTax(taxCode, 0, prevamt * (rowy.Cells("dl_percent").Value / 100) * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                         tax = tx.TaxAmount
                                         otherTaxCode = tx.TaxOnTaxItem
                                         taxontax = tx.TaxOnTaxAmount
@@ -1239,7 +1239,7 @@ no_contract_for_item:
                                     End If
                                     If rowy.Cells("dl_percent").Value <> 0 Then
                                         If rowy.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
-                                            Dim tx As New oldTax(taxCode, 0, prevamt * (rowy.Cells("dl_percent").Value / 100) * -1 * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                                            Dim tx As New oldTax(taxCode, 0, prevamt * (rowy.Cells("dl_percent").Value / 100) * -1, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                                             tax = tx.TaxAmount
                                             otherTaxCode = tx.TaxOnTaxItem
                                             taxontax = tx.TaxOnTaxAmount
@@ -1278,8 +1278,8 @@ no_contract_for_item:
                 ' this code is for the Fuel Surcharge
                 If addSurcharge And Not isConsumptive Then
                     excludeDisc = 0
-                    ' Clearing the flag here means only the first account that reaches this point
-                    ' gets a surcharge line. Credits never do.
+                    ' On a split invoice ResetItem below raises the flag again, so each account gets
+                    ' a surcharge line for its share. Credits never do.
                     addSurcharge = False
                     ResetItem()
                     'check for fueltaxcode selection form
@@ -1319,7 +1319,7 @@ no_contract_for_item:
                         End Select
                     End If
 
-                    Dim tx As New oldTax(taxCode, 1, My.Settings.EnergyFuelSurchargeAmount, ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                    Dim tx As New oldTax(taxCode, 1 * (dr("sd_percent") / 100), My.Settings.EnergyFuelSurchargeAmount * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
                     tax = tx.TaxAmount
                     otherTaxCode = tx.TaxOnTaxItem
                     taxontax = tx.TaxOnTaxAmount
@@ -1351,18 +1351,21 @@ no_contract_for_item:
                     delTaxCode = GetDeliveryFeeTaxCode(My.Settings.DeliveryFeeItem)
                     tax = 0
                     If Not IsNothing(delTaxCode) Then
-                        ' When the first entry of the comma list of exemptions equals the fee's
-                        ' tax code, the fee itself is dropped, not only its tax.
+                        ' When any code of the space-separated list of exemptions (ExemptionCodes)
+                        ' equals the fee's tax code, the fee itself is dropped, not only its tax.
                         If Not IsNothing(ExemptCheck) Then
                             If ExemptCheck <> "" Then
                                 Dim ta2() As String
-                                ta2 = ExemptCheck.Split(",")
+                                ta2 = ExemptCheck.Split(" ")
                                 Dim ta_modIndex As Integer = 0
                                 Do While ta_modIndex < ta2.Length
                                     Dim ta_mod As String
                                     ta_mod = ta2(ta_modIndex)
-                                    If ta_mod = delTaxCode Then bEnableDeliveryFee = False
-                                    Exit Do
+                                    If ta_mod = delTaxCode Then
+                                        bEnableDeliveryFee = False
+                                        Exit Do
+                                    End If
+                                    ta_modIndex += 1
                                 Loop
                             End If
                             ' Must have x on the delivery fee otherwise don't charge tax
@@ -1426,7 +1429,7 @@ no_contract_for_item:
             CheckDeliveryDocument.Enabled = False ' Disable document checking because it has been used
         Catch iex As System.InvalidCastException
         Catch ex As Exception
-            If Not ex.ToString.Contains("Conversion") Or Not ex.ToString.Contains("Cast") Or Not ex.ToString.Contains("Collection was modified") Then Show(ex)
+            If Not ex.ToString.Contains("Conversion") And Not ex.ToString.Contains("Cast") And Not ex.ToString.Contains("Collection was modified") Then ShowEx(ex, False, Nothing)
         Finally
             blTaxCalculated = False
         End Try
