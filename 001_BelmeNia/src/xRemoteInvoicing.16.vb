@@ -367,6 +367,13 @@ Partial Public Class xRemoteInvoicing
         Dim irow As data.invoice_headerRow
         Dim lg As Double, lc As Double, ld As Double
         Dim aID As New dataTableAdapters.invoice_rangesTableAdapter
+        Dim pFull As Integer
+        Try
+            pFull = CInt(TextPfullPercent.Text)
+        Catch ex As Exception
+            ShowEx(ex, False, Nothing)
+            Exit Sub
+        End Try
         ' The number is taken outside the Try, so a failure here is not reported by the handler
         ' below.
         Dim iNewID As Long = aID.NextInvoiceNumber("I")
@@ -426,8 +433,8 @@ Partial Public Class xRemoteInvoicing
             invoice_detail.id_lat = iLat
             invoice_detail.id_long = iLong
             invoice_detail.id_desc = "Tank Check, no delivery required"
-            ' A non-numeric percent throws here. CInt rounds halves to even, so 72.5 stores 72.
-            invoice_detail.id_full = CInt(TextPfullPercent.Text)
+            ' The percent was converted before any write. CInt rounds halves to even, so 72.5 stores 72.
+            invoice_detail.id_full = pFull
 
             _lastTranCode = invoice_detail.id_trancode
             Data.invoice_detail.Rows.Add(invoice_detail)
