@@ -29,7 +29,7 @@ Partial Public Class xRemoteInvoicing
                 TextTankMemo.BackColor = Me.TextLastDelivery.BackColor
                 ' For VB strings an empty value equals Nothing, so a blank or all-space memo keeps
                 ' the normal colour.
-                If Not Trim(fTank("tm_memo3")) = Nothing Then
+                If Not IsDBNull(fTank("tm_memo3")) AndAlso Not Trim(fTank("tm_memo3")) = Nothing Then
                     TextTankMemo.Text = Trim(fTank("tm_memo3"))
                     TextTankMemo.BackColor = Color.Coral
                 End If
