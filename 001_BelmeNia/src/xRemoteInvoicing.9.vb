@@ -162,7 +162,7 @@ Partial Public Class xRemoteInvoicing
                             taxcode = "" : tax = 0 : taxontaxI = "" : taxonTaxA = 0
                         Else
                             taxcode = ComboTaxCode.SelectedValue
-                            Dim oTax As New oldTax(taxcode, 0, rowAdd.Item(5), exempt, False, ttamt, ttqty, Nothing)
+                            Dim oTax As New oldTax(taxcode, 0, AmtTW * -1, exempt, False, ttamt, ttqty, Nothing)
                             tax = oTax.TaxAmount
                             taxontaxI = oTax.TaxOnTaxItem
                             taxonTaxA = oTax.TaxOnTaxAmount
@@ -270,6 +270,7 @@ Partial Public Class xRemoteInvoicing
                         .ForceLeakTest = True
                     }
                 frm.ShowDialog()
+                frm.Dispose()
                 frm = Nothing
             End If
 
