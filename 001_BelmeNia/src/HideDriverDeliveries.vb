@@ -438,12 +438,12 @@ Public Class HideDriverDeliveries
                 .Save()
             End With
             ' Close runs only after Save returns. If Save throws, the dialog stays open and the
-            ' exception goes to Show.
+            ' exception goes to ShowEx.
             Me.Close()
         Catch ex As Exception
             ' Any exception raised while building or saving the list ends up here, and the form is
             ' not closed.
-            Show(ex)
+            ShowEx(ex, False, Nothing)
         End Try
     End Sub
 End Class

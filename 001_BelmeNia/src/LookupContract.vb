@@ -751,7 +751,7 @@ reallybottom:
                                     End If
                                 End If
                                 If r.cm_multiLine <> "Y" Then
-                                    Show(ex)
+                                    ShowEx(ex, False, Nothing)
                                 End If
                             End Try
 

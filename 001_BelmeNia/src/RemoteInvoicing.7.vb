@@ -123,7 +123,7 @@ Partial Public Class RemoteInvoicing
             Panel7.Enabled = True
             Panel8.Enabled = True
         Catch ex As Exception
-            Show(ex)
+            ShowEx(ex, False, Nothing)
         End Try
     End Sub
     Private Sub GPS_End()
