@@ -143,6 +143,7 @@ Partial Public Class xRemoteInvoicing
                 End If
 
             End With
+            X.Dispose()
             TotalSplits()       '20150821
 
         Catch ex As Exception
@@ -167,6 +168,7 @@ Partial Public Class xRemoteInvoicing
                 ComboTank.SelectedValue = (.TankNumber)
             End If
         End With
+        X.Dispose()
 
     End Sub
 

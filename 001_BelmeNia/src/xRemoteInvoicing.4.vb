@@ -799,6 +799,7 @@ Partial Public Class xRemoteInvoicing
             End If
 
         End With
+        accountForm.Dispose()
 
     End Sub
 
@@ -818,6 +819,7 @@ Partial Public Class xRemoteInvoicing
             End If
 
         End With
+        itemForm.Dispose()
     End Sub
 
 
