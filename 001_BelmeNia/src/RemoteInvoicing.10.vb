@@ -123,7 +123,7 @@ ReDo:
 
                     ' For a tax code of type "Q", the line books to the item's GL. This needs
                     ' EnergyReplaceTaxGL on and a special-use item set that is not this item.
-                    If Tax_codesTableAdapter.TaxCodeType(row.id_taxcode) = "Q" Then
+                    If Not row.Isid_taxcodeNull AndAlso Tax_codesTableAdapter.TaxCodeType(row.id_taxcode) = "Q" Then
                         If My.Settings.EnergyReplaceTaxGL = True Then
                             If My.Settings.EnergySpecialUseTaxItem <> Nothing And item <> My.Settings.EnergySpecialUseTaxItem Then
                                 row.id_salesgl = itemGL
@@ -150,6 +150,7 @@ ReDo:
                     ' This must come after the line is written, since the line uses the contract
                     ' amount. It must come before ReDo, which needs only the remainder.
                     amt = amt - .Amount
+                    LookupContractdialog.Dispose()
                     GoTo ReDo
 
                 Else
@@ -288,6 +289,7 @@ exit1:
                 seq += 1
 exit2:
             End With
+            LookupContractdialog.Dispose()
 
         Catch ex As Exception
             ' seq still advances, so a line saved before the failure does not share its number
