@@ -19,7 +19,7 @@ Public Class AccountInfo
     Private lname As String
     Private phone As String
     Private mPhone As String
-    Private _ARMemo As String
+    Private _ARMemo As String = ""
     Private CSMember As String
     Private PORqd As String
     Private _contractData As String
