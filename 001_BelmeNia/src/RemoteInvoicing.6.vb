@@ -547,6 +547,7 @@ Partial Public Class RemoteInvoicing
                 CustInfo.ShowDialog()
             End If
         End If
+        CustInfo.Dispose()
     End Sub
 
 #End Region
@@ -592,7 +593,7 @@ Partial Public Class RemoteInvoicing
                         ' price, which sets the override.
                         For Each row As DataRow In pl.Rows
                             Dim upr As String = row("pi_upr")
-                            If upr = ComboUPR.SelectedValue.ToString Then
+                            If ComboUPR.SelectedValue IsNot Nothing AndAlso upr = ComboUPR.SelectedValue.ToString Then
                                 If TextQTY.Text <> Nothing Then
                                     CalcItemAMT(TextQTY.Text, ComboUPR.SelectedValue)
                                 End If
@@ -655,7 +656,7 @@ Partial Public Class RemoteInvoicing
                             Dim upr As String = row("pi_upr")
                             ' Looks like upr can be strings due to the leading relationship. But VB doesn't want to compare them.
                             ' Have to have use stringobj.ToString() to convert from Object to string. 
-                            If upr = ComboUPR.SelectedValue.ToString Then
+                            If ComboUPR.SelectedValue IsNot Nothing AndAlso upr = ComboUPR.SelectedValue.ToString Then
                                 If TextQTY.Text <> Nothing Then
                                     CalcItemAMT(TextQTY.Text, ComboUPR.SelectedValue)
                                 End If
