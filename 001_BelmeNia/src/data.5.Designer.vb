@@ -358,6 +358,7 @@ Partial Public Class data
             Me.Columns.Add("pt_feeType", GetType(String))
             Me.Columns.Add("pt_feeAmount", GetType(Double))
             Me.Columns.Add("pt_feePercent", GetType(Double))
+            Me.PrimaryKey = New Global.System.Data.DataColumn() {Me.Columns("pt_type")}
         End Sub
     End Class
 
