@@ -177,6 +177,78 @@ Public Class InvoicingTests
     End Sub
 
     <Fact>
+    Public Sub TheSniffTestLineOfASplitTicketFollowsTheAccountsOwnLines()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.UseSplits = True
+        BelmeNia.My.MySettings.Default.sniffTest = True
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            AddLine(f, "OIL", "2")
+            AddLine(f, "OIL", "1")
+            SplitWithCarlson(f)
+            AddLine(f, "LP", "100", "80")
+            If failure IsNot Nothing Then Throw failure
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "CARL CARLSON")
+        End Using
+        Assert.Equal("1 OIL;2 OIL;3 LP;4 STAX;6 Sniff Test Not Performed", Fields("SELECT group_concat(id_seq || ' ' || coalesce(id_item, id_desc), ';') FROM (SELECT id_seq, nullif(id_item, '') AS id_item, id_desc FROM invoice_detail WHERE id_invoice = 1001 AND id_account = 1001 ORDER BY id_seq)"))
+    End Sub
+
+    <Fact>
+    Public Sub OnlyTheBudgetAccountOfASplitTicketIsBilledAsBudget()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.UseSplits = True
+        Db.Execute(Db.Local, "UPDATE account_master SET am_budget = 40 WHERE am_account = 1003")
+        Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display, am_lastname, am_firstname, am_address1, am_address2, am_city, am_state, am_zip, am_termcode, am_cycle) VALUES (1004, 'DAHL ORCHARD', 'DAHL', 'DORA', '3 Pine Ln', '', 'Ames', 'IA', 50010, 1, 0)")
+        Db.Execute(Db.Local, "INSERT INTO splits_master (sm_account, sm_group, sm_desc) VALUES (1002, 1, 'LANDLORDS')")
+        Db.Execute(Db.Local, "INSERT INTO splits_detail (sd_group, sd_account, sd_name, sd_percent) VALUES (1, 1003, 'CARLSON GRAIN', 50), (1, 1004, 'DAHL ORCHARD', 50)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.CheckBill2.Checked = True
+            f.ComboBillTo.SelectedValue = 1002
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.CheckSplit.Checked = True
+            f.ComboSplitGroups.SelectedValue = 1
+            UI.Pump()
+            OnDialog(Of SplitCustomer)(Sub(split) split.OK_Button.PerformClick())
+            AddLine(f, "LP", "100", "80")
+            If failure IsNot Nothing Then Throw failure
+            f.ButtonComplete.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Equal("1003 B;1004 R", Fields("SELECT group_concat(id_account || ' ' || id_trantype, ';') FROM (SELECT id_account, id_trantype FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'LP' ORDER BY id_account)"))
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ACardFeeAfterADepositTakesTheNextLineNumber()
+        UI.AnswerMessages()
+        Dim s = BelmeNia.My.MySettings.Default
+        s.DepositItem = "DEP"
+        s.DepositRate = 5
+        s.DepositTerm = "1"
+        Db.Execute(Db.Local, "INSERT INTO pay_types (pt_type, pt_desc, pt_feeItem, pt_feeType, pt_feeAmount, pt_feePercent) VALUES ('4', 'CARD', 'FEE', 'F', 2, 0)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.ComboTranCode.SelectedValue = 1
+            f.ComboPayType.SelectedValue = "4"
+            f.CheckDeposit.Checked = True
+            AddLine(f, "OIL", "2")
+            f.ButtonComplete.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Equal("1 OIL;2 STAX;3 DEP;4 FEE;900 DEP", Fields("SELECT group_concat(id_seq || ' ' || id_item, ';') FROM (SELECT id_seq, id_item FROM invoice_detail WHERE id_invoice = 1001 AND id_account = 1001 ORDER BY id_seq)"))
+        Assert.Equal("4.6", Fields("SELECT ih_amount FROM invoice_header WHERE ih_invoice = 1001"))
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub APrepaidContractIsDrawnDownAndTheRestSoldAtThePrice()
         UI.AnswerMessages()
         Db.Execute(Db.Local, "INSERT INTO contract_master (cm_contract, cm_account, cm_seq, cm_type, cm_desc, cm_item, cm_upr, cm_initial, cm_balance, cm_amtbalance, cm_deposit, cm_cap, cm_created, cm_active, cm_expires, cm_plevel, cm_multiLine, cm_bloc, cm_eloc, cm_bflc, cm_eflc, cm_tankseq) VALUES (501, 1001, 1, 'PP', 'PREPAID PROPANE', 'LP', 2, 60, 60, 120, 0, 0, ?, ?, ?, '', 'N', 0, 0, 0, 0, 0)", Today.AddMonths(-2), Today.AddMonths(-2), Today.AddMonths(10))
@@ -232,16 +304,7 @@ Public Class InvoicingTests
             f.Show()
             UI.Pump()
             ChooseAccount(f, "anderson")
-            f.TabControl1.SelectedTab = f.TabPage3
-            f.CheckSplit.Checked = True
-            OnDialog(Of LookupAccount)(Sub(lookup)
-                                           lookup.TextFilter.Text = "carlson"
-                                           lookup.DataGridAccounts.Rows(0).Selected = True
-                                           lookup.ButtonSelect.PerformClick()
-                                       End Sub)
-            f.ButtonAddSplit.PerformClick()
-            UI.Pump()
-            OnDialog(Of SplitCustomer)(Sub(split) split.OK_Button.PerformClick())
+            SplitWithCarlson(f)
             AddLine(f, "LP", "100", "80")
             If failure IsNot Nothing Then Throw failure
             f.DataGridViewInvoice.Rows(0).Selected = True
@@ -307,6 +370,80 @@ Public Class InvoicingTests
             Assert.Equal("$ 5.40", f.TextTax.Text)
         End Using
         Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ASplitTicketsDiscountAndSurchargeAreTaxedOnEachShare()
+        UI.AnswerMessages()
+        Dim s = BelmeNia.My.MySettings.Default
+        s.UseSplits = True
+        s.DiscountsInvokingItemTax = True
+        s.EnergyFuelSurchargeItem = "FSC"
+        s.EnergyFuelSurchargeAmount = 5
+        s.EnergyFuelSurchargeTax = 1
+        Db.Execute(Db.Local, "INSERT INTO discount_lines (dl_item, dl_desc, dl_percent, dl_rate) VALUES ('DISC', 'PROMPT PAY', 10, 0)")
+        Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc, im_display, im_energy, im_metered, im_track, im_discount, im_flc) VALUES ('FSC', 'FUEL SURCHARGE', 'FUEL SURCHARGE', 0, 0, 0, 0, 0)")
+        Db.Execute(Db.Local, "INSERT INTO item_balance (ib_item, ib_loc, ib_upr, ib_taxcode, ib_balance) VALUES ('FSC', 0, 5, 'ST', 0)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            SplitWithCarlson(f)
+            f.DiscountList.Rows(0).Cells("dl_checked").Value = True
+            AddLine(f, "OIL", "20")
+            If failure IsNot Nothing Then Throw failure
+            ' Each account's 10 units at 6.00 with 5% tax, less its 10% discount, and its half of the 5.00 surcharge.
+            Assert.Equal({"1001|OIL|60|3", "1001|DISC|-6|-0.3", "1001|FSC|2.5|0.125", "1003|OIL|60|3", "1003|DISC|-6|-0.3", "1003|FSC|2.5|0.125"},
+                         f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("acct") & "|" & r("item") & "|" & r("amt") & "|" & r("tax")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub TwoDiscountedItemsShareADiscountLineTaxedOnTheSum()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.AllowTaxDiscounts = True
+        Db.Execute(Db.Local, "INSERT INTO discount_codes (dc_discount, dc_desc, dc_type, dc_term, dc_qora, dc_rate) VALUES (1, '10 CENTS', 'D', 0, 'Q', 0.1)")
+        Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc, im_display, im_energy, im_metered, im_track, im_discount, im_flc) VALUES ('DISC', 'DISCOUNT', 'DISCOUNT', 0, 0, 0, 0, 0)")
+        Db.Execute(Db.Local, "UPDATE item_master SET im_discount = 1 WHERE im_item IN ('LP', 'OIL')")
+        Db.Execute(Db.Local, "UPDATE item_balance SET ib_discitem = 'DISC'")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.ComboTranCode.SelectedValue = 1
+            f.ComboPayType.SelectedValue = "1"
+            AddLine(f, "LP", "100", "80")
+            AddLine(f, "OIL", "20")
+            ' 10 cents a unit off 120 units, taxed at 5%.
+            Assert.Equal({"LP|250|12.5", "DISC|-12|-0.6", "OIL|120|6"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("item") & "|" & r("amt") & "|" & r("tax")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ATankCheckWithAPercentThatIsNoNumberSavesNothing()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.agvv81 = True
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.TabControl2.SelectedTab = f.UpdatePercentFull
+            UI.Pump()
+            f.ComboPfullAcct.SelectedValue = 1001
+            f.ComboPfullTank.SelectedValue = 1
+            f.TextPfullPercent.Text = "6o"
+            f.ButtonUpdatePercentFull.PerformClick()
+            UI.Pump()
+            Assert.Null(Fields("SELECT ih_invoice FROM invoice_header"))
+            Assert.Equal("1001", Fields("SELECT ir_next FROM invoice_ranges WHERE ir_type = 'I'"))
+            Assert.Equal({"BelmeNia: Conversion from string ""6o"" to type 'Integer' is not valid."}, UI.Messages)
+            f.TextPfullPercent.Text = "60"
+            f.ButtonUpdatePercentFull.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Equal("1001|1001|60", Fields("SELECT ih_invoice, ih_account, id_full FROM invoice_header, invoice_detail WHERE id_invoice = ih_invoice"))
     End Sub
 
     <Fact>
@@ -486,6 +623,101 @@ Public Class InvoicingTests
         Assert.Empty(UI.Messages)
     End Sub
 
+    <Fact>
+    Public Sub AnExemptionWithNoExpiryDateLeavesTheLineUntaxed()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.AllowTaxExempt = True
+        Db.Execute(Db.Local, "UPDATE item_balance SET ib_exemptOver = 0, ib_qtyExempt = 'N'")
+        Db.Execute(Db.Local, "INSERT INTO account_exempt (ae_account, ae_taxcode, ae_prompt, ae_verifyDate, ae_expDate) VALUES (1002, 'ST', 0, 0, NULL)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            AddLine(f, "OIL", "2")
+            Assert.Equal({"OIL|12|0"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("item") & "|" & r("amt") & "|" & r("tax")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub TheChargeTaxPromptNamesTheSubCodeAsked()
+        UI.AnswerMessages(DialogResult.No)
+        BelmeNia.My.MySettings.Default.AllowTaxExempt = True
+        Db.Execute(Db.Local, "UPDATE item_balance SET ib_exemptOver = 0, ib_qtyExempt = 'N'")
+        Db.Execute(Db.Local, "UPDATE tax_codes SET tc_code0 = 'LT' WHERE tc_code = 'ST'")
+        Db.Execute(Db.Local, "INSERT INTO tax_codes (tc_code, tc_loc, tc_desc, tc_type, tc_rate, tc_item) VALUES ('LT', 0, 'LOCAL TAX', 'A', 1, 'STAX')")
+        Db.Execute(Db.Local, "INSERT INTO account_exempt (ae_account, ae_taxcode, ae_prompt, ae_verifyDate, ae_expDate) VALUES (1002, 'LT', 1, 0, ?)", Today.AddYears(1))
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            AddLine(f, "OIL", "2")
+            Assert.Equal("$ 0.60", f.TextTax.Text)
+        End Using
+        Assert.Equal({"Charge Tax?: Do you want to charge LOCAL TAX"}, UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub APriceBelowZeroIsTakenTypedOrFromTheList()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.AllowPriceLevelChanges = True
+        Db.Execute(Db.Local, "INSERT INTO plevel_item (pi_pricetype, pi_loc, pi_item, pi_desc, pi_display, pi_upr) VALUES ('CR', 0, 'OIL', 'CREDIT', '-1.5 - CREDIT', -1.5)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            For Each price In {"-6", "-1.5 - CREDIT"}
+                f.ComboItem.SelectedValue = "OIL"
+                UI.Pump()
+                f.TextQTY.Text = "2"
+                f.ComboUPR.Focus()
+                f.ComboUPR.Text = price
+                f.TextQTY.Focus()
+                UI.Pump()
+                f.ButtonAdd.PerformClick()
+                UI.Pump()
+            Next
+            Assert.Equal({"OIL|-6|-12", "OIL|-1.5|-3"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("item") & "|" & r("upr") & "|" & r("amt")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AResetClearsTheLineAndKeepsTheLastAccount()
+        UI.AnswerMessages(DialogResult.Yes)
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.CheckOverrideTank.Checked = True
+            f.CheckDeposit.Checked = True
+            f.ButtonReset.PerformClick()
+            UI.Pump()
+            f.ButtonLastAccount.PerformClick()
+            UI.Pump()
+            AddLine(f, "OIL", "2")
+            Assert.Equal({"1001|OIL|False"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("acct") & "|" & r("item") & "|" & r("deposit")))
+        End Using
+        Assert.Equal({"BelmeNia: Are you sure you want to reset this ticket?"}, UI.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ABillToNumberThatIsNoAccountIsFlagged()
+        UI.AnswerMessages()
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "anderson")
+            f.CheckBill2.Checked = True
+            f.ComboBillTo.Focus()
+            f.ComboBillTo.Text = "9999"
+            f.TextComment1.Focus()
+            UI.Pump()
+            Assert.Equal("The account number you entered could not be found.", f.ErrPro.GetError(f.ComboBillTo))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
     ''' <summary>Picks the account through the account lookup, as the driver does.</summary>
     Private Shared Sub ChooseAccount(f As xRemoteInvoicing, name As String)
         OnDialog(Of LookupAccount)(Sub(lookup)
@@ -496,6 +728,20 @@ Public Class InvoicingTests
         f.ButtonLookupAccount.PerformClick()
         If failure IsNot Nothing Then Throw failure
         UI.Pump()
+    End Sub
+
+    ''' <summary>Splits the ticket with Carlson on the Splits tab, as the driver does.</summary>
+    Private Shared Sub SplitWithCarlson(f As xRemoteInvoicing)
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.CheckSplit.Checked = True
+        OnDialog(Of LookupAccount)(Sub(lookup)
+                                       lookup.TextFilter.Text = "carlson"
+                                       lookup.DataGridAccounts.Rows(0).Selected = True
+                                       lookup.ButtonSelect.PerformClick()
+                                   End Sub)
+        f.ButtonAddSplit.PerformClick()
+        UI.Pump()
+        OnDialog(Of SplitCustomer)(Sub(split) split.OK_Button.PerformClick())
     End Sub
 
     Private Shared Sub AddLine(f As xRemoteInvoicing, item As String, quantity As String, Optional percentFull As String = Nothing)

@@ -107,6 +107,55 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub UpdateWithNothingNewerSaysNothingAndLetsTheUserTryAgain()
+        Build("1.0.0.0", Path.Combine(HttpFolder, "EAD", "_release"))
+        Dim f = OpenUpdater()
+        UI.AnswerMessages()
+        Click(f, "ButtonUpdate")
+        UI.Pump(1500)
+        Assert.Empty(UI.Messages)
+        Assert.True(f.Controls.Find("ButtonUpdate", True)(0).Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateWhoseVersionRequestFailsSaysSoOnceAndLetsTheUserTryAgain()
+        Dim f = OpenUpdater()
+        Global.Update.My.Settings.UpdateServer = "http://127.0.0.1:1"
+        UI.AnswerMessages()
+        Click(f, "ButtonUpdate")
+        UI.Pump(1500)
+        Assert.Equal(1, UI.Messages.Count)
+        Assert.StartsWith("An error has occurred: ", UI.Messages(0))
+        Assert.True(f.Controls.Find("ButtonUpdate", True)(0).Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCutOffMidFileLeavesTheProgramAlone()
+        Dim installed = File.ReadAllBytes(Path.Combine(AppDir, "BelmeNia.exe"))
+        Dim served = Build("1.1.0.0", Path.Combine(HttpFolder, "EAD", "_release"))
+        Dim f = OpenUpdater()
+        ' The file host starts the build as one chunk, sends half of it and drops the line.
+        Dim host As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        host.Start()
+        Threading.Tasks.Task.Run(Sub()
+                                     Using c = host.AcceptTcpClient(), s = c.GetStream()
+                                         Dim request As New Text.StringBuilder
+                                         Do Until request.ToString.EndsWith(vbCrLf & vbCrLf)
+                                             request.Append(ChrW(s.ReadByte()))
+                                         Loop
+                                         Dim head = Text.Encoding.ASCII.GetBytes(String.Format("HTTP/1.1 200 OK{0}Transfer-Encoding: chunked{0}{0}{1:X}{0}", vbCrLf, served.Length))
+                                         s.Write(head, 0, head.Length)
+                                         s.Write(served, 0, served.Length \ 2)
+                                     End Using
+                                 End Sub)
+        Db.Execute(Db.ISeries("updates.example"), "UPDATE update_server2 SET us_server = ?", "http://127.0.0.1:" & CType(host.LocalEndpoint, Net.IPEndPoint).Port & "/")
+        Click(f, "ButtonUpdate")
+        WaitFor(Function() f.Controls.Find("LabelStatus", True)(0).Text = "Could not download files...")
+        host.Stop()
+        Assert.Equal(installed, File.ReadAllBytes(Path.Combine(AppDir, "BelmeNia.exe")))
+    End Sub
+
+    <Fact>
     Public Sub BetaKeyInstallsTheBetaBuildAndItsScripts()
         Build("1.1.0.0", Path.Combine(HttpFolder, "EAD", "_release"))
         Dim beta = Build("1.2.0.0", Path.Combine(HttpFolder, "EAD", "_beta"))
