@@ -245,12 +245,6 @@ Public Class DriverDeliveryMaps
             While Not IO.File.Exists(String.Format("{0}\{1}", outpath, filename))
                 Threading.Thread.Sleep(500)
             End While
-
-            ' If a copy already exists in maps, that copy is kept and opened, and the new download
-            ' is not moved over it.
-            If Not IO.File.Exists(String.Format("{0}\{1}", outpath, filename)) Then
-                IO.File.Move(filename, String.Format("{0}\{1}", outpath, filename))
-            End If
             Diagnostics.Process.Start(String.Format("{0}\{1}", outpath, filename))
 
         Catch ex As Exception

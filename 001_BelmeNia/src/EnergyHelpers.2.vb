@@ -180,7 +180,6 @@ Partial Module EnergyHelpers
     Sub PrintTEOD(eoddate As Date, iseod As Boolean)
         Dim account As AccountInfo
         Dim header As CompanyHeader
-        Dim printer As Printer = New Printer
         Dim taItems As dataTableAdapters.item_masterTableAdapter = New dataTableAdapters.item_masterTableAdapter
         Dim taInventBalance As dataTableAdapters.inventory_balanceTableAdapter = New dataTableAdapters.inventory_balanceTableAdapter
         Dim itemsDt As data.item_masterDataTable = New data.item_masterDataTable

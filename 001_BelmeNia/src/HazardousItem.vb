@@ -167,7 +167,7 @@ Public Class HazardousItem
             End If
 
             ' Find searches by primary key. If no row matches, dr is Nothing and the reads below
-            ' throw, and the Catch passes the exception on to the caller.
+            ' throw, and the exception passes on to the caller.
             If dsHazards.Rows.Count <> 0 Then
                 dr = dsHazards.Rows.Find(item)
                 ' Like the class columns below, a null column leaves its field unset.
@@ -192,8 +192,6 @@ Public Class HazardousItem
                 If Not dr.Isih_class5Null Then hc5 = dr.ih_class5
             End If
 
-        Catch ex As System.Exception
-            Throw
         Finally
             items.Dispose()
             hazards.Dispose()

@@ -279,8 +279,6 @@ Partial Module Helpers
 
         Try
 
-            Dim t As Long
-
             Dim ta As New dataTableAdapters.plevel_itemTableAdapter
             Dim dtP As New data.plevel_itemDataTable
             Dim tt As New dataTableAdapters.item_balanceTableAdapter
@@ -321,7 +319,6 @@ Partial Module Helpers
                             dr = dt.NewRow
                             dr("pi_item") = item
                             dr("pi_loc") = lc
-                            t = lc
                             dr("pi_upr") = tt.ItemPrice(item, lc)
                             dr("pi_display") = String.Format("{0} - {1}", tt.ItemPrice(item, lc), "Retail Price")
                             dr("pi_desc") = "Retail Price"
@@ -332,21 +329,6 @@ Partial Module Helpers
                         Catch ex As Exception
                         End Try
                     Next
-                    ' t holds the last location parsed from the range. When LocInv is that last
-                    ' entry, dr is the loop's row for it, and the Add below only succeeds if the
-                    ' loop failed to add that row.
-                    If loc = t Then
-                        Try
-                            dr("pi_upr") = tt.ItemPrice(item, loc)
-                            dr("pi_display") = String.Format("{0} - {1}", tt.ItemPrice(item, My.Settings.LocInv), "Retail Price")
-                            dr("pi_desc") = "Retail Price"
-                            dr("pi_margin_percent") = 1.0
-                            dr("pi_margin_dollar") = 0
-                            dr("pi_pricetype") = ""
-                            dt.Rows.Add(dr)
-                        Catch ex As Exception
-                        End Try
-                    End If
                 Else
                     Try
                         dr("pi_upr") = tt.ItemPrice(item, loc)

@@ -325,7 +325,6 @@ Public Class LookupContract
 
             loadContracts()
             DataGridContracts.Sort(Me.DataGridContracts.Columns("cm_acctType"), System.ComponentModel.ListSortDirection.Descending)
-            CheckDeposit.Enabled = My.Settings.DepositItem <> Nothing And My.Settings.InterfaceType <> "Agris 9"
 
             Dim halp As Integer = Data.Tables(0).Rows.Count
 

@@ -133,10 +133,9 @@ Partial Public Class RemoteInvoicing
 
     Private Sub ButtonECountConnect_Click(sender As Object, e As EventArgs) Handles ButtonECountConnect.Click
         Try
-            ' Connection errors are reported to the user.
+            ' EnableECountInterface shows its own errors.
             EnableECountInterface()
         Catch ex As Exception
-            ShowEx(ex)
         End Try
     End Sub
 
@@ -424,7 +423,6 @@ Partial Public Class RemoteInvoicing
         Try
             EnableMidcomInterface()
         Catch ex As Exception
-            ShowEx(ex)
         End Try
     End Sub
 

@@ -460,12 +460,7 @@ Partial Public Class iSeriesSynch
                 taTableAdapter.Update(td)
             End If
 
-            Try
-
-                taTableAdapter.Fill_Modified(td)
-            Catch
-                Throw
-            End Try
+            taTableAdapter.Fill_Modified(td)
 
             If td.Rows.Count <> 0 Then
                 ' loop thru all records in the table

@@ -24,10 +24,9 @@ Public Class nDiscount
                     Case "N"
                         dd = invdate.AddDays(drDisc.dc_term)
                     Case "S"
-                        Dim dInvPlusMonth As Date, sMonBefore As String, iMonthBefore As Integer
+                        Dim dInvPlusMonth As Date, iMonthBefore As Integer
                         Dim iYr As Integer
                         dInvPlusMonth = invdate.AddMonths(1)
-                        sMonBefore = dInvPlusMonth.Month
                         iMonthBefore = dInvPlusMonth.Month
                         iYr = dInvPlusMonth.Year
                         ' The date is built from its year, month and day parts. A term day
@@ -46,14 +45,13 @@ Public Class nDiscount
                         End If
                     Case "P"
                         'this is pay by 2/10 net 30 or 5/10 net 30 or similar
-                        Dim sDisc As String, dd2 As Date
+                        Dim dd2 As Date
                         If drDisc.dc_term = 0 Then 'not a prox type code
                             ' With the default period of 1, invoice day is never below 1, so this
                             ' always gives the end of next month.
                             If invdate.Day < period Then dd2 = invdate.AddMonths(2) Else dd2 = invdate.AddMonths(1)
                             dd = New Date(dd2.Year, dd2.Month, Date.DaysInMonth(dd2.Year, dd2.Month))
                         Else
-                            If drDisc.dc_term < 10 Then sDisc = "0" & CStr(drDisc.dc_term) Else sDisc = CStr(drDisc.dc_term)
                             ' This compares the invoice day with the cutoff.
                             If invdate.Day < period Then dd2 = invdate.AddMonths(2) Else dd2 = invdate.AddMonths(1)
 
@@ -82,8 +80,4 @@ Public Class nDiscount
 
         End Try
     End Sub
-
-    Private Shared Function IsValidDay(yr As Integer, mon As Integer, dy As Integer) As Boolean
-        Return dy >= 1 AndAlso dy <= Date.DaysInMonth(yr, mon)
-    End Function
 End Class

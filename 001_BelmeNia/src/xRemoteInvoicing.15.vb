@@ -96,7 +96,6 @@ Partial Public Class xRemoteInvoicing
                         If Not IsNothing(ra) Then
                             ra.ir_next = inv
                             bta.Update(ra)
-                            ra.AcceptChanges()
                         End If
 
                     Else

@@ -401,7 +401,6 @@ Partial Public Class xRemoteInvoicing
             thisAccount = New AccountInfo(ComboBillTo.SelectedValue)
             If Not IsNothing(thisAccount) And ErrPro.GetError(ComboBillTo) = "" Then
                 If IsNumeric(ComboBillTo.Text) Then ComboBillTo.SelectedValue = ComboBillTo.Text
-                ErrPro.SetError(ComboBillTo, "")
             End If
             Dim artext As String = "" : If Not IsNothing(thisAccount.ArMemo) Then artext = thisAccount.ArMemo.Trim
             TextARMemo.Text = artext
