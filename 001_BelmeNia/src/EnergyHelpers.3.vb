@@ -110,7 +110,6 @@ Partial Module EnergyHelpers
                         If Not detail.id_ddcno = Nothing Then
                             If detail.id_ddcno <> account Then
                                 account = detail.id_ddcno
-                                a = New AccountInfo(account)
                             End If
                         End If
                     End If

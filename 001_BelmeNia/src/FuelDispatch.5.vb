@@ -297,7 +297,7 @@ Partial Public Class FuelDispatch
     Private Sub EditCall()
         Dim EditingFuelCall As New FuelCall
         Try
-            ' The refresh timer is paused while the edit dialog is open and restarted in the inner
+            ' The refresh timer is paused while the edit dialog is open and restarted in the outer
             ' Finally, whether the dialog succeeds or throws.
             Timer.Stop()
             ButtonEditLPCall.Enabled = False
@@ -330,8 +330,6 @@ Partial Public Class FuelDispatch
                 End With
             Catch ex As Exception
                 ShowEx(ex, False, Nothing)
-            Finally
-                Timer.Start()
             End Try
         Catch ex As Exception
             ShowEx(ex, False, Nothing)

@@ -225,35 +225,23 @@ Partial Public Class InventoryMaintenance
             ' The sequence uses the same highest-transaction query plus one, and falls back to 1
             ' when the query fails.
             iseq = getNextSeq()
+            ' With transfer items on, the key and the row use the mapped transfer item, or the item
+            ' itself when it has none. An existing row for date, transaction and item is overwritten
+            ' rather than duplicated.
+            Dim irItem As Object = ComboItemIR.SelectedValue
             If My.Settings.InventoryTransferItems Then
-                ' With transfer items on, the key uses the mapped transfer item, or the item itself
-                ' when it has none. An existing row for date, transaction and item is overwritten
-                ' rather than duplicated.
-                irow = Data.inventory_received.Rows.Find(New Object() {DateTimeIR.Value.ToShortDateString, ComboTran.Text, IIf(taIM.TransferItem(ComboItemIR.SelectedValue) <> "", taIM.TransferItem(ComboItemIR.SelectedValue), ComboItemIR.SelectedValue)})
-                If irow Is Nothing Then
-                    irow = Data.inventory_received.NewRow
-                    add = True
-                End If
-            Else
-                irow = Data.inventory_received.Rows.Find(New Object() {DateTimeIR.Value.ToShortDateString, ComboTran.Text, ComboItemIR.SelectedValue})
-                If irow Is Nothing Then
-                    irow = Data.inventory_received.NewRow
-                    add = True
-                End If
+                Dim transfer As String = taIM.TransferItem(irItem)
+                If transfer <> "" Then irItem = transfer
+            End If
+            irow = Data.inventory_received.Rows.Find(New Object() {DateTimeIR.Value.ToShortDateString, ComboTran.Text, irItem})
+            If irow Is Nothing Then
+                irow = Data.inventory_received.NewRow
+                add = True
             End If
             With irow
                 .ir_date = DateTimeIR.Value.ToShortDateString
                 .ir_transaction = ComboTran.Text
-                If My.Settings.InventoryTransferItems Then
-                    ' An item with no transfer mapping is recorded under its own code.
-                    If taIM.TransferItem(ComboItemIR.SelectedValue) <> "" Then
-                        .ir_item = taIM.TransferItem(ComboItemIR.SelectedValue)
-                    Else
-                        .ir_item = ComboItemIR.SelectedValue
-                    End If
-                Else
-                    .ir_item = ComboItemIR.SelectedValue
-                End If
+                .ir_item = irItem
                 .ir_desc = ComboItemIR.Text
                 .ir_invoice = TextInvoice.Text
                 .ir_vendor = TextVendor.Text

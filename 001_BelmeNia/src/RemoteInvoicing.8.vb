@@ -1534,7 +1534,10 @@ bkcontract:
                                                         If My.Settings.DiscountXover = True Then
                                                             GlAccount = GLNumber(Item)
                                                         End If
-                                                        If CheckNoTax.Checked Then
+                                                        ' Inside the contract balance in this branch, bank
+                                                        ' discount lines carry the computed tax only when
+                                                        ' DiscountsInvokingItemTax is set.
+                                                        If CheckNoTax.Checked Or Not My.Settings.DiscountsInvokingItemTax Then
                                                             TaxCode = ""
                                                             taxontax = ""
                                                             TaxAmount = 0
@@ -1553,15 +1556,6 @@ bkcontract:
                                                                 taxontax = otax.TaxOnTaxItem
                                                                 taxontaxamount = otax.TaxOnTaxAmount
                                                             End If
-                                                        End If
-                                                        ' Inside the contract balance in this branch, bank
-                                                        ' discount lines carry the computed tax only when
-                                                        ' DiscountsInvokingItemTax is set.
-                                                        If Not My.Settings.DiscountsInvokingItemTax Then
-                                                            TaxCode = ""
-                                                            taxontax = ""
-                                                            TaxAmount = 0
-                                                            taxontaxamount = 0
                                                         End If
                                                         If row.Cells("dl_rate").Value <> 0 Then
                                                             AddItem(row.Cells("dl_item").Value, row.Cells("dl_desc").Value, 0, 0, _

@@ -21,12 +21,11 @@ Partial Public Class iSeriesSynch
 
             If CheckGetSettings.Checked Then
                 If CheckGetSettings.Checked Then
-                    ' Settings download first; the deliveries thread starts only after it ends,
+                    ' Settings download first and the deliveries after them, on the same thread,
                     ' so the two never write LabelDeliveries at the same time.
                     Dim thrd2 As New Thread(Sub()
                                                 DownloadSettings()
-                                                Dim thrd3 As New Thread(AddressOf DownloadTickets)
-                                                thrd3.Start()
+                                                DownloadTickets()
                                             End Sub)
                     thrd2.Start()
                     Exit Sub

@@ -1319,7 +1319,10 @@ no_contract_for_item:
                         End Select
                     End If
 
-                    Dim tx As New oldTax(taxCode, 1 * (dr("sd_percent") / 100), My.Settings.EnergyFuelSurchargeAmount * (dr("sd_percent") / 100), ExemptCheck, False, ttamt, ttqty, taxontax_data)
+                    ' The surcharge is divided like the item. For example, 5.00 at 40% posts
+                    ' quantity 0.4 for 2.00. A zero surcharge amount posts quantity zero.
+                    Dim surchargeQty As Double = 1 * (dr("sd_percent") / 100)
+                    Dim tx As New oldTax(taxCode, surchargeQty, My.Settings.EnergyFuelSurchargeAmount * surchargeQty, ExemptCheck, False, ttamt, ttqty, taxontax_data)
                     tax = tx.TaxAmount
                     otherTaxCode = tx.TaxOnTaxItem
                     taxontax = tx.TaxOnTaxAmount
@@ -1327,11 +1330,7 @@ no_contract_for_item:
                     ttqty += tx.TaxOnTaxQty
                     taxontax_data = tx.TaxOnTaxTable
                     Dim surchargeUPR As Double
-                    Dim surchargeQty As Double
                     surchargeUPR = My.Settings.EnergyFuelSurchargeAmount
-                    ' The surcharge is divided like the item. For example, 5.00 at 40% posts
-                    ' quantity 0.4 for 2.00. A zero surcharge amount posts quantity zero.
-                    surchargeQty = 1 * (dr("sd_percent") / 100)
                     If surchargeUPR = 0 Then surchargeQty = 0
                     AddItem(My.Settings.EnergyFuelSurchargeItem, ItemDescription(My.Settings.EnergyFuelSurchargeItem, 45), surchargeQty, _
                         surchargeUPR, surchargeQty * surchargeUPR, 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
