@@ -37,7 +37,7 @@ Public Class Discount
                         Dim yr As Integer = invdate.AddMonths(1).Year
                         ' A day the month lacks falls back to its last day: term 31 on a January
                         ' invoice gives the end of February.
-                        If day >= 1 AndAlso day <= Date.DaysInMonth(yr, mo) Then
+                        If IsValidDay(yr, mo, day) Then
                             duedate = New Date(yr, mo, day)
                         Else
                             duedate = New Date(yr, mo, Date.DaysInMonth(yr, mo))
@@ -59,7 +59,7 @@ Public Class Discount
                             mo = invdate.AddMonths(1).Month
                             yr = invdate.AddMonths(1).Year
                         End If
-                        If day >= 1 AndAlso day <= Date.DaysInMonth(yr, mo) Then
+                        If IsValidDay(yr, mo, day) Then
                             duedate = New Date(yr, mo, day)
                         Else
                             duedate = New Date(yr, mo, Date.DaysInMonth(yr, mo))

@@ -62,7 +62,7 @@ Public Class DueDate
                         Dim day As Integer = drtc.tc_term
                         Dim mo As Integer = invdate.AddMonths(1).Month
                         Dim yr As Integer = invdate.AddMonths(1).Year
-                        If day >= 1 AndAlso day <= Date.DaysInMonth(yr, mo) Then
+                        If IsValidDay(yr, mo, day) Then
                             dd = New Date(yr, mo, day)
                         Else
                             dd = New Date(yr, mo, Date.DaysInMonth(yr, mo))
@@ -84,7 +84,7 @@ Public Class DueDate
                                 d = invdate.AddMonths(1)
                             End If
                             ' A day the month lacks falls back to its last day.
-                            If Not (CInt(day) >= 1 AndAlso CInt(day) <= Date.DaysInMonth(d.Year, d.Month)) Then
+                            If Not IsValidDay(d.Year, d.Month, CInt(day)) Then
                                 dd = New Date(d.Year, d.Month, Date.DaysInMonth(d.Year, d.Month))
                             Else
                                 dd = New Date(d.Year, d.Month, CInt(day))
@@ -102,7 +102,7 @@ Public Class DueDate
                             Else
                                 d = invdate.AddMonths(1)
                             End If
-                            If Not (CInt(day) >= 1 AndAlso CInt(day) <= Date.DaysInMonth(d.Year, d.Month)) Then
+                            If Not IsValidDay(d.Year, d.Month, CInt(day)) Then
                                 dd = New Date(d.Year, d.Month, Date.DaysInMonth(d.Year, d.Month))
                             Else
                                 dd = New Date(d.Year, d.Month, CInt(day))

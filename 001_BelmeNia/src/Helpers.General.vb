@@ -368,4 +368,9 @@ Partial Module Helpers
         End Try
     End Sub
 
+    ''' <summary>Whether the month of that year has the day, as due and discount dates need.</summary>
+    Public Function IsValidDay(yr As Integer, mon As Integer, dy As Integer) As Boolean
+        Return dy >= 1 AndAlso dy <= Date.DaysInMonth(yr, mon)
+    End Function
+
 End Module
