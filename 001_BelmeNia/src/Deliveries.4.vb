@@ -51,7 +51,7 @@ Partial Public Class Deliveries
                     ' The outer Trim drops the joining space when one part is empty. For example,
                     ' "" & " " & "X" gives " X", which prints as "X".
                     If actpay.FirstName <> Nothing Or actpay.LastName <> Nothing Then
-                        doc.Add(Trim(Trim(actpay.FirstName) & " " & Trim(actpay.LastName)), Helpers.fCN10, Brushes.Black, 200, Helpers.fCN10.GetHeight, Helpers.jL, True)
+                        doc.Add(Trim(actpay.FirstName.Trim & " " & actpay.LastName.Trim), Helpers.fCN10, Brushes.Black, 200, Helpers.fCN10.GetHeight, Helpers.jL, True)
                     End If
 
                     doc.Add("Phone #:", Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, False)

@@ -4,20 +4,15 @@
 ''' turns unticked boxes back into keys, so the two key lists must stay in step.
 ''' </summary>
 Public Class HideDeliveries
-    Private savedColumns As String
-
     Private Sub ButtonCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
 
-        ' This puts back the dispatchColumns value read at load and closes the form, so the stored
-        ' list stays as it was.
-        My.Settings.dispatchColumns = savedColumns
+        ' This closes the form without touching dispatchColumns, so the stored list stays as it
+        ' was.
         Me.Dispose()
     End Sub
 
     Private Sub ButtonReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonReset.Click
-        ' This is not saved here. ButtonOK rebuilds the value from the boxes and saves it, and a
-        ' single space splits into one token that matches no key.
-        My.Settings.dispatchColumns = " "
+        ' Nothing is stored here. ButtonOK rebuilds the value from the boxes and saves it.
         ' Ticking every box means ButtonOK will store no keys, so all columns show again.
         For Each C As Control In Me.Controls
 
@@ -31,7 +26,6 @@ Public Class HideDeliveries
 
     Private Sub HideDispatch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.ForeColor = Color.Red
-        savedColumns = My.Settings.dispatchColumns
         Try
             ' Everything starts ticked and the saved list only unticks, so a box whose key is
             ' absent shows as visible. This and the Reset loop walk only the form's direct

@@ -107,11 +107,7 @@ Public Class FormUpdate2
                     _maxFiles = 0
                     Me.ButtonUpdate.Enabled = False
                     getUpdatesHTTP()
-                    If _maxFiles > 0 Then
-                        DownloadFile(_currentFile)
-                    Else
-                        Me.ButtonUpdate.Enabled = True
-                    End If
+                    DownloadFile(_currentFile)
                     copySettingsFile()
                     If _autoUpdate = False Then
                         MessageBox.Show("Updates successfully downloaded", "Updates Successful", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -133,11 +129,7 @@ Public Class FormUpdate2
         _maxFiles = 0
         Me.ButtonUpdate.Enabled = False
         getUpdatesHTTP()
-        If _maxFiles > 0 Then
-            DownloadFile(_currentFile)
-        Else
-            Me.ButtonUpdate.Enabled = True
-        End If
+        DownloadFile(_currentFile)
         copySettingsFile()
     End Sub
 
@@ -179,6 +171,11 @@ Public Class FormUpdate2
     End Sub
 
     Private Sub DownloadFile(i As Integer)
+        ' With no file listed there is nothing to download, and the user may try again.
+        If i >= _maxFiles Then
+            Me.ButtonUpdate.Enabled = True
+            Exit Sub
+        End If
         Dim client As New WebClient
         AddHandler client.DownloadProgressChanged, AddressOf DownloadProgressChanged
         AddHandler client.DownloadFileCompleted, AddressOf DownloadComplete
