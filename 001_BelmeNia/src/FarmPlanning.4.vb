@@ -442,12 +442,12 @@ Partial Public Class FarmPlanning
             Dim pm As data.plan_masterRow = Me.Data.plan_master.Rows.Find(New Object() {acct, pid})
             ' The farm must be set before the field, because changing the farm reloads the field
             ' list and clears the field selection.
+            If Not ComboCropYear.Items.Contains(CType(pm.pm_year, Integer)) Then ComboCropYear.Items.Add(CType(pm.pm_year, Integer))
+            ComboCropYear.SelectedItem = CType(pm.pm_year, Integer)
             If pm.pm_farm <> vbNullString Then ComboFarm.SelectedValue = pm.pm_farm
             If pm.pm_field <> vbNullString Then ComboField.SelectedValue = pm.pm_field
             Call GetFieldData()
             TextPlanDesc.Text = pm.pm_desc
-            If Not ComboCropYear.Items.Contains(CType(pm.pm_year, Integer)) Then ComboCropYear.Items.Add(CType(pm.pm_year, Integer))
-            ComboCropYear.SelectedItem = CType(pm.pm_year, Integer)
             ComboCrop.SelectedValue = pm.pm_crop
             ' Setting these texts fires their TextChanged handlers, which update acres and bushel
             ' and rerun CalcNeeds and CalcNeedsAfterCredits.
