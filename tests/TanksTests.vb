@@ -200,7 +200,7 @@ Public Class TanksTests
             f.TextQtyIR1.Text = "300"
             f.ButtonAddIR.PerformClick()
             f.ComboItemIR.SelectedValue = "DSL"
-            f.TextQtyIR1.Text = "50"
+            f.TextQtyIR1.Text = "50.5"
             f.ButtonUnload.PerformClick()
             UI.Pump()
             f.ButtonSaveIR.PerformClick()
@@ -208,23 +208,7 @@ Public Class TanksTests
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("1|PROPANE|300|1300|ACME GAS|INV-9", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance, ir_vendor, ir_invoice FROM inventory_received WHERE ir_item = 'LP'"))
-        Assert.Equal("1|DIESEL|-50|450", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance FROM inventory_received WHERE ir_item = 'DSL'"))
-    End Sub
-
-    <Fact>
-    Public Sub AnUnloadKeepsItsFraction()
-        UI.AnswerMessages()
-        Using f As New InventoryMaintenance
-            f.Show()
-            UI.Pump()
-            f.ComboItemIR.SelectedValue = "DSL"
-            f.TextQtyIR1.Text = "50.5"
-            f.ButtonUnload.PerformClick()
-            f.ButtonSaveIR.PerformClick()
-            UI.Pump()
-        End Using
-        Assert.Empty(UI.Messages)
-        Assert.Equal("-50.5|449.5", Fields("SELECT ir_qty, ir_balance FROM inventory_received WHERE ir_item = 'DSL'"))
+        Assert.Equal("1|DIESEL|-50.5|449.5", Fields("SELECT ir_transaction, ir_desc, ir_qty, ir_balance FROM inventory_received WHERE ir_item = 'DSL'"))
     End Sub
 
     <Fact>
