@@ -462,7 +462,7 @@ New_Item:
                             fPrice = ""
                         End If
 
-                        ' #4520 - strip upr of price level with minus in upr midway
+                        ' Strip upr of price level with minus in upr midway
                         ' truck version
                         ' sale price posting only happens when my.settings.EnergyStockChangeOK is false
                         If ComboUPR.Text.Contains("-") And Not My.Settings.AllowPriceLevelChanges Then
@@ -625,7 +625,7 @@ New_Item:
                                 ' text, and finally the dialog's price.
                                 If fCont And Not bMoneyDown Then
                                     If upr = 0 Then
-                                        ' #4520 - enter delivery ticket - account has both cost lev A and B pricing
+                                        ' Enter delivery ticket - account has both cost lev A and B pricing
                                         ' different numbers for each - we strip the number midway in the string and
                                         ' use that as the price
                                         If ComboUPR.Text.Contains("-") Then
@@ -797,7 +797,6 @@ New_Item:
 
                             End If
 
-                            ' Added longitude and latitude here - #3587
                             AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
                                     dtd, dt, termCode, loc, tankNumber, pch1, pch2, excludeDisc, bDep, lat, [long], pch4, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
 
@@ -1073,7 +1072,7 @@ no_contract_for_item:
                     Else
                         prevUPR = upr
                     End If
-                    ' #4520 - enter delivery ticket - account has both cost lev A and B pricing
+                    ' Enter delivery ticket - account has both cost lev A and B pricing
                     ' different numbers for each - we strip the number midway in the string and
                     ' use that as the price
                     If Not strUPR.StartsWith("-") And Not strUPR.EndsWith("-") Then

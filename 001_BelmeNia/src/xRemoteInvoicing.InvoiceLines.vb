@@ -60,7 +60,7 @@ Partial Public Class xRemoteInvoicing
                 rowAdd.Item(28) = exempt
                 rowAdd.Item(29) = taxontaxI
                 rowAdd.Item(30) = taxonTaxA
-                rowAdd.Item(31) = depUPR  '001 AVI-102
+                rowAdd.Item(31) = depUPR
                 rowAdd.Item("acct") = acct
                 rowAdd.Item("contractAcct") = _contractAcct
                 rowAdd.Item("priceLevel") = priceLevel
@@ -143,7 +143,7 @@ Partial Public Class xRemoteInvoicing
                     rowAdd.Item(28) = exempt
                     rowAdd.Item(29) = taxontaxI
                     rowAdd.Item(30) = taxonTaxA
-                    rowAdd.Item(31) = depUPR  '#001 AVI-102
+                    rowAdd.Item(31) = depUPR
                     rowAdd.Item("acct") = acct
                     rowAdd.Item("contractAcct") = _contractAcct
                     rowAdd.Item("priceLevel") = priceLevel
@@ -231,7 +231,7 @@ Partial Public Class xRemoteInvoicing
                 rowAdd.Item(28) = exempt
                 rowAdd.Item(29) = taxontaxI
                 rowAdd.Item(30) = taxonTaxA
-                rowAdd.Item(31) = depUPR    '001 AVI-102
+                rowAdd.Item(31) = depUPR
                 rowAdd.Item("acct") = acct
                 rowAdd.Item("contractAcct") = _contractAcct
                 rowAdd.Item("priceLevel") = priceLevel
