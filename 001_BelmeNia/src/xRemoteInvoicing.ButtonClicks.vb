@@ -207,7 +207,7 @@ Partial Public Class xRemoteInvoicing
                     If .ItemNumber.Trim <> "" Then
                         ComboItem.SelectedValue = .ItemNumber
                         'UNIT PRICE
-                        If _callUPR <> 0 And ComboUPR.SelectedValue <> CDbl(_callUPR) Then
+                        If _callUPR <> 0 And ComboUPR.SelectedValue <> _callUPR Then
                             ComboUPR.SelectedValue = _callUPR
                         End If
 

@@ -154,7 +154,7 @@ Partial Public Class xRemoteInvoicing
 
                             ' The transaction code is reset to value 2 on every account load. The
                             ' COD and budget steps below may change it.
-                            ComboTranCode.SelectedValue = CInt(2)
+                            ComboTranCode.SelectedValue = 2
                             ComboTranCode.Enabled = True
                             ComboDiscounts.SelectedIndex = -1
                             a = New AccountInfo(ComboAccount.SelectedValue)
@@ -202,7 +202,7 @@ Partial Public Class xRemoteInvoicing
                                     GetItemData(ComboItem.SelectedValue, True)
                                 End If
 
-                                ComboTranCode.SelectedValue = CInt(2)
+                                ComboTranCode.SelectedValue = 2
                                 ComboTranCode.Enabled = True
                                 ComboDiscounts.SelectedIndex = -1
 
@@ -294,7 +294,7 @@ Partial Public Class xRemoteInvoicing
                             TextDeliveryType.Text = Nothing
                         End If
                     End If
-                    ComboTranCode.SelectedValue = CInt(2)
+                    ComboTranCode.SelectedValue = 2
                     ComboTranCode.Enabled = True
                     ComboDiscounts.SelectedIndex = -1
                     a = New AccountInfo(CType(ComboAccount.SelectedValue, Long))

@@ -316,7 +316,7 @@ Partial Public Class xRemoteInvoicing
             TextDeliveryType.ForeColor = Color.Black
         End If
         ' "0" means the tank has no contract.
-        tankContract = CStr(0)
+        tankContract = "0"
         If tankRow.tm_contract <> 0 Then tankContract = CStr(tankRow.tm_contract)
         isConsumptive = False
         ' The consumptive term applies only when the tank and transaction type are both not "B"
