@@ -47,7 +47,7 @@ Partial Public Class RemoteInvoicing
                 ' Quantity -1 with a positive price gives a negative line, computed from the total
                 ' at this moment. Example: total 250.00 at 2 percent gives price 5.00 and amount
                 ' -5.00.
-                AddItem(My.Settings.CashDiscount, ItemDescription(My.Settings.CashDiscount, 0), _
+                AddItem(My.Settings.CashDiscount, ItemDescription(My.Settings.CashDiscount, ItemDescriptionType.InternalOnly), _
                             -1, TextTotal.Text * My.Settings.CashDiscountPercent / 100, _
                             TextTotal.Text * My.Settings.CashDiscountPercent / 100 * -1, 0, _
                             "", "", "", 0, _

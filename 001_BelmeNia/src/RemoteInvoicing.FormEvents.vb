@@ -76,7 +76,7 @@ Partial Public Class RemoteInvoicing
             For Each row As DataGridViewRow In DiscountList.Rows
                 ' dl_desc is refilled from dl_item after every binding pass, so a refill or rebind
                 ' rewrites all descriptions.
-                row.Cells("dl_desc").Value = Helpers.ItemDescription(row.Cells("dl_item").Value, 0)
+                row.Cells("dl_desc").Value = Helpers.ItemDescription(row.Cells("dl_item").Value, ItemDescriptionType.InternalOnly)
             Next
         Catch ex As Exception
             Helpers.ShowEx(ex,, Nothing)

@@ -553,13 +553,13 @@ Partial Public Class RemoteInvoicing
                     If bMoneyDown = False Then
                         ID.id_moneydown = 0
                         ID.id_item = My.Settings.DepositItem
-                        ID.id_desc = ItemDescription(My.Settings.DepositItem, 0)
+                        ID.id_desc = ItemDescription(My.Settings.DepositItem, ItemDescriptionType.InternalOnly)
                         ID.id_amt = FormatNumber(depQty _
                                                     * My.Settings.DepositRate * -1, 2)
                     Else
                         ID.id_moneydown = 1
                         ID.id_item = sItem
-                        ID.id_desc = ItemDescription(sItem, 0)
+                        ID.id_desc = ItemDescription(sItem, ItemDescriptionType.InternalOnly)
                         ' depchg makes sure depUPR2 is subtracted once per save, not once per
                         ' split account. It is cleared in Finally.
                         If depchg = False Then
@@ -608,7 +608,7 @@ Partial Public Class RemoteInvoicing
                     If bMoneyDown = False Then
                         ID.id_moneydown = 0
                         ID.id_item = My.Settings.DepositItem
-                        ID.id_desc = ItemDescription(My.Settings.DepositItem, 0)
+                        ID.id_desc = ItemDescription(My.Settings.DepositItem, ItemDescriptionType.InternalOnly)
                         ID.id_amt = FormatNumber(depQty *
                                                           My.Settings.DepositRate, 2)
                         ' The term comes from DepositTerm here and from iTerm in the money-down
@@ -616,7 +616,7 @@ Partial Public Class RemoteInvoicing
                         ID.id_term = My.Settings.DepositTerm
                     Else
                         ID.id_moneydown = 1
-                        ID.id_desc = ItemDescription(sItem, 0)
+                        ID.id_desc = ItemDescription(sItem, ItemDescriptionType.InternalOnly)
                         ID.id_item = sItem
                         ID.id_amt = FormatNumber(depUPR, 2)
                         ID.id_term = iTerm

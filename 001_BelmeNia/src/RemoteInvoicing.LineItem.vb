@@ -118,7 +118,7 @@ Partial Public Class RemoteInvoicing
                 Item = ComboItem.SelectedValue                          'GET CODE
                 ' The description is looked up from the item code, so the typed combo text is not
                 ' used.
-                ItemDesc = ItemDescription(Item, 0)                     'ACCOUNT ITEM DESCRIPTION
+                ItemDesc = ItemDescription(Item, ItemDescriptionType.InternalOnly)                     'ACCOUNT ITEM DESCRIPTION
 
                 Quantity = TextQTY.Text                                     'GET QTY
                 Tran_cd = ComboTranCode.SelectedValue                       'GET CODE
@@ -256,7 +256,7 @@ Partial Public Class RemoteInvoicing
                     Item = ComboItem.SelectedValue                      'GET CODE
                     ' The description is looked up from the item code rather than taken from the
                     ' typed text.
-                    ItemDesc = ItemDescription(Item, 0)                 'ACCOUNT ITEM DESCRIPTION
+                    ItemDesc = ItemDescription(Item, ItemDescriptionType.InternalOnly)                 'ACCOUNT ITEM DESCRIPTION
                     iTerm = ComboTerm.SelectedValue                     'GET CODE
                     iLocation = TextLocation.Text                       'GET LOCATION
                     ' Energy gallons equal the quantity only for items flagged im_energy = 1. A
@@ -461,7 +461,7 @@ ContractCheck:
                                         ' dollars.
                                         If My.Settings.EnergyNoItemReplace = False Then
                                             Item = .ItemNumber
-                                            ItemDesc = ItemDescription(Item, 0)
+                                            ItemDesc = ItemDescription(Item, ItemDescriptionType.InternalOnly)
                                             ' Changing the combo also changes which item the scan
                                             ' on the next pass looks for.
                                             ComboItem.SelectedValue = Item
@@ -1160,7 +1160,7 @@ ContinueAdd:
                     'convert inputs to match table fields 
                     Quantity = TextQTY.Text                             'GET QTY
                     Item = ComboItem.SelectedValue                      'GET CODE
-                    ItemDesc = ItemDescription(Item, 0)                 'ACCOUNT ITEM DESCRIPTION
+                    ItemDesc = ItemDescription(Item, ItemDescriptionType.InternalOnly)                 'ACCOUNT ITEM DESCRIPTION
                     iTerm = ComboTerm.SelectedValue                     'GET CODE
                     iLocation = TextLocation.Text                       'GET LOCATION
                     If dataItem.Isim_energyNull = False Then
@@ -1319,7 +1319,7 @@ bkcontract:
                                         End If
                                         If My.Settings.EnergyNoItemReplace = False Then
                                             Item = .ItemNumber
-                                            ItemDesc = ItemDescription(Item, 0)
+                                            ItemDesc = ItemDescription(Item, ItemDescriptionType.InternalOnly)
                                             ComboItem.SelectedValue = Item
                                         Else
                                             PriceChanged = Item <> .ItemNumber

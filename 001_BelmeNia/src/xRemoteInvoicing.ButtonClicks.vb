@@ -82,7 +82,7 @@ Partial Public Class xRemoteInvoicing
                 ' The discount is one line with quantity -1 and a price of the total times the
                 ' percent. For example, a total of 200 at 2 percent gives a price of 4 and an
                 ' extension of -4.
-                AddItem(My.Settings.CashDiscount, Helpers.ItemDescription(My.Settings.CashDiscount, 0), -1, CDbl(TextTotal.Text) * My.Settings.CashDiscountPercent / 100, CDbl(TextTotal.Text) * My.Settings.CashDiscountPercent / 100 * -1, 0, "", "", "", 0, ComboTranCode.SelectedValue, ComboTranType.SelectedValue, "", DateTimeInv.Value.ToShortDateString, DateTimeDue.Value.ToShortDateString, ComboTerm.SelectedValue, TextLocation.Text, 0, 0, 0, 0, False, 0, 0, 0, _
+                AddItem(My.Settings.CashDiscount, Helpers.ItemDescription(My.Settings.CashDiscount, ItemDescriptionType.InternalOnly), -1, CDbl(TextTotal.Text) * My.Settings.CashDiscountPercent / 100, CDbl(TextTotal.Text) * My.Settings.CashDiscountPercent / 100 * -1, 0, "", "", "", 0, ComboTranCode.SelectedValue, ComboTranType.SelectedValue, "", DateTimeInv.Value.ToShortDateString, DateTimeDue.Value.ToShortDateString, ComboTerm.SelectedValue, TextLocation.Text, 0, 0, 0, 0, False, 0, 0, 0, _
                     Helpers.GLNumber(My.Settings.CashDiscount), "", "", 0, BTAccount, "")
 
 

@@ -343,7 +343,7 @@ Partial Public Class xRemoteInvoicing
             For Each row As DataGridViewRow In DiscountList.Rows
                 ' Descriptions are refilled after every rebind because they are not part of the
                 ' bound data.
-                row.Cells("dl_desc").Value = ItemDescription(row.Cells("dl_item").Value, 0)
+                row.Cells("dl_desc").Value = ItemDescription(row.Cells("dl_item").Value, ItemDescriptionType.InternalOnly)
             Next
         Catch ex As Exception
             ShowEx(ex, False, Nothing)

@@ -91,7 +91,7 @@ Partial Public Class xRemoteInvoicing
                 qty = TextQTY.Text
             End If
             item = ComboItem.SelectedValue
-            itemDesc = ItemDescription(item, 0)
+            itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
             termCode = ComboTerm.SelectedValue
             loc = TextLocation.Text
             noTax = CheckNoTax.Checked
@@ -512,7 +512,7 @@ New_Item:
                             ' price apply instead of the contract price.
                             If My.Settings.EnergyNoItemReplace = False Then
                                 item = .ItemNumber
-                                itemDesc = ItemDescription(item, 0)
+                                itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
                                 ComboItem.SelectedValue = item
                                 If Not IsNothing(baseTaxCode) And Not noTax Then
                                     ComboTaxCode.SelectedValue = baseTaxCode
@@ -531,7 +531,7 @@ New_Item:
                             If itemtosearch = .ItemNumber Then itemDesc = .ItemDesc
                             ' force item description to be from item file instead of contract file
                             If My.Settings.itemDescOnContracts Then
-                                itemDesc = ItemDescription(item, 0)
+                                itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
                             End If
 
                             Dim cAcct As Boolean = False
@@ -1174,7 +1174,7 @@ no_contract_for_item:
 
                     ' The description is read again because a contract may have switched the item
                     ' before the dialog was cancelled.
-                    itemDesc = ItemDescription(item, 0)
+                    itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
                     AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
                                 dtd, dt, termCode, loc, tankNumber, pch1, pch2, excludeDisc, bDep, lat, [long], pch4, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
                     If Not isConsumptive Then
@@ -1413,7 +1413,7 @@ no_contract_for_item:
                 '
                 TextQTY.Text = qty
                 ComboItem.SelectedValue = item
-                itemDesc = ItemDescription(item, 0)
+                itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
                 ComboTerm.SelectedValue = termCode
                 TextLocation.Text = loc
                 fPrice = ""

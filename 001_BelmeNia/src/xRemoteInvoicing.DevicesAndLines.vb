@@ -426,7 +426,7 @@ Partial Public Class xRemoteInvoicing
                 Dim item As String = ComboItem.SelectedValue
                 ' The checkbox above is only disabled, not cleared. Nothing here unchecks it, so
                 ' further adds keep coming to this branch while it stays checked.
-                Dim description As String = ItemDescription(item, 0)
+                Dim description As String = ItemDescription(item, ItemDescriptionType.InternalOnly)
                 Dim so As String = ""
                 Dim po As String = ""
                 Dim tank As String = ""

@@ -1025,12 +1025,12 @@ Partial Public Class xRemoteInvoicing
                     If bMoneyDown = False Then
                         id.id_moneydown = 0
                         id.id_item = My.Settings.DepositItem
-                        id.id_desc = Helpers.ItemDescription(My.Settings.DepositItem, 0)
+                        id.id_desc = Helpers.ItemDescription(My.Settings.DepositItem, ItemDescriptionType.InternalOnly)
                         id.id_amt = FormatNumber(ProductsRowCount * My.Settings.DepositRate * -1, 2)
                     Else
                         id.id_moneydown = 1
                         id.id_item = sItem
-                        id.id_desc = Helpers.ItemDescription(sItem, 0)
+                        id.id_desc = Helpers.ItemDescription(sItem, ItemDescriptionType.InternalOnly)
 
                         ' depchg makes the DepUPR2 deduction happen at most once per save. The
                         ' Finally block clears it.
@@ -1094,13 +1094,13 @@ Partial Public Class xRemoteInvoicing
 
                             id.id_moneydown = 0
                             id.id_item = My.Settings.DepositItem
-                            id.id_desc = Helpers.ItemDescription(My.Settings.DepositItem, 0)
+                            id.id_desc = Helpers.ItemDescription(My.Settings.DepositItem, ItemDescriptionType.InternalOnly)
                             id.id_amt = FormatNumber(ProductsRowCount * My.Settings.DepositRate, 2)
                             id.id_term = My.Settings.DepositTerm
 
                         Else
                             id.id_moneydown = 1
-                            id.id_desc = Helpers.ItemDescription(sItem, 0)
+                            id.id_desc = Helpers.ItemDescription(sItem, ItemDescriptionType.InternalOnly)
                             id.id_item = sItem
                             id.id_amt = FormatNumber(DepUPR, 2)
                             id.id_term = iTerm
@@ -1155,8 +1155,8 @@ Partial Public Class xRemoteInvoicing
                     id.id_seq = seq
                     id.id_item = _ccFeeItem
                     Dim ccdescription As String = "Convenience Charge"
-                    If Not IsNothing(Helpers.ItemDescription(_ccFeeItem, 0)) Then
-                        ccdescription = Helpers.ItemDescription(_ccFeeItem, 0)
+                    If Not IsNothing(Helpers.ItemDescription(_ccFeeItem, ItemDescriptionType.InternalOnly)) Then
+                        ccdescription = Helpers.ItemDescription(_ccFeeItem, ItemDescriptionType.InternalOnly)
                     End If
                     id.id_desc = ccdescription
                     id.id_loc = TextLocation.Text
