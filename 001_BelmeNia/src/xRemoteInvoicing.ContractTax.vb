@@ -17,7 +17,7 @@ Partial Public Class xRemoteInvoicing
 ' Loop target: when the tax is more than the chosen contract covers, the jump back from the
 ' overflow branch reloads the contracts and shows the picker again for the remaining amount.
 ' Clearing first keeps rows from the previous pass from being duplicated.
-tag1:       Data.contract_master.Rows.Clear()
+ReDo:       Data.contract_master.Rows.Clear()
             Contract_masterTableAdapter.Fill_Account(Data.contract_master, acct)
             ' Later fills must append, so contracts of linked customers are added to the invoice
             ' account's contracts rather than replacing them.
@@ -206,7 +206,7 @@ tag1:       Data.contract_master.Rows.Clear()
                             End If
                             amt = amt - ppContracts.Amount
                             ppContracts.Dispose()
-                            GoTo tag1
+                            GoTo ReDo
                         Else
                             .id_amt = FormatNumber(amt, 2)
                             If My.Settings.ShowTaxRates Then
