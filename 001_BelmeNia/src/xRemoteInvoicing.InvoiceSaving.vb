@@ -34,7 +34,6 @@ Partial Public Class xRemoteInvoicing
         Dim id2 As data.invoice_detail2Row
         Dim ih As data.invoice_headerRow
         Dim isp As data.invoice_splitsRow
-        Dim irw As data.contract_masterRow
         Dim isBudgetBill As Boolean = False
         Dim itaxAmt, itaxQty, itaxUpr As Double
         ' iSeq numbers the print passes from 1 and is passed to PrintTEI.
@@ -89,9 +88,8 @@ Partial Public Class xRemoteInvoicing
                         inv += 1
                         Dim bta As New dataTableAdapters.invoice_rangesTableAdapter
                         Dim dtb As New data.invoice_rangesDataTable
-                        Dim TypeI As String = "I"
 
-                        bta.Fill_Type(dtb, TypeI)
+                        bta.Fill_Type(dtb, "I")
                         Dim ra As data.invoice_rangesRow = dtb(0)
                         If Not IsNothing(ra) Then
                             ra.ir_next = inv
@@ -1469,7 +1467,6 @@ Partial Public Class xRemoteInvoicing
             id = Nothing
             ih = Nothing
             isp = Nothing
-            irw = Nothing
             PO = Nothing
 
             ' The bill-to, money-down and deposit state is cleared whether or not the save

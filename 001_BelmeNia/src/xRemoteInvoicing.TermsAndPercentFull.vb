@@ -230,10 +230,9 @@ Partial Public Class xRemoteInvoicing
                     End If
 
                     If Not _budgetToOverride Then
-                        Dim osV As OperatingSystem = Environment.OSVersion
                         ' Only this branch also sets the term to 1 and switches the combo to flat
                         ' style during the flash. The other branch changes just the code and type.
-                        If osV.Version.Major >= 6 Then
+                        If Environment.OSVersion.Version.Major >= 6 Then
                             If setBudget And Not _budgetOverride Then
                                 ComboTranCode.SelectedIndex = 1
                                 ComboTranType.SelectedValue = "B"
@@ -306,7 +305,6 @@ Partial Public Class xRemoteInvoicing
             Dim r As data.contract_masterRow
             c.Fill_Account(Data.contract_master, acct)
             CreateUsedContracts()
-            Dim resetPy As Boolean = False
             For Each row As DataRow In used_contracts.Rows
                 For Each r In Data.contract_master.Rows
                     If acct = row.Item("acct") And r.cm_contract = row.Item("contract") Then
@@ -315,7 +313,6 @@ Partial Public Class xRemoteInvoicing
                         If r.cm_balance < 0 Then r.cm_balance = 0
                         If r.cm_amtbalance < 0 Then r.cm_amtbalance = 0
                         Contract_masterTableAdapter.Update(r)
-                        resetPy = True
                         ' Only the first contract row with that number is drawn down for each used
                         ' row.
                         Exit For
@@ -365,7 +362,6 @@ Partial Public Class xRemoteInvoicing
         Dim invoice_detail As data.invoice_detailRow
         Dim invoice_detail2 As data.invoice_detail2Row
         Dim irow As data.invoice_headerRow
-        Dim lg As Double, lc As Double, ld As Double
         Dim aID As New dataTableAdapters.invoice_rangesTableAdapter
         Dim pFull As Integer
         Try

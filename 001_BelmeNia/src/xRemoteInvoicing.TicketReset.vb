@@ -8,8 +8,6 @@ Partial Public Class xRemoteInvoicing
     Private Function findPriceLevel() As String
         Dim newChoice As String = ComboUPR.Text.Trim
         Dim rtype As String = ""
-        Dim rc_tbl1 As Long = DS1.Tables(0).Rows.Count
-        Dim rc_tbl As Long = DS1.Tables(1).Rows.Count
         For Each row As DataRow In pl.Rows
             If row("pi_display") = newChoice Then
                 rtype = CStr(row("pi_priceType"))
