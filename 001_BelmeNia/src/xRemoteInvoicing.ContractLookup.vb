@@ -34,9 +34,9 @@ Partial Public Class xRemoteInvoicing
         Dim loc As Integer
         Dim bDeposit As Boolean
         Dim tankNumber As Integer
-        Dim pch1 As Integer
-        Dim pch2 As Integer
-        Dim pch4 As Double
+        Dim driver As Integer
+        Dim percentFull As Integer
+        Dim meter As Double
         Dim taxCode As String
         Dim cd As data.contract_masterRow
         Dim cCont As Integer
@@ -213,12 +213,12 @@ Partial Public Class xRemoteInvoicing
                 ' account it is the full entered quantity.
                 If Not trow.Isim_energyNull Then
                     If trow.im_energy = 1 Then
-                        pch4 = qty
+                        meter = qty
                     Else
-                        pch4 = 0
+                        meter = 0
                     End If
                 Else
-                    pch4 = 0
+                    meter = 0
                 End If
 
                 ' Tank, driver, percent-full and position are read only for the first account.
@@ -228,8 +228,8 @@ Partial Public Class xRemoteInvoicing
                     ' Tank installed
                     If ComboTank.Enabled Then
                         tankNumber = ComboTank.SelectedValue
-                        pch1 = TextDriver.Text
-                        pch2 = TextPercentFull.Text
+                        driver = TextDriver.Text
+                        percentFull = TextPercentFull.Text
                         lat = iLat
                         [long] = iLong
                         If Not My.Settings.EnergyAllowBillToOnFly Then
@@ -243,8 +243,8 @@ Partial Public Class xRemoteInvoicing
                         End If
                     Else
                         tankNumber = 0
-                        pch1 = TextDriver.Text
-                        pch2 = 0
+                        driver = TextDriver.Text
+                        percentFull = 0
                         lat = 0
                         [long] = 0
                     End If
@@ -798,14 +798,14 @@ New_Item:
                             End If
 
                             AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
-                                    dtd, dt, termCode, loc, tankNumber, pch1, pch2, excludeDisc, bDep, lat, [long], pch4, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                                    dtd, dt, termCode, loc, tankNumber, driver, percentFull, excludeDisc, bDep, lat, [long], meter, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
 
                             ' The refund line has a negative quantity at the deposit price. For
                             ' example, 200 units at 0.10 gives -20.00. The flag is cleared so a
                             ' later pass adds it only if a contract sets it again.
                             If bDeposit = True Then
                                 AddItem(My.Settings.DepositItem, "Deposit Refund", qty * -1, depAmt, FormatNumber(qty * -1 * depAmt, 2), 0, "", "", "", 0, tranCode, tranTyp, payTyp, _
-                                        dtd, dt, termCode, loc, 0, 0, 0, excludeDisc, bDep, 0, 0, pch4, "", ExemptCheck, "", 0, splitAcct, fPrice)
+                                        dtd, dt, termCode, loc, 0, 0, 0, excludeDisc, bDep, 0, 0, meter, "", ExemptCheck, "", 0, splitAcct, fPrice)
                                 bDeposit = False
                             End If
                             '
@@ -861,7 +861,7 @@ New_Item:
                                             If rowx.Cells("dl_rate").Value <> 0 Then
                                                 AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(qty * rowx.Cells("dl_rate").Value * -1, 2), _
                                                 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                                driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                             End If
                                             If rowx.Cells("dl_percent").Value <> 0 Then
                                                 If rowx.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
@@ -875,7 +875,7 @@ New_Item:
                                                 End If
                                                 AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, 2), _
                                                         0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                        pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                                        driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                             End If
                                         Else
                                             taxCode = ""
@@ -885,12 +885,12 @@ New_Item:
                                             If rowx.Cells("dl_rate").Value <> 0 Then
                                                 AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(qty * rowx.Cells("dl_rate").Value * -1, 2), _
                                                 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                                driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                             End If
                                             If rowx.Cells("dl_percent").Value <> 0 Then
                                                 AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, 2), _
                                                 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                                driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                             End If
                                         End If
                                     End If
@@ -979,11 +979,11 @@ New_Item:
                             End If
 
                             AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
-                                    dtd, dt, termCode, loc, tankNumber, pch1, pch2, excludeDisc, bDep, lat, [long], pch4, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                                    dtd, dt, termCode, loc, tankNumber, driver, percentFull, excludeDisc, bDep, lat, [long], meter, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
 
                             If bDeposit = True Then
                                 AddItem(My.Settings.DepositItem, "Deposit Refund", qty * -1, depAmt, FormatNumber(qty * -1 * depAmt, 2), 0, "", "", "", 0, tranCode, tranTyp, payTyp, _
-                                        dtd, dt, termCode, loc, 0, 0, 0, excludeDisc, bDep, 0, 0, pch4, "", ExemptCheck, "", 0, splitAcct, fPrice)
+                                        dtd, dt, termCode, loc, 0, 0, 0, excludeDisc, bDep, 0, 0, meter, "", ExemptCheck, "", 0, splitAcct, fPrice)
                                 bDeposit = False
                             End If
                             '
@@ -1028,7 +1028,7 @@ New_Item:
                                         If rowx.Cells("dl_rate").Value <> 0 Then
                                             AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(qty * rowx.Cells("dl_rate").Value * -1, 2), _
                                                     0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                    pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                                                    driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
                                         End If
                                         If rowx.Cells("dl_percent").Value <> 0 Then
                                             If rowx.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False And My.Settings.DiscountsInvokingItemTax Then
@@ -1042,7 +1042,7 @@ New_Item:
                                             End If
                                             AddItem(rowx.Cells("dl_item").Value, rowx.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowx.Cells("dl_percent").Value / 100) * -1, 2), _
                                                     0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                    pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                                                    driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
                                         End If
                                     End If
                                 Next
@@ -1176,7 +1176,7 @@ no_contract_for_item:
                     ' before the dialog was cancelled.
                     itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
                     AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
-                                dtd, dt, termCode, loc, tankNumber, pch1, pch2, excludeDisc, bDep, lat, [long], pch4, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                                dtd, dt, termCode, loc, tankNumber, driver, percentFull, excludeDisc, bDep, lat, [long], meter, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
                     If Not isConsumptive Then
                         '
                         ' break down the item's discounts to the bill
@@ -1234,7 +1234,7 @@ no_contract_for_item:
                                     If rowy.Cells("dl_rate").Value <> 0 Then
                                         AddItem(rowy.Cells("dl_item").Value, rowy.Cells("dl_desc").Value, 0, 0, FormatNumber(qty * rowy.Cells("dl_rate").Value * -1, 2), _
                                                 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                                driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                     End If
                                     If rowy.Cells("dl_percent").Value <> 0 Then
                                         If rowy.Cells("dl_rate").Value <> 0 And CheckNoTax.Checked = False Then
@@ -1248,7 +1248,7 @@ no_contract_for_item:
                                         End If
                                         AddItem(rowy.Cells("dl_item").Value, rowy.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowy.Cells("dl_percent").Value / 100) * -1, 2), _
                                             0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                            pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                            driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                     End If
                                 Else
                                     taxCode = ""
@@ -1258,12 +1258,12 @@ no_contract_for_item:
                                     If rowy.Cells("dl_rate").Value <> 0 Then
                                         AddItem(rowy.Cells("dl_item").Value, rowy.Cells("dl_desc").Value, 0, 0, FormatNumber(qty * rowy.Cells("dl_rate").Value * -1, 2), _
                                                 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                                pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                                driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                     End If
                                     If rowy.Cells("dl_percent").Value <> 0 Then
                                         AddItem(rowy.Cells("dl_item").Value, rowy.Cells("dl_desc").Value, 0, 0, FormatNumber(prevamt * (rowy.Cells("dl_percent").Value / 100) * -1, 2), _
                                             0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                                            pch1, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                                            driver, 0, 0, False, 0, 0, 0, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                                     End If
                                 End If
                             End If
@@ -1333,7 +1333,7 @@ no_contract_for_item:
                     If surchargeUPR = 0 Then surchargeQty = 0
                     AddItem(My.Settings.EnergyFuelSurchargeItem, ItemDescription(My.Settings.EnergyFuelSurchargeItem, 45), surchargeQty, _
                         surchargeUPR, surchargeQty * surchargeUPR, 0, "", taxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                        pch1, pch2, excludeDisc, bDep, lat, [long], 0, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                        driver, percentFull, excludeDisc, bDep, lat, [long], 0, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                 End If
                 ' increment the number of items posted for splitting billing
                 loop_index += 1
@@ -1397,7 +1397,7 @@ no_contract_for_item:
                         AddItem(My.Settings.DeliveryFeeItem, ItemDescription(My.Settings.DeliveryFeeItem, 45), 1, _
                         CDbl(My.Settings.DeliveryFeeAmt), 1 * CDbl(My.Settings.DeliveryFeeAmt), 0, "", _
                         delTaxCode, "", tax, tranCode, tranTyp, payTyp, dtd, dt, termCode, loc, 0, _
-                        pch1, pch2, excludeDisc, bDep, lat, [long], 0, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
+                        driver, percentFull, excludeDisc, bDep, lat, [long], 0, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, "")
                         bEnableDeliveryFee = False
                         _deliveryFeeAdded = True
                     End If
