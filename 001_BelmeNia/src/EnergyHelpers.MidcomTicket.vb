@@ -238,20 +238,20 @@ Partial Module EnergyHelpers
 
                         'Print quantity or price unless totals are 0.
                         If invdrow.id_qty <> 0 And invdrow.id_upr <> 0 Then
-                            Dim ys As New item_masterDataTable
-                            Dim yas As New item_masterTableAdapter
-                            yas.Fill_item(ys, invdrow.id_item)
-                            If ys.Rows.Count <> 0 Then
-                                Dim z As item_masterRow = ys.Rows(0)
+                            Dim itemTable As New item_masterDataTable
+                            Dim itemAdapter As New item_masterTableAdapter
+                            itemAdapter.Fill_item(itemTable, invdrow.id_item)
+                            If itemTable.Rows.Count <> 0 Then
+                                Dim itemRow As item_masterRow = itemTable.Rows(0)
 
-                                If z.im_metered = 1 Then
+                                If itemRow.im_metered = 1 Then
                                     ' Metered items use gallons to 1 decimal, price to 3 and
                                     ' amount to 2, with no digit grouping. For example, "125.5 G @
                                     ' 2.899 $363.82 " is 24 characters, so only 3 characters of
                                     ' ctype fit in 27.
-                                    Dim xx As String = FormatNumber(invdrow.id_qty, 1, TriState.UseDefault, TriState.UseDefault, TriState.False) & " G @ " & FormatNumber(invdrow.id_upr, 3, TriState.UseDefault, TriState.UseDefault, TriState.False) & " $" & FormatNumber(invdrow.id_amt, 2, TriState.UseDefault, TriState.UseDefault, TriState.False) & " " & [ctype]
-                                    Dim oo As String = xx.PadRight(27, " ").PadRight(27, " ").Substring(0, 27)
-                                    IntM.PrintLine(oo)
+                                    Dim amountLine As String = FormatNumber(invdrow.id_qty, 1, TriState.UseDefault, TriState.UseDefault, TriState.False) & " G @ " & FormatNumber(invdrow.id_upr, 3, TriState.UseDefault, TriState.UseDefault, TriState.False) & " $" & FormatNumber(invdrow.id_amt, 2, TriState.UseDefault, TriState.UseDefault, TriState.False) & " " & [ctype]
+                                    Dim paddedLine As String = amountLine.PadRight(27, " ").PadRight(27, " ").Substring(0, 27)
+                                    IntM.PrintLine(paddedLine)
                                 Else
                                     ' A digit count of -1 uses the regional default number of
                                     ' decimals for the quantity.
