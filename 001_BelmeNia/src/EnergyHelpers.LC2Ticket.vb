@@ -18,14 +18,14 @@ Partial Module EnergyHelpers
         Dim dta As New dataTableAdapters.tank_masterTableAdapter
         Dim invdtlRow As data.invoice_detailRow
         Dim header As data.invoice_headerRow
-        Dim desc, line, datnt, tpe As String
+        Dim desc, line, padding, tpe As String
         Dim invtotal, budgdepost, prepaid As Double
         Dim contract As Boolean
         Dim disc As New DataTable
         Dim discrow As DataRow
         Dim p As Discount
         Dim leng As Integer
-        Dim mval As String
+        Dim company As String
 
         disc.Columns.Add("discount")
         disc.Columns.Add("amount")
@@ -77,12 +77,12 @@ Partial Module EnergyHelpers
             ' block.
             If account <> 0 Then
                 If a.CompanyName <> "" Then
-                    mval = a.CompanyName
-                    leng = mval.Length
+                    company = a.CompanyName
+                    leng = company.Length
                     If leng > 28 Then
                         ' Names longer than 28 characters are cut to 28.
-                        mval = mval.Substring(0, 28)
-                        IntL2.PrintTextLine(meter, mval)
+                        company = company.Substring(0, 28)
+                        IntL2.PrintTextLine(meter, company)
                     Else
                         IntL2.PrintTextLine(meter, a.CompanyName)
                     End If
@@ -123,7 +123,7 @@ Partial Module EnergyHelpers
             ' characters, which right-aligns a value in a 10-wide column. For example, "$1,234.56"
             ' becomes " $1,234.56". Anything longer than 10 characters loses its leftmost
             ' characters.
-            datnt = "                                        "
+            padding = "                                        "
             line = "----------------------------------------"
 
             IntL2.PrintTextLine(meter, "Invoice:     " & CStr(header.ih_invoice))
@@ -180,25 +180,25 @@ Partial Module EnergyHelpers
                                 ' Metered items show one decimal place and a gallons suffix. For
                                 ' example, 150.44 becomes "150.4 G @ ", which exactly fills the
                                 ' 10-character column.
-                                desc = datnt & FormatNumber(invdtlRow.id_qty, 1) & " G @ "
+                                desc = padding & FormatNumber(invdtlRow.id_qty, 1) & " G @ "
                             Else
                                 ' GroupDigits is False, so non-metered quantities print without
                                 ' thousands separators.
-                                desc = datnt & FormatNumber(invdtlRow.id_qty, -1, , , TriState.False)
+                                desc = padding & FormatNumber(invdtlRow.id_qty, -1, , , TriState.False)
                             End If
                         Else
-                            desc = datnt & FormatNumber(invdtlRow.id_qty, -1, , , TriState.False)
+                            desc = padding & FormatNumber(invdtlRow.id_qty, -1, , , TriState.False)
                         End If
 
                         ' Quantity, unit price (4 decimals) and amount each take a 10-character
                         ' column, giving a 30-character row.
                         desc1 &= Mid(desc, Len(desc) - 9)
 
-                        desc = datnt & "$" & FormatNumber(invdtlRow.id_upr, 4)
+                        desc = padding & "$" & FormatNumber(invdtlRow.id_upr, 4)
                         desc1 &= Mid(desc, Len(desc) - 9)
 
 
-                        desc = datnt & "$" & FormatNumber(invdtlRow.id_amt, 2)
+                        desc = padding & "$" & FormatNumber(invdtlRow.id_amt, 2)
                         desc1 &= Mid(desc, Len(desc) - 9)
                         IntL2.PrintTextLine(meter, desc1)
 
@@ -254,13 +254,13 @@ Partial Module EnergyHelpers
             ' PREPAID appears only when positive. DUE and TOTAL always print, even at zero.
             If prepaid > 0 Then
 
-                desc = datnt & "$" & FormatNumber(prepaid, 2)
+                desc = padding & "$" & FormatNumber(prepaid, 2)
                 IntL2.PrintTextLine(meter, "PREPAID:  " & Mid(desc, Len(desc) - 9))
             End If
-            desc = datnt & "$" & FormatNumber(budgdepost, 2)
+            desc = padding & "$" & FormatNumber(budgdepost, 2)
             IntL2.PrintTextLine(meter, "DUE:      " & Mid(desc, Len(desc) - 9))
 
-            desc = datnt & "$" & FormatNumber(invtotal, 2)
+            desc = padding & "$" & FormatNumber(invtotal, 2)
             IntL2.PrintTextLine(meter, "TOTAL:    " & Mid(desc, Len(desc) - 9))
             IntL2.PrintTextLine(meter, "")
 
