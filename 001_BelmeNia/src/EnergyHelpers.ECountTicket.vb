@@ -199,7 +199,7 @@ Partial Module EnergyHelpers
                         desc = Nothing
                         desc = detail.id_desc
 
-                        IntE.AddLine(CStr(desc), 2)
+                        IntE.AddLine(desc, 2)
 
                         ' Numeric Nothing is 0, so only lines with a nonzero quantity and nonzero
                         ' unit price get a quantity line.

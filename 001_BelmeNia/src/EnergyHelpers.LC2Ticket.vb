@@ -140,9 +140,9 @@ Partial Module EnergyHelpers
 
             Select Case invdtlRow.id_trancode
                 ' Transaction codes other than 1, 2 and 4 print no heading line.
-                Case CStr(1) : IntL2.PrintTextLine(meter, "CASH SALE - " & tpe)
-                Case CStr(2) : IntL2.PrintTextLine(meter, "CHARGE - " & tpe)
-                Case CStr(4) : IntL2.PrintTextLine(meter, "LOC TRANSFER - " & tpe)
+                Case "1" : IntL2.PrintTextLine(meter, "CASH SALE - " & tpe)
+                Case "2" : IntL2.PrintTextLine(meter, "CHARGE - " & tpe)
+                Case "4" : IntL2.PrintTextLine(meter, "LOC TRANSFER - " & tpe)
             End Select
             IntL2.PrintTextLine(meter, line)
 
