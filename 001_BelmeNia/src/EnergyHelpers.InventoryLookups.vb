@@ -54,7 +54,7 @@ Partial Module EnergyHelpers
         stock.Fill_Account_Tank(dt, rw.tm_account, rw.tm_tank)
         ' This expects a tank_master2 row for every tank. If the row is missing, the exception
         ' ends the loop, and the text built so far is returned.
-        Dim swk As data.tank_master2Row = DirectCast(dt.Rows(0), data.tank_master2Row)
+        Dim tank2Row As data.tank_master2Row = DirectCast(dt.Rows(0), data.tank_master2Row)
         msg += "Tank:      " & rw.tm_tank & " - " & rw.tm_desc & NEWLINE
         msg += "Serial:    " & rw.tm_serial & NEWLINE
         msg += "Size:      " & rw.tm_size & NEWLINE
@@ -94,10 +94,10 @@ Partial Module EnergyHelpers
           msg += "Last Gas Check: " & NEWLINE
         End If
 
-        If Not swk.Istm_lastLeakTestNull Then
+        If Not tank2Row.Istm_lastLeakTestNull Then
           ' A zero value means no leak test is on record.
-          If swk.tm_lastLeakTest <> 0 Then
-            msg += "Last Leak Test: " & Helpers.DecodeDate(CStr(swk.tm_lastLeakTest)).ToShortDateString & NEWLINE
+          If tank2Row.tm_lastLeakTest <> 0 Then
+            msg += "Last Leak Test: " & Helpers.DecodeDate(CStr(tank2Row.tm_lastLeakTest)).ToShortDateString & NEWLINE
             Else
             msg += "Last Leak Test: " & NEWLINE
           End If
@@ -106,8 +106,8 @@ Partial Module EnergyHelpers
         End If
 
         msg += NEWLINE
-        If swk.tm_discount <> Nothing Then
-          msg += "Discount Code:" & swk.tm_discount
+        If tank2Row.tm_discount <> Nothing Then
+          msg += "Discount Code:" & tank2Row.tm_discount
           msg += NEWLINE
         End If
         If Not rw.Istm_ins1Null AndAlso rw.tm_ins1 <> Nothing Then msg += rw.tm_ins1 & NEWLINE
@@ -119,8 +119,8 @@ Partial Module EnergyHelpers
         If Not rw.Istm_comment2Null AndAlso rw.tm_comment2 <> Nothing Then msg += rw.tm_comment2 & NEWLINE
         If Not rw.Istm_comment3Null AndAlso rw.tm_comment3 <> Nothing Then msg += rw.tm_comment3 & NEWLINE
         If Not rw.Istm_comment4Null AndAlso rw.tm_comment4 <> Nothing Then msg += rw.tm_comment4 & NEWLINE
-        If Not swk.Istm_memo1Null AndAlso swk.tm_memo1 <> Nothing Then msg += swk.tm_memo1 & NEWLINE
-        If Not swk.Istm_memo2Null AndAlso swk.tm_memo2 <> Nothing Then msg += swk.tm_memo2 & NEWLINE
+        If Not tank2Row.Istm_memo1Null AndAlso tank2Row.tm_memo1 <> Nothing Then msg += tank2Row.tm_memo1 & NEWLINE
+        If Not tank2Row.Istm_memo2Null AndAlso tank2Row.tm_memo2 <> Nothing Then msg += tank2Row.tm_memo2 & NEWLINE
         If Not rw.Istm_memo3Null AndAlso rw.tm_memo3 <> Nothing Then msg += rw.tm_memo3 & NEWLINE
         If Not rw.Istm_contractNull AndAlso rw.tm_contract <> Nothing Then msg += "Contract#: " & rw.tm_contract & NEWLINE
         msg += NEWLINE & "-----------------------------------" & NEWLINE & NEWLINE
