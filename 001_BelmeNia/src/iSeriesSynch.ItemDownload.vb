@@ -24,8 +24,8 @@ Partial Public Class iSeriesSynch
         Dim item As Boolean
         Dim dbFLC As New DataTable
         Dim drF As DataRow
-        Dim test As String = Nothing
-        Dim vfds As String = Nothing
+        Dim lastRecord As String = Nothing
+        Dim stage As String = Nothing
         Dim UseFav As Boolean
         Dim logicTable As Boolean = False
         Dim LogicTableName As String
@@ -278,10 +278,10 @@ Partial Public Class iSeriesSynch
                             ' Description is right-trimmed and item code fully trimmed. For
                             ' example, "WIDGET  " and " 123 " give "WIDGET (123)".
                             .im_display = String.Format("{0} ({1})", RTrim(dbreader.Item("IMDESC")), Trim(dbreader.Item("IMPROD")))
-                            ' test and vfds record the last record and stage read, and are shown
+                            ' lastRecord and stage record the last record and stage read, and are shown
                             ' only by the error message box.
-                            test = String.Format("{0} ({1})", Trim(dbreader.Item("IMDESC")), Trim(dbreader.Item("IMPROD")))
-                            vfds = "Item Master"
+                            lastRecord = String.Format("{0} ({1})", Trim(dbreader.Item("IMDESC")), Trim(dbreader.Item("IMPROD")))
+                            stage = "Item Master"
                             .im_discount = dbreader.Item("IMDSCD")
                             .im_epa = dbreader.Item("IMASUB")
 
@@ -434,8 +434,8 @@ Partial Public Class iSeriesSynch
 
                 'Loop through the retrieved records
                 Do While dbreader.Read
-                    ' vfds names the stage for the error message if reading FLC codes fails.
-                    vfds = "FLC"
+                    ' stage names the stage for the error message if reading FLC codes fails.
+                    stage = "FLC"
 
                     'Create the row
                     drF = dbFLC.NewRow
@@ -500,7 +500,7 @@ Partial Public Class iSeriesSynch
                     'Loop through the retrieved records
                     Do While dbreader.Read
                         'Show which table we are using
-                        vfds = "Item Balance"
+                        stage = "Item Balance"
 
                         If useChemWare Then
                             ' ICCOST wins when present. Otherwise the transfer cost falls back to
@@ -600,7 +600,7 @@ Partial Public Class iSeriesSynch
             Helpers.ShowEx(ex, False, Nothing)
 
             ' Shows the last item description and stage reached, to locate the failing record.
-            MessageBox.Show(test & vbNewLine & vfds)
+            MessageBox.Show(lastRecord & vbNewLine & stage)
 
         Finally
 
