@@ -89,7 +89,7 @@ Partial Module Helpers
                         newtaxln = tax.NewRow
                         newtaxln("item") = taxdr.tc_item
                         ' desc is left unset when the item has no description.
-                        If Not IsDBNull(ItemDescription(taxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(taxdr.tc_item, 0)
+                        If Not IsDBNull(ItemDescription(taxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(taxdr.tc_item, ItemDescriptionType.InternalOnly)
                         ' In this branch upr is the per-unit rate for Q and rate/100 otherwise,
                         ' for example rate 6 gives 0.06, matching the component rows below.
                         newtaxln("upr") = If(taxdr.tc_type = "Q", taxdr.tc_rate, taxdr.tc_rate / 100)
@@ -156,7 +156,7 @@ Partial Module Helpers
                             ' here keep their defaults.
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -215,7 +215,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -267,7 +267,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -319,7 +319,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -371,7 +371,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -423,7 +423,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -475,7 +475,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -527,7 +527,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -579,7 +579,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
@@ -631,7 +631,7 @@ Partial Module Helpers
                         If taxfound = False Then
                             newtaxln = tax.NewRow
                             newtaxln("item") = svntxdr.tc_item
-                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, 0)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, 0)
+                            If Not IsDBNull(ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)) Then newtaxln("desc") = ItemDescription(svntxdr.tc_item, ItemDescriptionType.InternalOnly)
                             Select Case svntxdr.tc_type
                                 Case "Q"
                                     newtaxln("type") = "Q"
