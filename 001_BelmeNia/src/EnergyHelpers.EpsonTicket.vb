@@ -18,7 +18,6 @@ Partial Module EnergyHelpers
         Dim mA As New dataTableAdapters.invoice_detailTableAdapter
         Dim mB As New dataTableAdapters.invoice_detail2TableAdapter
         Dim mHA As New dataTableAdapters.invoice_headerTableAdapter
-        Dim mTA As New dataTableAdapters.tank_masterTableAdapter
         Dim mSplitA As New dataTableAdapters.invoice_splitsTableAdapter
         Dim discount As Double
         Dim prepay As Double

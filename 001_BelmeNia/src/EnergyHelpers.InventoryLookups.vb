@@ -41,9 +41,7 @@ Partial Module EnergyHelpers
     Dim stock As New tank_master2TableAdapter
     Dim dt As New data.tank_master2DataTable
     Dim rm As New route_masterTableAdapter
-    Dim rmv As New data.route_masterDataTable
     Dim dm As New driver_masterTableAdapter
-    Dim dmv As New data.driver_masterDataTable
 
     '   'get routing, driver, and tank data from master file
     Try

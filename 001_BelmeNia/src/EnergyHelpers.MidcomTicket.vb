@@ -207,7 +207,6 @@ Partial Module EnergyHelpers
             End If
 
             If My.Settings.MidcomPrintLineItems Then
-                Dim bl As String = "                                        "
                 IntM.PrintLine("INVOICE: " & invhrow.ih_invoice)
                 Sleep(2000)
                 For Each invdrow In invd.Rows

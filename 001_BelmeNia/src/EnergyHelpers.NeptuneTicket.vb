@@ -12,9 +12,6 @@ Partial Module EnergyHelpers
         Dim Regular As Double
         Dim Prepaid As Double
         Dim Total As Double
-        Dim leftPct As String
-        Dim rightPct As String
-        Dim column2 As String
         Dim Space35 As String
         Dim header As String
         Dim hline45 As String
@@ -27,7 +24,6 @@ Partial Module EnergyHelpers
         Dim htable As New data.invoice_headerDataTable
         Dim idta As New dataTableAdapters.invoice_detailTableAdapter
         Dim hdta As New dataTableAdapters.invoice_headerTableAdapter
-        Dim tanktable As New dataTableAdapters.tank_masterTableAdapter
         Dim pricingApplied As Boolean
         ' All three columns are added untyped, so they hold strings, and the print loop converts
         ' amount and date back with CDbl and CDate.

@@ -7,8 +7,6 @@ Partial Module EnergyHelpers
     ''' </summary>
     Sub PrintTVIER(idate As Date, truck As String, isEOD As Boolean)
 
-        Dim pitb As AccountInfo
-        Dim hdr As CompanyHeader
         Dim doc As Document
 
         Dim pr As New Printer
@@ -21,9 +19,6 @@ Partial Module EnergyHelpers
         Dim VIAWR As data.VehicleInspectionAnswersRow
 
 
-        Dim DidFill As Boolean = False
-
-        Dim DidPrint As Boolean = False
 
 
         ' The shared alignment objects are set here, before any text is added, because every

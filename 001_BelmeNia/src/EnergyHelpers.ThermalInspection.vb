@@ -10,8 +10,6 @@ Partial Module EnergyHelpers
     ''' thermal printer.
     ''' </summary>
     Public Sub PrintTVIR(idate As Date, truck As String, isEOD As Boolean)
-        Dim acctInfo As AccountInfo
-        Dim coHeader As CompanyHeader
         Dim mypage As New Printer()
         Dim tvir As New data.truck_inspectionDataTable
         Dim tvirtable As New BelmeNia.dataTableAdapters.truck_inspectionTableAdapter
@@ -30,7 +28,6 @@ Partial Module EnergyHelpers
             ' Throws when no inspection exists for this date and truck. When several exist, only
             ' the first filled row is printed.
             Dim truck_inspectionRow As data.truck_inspectionRow = tvir.Rows(0)
-            Dim repLog As New Document()
             Dim y As Integer = 0
 
             y = y + 10

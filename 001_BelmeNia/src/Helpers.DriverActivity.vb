@@ -13,8 +13,6 @@ Module Helpers
     Private Sub PrintDriverActivity()
         Dim dddta As New dataTableAdapters.invoice_detailTableAdapter
         Dim ddt As New data.invoice_detailDataTable
-        Dim adddta As New dataTableAdapters.account_masterTableAdapter
-        Dim dtadb As New dataTableAdapters.tank_masterTableAdapter
         Dim dr As DataRow
         Dim totqty, tottot As Double
         Dim fqty, ftot As Double

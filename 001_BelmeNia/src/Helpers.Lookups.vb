@@ -282,7 +282,6 @@ Partial Module Helpers
             Dim ta As New dataTableAdapters.plevel_itemTableAdapter
             Dim dtP As New data.plevel_itemDataTable
             Dim tt As New dataTableAdapters.item_balanceTableAdapter
-            Dim tp As New dataTableAdapters.plevel_masterTableAdapter
             Dim loc As Long = My.Settings.LocInv
             Dim range As String = My.Settings.LocInvRange
             Dim dr As System.Data.DataRow
@@ -293,7 +292,6 @@ Partial Module Helpers
             dt.Clear()
 
             If My.Settings.ShowPriceLevelsForSalesLoc Then
-                Dim dtPP As New data.plevel_itemDataTable
                 ta.PriceLevels_ItemAndLocTable(dtP, item, loc)
                 dt = dtP
             Else
@@ -368,10 +366,8 @@ Partial Module Helpers
             Dim tTank As New dataTableAdapters.tank_masterTableAdapter
             Dim tLCInv As New dataTableAdapters.plevel_itemTableAdapter
             Dim tPL As New dataTableAdapters.plevel_masterTableAdapter
-            Dim dtLCInv As New data.plevel_itemDataTable
             Dim dtPL As New data.plevel_masterDataTable
             Dim drPL As data.plevel_masterRow
-            Dim drLCInv As data.plevel_itemRow
             Dim lc As Long
             Dim bp As Double
 

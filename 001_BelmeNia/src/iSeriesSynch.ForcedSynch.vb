@@ -54,7 +54,6 @@ Partial Public Class iSeriesSynch
                         ' Only an OK answer opens the map file, through the program Windows
                         ' associates with it.
                         If .ShowDialog() = DialogResult.OK Then
-                            Dim startInfo As New Process
                             System.Diagnostics.Process.Start(My.Settings.MapLink)
                         End If
                     End With
