@@ -14,8 +14,6 @@ Partial Module EnergyHelpers
     Dim srows As data.tank_masterDataTable = New data.tank_masterDataTable
     Dim srowTa As New BelmeNia.dataTableAdapters.tank_masterTableAdapter
     Dim srow As data.tank_masterRow
-    Dim tanks As String
-    Dim items As String
     Dim dsc As Discount
     Dim ct As String
     Dim dt As New DataTable
@@ -154,8 +152,6 @@ Partial Module EnergyHelpers
           If row.id_ctype <> Nothing Then ct = row.id_ctype
           ' Rows with sequence 900 or higher are not printed and add no discount or tank lines.
           If row.id_seq < 900 Then
-            items = Nothing
-            tanks = Nothing
             IntE.AddLineNoDelivery(row.id_desc, 2)
             Threading.Thread.Sleep(Slp)
             ' The amount printed is id_amt as stored, not quantity times price. For a metered item

@@ -194,8 +194,6 @@ Partial Module EnergyHelpers
                     ' Detail rows with a sequence of 900 or more are left out of the line items.
                     If detail.id_seq < 900 Then
 
-                        Dim amountstring As String
-                        amountstring = Nothing
                         desc = Nothing
                         desc = detail.id_desc
 

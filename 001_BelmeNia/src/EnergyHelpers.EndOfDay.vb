@@ -178,7 +178,6 @@ Partial Module EnergyHelpers
     End Sub
 
     Sub PrintTEOD(eoddate As Date, iseod As Boolean)
-        Dim header As CompanyHeader
         Dim taItems As dataTableAdapters.item_masterTableAdapter = New dataTableAdapters.item_masterTableAdapter
         Dim taInventBalance As dataTableAdapters.inventory_balanceTableAdapter = New dataTableAdapters.inventory_balanceTableAdapter
         Dim itemsDt As data.item_masterDataTable = New data.item_masterDataTable

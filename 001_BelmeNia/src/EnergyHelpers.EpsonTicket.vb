@@ -28,7 +28,6 @@ Partial Module EnergyHelpers
         Dim hr As data.invoice_headerRow
         Dim sr As data.invoice_splitsRow
         Dim truck As Boolean
-        Dim HazardousItems As Boolean
         Dim Rs232 As New Rs232
         Dim discountTable As DataTable = New DataTable
         discountTable.Columns.Add("discount")
@@ -247,7 +246,6 @@ Partial Module EnergyHelpers
                                 Rs232.Write(dr.id_desc & vbCrLf)
                             Else
                                 Rs232.Write(dr.id_desc & "*" & vbCrLf)
-                                HazardousItems = True
                             End If
 
                             ' A row whose quantity, price and amount are all zero prints only its

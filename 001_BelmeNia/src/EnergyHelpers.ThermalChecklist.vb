@@ -7,8 +7,6 @@ Partial Module EnergyHelpers
     ''' </summary>
     Sub PrintTVIER(idate As Date, truck As String, isEOD As Boolean)
 
-        Dim doc As Document
-
         Dim pr As New Printer
         Dim VITb As New data.VehicleInspectionQuestionsDataTable
         Dim VITa As New VehicleInspectionQuestionsTableAdapter
@@ -48,8 +46,6 @@ Partial Module EnergyHelpers
             ' row exists it returns Nothing, the first use of VIAWR throws, and the Catch ends the
             ' method with nothing printed.
             VIAWR = VIAWTb.Rows.Find(New Object() {idate, truck})
-
-            doc = New Document
 
             yLavel += 10
 

@@ -20,7 +20,6 @@ Partial Module EnergyHelpers
         jC.Alignment = StringAlignment.Center
         jR.Alignment = StringAlignment.Far
 
-        Dim tg As Document
         Dim invR As data.invoice_detailRow
         Dim ihR As data.invoice_headerRow
         Dim isR As data.invoice_splitsRow
@@ -73,8 +72,6 @@ Partial Module EnergyHelpers
                 Case "B"
                     ivType = "BUDGET"
             End Select
-
-            tg = New Document
 
             Dim printY As Integer = 0
 
@@ -664,7 +661,6 @@ Partial Module EnergyHelpers
             ShowEx(ex)
 
         Finally
-            tg = Nothing
             invR = Nothing
             ihR = Nothing
             invoice_detail.Dispose()
