@@ -21,7 +21,6 @@ Partial Public Class iSeriesSynch
         ''Locals
         Dim NewRec As Boolean
         Dim RowCount As Integer
-        Dim i_Counter As Integer
         ' This is added only when skipTransferAccounts is on. It drops accounts whose CSEYN2 is
         ' 'Y', the same column that later feeds am_transferAcct.
         Dim SkipHiddenDefault As String = " AND CSEYN2 <> 'Y'"
@@ -38,7 +37,6 @@ Partial Public Class iSeriesSynch
             ''Block of Code added on 17 Jan 2019 to get ACH Customers
             LabelStatusData.Text = "Connecting..."
             RowCount = 0
-            i_Counter = 0
             myConnection.ConnectionString = conn
             myConnection.Open()
             DataCommand.Connection = myConnection
@@ -144,7 +142,6 @@ Partial Public Class iSeriesSynch
                 ' With RowCount 50, Maximum is 49. The guard in the loop stops the bar at Maximum
                 ' if more rows arrive than were counted.
                 ProgressData.Maximum = RowCount - 1
-                i_Counter = 1
 
                 While DataReader.Read
                     NewRec = False
@@ -430,7 +427,6 @@ Partial Public Class iSeriesSynch
 
             ''Locals ''
             Dim RowCount As Integer = 0
-            Dim i_Counter As Integer = 0
 
             myConnection.ConnectionString = conn
             myConnection.Open()
@@ -456,7 +452,6 @@ Partial Public Class iSeriesSynch
 
             If (DataReader.HasRows) Then
                 ProgressData.Maximum = RowCount - 1
-                i_Counter = 1
 
                 While DataReader.Read
 

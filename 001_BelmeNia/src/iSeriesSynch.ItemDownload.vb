@@ -20,7 +20,6 @@ Partial Public Class iSeriesSynch
         Dim dbreader As OleDb.OleDbDataReader
         Dim dbcom As String
         Dim start As Integer
-        Dim daystart As Integer
         Dim item As Boolean
         Dim dbFLC As New DataTable
         Dim drF As DataRow
@@ -55,7 +54,6 @@ Partial Public Class iSeriesSynch
             ' start holds the host record count, used for the status text and the progress
             ' maximum.
             start = 0
-            daystart = 0
 
 
             'Start the dataset
@@ -250,7 +248,6 @@ Partial Public Class iSeriesSynch
 
                     'Set the progress bar maximum value
                     ProgressData.Maximum = start - 1
-                    daystart = 1
 
                     'Loop through the retrieved records
                     Do While dbreader.Read
@@ -495,7 +492,6 @@ Partial Public Class iSeriesSynch
 
                     'Set the progress bar maximum value
                     ProgressData.Maximum = start - 1
-                    daystart = 1
 
                     'Loop through the retrieved records
                     Do While dbreader.Read
@@ -657,13 +653,11 @@ Partial Public Class iSeriesSynch
         Dim dbreader As OleDb.OleDbDataReader
         Dim dbcom As String
         Dim start As Integer
-        Dim daystart As Integer
 
         Try
             'Reset the label and start the process
             LabelStatusData.Text = "Connecting..."
             start = 0
-            daystart = 0
 
             'Start the dataset
             'Open the connection
@@ -707,7 +701,6 @@ Partial Public Class iSeriesSynch
 
                 'Set the progress bar maximum value
                 ProgressData.Maximum = start - 1
-                daystart = 1
 
                 'Create List that holds location(s) for this import.
                 Dim locSplit As String = My.Settings.LocInv & "," & My.Settings.LocInv

@@ -29,7 +29,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -71,7 +70,6 @@ Partial Public Class iSeriesSynch
                 ' separate query, so a count of 0 here would set Maximum to -1, which ProgressBar
                 ' rejects.
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -187,7 +185,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -211,7 +208,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -280,7 +276,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -306,7 +301,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -382,7 +376,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -459,7 +452,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -482,7 +474,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -565,7 +556,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -590,7 +580,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -652,7 +641,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -675,7 +663,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 
@@ -747,7 +734,6 @@ Partial Public Class iSeriesSynch
             'setup all the underlying db stuff
             LabelStatusData.Text = "Connecting..."
             Dim theCount As Integer = 0
-            Dim current_record As Integer = 0
             Dim sql As String
 
             dlgConn.ConnectionString = conn
@@ -771,7 +757,6 @@ Partial Public Class iSeriesSynch
             If reader.HasRows Then
 
                 ProgressData.Maximum = theCount - 1
-                current_record = 1
 
                 Do While reader.Read
 

@@ -25,7 +25,6 @@ Partial Public Class iSeriesSynch
         Dim newrow As Boolean
         Dim MergedTickets As Boolean
         Dim Rows As Integer
-        Dim cr As Integer
 
         Try
             ComboiSeries.Enabled = False
@@ -33,7 +32,6 @@ Partial Public Class iSeriesSynch
             ButtonDownloadDeliveries.Enabled = False
             LabelDeliveries.Text = "Connecting..."
             Rows = 0
-            cr = 0
 
 
             oc.ConnectionString = conn
