@@ -111,11 +111,11 @@ RePrint:
                     a = New AccountInfo(account)
 
                     If a.CompanyName <> "" Then
-                        Dim nn = a.CompanyName
+                        Dim company = a.CompanyName
                         ' Names over 28 characters are cut to their first 28.
-                        If nn.Length > 28 Then
-                            nn = nn.Substring(0, 28)
-                            IntL.PrintLine(meter, nn)
+                        If company.Length > 28 Then
+                            company = company.Substring(0, 28)
+                            IntL.PrintLine(meter, company)
                         Else
                             IntL.PrintLine(meter, a.CompanyName)
                         End If
