@@ -249,7 +249,7 @@ Partial Module EnergyHelpers
                                     ' 2.899 $363.82 " is 24 characters, so only 3 characters of
                                     ' ctype fit in 27.
                                     Dim amountLine As String = FormatNumber(invdrow.id_qty, 1, TriState.UseDefault, TriState.UseDefault, TriState.False) & " G @ " & FormatNumber(invdrow.id_upr, 3, TriState.UseDefault, TriState.UseDefault, TriState.False) & " $" & FormatNumber(invdrow.id_amt, 2, TriState.UseDefault, TriState.UseDefault, TriState.False) & " " & [ctype]
-                                    Dim paddedLine As String = amountLine.PadRight(27, " ").PadRight(27, " ").Substring(0, 27)
+                                    Dim paddedLine As String = amountLine.PadRight(27, " ").Substring(0, 27)
                                     IntM.PrintLine(paddedLine)
                                 Else
                                     ' A digit count of -1 uses the regional default number of
