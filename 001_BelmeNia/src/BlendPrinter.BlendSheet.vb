@@ -321,7 +321,7 @@ Partial Public Class BlendPrinter
                 doc.Add(FormatNumber(row.bm_weight, 2), fCN10, Brushes.Black, 250, fCN10.GetHeight, jR, False)
                 doc.Add("Total TON", fCN10, Brushes.Black, 300, fCN10.GetHeight, jL, False)
                 ' 2000 pounds per ton, e.g. 18,500 lbs prints 9.25.
-                doc.Add(FormatNumber(CDbl(row.bm_qty / 2000), 2), fCN10, Brushes.Black, 525, fCN10.GetHeight, jR, True)
+                doc.Add(FormatNumber(row.bm_qty / 2000, 2), fCN10, Brushes.Black, 525, fCN10.GetHeight, jR, True)
                 doc.Add("LBS/Acre", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
                 doc.Add(FormatNumber(row.bm_qty / row.bm_acres, 2), fCN10, Brushes.Black, 250, fCN10.GetHeight, jR, False)
                 doc.Add("Total LBS", fCN10, Brushes.Black, 300, fCN10.GetHeight, jL, False)
@@ -650,7 +650,7 @@ Partial Public Class BlendPrinter
                 Else
 
                     doc.Add("TON/Batch", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
-                    doc.Add(FormatNumber(CDbl(lbs / 2000), 2), fCN10, Brushes.Black, 250, fCN10.GetHeight, jR, False)
+                    doc.Add(FormatNumber(lbs / 2000, 2), fCN10, Brushes.Black, 250, fCN10.GetHeight, jR, False)
                     doc.Add("# of Full Batches", fCN10, Brushes.Black, 600, fCN10.GetHeight, jL, False)
                     doc.Add(batches, fCN10, Brushes.Black, 775, fCN10.GetHeight, jR, True)
                     doc.Add("LBS/Batch", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
@@ -806,7 +806,7 @@ Partial Public Class BlendPrinter
 
                         doc.Add("TON/Batch", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)
                         ' Same remainder in tons: 1,000 / 2000 = 0.50.
-                        doc.Add(FormatNumber(CDbl((row.bm_qty - (lbs * batches)) / 2000), 2), fCN10, Brushes.Black, 250, fCN10.GetHeight, jR, False)
+                        doc.Add(FormatNumber((row.bm_qty - (lbs * batches)) / 2000, 2), fCN10, Brushes.Black, 250, fCN10.GetHeight, jR, False)
                         doc.Add("Number of Batches", fCN10, Brushes.Black, 600, fCN10.GetHeight, jL, False)
                         doc.Add("1", fCN10, Brushes.Black, 775, fCN10.GetHeight, jR, True)
                         doc.Add("LBS/Batch", fCN10, Brushes.Black, 25, fCN10.GetHeight, jL, False)

@@ -107,7 +107,7 @@ Partial Public Class FertilizerBlending
                                 TextBatches.Text = batches
 
                                 'calculate factor
-                                c = CDbl(batchsize) / CDbl(LabelTP.Text)
+                                c = batchsize / CDbl(LabelTP.Text)
 
                             Next
 
@@ -205,7 +205,7 @@ Partial Public Class FertilizerBlending
                                 TextBatches.Text = batches
 
                                 'calculate factor
-                                c = CDbl(batchsize) / CDbl(LabelTG.Text)
+                                c = batchsize / CDbl(LabelTG.Text)
 
                             Next
 

@@ -244,7 +244,7 @@ Partial Public Class FertilizerBlending
                         If str(i) = typ Then
                             For Each rowsrc1 In Data.formula_detail.Rows
                                 If rowsrc1.fd_ftype = typ Then
-                                    itmcost = CostPerUnit(CType(rowsrc1.fd_item, String), typ)
+                                    itmcost = CostPerUnit(rowsrc1.fd_item, typ)
                                     ' The strict less-than keeps the first row at the lowest cost
                                     ' when several items tie.
                                     If itmcost < lowcost Then

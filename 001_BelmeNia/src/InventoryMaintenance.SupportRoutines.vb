@@ -257,7 +257,7 @@ Partial Public Class InventoryMaintenance
                         ' quantity: start 20, end 65, truck capacity 5000 gives (65 - 20) / 100 *
                         ' 5000 = 2250. The two text values are converted to numbers before
                         ' subtracting.
-                        .ir_qty = CDbl(TextQtyIR2.Text - TextQtyIR1.Text) / 100 * CDbl(My.Settings.EnergyTruckCapacity)
+                        .ir_qty = CDbl(TextQtyIR2.Text - TextQtyIR1.Text) / 100 * My.Settings.EnergyTruckCapacity
                     End If
                 End If
                 ' The row balance is recent balance plus received, minus unloaded and deliveries,
