@@ -72,11 +72,11 @@ Partial Public Class BlendPrinter
 
             If My.Settings.AgronomyPrintSWOBarcodes = True Then
                 'Print Barcoides
-                Dim hnc As New WorkOrderBarcode
+                Dim barcode As New WorkOrderBarcode
                 ' The barcode image is built from account, bid and order date and passed on by
-                ' file name. hnc is disposed before AddImage, which receives only the file name.
-                Dim filename As String = hnc.CreateBarcodes(blend_row.bm_account, blend_row.bm_bid, blend_row.bm_orderdate)
-                hnc.Dispose()
+                ' file name. barcode is disposed before AddImage, which receives only the file name.
+                Dim filename As String = barcode.CreateBarcodes(blend_row.bm_account, blend_row.bm_bid, blend_row.bm_orderdate)
+                barcode.Dispose()
                 d.AddImage(filename, 175, 1000, 400, 100)
             End If
 
