@@ -75,7 +75,7 @@ Partial Public Class BlendingDispatch
             GetMiscData()
 
             ' The farm list is filled before the filters are set, so it is ready before blends
-            ' load at 171.
+            ' load below.
             Me.Farm_masterTableAdapter.Fill(Me.data.farm_master)
             ' Index 0 needs at least one item in each combo, and the chooser case needs at least
             ' three status items. With fewer items, the index assignment throws and Load stops
