@@ -23,7 +23,7 @@ Partial Public Class BlendPrinter
         Dim dt_mast As New data.blend_masterDataTable
         Dim dt_farms As New data.farm_masterDataTable
         Dim dt_field As New data.field_masterDataTable
-        Dim dt_items As New data.final_factorDataTable
+        Dim dt_factor As New data.final_factorDataTable
         Dim dt_source As New data.item_sourceDataTable
         Dim dt_deriv As New data.formula_derivedDataTable
         Dim ta_tank As New BelmeNia.dataTableAdapters.blend_detailTableAdapter
@@ -33,7 +33,7 @@ Partial Public Class BlendPrinter
         Dim ta_source As New BelmeNia.dataTableAdapters.item_sourceTableAdapter
         Dim ta_items As New BelmeNia.dataTableAdapters.item_masterTableAdapter
         Dim ta_split As New BelmeNia.dataTableAdapters.splits_masterTableAdapter
-        Dim ta_dtu As New dataTableAdapters.final_factorTableAdapter
+        Dim ta_factor As New dataTableAdapters.final_factorTableAdapter
         Dim ta_deriv As New dataTableAdapters.formula_derivedTableAdapter
         Dim ta_image As New BelmeNia.dataTableAdapters.field_imagesTableAdapter
 
@@ -52,7 +52,7 @@ Partial Public Class BlendPrinter
         Dim dr_m As data.blend_masterRow
         Dim dr_f As data.farm_masterRow
         Dim dr_d As data.field_masterRow
-        Dim dr_dtu As data.final_factorRow
+        Dim dr_factor As data.final_factorRow
         Dim dr_derived As data.formula_derivedRow
         'OTHER STUFF
         Dim rpt As Document
@@ -253,7 +253,7 @@ Partial Public Class BlendPrinter
                 If My.Settings.BlendRanco Then
                     ' final_factor is loaded only for the Ranco layout, which is the only one that
                     ' reads it.
-                    ta_dtu.Fill(dt_items)
+                    ta_factor.Fill(dt_factor)
                     ' Only fertilizer-group rows with a nonzero quantity and a row in final_factor
                     ' count toward the peak. If none qualify, perrpm stays 0 and pergallons is not
                     ' set.
@@ -261,9 +261,9 @@ Partial Public Class BlendPrinter
                         If dr_s.bd_qty <> 0 Then
                             If dr_s.bd_code = "F" Or dr_s.bd_code = "A" Or dr_s.bd_code = "R" Then
 
-                                dr_dtu = dt_items.Rows.Find(New Object() {dr_s.bd_item})
-                                If dr_dtu IsNot Nothing Then
-                                    rlrate = dr_s.bd_qty * dr_dtu.ff_factor
+                                dr_factor = dt_factor.Rows.Find(New Object() {dr_s.bd_item})
+                                If dr_factor IsNot Nothing Then
+                                    rlrate = dr_s.bd_qty * dr_factor.ff_factor
                                     If rlrate > rpmstotal Then
                                         rpmstotal = rlrate
                                     End If
@@ -403,9 +403,9 @@ Partial Public Class BlendPrinter
                                         unitamt = ta_source.WeightPerGallon(dr_s.bd_item).Value
                                     End If
 
-                                    dr_dtu = dt_items.Rows.Find(New Object() {dr_s.bd_item})
-                                    If dr_dtu IsNot Nothing Then
-                                        rlrate = dr_dtu.ff_factor
+                                    dr_factor = dt_factor.Rows.Find(New Object() {dr_s.bd_item})
+                                    If dr_factor IsNot Nothing Then
+                                        rlrate = dr_factor.ff_factor
                                     Else
                                         rlrate = 0
                                     End If
@@ -755,7 +755,7 @@ Partial Public Class BlendPrinter
             dt_mast.Dispose()
             dt_farms.Dispose()
             dt_field.Dispose()
-            dt_items.Dispose()
+            dt_factor.Dispose()
             dt_deriv.Dispose()
 
             ta_tank.Dispose()
@@ -765,7 +765,7 @@ Partial Public Class BlendPrinter
             ta_source.Dispose()
             ta_items.Dispose()
             ta_split.Dispose()
-            ta_dtu.Dispose()
+            ta_factor.Dispose()
             ta_deriv.Dispose()
 
             rpt = Nothing
