@@ -45,9 +45,7 @@ Partial Public Class FuelDispatch
             Dim latValue As String
             Dim lng As String
             Dim cslsnm As String
-            Dim itm As String
             Dim Counter1 As Integer
-            Dim x As Integer
             Dim cst As String
             cst = Nothing
 
