@@ -18,8 +18,8 @@ Partial Public Class FuelDispatch
             MapArray.Columns.Add("LAT")
             MapArray.Columns.Add("LONG")
 
-            Dim c As String
-            c = DataGridLPCalls.SelectedRows(0).Cells("DRVR").Value
+            Dim driver As String
+            driver = DataGridLPCalls.SelectedRows(0).Cells("DRVR").Value
 
             Dim sp As New StartingPoint
             With sp
@@ -27,7 +27,7 @@ Partial Public Class FuelDispatch
                 ' Cancelling either one aborts the whole map. A point is kept only when both
                 ' coordinates are non-zero, and it is stored with CNO 0.
                 For i = 0 To 1
-                    .driver = c
+                    .driver = driver
                     .DriverInfo = i
                     .ShowDialog()
                     If .DialogResult = DialogResult.OK Then
@@ -45,15 +45,15 @@ Partial Public Class FuelDispatch
             Dim latValue As String
             Dim lng As String
             Dim cslsnm As String
-            Dim Counter1 As Integer
+            Dim scheduleDate As Integer
             Dim cst As String
             cst = Nothing
 
             For Each row As DataGridViewRow In DataGridLPCalls.SelectedRows
 
-                ' Counter1 is overwritten on every row, so the query below matches only the
+                ' scheduleDate is overwritten on every row, so the query below matches only the
                 ' schedule date of the last selected row.
-                Counter1 = xDate(row.Cells("SDATE").Value)
+                scheduleDate = xDate(row.Cells("SDATE").Value)
 
                 ' This builds a numeric list for the IN clause; for example, 101, 205 and 330
                 ' become "101,205,330".
@@ -69,7 +69,7 @@ Partial Public Class FuelDispatch
             Dim Commandstring As String
             ' Calls with a zero latitude or longitude are excluded, so the map can hold fewer
             ' stops than were selected.
-            Commandstring = String.Format("Select cslsnm,cslknm,lpcno,lpsseq,lplat,lplong from u4cstmr, u7lpcalls where cscno = lpcno and lpcno in({0}) and lplat <> 0 and lplong <> 0 and lpsdate = {1}", cst, Counter1)
+            Commandstring = String.Format("Select cslsnm,cslknm,lpcno,lpsseq,lplat,lplong from u4cstmr, u7lpcalls where cscno = lpcno and lpcno in({0}) and lplat <> 0 and lplong <> 0 and lpsdate = {1}", cst, scheduleDate)
             Dim cmd As New OleDbCommand(Commandstring, conn.Connection)
 
             If Not conn.IsOpen Then
@@ -104,11 +104,11 @@ Partial Public Class FuelDispatch
             da.Close()
             End Try
 
-            Dim iret As String = OfficeHelpers.CreateDriverMap(c, MapArray)
+            Dim mapLink As String = OfficeHelpers.CreateDriverMap(driver, MapArray)
 
             ' The string "FALSE" marks failure; any other value is the map's address, shown in Map.
-            If Not iret = "FALSE" Then
-                My.MySettings.Default.MapLink = iret
+            If Not mapLink = "FALSE" Then
+                My.MySettings.Default.MapLink = mapLink
                 With New Map
                     .MdiParent = Me.MdiParent
                     .Show()
