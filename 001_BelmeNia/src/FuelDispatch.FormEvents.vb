@@ -126,18 +126,18 @@ Partial Public Class FuelDispatch
     Private Sub FuelDispatch_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             SendCalls()
-            Dim DeptOrder As String
+            Dim columnWidths As String
             For iter As Integer = 0 To DataGridLPCalls.Columns.Count - 1
                 ' Widths are saved as "name:width" pairs, for example "CNO:80,SEQ:40", with no
                 ' comma before the first pair.
-                If Not DeptOrder = Nothing Then
-                    DeptOrder &= String.Format(",{0}:{1}", DataGridLPCalls.Columns(iter).Name, DataGridLPCalls.Columns(iter).Width)
+                If Not columnWidths = Nothing Then
+                    columnWidths &= String.Format(",{0}:{1}", DataGridLPCalls.Columns(iter).Name, DataGridLPCalls.Columns(iter).Width)
                 Else
-                    DeptOrder &= String.Format("{0}:{1}", DataGridLPCalls.Columns(iter).Name, DataGridLPCalls.Columns(iter).Width)
+                    columnWidths &= String.Format("{0}:{1}", DataGridLPCalls.Columns(iter).Name, DataGridLPCalls.Columns(iter).Width)
                 End If
             Next
 
-            My.MySettings.Default.DispatchColumnWidths = DeptOrder
+            My.MySettings.Default.DispatchColumnWidths = columnWidths
 
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
