@@ -368,22 +368,17 @@ Partial Public Class FuelDispatch
     End Sub
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridLPCalls.CellEndEdit
-        Dim DataGrid As DataGridView
         Dim row As DataRow
         Try
-            DataGrid = DataGridLPCalls
-
             ' The key values must be in the table's primary-key order. Find returns Nothing when
             ' nothing matches, and the next line then throws into the Catch.
-            row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {DataGrid.Item("CNO", e.RowIndex).Value,
-                                                                     DataGrid.Item("SEQ", e.RowIndex).Value,
-                                                                     DataGrid.Item("DATEPK", e.RowIndex).Value})
+            row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {DataGridLPCalls.Item("CNO", e.RowIndex).Value,
+                                                                     DataGridLPCalls.Item("SEQ", e.RowIndex).Value,
+                                                                     DataGridLPCalls.Item("DATEPK", e.RowIndex).Value})
             ' Every change path sets MODIFIED before the send or sync call that follows.
             row.Item("MODIFIED") = True
 
             SyncFuelCalls()
-
-            DataGrid = Nothing
 
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
