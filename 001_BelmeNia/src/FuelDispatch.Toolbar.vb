@@ -449,8 +449,6 @@ Partial Public Class FuelDispatch
 
     Private Sub DataGridLPCalls_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles DataGridLPCalls.DataBindingComplete
         Dim row As DataRow
-        Dim account As data.account_detailRow
-        Dim uid As Integer
         Try
             For Each dgr As DataGridViewRow In DataGridLPCalls.Rows
                 ' Find returns Nothing for a status code missing from dtSM. The next line then
