@@ -504,14 +504,14 @@ Partial Public Class FuelDispatch
     End Sub
 
     Private Sub AddDriver(ByVal driver As String)
-        Dim convert As System.Windows.Forms.DataGridViewRow
+        Dim gridRow As System.Windows.Forms.DataGridViewRow
         Dim RowUpdate As DataRow
 
         Try
-            For Each convert In DataGridLPCalls.SelectedRows
-                RowUpdate = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {convert.Cells("CNO").Value,
-                                                                                convert.Cells("SEQ").Value,
-                                                                                convert.Cells("DATEPK").Value})
+            For Each gridRow In DataGridLPCalls.SelectedRows
+                RowUpdate = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {gridRow.Cells("CNO").Value,
+                                                                                gridRow.Cells("SEQ").Value,
+                                                                                gridRow.Cells("DATEPK").Value})
                 ' Only rows with STATUS 7 or lower get the new driver. MODIFIED is still set on
                 ' every selected row, including skipped ones.
                 If RowUpdate.Item("STATUS") <= 7 Then
@@ -519,7 +519,7 @@ Partial Public Class FuelDispatch
                 End If
                 RowUpdate.Item("MODIFIED") = True
 
-            Next convert
+            Next gridRow
 
             SendCalls()
 
@@ -530,7 +530,7 @@ Partial Public Class FuelDispatch
     End Sub
 
     Private Sub CancelLPCall()
-        Dim convert As System.Windows.Forms.DataGridViewRow
+        Dim gridRow As System.Windows.Forms.DataGridViewRow
         Dim row As DataRow
         Dim message As String
 
@@ -552,16 +552,16 @@ Partial Public Class FuelDispatch
 
             ' If Find fails partway through, earlier rows keep their changes in the dataset but
             ' SendCalls is not reached.
-            For Each convert In DataGridLPCalls.SelectedRows
-                row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {convert.Cells("CNO").Value,
-                                                                          convert.Cells("SEQ").Value,
-                                                                          convert.Cells("DATEPK").Value})
+            For Each gridRow In DataGridLPCalls.SelectedRows
+                row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {gridRow.Cells("CNO").Value,
+                                                                          gridRow.Cells("SEQ").Value,
+                                                                          gridRow.Cells("DATEPK").Value})
 
                 ' Status 9 is also at or above the purge threshold of 7, so cancelled calls are
                 ' removed by Delete Calls.
                 row.Item("STATUS") = 9 'Cancelled
                 row.Item("MODIFIED") = True
-            Next convert
+            Next gridRow
 
             SendCalls()
 
@@ -571,7 +571,7 @@ Partial Public Class FuelDispatch
         End Try
     End Sub
     Private Sub CloseLPCall()
-        Dim convert As System.Windows.Forms.DataGridViewRow
+        Dim gridRow As System.Windows.Forms.DataGridViewRow
         Dim form As New CloseCall
         Dim row As DataRow
         Dim user, Comment1, Comment2 As String
@@ -587,17 +587,17 @@ Partial Public Class FuelDispatch
                 STATUS = form.Status
             End If
 
-            For Each convert In DataGridLPCalls.SelectedRows
-                row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {convert.Cells("CNO").Value,
-                                                                          convert.Cells("SEQ").Value,
-                                                                          convert.Cells("DATEPK").Value})
+            For Each gridRow In DataGridLPCalls.SelectedRows
+                row = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {gridRow.Cells("CNO").Value,
+                                                                          gridRow.Cells("SEQ").Value,
+                                                                          gridRow.Cells("DATEPK").Value})
                 ' The same status, user and comments go to every selected row.
                 row.Item("STATUS") = STATUS
                 row.Item("CUSR") = user
                 row.Item("CCMT3") = Comment1
                 row.Item("CCMT4") = Comment2
                 row.Item("MODIFIED") = True
-            Next convert
+            Next gridRow
             SendCalls()
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
