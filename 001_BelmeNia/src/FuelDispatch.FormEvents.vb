@@ -320,8 +320,7 @@ Partial Public Class FuelDispatch
                     ' Key values must follow the column order of the U7LPCALLS primary key: CNO,
                     ' SEQ, DATE (the grid's DATEPK). Find returns Nothing when no row matches.
                     .FuelCallRow = dataset.Tables("U7LPCALLS").Rows.Find(New Object() {CNO, SEQ, CDTE})
-                    Dim r As System.Windows.Forms.DialogResult = .ShowDialog()
-                    If r = Windows.Forms.DialogResult.OK Then
+                    If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                         ' Changes are sent only when the dialog closes with OK.
                         SendCalls()
                     End If
