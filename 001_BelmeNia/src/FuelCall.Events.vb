@@ -6,7 +6,6 @@ Partial Public Class FuelCall
             MessageBox.Show("You have not chosen a tank, you need to either choose a tank or check the no tank box", "No Tank Chosen", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        Dim ta As New dataTableAdapters.fuel_callsTableAdapter
         Try
             ' Emails are sent before any column is written, so they go out even if a later step
             ' throws. The driver branch sets CheckDriverNotified first, so DNOT is saved as True
