@@ -13,10 +13,9 @@ Partial Public Class FuelCall
     End Property
 
     ''' <summary>
-    ''' Although named for the tank lookup, this runs on ButtonBillToLookup clicks. One dialog fills
-    ''' the account, tank and bill-to name together.
+    ''' One dialog fills the account, tank and bill-to name together.
     ''' </summary>
-    Private Sub ButtonTankLookup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBillToLookup.Click
+    Private Sub ButtonBillToLookup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBillToLookup.Click
         Using bta As New LookupByTankTo
             Try
                 With bta
