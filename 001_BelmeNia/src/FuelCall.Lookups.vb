@@ -30,8 +30,7 @@ Partial Public Class FuelCall
                         ComboTank.SelectedValue = .TankNumber
                         ' Only the bill-to name is shown. The bill-to number itself is not written
                         ' to any field here.
-                        Dim i As AccountInfo = New AccountInfo(.BillToNumber)
-                        TextBillTo.Text = i.LookupName
+                        TextBillTo.Text = New AccountInfo(.BillToNumber).LookupName
                     End If
                 End With
             Catch ex As Exception
