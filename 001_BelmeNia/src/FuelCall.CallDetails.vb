@@ -184,7 +184,7 @@ Partial Public Class FuelCall
     ''' the delivery, and 2 the customer, to confirm the order. A mail that fails is reported and the
     ''' call is still saved.
     ''' </summary>
-    Private Sub EmailDriver(ByVal account As Long, ByVal tankNumber As Integer, ByVal recipient As Integer)
+    Private Sub EmailCall(ByVal account As Long, ByVal tankNumber As Integer, ByVal recipient As Integer)
         Try
             Dim body As New Text.StringBuilder
             Dim mail As MailMessage

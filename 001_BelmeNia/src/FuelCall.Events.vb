@@ -14,14 +14,14 @@ Partial Public Class FuelCall
                 If CheckEmailDriver.Checked Then
                     If TextEmailDriver.Text <> Nothing Then
                         CheckDriverNotified.Checked = True
-                        EmailDriver(ComboAccount.SelectedValue, ComboTank.SelectedValue, 1)
+                        EmailCall(ComboAccount.SelectedValue, ComboTank.SelectedValue, 1)
                     Else
                         MessageBox.Show("You have indicated you would like to email the driver, however, the driver's email address is blank.  The email will not be sent.")
                     End If
                 End If
                 If CheckEmailCust.Checked Then
                     If TextEmailCust.Text <> Nothing Then
-                        EmailDriver(ComboAccount.SelectedValue, ComboTank.SelectedValue, 2)
+                        EmailCall(ComboAccount.SelectedValue, ComboTank.SelectedValue, 2)
                     Else
                         MessageBox.Show("You have indicated you would like to email the customer, however, the customer's email address is blank.  The email will not be sent.")
                     End If
