@@ -225,7 +225,6 @@ Partial Public Class Deliveries
         Dim cRow As DataRow
         Dim cView As DataView
         Dim e1 As Exception
-        Dim j As String
 
         Try
             Dim appSettings = My.Settings
@@ -275,8 +274,7 @@ Partial Public Class Deliveries
             ' SortedColumn is Nothing when the grid is unsorted. In that case the previously saved
             ' sort is kept.
             If DataGridCalls.SortedColumn IsNot Nothing Then
-                j = DataGridCalls.SortedColumn.Name
-                My.Settings.driverSortcolumns1 = j
+                My.Settings.driverSortcolumns1 = DataGridCalls.SortedColumn.Name
                 My.Settings.driverSortOrder = DataGridCalls.SortOrder
             End If
 
