@@ -325,9 +325,6 @@ Partial Public Class Deliveries
                 DateTimeScheduledDateFilter.CustomFormat = " "
             End If
 
-            Dim t As Integer
-            t = data.fuel_calls.Rows.Count
-
         Catch ex As StrongTypingException
 
         Catch ex As ConstraintException
