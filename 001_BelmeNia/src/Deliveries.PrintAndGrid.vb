@@ -65,7 +65,6 @@ Partial Public Class Deliveries
                     End If
                     doc.Add(Trim(p1), Helpers.fCN10, Brushes.Black, 200, Helpers.fCN10.GetHeight, Helpers.jL, True)
                     doc.Add("Cell #:", Helpers.fCN10, Brushes.Black, 25, Helpers.fCN10.GetHeight, Helpers.jL, False)
-                    Dim vcell As String = actpay.MPhoneNumber
                     Dim p2 As String
                     ' A cell number of 0 counts as missing. In that case the ticket falls back to
                     ' the cell number stored on the call.
