@@ -410,7 +410,7 @@ Partial Public Class EnergySettings
         Dim fields() As String
         Dim percent As Double
         Dim item As String
-        Dim discount As Double
+        Dim rate As Double
         Dim xover As Double
         Dim dl As data.discount_linesRow
 
@@ -444,12 +444,12 @@ Partial Public Class EnergySettings
 
                         item = fields(0)
                         percent = fields(1)
-                        discount = fields(2)
+                        rate = fields(2)
                         xover = fields(3)
 
                         dl = Data.discount_lines.NewRow
                         dl.dl_item = item
-                        dl.dl_rate = discount
+                        dl.dl_rate = rate
                         dl.dl_percent = percent
                         dl.dl_xover = xover
                         ' Imported rows are only held in the table here. They reach the database
