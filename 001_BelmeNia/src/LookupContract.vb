@@ -466,7 +466,7 @@ Public Class LookupContract
                     ' This is only the first gate. A row passes with quantity or money left for
                     ' the same item (any item when EnforceContractItem is off), with any balance
                     ' under Show All, inside the item or location ranges, or as a multi-line
-                    ' contract. It is added only if _hmm is set further down.
+                    ' contract. It is added only if listContract is set further down.
                     If (r.cm_balance > 0 And (r.cm_item = item Or My.Settings.EnforceContractItem = False)) Or (r.cm_amtbalance > 0 And (r.cm_item = item Or My.Settings.EnforceContractItem = False)) Or ((showall) And (r.cm_amtbalance > 0 Or r.cm_balance > 0)) Or showItemFL Or showItem Or r.cm_multiLine = "Y" Then
 
                         ' Rows.Find matches values in primary-key order. The used-contracts table
@@ -565,10 +565,10 @@ Public Class LookupContract
                         If Not r.Iscm_mditemNull Then resx("cm_mditem") = r.cm_mditem
                         If Not r.Iscm_mdpayNull Then resx("cm_mdpay") = r.cm_mdpay
                         If Not r.Iscm_mdtermNull Then resx("cm_mdtmcd") = r.cm_mdterm
-                        ' _hmm decides whether the row reaches the grid. It starts False, so a
+                        ' listContract decides whether the row reaches the grid. It starts False, so a
                         ' contract that passes the gate above still stays hidden unless a later
                         ' check sets it.
-                        Dim _hmm As Boolean = False
+                        Dim listContract As Boolean = False
 
                         Dim ContractZeroed As Boolean = False
 
@@ -633,7 +633,7 @@ Public Class LookupContract
 
                                                 cap = False
 
-                                                _hmm = True
+                                                listContract = True
                                                 GoTo reallybottom
 
                                             End If
@@ -682,7 +682,7 @@ Public Class LookupContract
                                     If resx("cm_balance") > 0 Then
                                         cap = False
 
-                                        _hmm = True
+                                        listContract = True
                                         GoTo reallybottom
                                     End If
                                 End If
@@ -696,44 +696,44 @@ Public Class LookupContract
 
                                     If r.cm_type = "BK" And r.cm_multiLine <> "Y" Then
                                         If BookedItem Then
-                                            If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then _hmm = True
+                                            If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then listContract = True
                                         End If
                                     End If
                                     ' Prepaid contracts are listed whenever prepays were requested
                                     ' and some quantity or money is left.
                                     If prepay Then
-                                        If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then _hmm = True
+                                        If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then listContract = True
                                     End If
                                 End If
                             Else
 
                                 If r.cm_type = "BK" And r.cm_multiLine <> "Y" Then
                                     If BookedItem Then
-                                        If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then _hmm = True
+                                        If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then listContract = True
                                     End If
                                 End If
                                 If prepay Then
-                                    If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then _hmm = True
+                                    If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then listContract = True
                                 End If
                             End If
                         Else
 
                             If r.cm_type = "BK" And r.cm_multiLine <> "Y" Then
                                 If BookedItem Then
-                                    If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then _hmm = True
+                                    If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then listContract = True
                                 End If
                             End If
                             If prepay Then
-                                If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then _hmm = True
+                                If resx("cm_balance") > 0 Or resx("cm_amtbalance") > 0 Then listContract = True
                             End If
                         End If
 
 reallybottom:
 
                         ' A multi-line contract with no quantity left is never added, whatever
-                        ' _hmm says.
+                        ' listContract says.
                         If r.cm_multiLine = "Y" And resx("cm_balance") <= 0 Then
-                            _hmm = False
+                            listContract = False
                         Else
 
                             Try
@@ -741,7 +741,7 @@ reallybottom:
                                 ' the table's primary key. For tax lines, an error whose text
                                 ' contains "constrained" just skips the row. For multi-line
                                 ' contracts, any add error is ignored.
-                                If _hmm Then Data.Tables(0).Rows.Add(resx)
+                                If listContract Then Data.Tables(0).Rows.Add(resx)
                             Catch ex As Exception
                                 If _isTax Then
                                     If ex.ToString.ToLower.Contains("constrained") Then
