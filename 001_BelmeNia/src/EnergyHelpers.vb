@@ -48,7 +48,6 @@ Partial Module EnergyHelpers
     ''' </summary>
     Public Function isMeterConnected(Optional ByVal eCountStarted As Boolean = False) As Boolean
         Dim isConnected As Boolean
-        Dim initializetimer As Boolean = False
 
         If My.Settings.EnableLC Then
             isConnected = IntL.Connected

@@ -326,7 +326,6 @@ Public Class LookupContract
             loadContracts()
             DataGridContracts.Sort(Me.DataGridContracts.Columns("cm_acctType"), System.ComponentModel.ListSortDirection.Descending)
 
-            Dim halp As Integer = Data.Tables(0).Rows.Count
 
 
             ' When no contract qualifies, the dialog closes before it is shown.

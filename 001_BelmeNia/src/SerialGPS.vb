@@ -163,7 +163,6 @@ Public Class SerialGPS
         Dim tempStrg() As String                            'first pass at breaking the buffered data into lines (GGA, GRS, VTG, etc.)/checksums, etc.. 
         Dim tempStrg2() As String                           'we are only using GGA since it is commonly used and gives us the best numbers
         Dim cntr As Integer
-        Dim Ncount As Integer = 0
 
         ' A line shorter than seven characters throws in Substring; timer_tick catches it, and the
         ' remaining lines are skipped for this tick.

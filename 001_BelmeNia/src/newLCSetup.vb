@@ -90,7 +90,6 @@ Public Class newLCSetup
 
     Private Sub SetupLC_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
-            Dim bln As Boolean = True
             CheckNewLC.Visible = True
         End If
     End Sub

@@ -6,7 +6,6 @@ Public Class About
 
     Private Sub About_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim mySettings = New Helpers.Settings
-        Dim vaversion As String = My.Application.Info.Version.ToString
         Me.Text = String.Format("About {0}", My.Application.Info.Title)
         LabelVersion.Text = String.Format("Version {0}", My.Application.Info.Version)
         Me.Icon = My.Resources.about_ico
