@@ -1139,7 +1139,7 @@ Public Class BackgroundTransfer
                     'create the id 1 first.
                     'then create the id3 second , if there is a discount to make (as extended amount. if it's a tax city or town, ie PA, then add those as id's.
                     'transactioncode 6 for tax codes, 
-                    DueDateCalc = New DueDate(deliveryDateText, CType(1, String), DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
+                    DueDateCalc = New DueDate(deliveryDateText, "1", DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
                     FuelDetailRow = _mydata.invoice_detail.Newinvoice_detailRow
                     FuelHeaderRow = _mydata.invoice_header.Newinvoice_headerRow
                     With FuelDetailRow
@@ -1237,7 +1237,7 @@ Public Class BackgroundTransfer
                     Dim billTo = CType(taTank.BillToAcctNum(Account, LocationSeq), Long)
                     'now to bill to 
                     If DeliveryMiscCharge1PC <> "" Then
-                        DueDateCalc = New DueDate(deliveryDateText, CType(1, String), DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
+                        DueDateCalc = New DueDate(deliveryDateText, "1", DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
                         FuelDetailRow = _mydata.invoice_detail.Newinvoice_detailRow
                         ' Each misc charge gets its own header row, carrying that charge's total
                         ' as amount and balance.
@@ -1307,7 +1307,7 @@ Public Class BackgroundTransfer
                     End If
                     SequenceNumber = SequenceNumber + 1
                     If DeliveryMiscCharge2PC <> "" Then
-                        DueDateCalc = New DueDate(deliveryDateText, CType(1, String), DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
+                        DueDateCalc = New DueDate(deliveryDateText, "1", DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
                         FuelDetailRow = _mydata.invoice_detail.Newinvoice_detailRow
                         FuelHeaderRow = _mydata.invoice_header.Newinvoice_headerRow
                         With FuelDetailRow
@@ -1372,7 +1372,7 @@ Public Class BackgroundTransfer
                     End If
                     SequenceNumber = SequenceNumber + 1
                     If DeliveryMiscCharge3PC <> "" Then
-                        DueDateCalc = New DueDate(deliveryDateText, CType(1, String), DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
+                        DueDateCalc = New DueDate(deliveryDateText, "1", DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
                         FuelDetailRow = _mydata.invoice_detail.Newinvoice_detailRow
                         FuelHeaderRow = _mydata.invoice_header.Newinvoice_headerRow
                         With FuelDetailRow
@@ -1438,7 +1438,7 @@ Public Class BackgroundTransfer
                     End If
                     SequenceNumber = SequenceNumber + 1
                     If DeliveryMiscCharge4PC <> "" Then
-                        DueDateCalc = New DueDate(deliveryDateText, CType(1, String), DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
+                        DueDateCalc = New DueDate(deliveryDateText, "1", DiscountCode, My.Settings.FirstDay) 'just pass in whatever for term.
                         FuelDetailRow = _mydata.invoice_detail.Newinvoice_detailRow
                         FuelHeaderRow = _mydata.invoice_header.Newinvoice_headerRow
                         With FuelDetailRow

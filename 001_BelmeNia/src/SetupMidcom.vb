@@ -63,12 +63,12 @@ Public Class SetupMidcom
         Try
 
             ComboMidcomComm.DataSource = GetDTComm()
-            ComboMidcomComm.DisplayMember = CStr(1)
-            ComboMidcomComm.ValueMember = CStr(0)
+            ComboMidcomComm.DisplayMember = "1"
+            ComboMidcomComm.ValueMember = "0"
 
             ComboMidcomBaud.DataSource = GetDTBaud()
-            ComboMidcomBaud.DisplayMember = CStr(1)
-            ComboMidcomBaud.ValueMember = CStr(0)
+            ComboMidcomBaud.DisplayMember = "1"
+            ComboMidcomBaud.ValueMember = "0"
 
             ' Hidden until eCount is chosen in the model list.
             CheckMidcomPrintSiteAddress.Visible = False

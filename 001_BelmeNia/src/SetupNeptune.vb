@@ -7,12 +7,12 @@ Public Class SetupNeptune
 
       ComboNeptuneComm.DataSource = Helpers.GetDTComm()
       ' These are column names given as strings, "1" for display and "0" for value.
-      ComboNeptuneComm.DisplayMember = CStr(1)
-      ComboNeptuneComm.ValueMember = CStr(0)
+      ComboNeptuneComm.DisplayMember = "1"
+      ComboNeptuneComm.ValueMember = "0"
 
       ComboNeptuneBaud.DataSource = Helpers.GetDTBaud()
-      ComboNeptuneBaud.DisplayMember = CStr(1)
-      ComboNeptuneBaud.ValueMember = CStr(0)
+      ComboNeptuneBaud.DisplayMember = "1"
+      ComboNeptuneBaud.ValueMember = "0"
 
       With My.Settings
         ' Must follow the binding above, since SelectedValue is matched against the ValueMember

@@ -181,9 +181,9 @@ Public Class GPS
                         iLong = FormatNumber(CDbl(cLatLong(temp(4), temp(5))), 6)
                         dLong = temp(5)
                     Else
-                        iLat = CDbl("0.0")
+                        iLat = 0
                         dLat = Nothing
-                        iLong = CDbl("0.0")
+                        iLong = 0
                         dLong = Nothing
                     End If
                 End If

@@ -99,12 +99,12 @@ Public Class newLCSetup
             ' New Comm settings
             ComboMidcomComm.DataSource = GetDTCommLC()
             ' These bind to the data source members named "1" for display and "0" for value.
-            ComboMidcomComm.DisplayMember = CStr(1)
-            ComboMidcomComm.ValueMember = CStr(0)
+            ComboMidcomComm.DisplayMember = "1"
+            ComboMidcomComm.ValueMember = "0"
 
             ComboMidcomBaud.DataSource = GetDTBaud()
-            ComboMidcomBaud.DisplayMember = CStr(1)
-            ComboMidcomBaud.ValueMember = CStr(0)
+            ComboMidcomBaud.DisplayMember = "1"
+            ComboMidcomBaud.ValueMember = "0"
 
             ' Set values from user settings
             With My.Settings
