@@ -136,12 +136,12 @@ Public Class HelpersTests
              "INSERT INTO term_codes (tc_code, tc_type, tc_term, tc_fixed) VALUES (3, 'P', 0, 0)",
              "INSERT INTO statement_cycles (sc_cycle, sc_day) VALUES (5, 20)")
 
-        Assert.Equal(#2/14/2025#, New DueDate(#1/15/2025#, "1", 0, 1).ab)
-        Assert.Equal(New Date(Today.Year + 1, 3, 15), New DueDate(New Date(Today.Year, 11, 2), "2", 0, 1).ab)
+        Assert.Equal(#2/14/2025#, New DueDate(#1/15/2025#, "1", 0, 1).Value)
+        Assert.Equal(New Date(Today.Year + 1, 3, 15), New DueDate(New Date(Today.Year, 11, 2), "2", 0, 1).Value)
         ' Prox on the statement cycle's day: past the day it goes two months on.
-        Assert.Equal(#2/20/2025#, New DueDate(#1/15/2025#, "3", 5, 1).ab)
-        Assert.Equal(#3/20/2025#, New DueDate(#1/25/2025#, "3", 5, 1).ab)
-        Assert.Equal(#1/15/2025#, New DueDate(#1/15/2025#, "9", 0, 1).ab)
+        Assert.Equal(#2/20/2025#, New DueDate(#1/15/2025#, "3", 5, 1).Value)
+        Assert.Equal(#3/20/2025#, New DueDate(#1/25/2025#, "3", 5, 1).Value)
+        Assert.Equal(#1/15/2025#, New DueDate(#1/15/2025#, "9", 0, 1).Value)
     End Sub
 
     <Fact>

@@ -1153,7 +1153,7 @@ Public Class BackgroundTransfer
                         ' The tank customer is always the delivering account, even on misc lines
                         ' billed to another account.
                         .id_ddcno = Account
-                        .id_duedate = DueDateCalc.ab
+                        .id_duedate = DueDateCalc.Value
                         .id_tank = LocationSeq
                         .id_percentfull = PercentAfter
                         ' Converting Double to Long rounds half to even: 62.5 gives 62, and 63.5
@@ -1162,7 +1162,7 @@ Public Class BackgroundTransfer
                         .id_discount = mDiscount
                     End With
                     With FuelHeaderRow
-                        .ih_duedate = DueDateCalc.ab
+                        .ih_duedate = DueDateCalc.Value
                         .ih_account = Account
                         .ih_driver = délivry_Driver
                         .ih_invdate = deliveryDateText
@@ -1251,14 +1251,14 @@ Public Class BackgroundTransfer
                             .id_term = 1
                             .id_seq = SequenceNumber
                             .id_ddcno = Account
-                            .id_duedate = DueDateCalc.ab
+                            .id_duedate = DueDateCalc.Value
                             .id_tank = 0
                             .id_percentfull = 0
                             .id_full = 0
                             .id_discount = 0
                         End With
                         With FuelHeaderRow
-                            .ih_duedate = DueDateCalc.ab
+                            .ih_duedate = DueDateCalc.Value
                             .ih_account = Account
                             .ih_driver = délivry_Driver
                             .ih_invdate = deliveryDateText
@@ -1319,14 +1319,14 @@ Public Class BackgroundTransfer
                             .id_term = 1
                             .id_seq = SequenceNumber
                             .id_ddcno = Account
-                            .id_duedate = DueDateCalc.ab
+                            .id_duedate = DueDateCalc.Value
                             .id_tank = 0
                             .id_percentfull = 0
                             .id_full = 0
                             .id_discount = 0
                         End With
                         With FuelHeaderRow
-                            .ih_duedate = DueDateCalc.ab
+                            .ih_duedate = DueDateCalc.Value
                             .ih_account = Account
                             .ih_driver = délivry_Driver
                             .ih_invdate = deliveryDateText
@@ -1384,14 +1384,14 @@ Public Class BackgroundTransfer
                             .id_term = 1
                             .id_seq = SequenceNumber
                             .id_ddcno = Account
-                            .id_duedate = DueDateCalc.ab
+                            .id_duedate = DueDateCalc.Value
                             .id_tank = 0
                             .id_percentfull = 0
                             .id_full = 0
                             .id_discount = 0
                         End With
                         With FuelHeaderRow
-                            .ih_duedate = DueDateCalc.ab
+                            .ih_duedate = DueDateCalc.Value
                             .ih_account = Account
                             .ih_driver = délivry_Driver
                             .ih_invdate = deliveryDateText
@@ -1450,14 +1450,14 @@ Public Class BackgroundTransfer
                             .id_term = 1
                             .id_seq = SequenceNumber
                             .id_ddcno = Account
-                            .id_duedate = DueDateCalc.ab
+                            .id_duedate = DueDateCalc.Value
                             .id_tank = 0
                             .id_percentfull = 0
                             .id_full = 0
                             .id_discount = 0
                         End With
                         With FuelHeaderRow
-                            .ih_duedate = DueDateCalc.ab
+                            .ih_duedate = DueDateCalc.Value
                             .ih_account = Account
                             .ih_driver = délivry_Driver
                             .ih_invdate = deliveryDateText

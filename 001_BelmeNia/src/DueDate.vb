@@ -1,10 +1,10 @@
 ''' <summary>
 ''' Works out a due date from a term code, optionally tied to a statement cycle. The result is read
-''' through ab.
+''' through Value.
 ''' </summary>
 Public Class DueDate
     Dim dd As Date
-    ReadOnly Property ab As Date
+    ReadOnly Property Value As Date
         Get
             Return dd
         End Get
@@ -111,7 +111,7 @@ Public Class DueDate
                 End Select
             End If
         Catch ex As Exception
-            ' Errors are shown, not rethrown, so ab keeps the last date set.
+            ' Errors are shown, not rethrown, so Value keeps the last date set.
             ShowEx(ex, False, Nothing)
         Finally
             drtc = Nothing

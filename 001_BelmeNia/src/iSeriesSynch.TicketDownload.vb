@@ -177,7 +177,7 @@ Partial Public Class iSeriesSynch
 
                 ' A due date of 0 is computed from the invoice date and the terms code.
                 If ds.Item("XXDUDT") = 0 Then
-                    DetailRow.id_duedate = New DueDate(DecodeDate(ds.Item("XXIVDT")), ds.Item("XXTMCD"), 0, My.Settings.FirstDay).ab
+                    DetailRow.id_duedate = New DueDate(DecodeDate(ds.Item("XXIVDT")), ds.Item("XXTMCD"), 0, My.Settings.FirstDay).Value
                 Else
                     DetailRow.id_duedate = DecodeDate(ds.Item("XXDUDT"))
                 End If
@@ -275,7 +275,7 @@ Partial Public Class iSeriesSynch
                     If DetailRow Is Nothing Then DetailRow = CType(DTDetail.Rows.Find(New Object() {ds.Item("XXINV"), ds.Item("XXCNO"), DecodeDate(ds.Item("XXIVDT")).ToShortDateString, 1}), data.invoice_detailRow)
 
                     If DetailRow IsNot Nothing Then
-                        .ih_duedate = New DueDate(DetailRow.id_invdate, DetailRow.id_term, 0, My.Settings.FirstDay).ab
+                        .ih_duedate = New DueDate(DetailRow.id_invdate, DetailRow.id_term, 0, My.Settings.FirstDay).Value
                     End If
                     ' Reset so the next header does not reuse this detail row.
                     DetailRow = Nothing

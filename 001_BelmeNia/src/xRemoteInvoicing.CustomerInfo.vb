@@ -507,7 +507,7 @@ Partial Public Class xRemoteInvoicing
                 ' With no AccountInfo yet, cycle stays 0.
                 If Not a Is Nothing Then cycle = a.Cycle
                 Dim d As New DueDate(DateTimeInv.Value, ComboTerm.SelectedValue, cycle, My.Settings.FirstDay)
-                DateTimeDue.Value = d.ab
+                DateTimeDue.Value = d.Value
             Catch ex As Exception
                 Helpers.ShowEx(ex, False, Nothing)
             End Try
