@@ -3,7 +3,7 @@ Public Class CheckNumber
     ''' <summary>
     ''' Stays 0 unless OK accepts numeric text, so read it only after ShowDialog returns OK.
     ''' </summary>
-    Public ReadOnly Property aa() As Long
+    Public ReadOnly Property Number() As Long
         Get
             Return _number
         End Get

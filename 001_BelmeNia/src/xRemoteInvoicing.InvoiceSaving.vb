@@ -108,7 +108,7 @@ Partial Public Class xRemoteInvoicing
                 Dim chk As New CheckNumber
                 With chk
                     .ShowDialog()
-                    _checkNumber = .aa
+                    _checkNumber = .Number
                 End With
 
             End If
