@@ -256,7 +256,7 @@ Partial Public Class BlendPrinter
                         ' Every warning line is indented to x 45 under its product. Each block
                         ' ends with the same 5 spacing whether or not warnings printed.
                         If hz.PrintWarnings() Then
-                            If hz.Resticted() Then doc.Add("RESTRICTED CHEMICAL", fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
+                            If hz.Restricted() Then doc.Add("RESTRICTED CHEMICAL", fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard1 <> "" Then doc.Add(hz.Hazard1, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard2 <> "" Then doc.Add(hz.Hazard2, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard3 <> "" Then doc.Add(hz.Hazard3, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
@@ -331,7 +331,7 @@ Partial Public Class BlendPrinter
                         If imTableAdapter.EPANumber(_bd_Row.bd_item).Length Then doc.Add(imTableAdapter.EPANumber(_bd_Row.bd_item), fCN8b, Brushes.Black, 45, fCN8b.GetHeight, jL, True)
 
                         If hz.PrintWarnings() Then
-                            If hz.Resticted() Then doc.Add("RESTRICTED CHEMICAL", fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
+                            If hz.Restricted() Then doc.Add("RESTRICTED CHEMICAL", fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard1 <> "" Then doc.Add(hz.Hazard1, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard2 <> "" Then doc.Add(hz.Hazard2, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard3 <> "" Then doc.Add(hz.Hazard3, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
@@ -381,7 +381,7 @@ Partial Public Class BlendPrinter
                         If imTableAdapter.EPANumber(_bd_Row.bd_item).Length Then doc.Add(imTableAdapter.EPANumber(_bd_Row.bd_item), fCN8b, Brushes.Black, 45, fCN8b.GetHeight, jL, True)
 
                         If hz.PrintWarnings() Then
-                            If hz.Resticted() Then doc.Add("RESTRICTED CHEMICAL", fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
+                            If hz.Restricted() Then doc.Add("RESTRICTED CHEMICAL", fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard1 <> "" Then doc.Add(hz.Hazard1, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard2 <> "" Then doc.Add(hz.Hazard2, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)
                             If hz.Hazard3 <> "" Then doc.Add(hz.Hazard3, fCN8, Brushes.Black, 45, fCN8.GetHeight, jL, True)

@@ -54,7 +54,7 @@ Partial Public Class FertilizerBlending
                 For Each _row As DataRow In Blend.Tables("blend_detail").Rows
                     If _row("bd_QS") <> 0 And _row("bd_use") = True Then
                         Dim _item As New HazardousItem(_row("bd_item"))
-                        If _item.Resticted Then _restricted = True
+                        If _item.Restricted Then _restricted = True
                     End If
                 Next
                 ' The AgronomyNoRUCPrompt setting lets a restricted blend save with no license

@@ -54,7 +54,7 @@ Partial Public Class FuelCall
                 r("USE") = tank.FuelUse
                 r("DELV") = tank.DeliveryType
                 r("SIZE") = tank.TankCapacity
-                r("CTCTNO") = tank.ContracNumber
+                r("CTCTNO") = tank.ContractNumber
                 r("CTPTP") = tank.PriceType
                 r("CTPRTP") = tank.PriceLevel
                 r("BILLTO") = tank.BillToCustomer

@@ -31,7 +31,7 @@ Public Class HazardousItem
             Return ishazard
         End Get
     End Property
-    Public ReadOnly Property Resticted() As Boolean
+    Public ReadOnly Property Restricted() As Boolean
         Get
             Return isrestricted
         End Get

@@ -23,7 +23,7 @@ Public Class oTank
     Public ReadOnly Property State As String
     Public ReadOnly Property ZipCode As String
     Public ReadOnly Property BillToCustomer As Long
-    Public ReadOnly Property ContracNumber As String
+    Public ReadOnly Property ContractNumber As String
     Public ReadOnly Property PriceType As String
     Public ReadOnly Property PriceLevel As String
     Public ReadOnly Property Kfactor As Integer
@@ -65,7 +65,7 @@ Public Class oTank
         _State = text("CTST")
         _ZipCode = text("CTZIP")
         _BillToCustomer = number("CTBCNO")
-        _ContracNumber = text("CTCTNO")
+        _ContractNumber = text("CTCTNO")
         _PriceType = text("CTPTYP")
         _PriceLevel = text("CTPRTP")
         _Kfactor = CInt(number("CTKFC"))
