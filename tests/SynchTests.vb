@@ -295,6 +295,19 @@ Public Class SynchTests
     End Sub
 
     <Fact>
+    Public Sub TheRestoreShowsItsStatusAndClosesOnTheWindowsThread()
+        Dim folder = Directory.CreateDirectory(Path.Combine(HttpFolder, "restore")).FullName
+        Dim offThread As Boolean
+        Using f As New AutoRestore With {.ImportPath = folder}
+            AddHandler f.LabelStatus.TextChanged, Sub() offThread = offThread Or f.InvokeRequired
+            AddHandler f.FormClosing, Sub() offThread = offThread Or f.InvokeRequired
+            f.Show()
+            WaitFor(Function() Not f.Visible)
+        End Using
+        Assert.False(offThread)
+    End Sub
+
+    <Fact>
     Public Sub SendTransactionsPostsTheTicketsAndClosesOrReturnsTheCalls()
         Ticket(5001, 1001, Today, 1, 100, 40)
         Ticket(4999, 1002, Today.AddDays(-1), 0, 80)

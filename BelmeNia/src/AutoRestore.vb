@@ -54,7 +54,7 @@ Public Class AutoRestore
     ''' the next table is still attempted.
     ''' </summary>
     Private Sub ImportData()
-        LabelStatus.Text = "Starting Import..."
+        Me.Invoke(Sub() LabelStatus.Text = "Starting Import...")
         ' The reader, table and file name are reassigned at the start of every region, so nothing
         ' from an earlier table carries over.
         Dim myReader As XmlTextReader
@@ -79,7 +79,7 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' Set before the slow steps so the user sees which group is being processed.
                     ' Several related tables share one message.
-                    LabelStatus.Text = "Importing Customers..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Customers...")
                     ' The table is emptied before the file is parsed. If ReadXml or Update then
                     ' throws, the table is left empty while the backup file stays on disk, because
                     ' the delete below is never reached.
@@ -124,7 +124,7 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' Shares "Importing Customers..." with the other account tables, so the label
                     ' does not change between them.
-                    LabelStatus.Text = "Importing Customers..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Customers...")
                     adp.DeleteAll()
                     myTable = New data.account_exemptDataTable
                     adp.Fill(myTable)
@@ -149,7 +149,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Customers..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Customers...")
                     adp.DeleteAll()
                     myTable = New data.account_masterDataTable
                     adp.Fill(myTable)
@@ -174,7 +174,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Appliances..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Appliances...")
                     adp.DeleteAll()
                     myTable = New data.appliance_masterDataTable
                     adp.Fill(myTable)
@@ -200,7 +200,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Blends..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Blends...")
                     adp.DeleteAll()
                     myTable = New data.blend_detailDataTable
                     adp.Fill(myTable)
@@ -225,7 +225,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Blends..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Blends...")
                     adp.DeleteAll()
                     myTable = New data.blend_masterDataTable
                     adp.Fill(myTable)
@@ -250,7 +250,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Bulk Tanks..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Bulk Tanks...")
                     adp.DeleteAll()
                     myTable = New data.bulk_tanksDataTable
                     adp.Fill(myTable)
@@ -275,7 +275,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing COD Codes..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing COD Codes...")
                     adp.DeleteAll()
                     myTable = New data.cod_codesDataTable
                     adp.Fill(myTable)
@@ -300,7 +300,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Company Info..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Company Info...")
                     adp.DeleteAll()
                     myTable = New data.company_infoDataTable
                     adp.Fill(myTable)
@@ -325,7 +325,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Contracts..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Contracts...")
                     adp.DeleteAll()
                     myTable = New data.contract_masterDataTable
                     adp.Fill(myTable)
@@ -350,7 +350,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Crops..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Crops...")
                     adp.DeleteAll()
                     myTable = New data.crop_masterDataTable
                     adp.Fill(myTable)
@@ -375,7 +375,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Discounts..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Discounts...")
                     adp.DeleteAll()
                     myTable = New data.discount_codesDataTable
                     adp.Fill(myTable)
@@ -401,7 +401,7 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     ' Shares "Importing Discounts..." with discount_codes.
-                    LabelStatus.Text = "Importing Discounts..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Discounts...")
                     adp.DeleteAll()
                     myTable = New data.discount_linesDataTable
                     adp.Fill(myTable)
@@ -426,7 +426,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Farms..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Farms...")
                     adp.DeleteAll()
                     myTable = New data.farm_masterDataTable
                     adp.Fill(myTable)
@@ -452,7 +452,7 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     ' field_crops, field_images and field_master all show "Importing Fields...".
-                    LabelStatus.Text = "Importing Fields..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Fields...")
                     adp.DeleteAll()
                     myTable = New data.field_cropsDataTable
                     adp.Fill(myTable)
@@ -477,7 +477,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Fields..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Fields...")
                     adp.DeleteAll()
                     myTable = New data.field_imagesDataTable
                     adp.Fill(myTable)
@@ -502,7 +502,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Fields..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Fields...")
                     adp.DeleteAll()
                     myTable = New data.field_masterDataTable
                     adp.Fill(myTable)
@@ -527,7 +527,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Final Factor Data..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Final Factor Data...")
                     adp.DeleteAll()
                     myTable = New data.final_factorDataTable
                     adp.Fill(myTable)
@@ -552,7 +552,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Formulas..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Formulas...")
                     adp.DeleteAll()
                     myTable = New data.formula_derivedDataTable
                     adp.Fill(myTable)
@@ -579,7 +579,7 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' formula_derived, formula_detail and formula_master all show "Importing
                     ' Formulas...".
-                    LabelStatus.Text = "Importing Formulas..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Formulas...")
                     adp.DeleteAll()
                     myTable = New data.formula_detailDataTable
                     adp.Fill(myTable)
@@ -604,7 +604,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Formulas..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Formulas...")
                     adp.DeleteAll()
                     myTable = New data.formula_masterDataTable
                     adp.Fill(myTable)
@@ -629,7 +629,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Fuel Calls..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Fuel Calls...")
                     adp.DeleteAll()
                     myTable = New data.fuel_callsDataTable
                     adp.Fill(myTable)
@@ -655,7 +655,7 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     ' fuel_truck reuses the "Importing Fuel Calls..." message from fuel_calls.
-                    LabelStatus.Text = "Importing Fuel Calls..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Fuel Calls...")
                     adp.DeleteAll()
                     myTable = New data.fuel_truckDataTable
                     adp.Fill(myTable)
@@ -680,7 +680,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Inventory Blends..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Inventory Blends...")
                     adp.DeleteAll()
                     myTable = New data.inventory_blendsDataTable
                     adp.Fill(myTable)
@@ -705,7 +705,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Inventory..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Inventory...")
                     adp.DeleteAll()
                     myTable = New data.inventory_balanceDataTable
                     adp.Fill(myTable)
@@ -732,7 +732,7 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' inventory_balance and inventory_received both show "Importing Inventory...".
                     ' inventory_blends has its own message.
-                    LabelStatus.Text = "Importing Inventory..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Inventory...")
                     adp.DeleteAll()
                     myTable = New data.inventory_receivedDataTable
                     adp.Fill(myTable)
@@ -759,7 +759,7 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' invoice_detail, invoice_header and invoice_splits all show "Importing
                     ' Invoices...".
-                    LabelStatus.Text = "Importing Invoices..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Invoices...")
                     adp.DeleteAll()
                     myTable = New data.invoice_detailDataTable
                     adp.Fill(myTable)
@@ -784,7 +784,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Invoices..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Invoices...")
                     adp.DeleteAll()
                     myTable = New data.invoice_headerDataTable
                     adp.Fill(myTable)
@@ -809,7 +809,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Invoices..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Invoices...")
                     adp.DeleteAll()
                     myTable = New data.invoice_splitsDataTable
                     adp.Fill(myTable)
@@ -836,7 +836,7 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' item_balance, item_hazard, item_master and item_source all show "Importing
                     ' Items...".
-                    LabelStatus.Text = "Importing Items..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
                     adp.DeleteAll()
                     myTable = New data.item_balanceDataTable
                     adp.Fill(myTable)
@@ -861,7 +861,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Items..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
                     adp.DeleteAll()
                     myTable = New data.item_hazardDataTable
                     adp.Fill(myTable)
@@ -886,7 +886,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Items..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
                     adp.DeleteAll()
                     myTable = New data.item_masterDataTable
                     adp.Fill(myTable)
@@ -911,7 +911,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Items..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
                     adp.DeleteAll()
                     myTable = New data.item_sourceDataTable
                     adp.Fill(myTable)
@@ -936,7 +936,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Machines..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Machines...")
                     adp.DeleteAll()
                     myTable = New data.machinesDataTable
                     adp.Fill(myTable)
@@ -961,7 +961,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Manure..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Manure...")
                     adp.DeleteAll()
                     myTable = New data.manure_detailDataTable
                     adp.Fill(myTable)
@@ -986,7 +986,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Manure..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Manure...")
                     adp.DeleteAll()
                     myTable = New data.manure_masterDataTable
                     adp.Fill(myTable)
@@ -1011,7 +1011,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Operators..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Operators...")
                     adp.DeleteAll()
                     myTable = New data.operatorsDataTable
                     adp.Fill(myTable)
@@ -1036,7 +1036,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Pay Types..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Pay Types...")
                     adp.DeleteAll()
                     myTable = New data.pay_typesDataTable
                     adp.Fill(myTable)
@@ -1061,7 +1061,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Plans..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Plans...")
                     adp.DeleteAll()
                     myTable = New data.plan_detailDataTable
                     adp.Fill(myTable)
@@ -1086,7 +1086,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Plans..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Plans...")
                     adp.DeleteAll()
                     myTable = New data.plan_masterDataTable
                     adp.Fill(myTable)
@@ -1111,7 +1111,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Price Levels..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Price Levels...")
                     adp.DeleteAll()
                     myTable = New data.plevel_itemDataTable
                     adp.Fill(myTable)
@@ -1136,7 +1136,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Price Levels..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Price Levels...")
                     adp.DeleteAll()
                     myTable = New data.plevel_masterDataTable
                     adp.Fill(myTable)
@@ -1161,7 +1161,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing PPE Data..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing PPE Data...")
                     adp.DeleteAll()
                     myTable = New data.ppe_masterDataTable
                     adp.Fill(myTable)
@@ -1187,7 +1187,7 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     ' price_codes shares "Importing Price Levels..." with the plevel tables.
-                    LabelStatus.Text = "Importing Price Levels..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Price Levels...")
                     adp.DeleteAll()
                     myTable = New data.price_codesDataTable
                     adp.Fill(myTable)
@@ -1212,7 +1212,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Soil Tests..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Soil Tests...")
                     adp.DeleteAll()
                     myTable = New data.soil_testsDataTable
                     adp.Fill(myTable)
@@ -1237,7 +1237,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Splits..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Splits...")
                     adp.DeleteAll()
                     myTable = New data.splits_detailDataTable
                     adp.Fill(myTable)
@@ -1262,7 +1262,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Splits..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Splits...")
                     adp.DeleteAll()
                     myTable = New data.splits_masterDataTable
                     adp.Fill(myTable)
@@ -1287,7 +1287,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Starters..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Starters...")
                     adp.DeleteAll()
                     myTable = New data.starter_masterDataTable
                     adp.Fill(myTable)
@@ -1312,7 +1312,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing States..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing States...")
                     adp.DeleteAll()
                     myTable = New data.state_masterDataTable
                     adp.Fill(myTable)
@@ -1337,7 +1337,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Statement Cycles..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Statement Cycles...")
                     adp.DeleteAll()
                     myTable = New data.statement_cyclesDataTable
                     adp.Fill(myTable)
@@ -1362,7 +1362,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Tank Appliances..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Tank Appliances...")
                     adp.DeleteAll()
                     myTable = New data.tank_appliancesDataTable
                     adp.Fill(myTable)
@@ -1387,7 +1387,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Tanks..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Tanks...")
                     adp.DeleteAll()
                     myTable = New data.tank_masterDataTable
                     adp.Fill(myTable)
@@ -1412,7 +1412,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Tax Codes..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Tax Codes...")
                     adp.DeleteAll()
                     myTable = New data.tax_codesDataTable
                     adp.Fill(myTable)
@@ -1437,7 +1437,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Term Codes..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Term Codes...")
                     adp.DeleteAll()
                     myTable = New data.term_codesDataTable
                     adp.Fill(myTable)
@@ -1462,7 +1462,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Tran Codes..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Tran Codes...")
                     adp.DeleteAll()
                     myTable = New data.tran_codesDataTable
                     adp.Fill(myTable)
@@ -1487,7 +1487,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Tran Types..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Tran Types...")
                     adp.DeleteAll()
                     myTable = New data.tran_typesDataTable
                     adp.Fill(myTable)
@@ -1512,7 +1512,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Truck Inspections..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Truck Inspections...")
                     adp.DeleteAll()
                     myTable = New data.truck_inspectionDataTable
                     adp.Fill(myTable)
@@ -1537,7 +1537,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Unit Conversions..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Unit Conversions...")
                     adp.DeleteAll()
                     myTable = New data.unit_conversionDataTable
                     adp.Fill(myTable)
@@ -1562,7 +1562,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Unit of Measures..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Unit of Measures...")
                     adp.DeleteAll()
                     myTable = New data.unit_masterDataTable
                     adp.Fill(myTable)
@@ -1587,7 +1587,7 @@ Public Class AutoRestore
                 myReader = New XmlTextReader(filename)
                 With myReader
                     .XmlResolver = Nothing
-                    LabelStatus.Text = "Importing Vehicle Inspections..."
+                    Me.Invoke(Sub() LabelStatus.Text = "Importing Vehicle Inspections...")
                     adp.DeleteAll()
                     myTable = New data.truck_inspectionDataTable
                     adp.Fill(myTable)
@@ -1604,10 +1604,10 @@ Public Class AutoRestore
         End Try
 #End Region
         ' Clears the last table's message so it does not stay on screen while the window closes.
-        LabelStatus.Text = Nothing
+        Me.Invoke(Sub() LabelStatus.Text = Nothing)
         ' Runs after every region, however many tables were restored, skipped or failed. Any files
         ' that remain in the folder are the only record of which tables did not complete.
-        Me.Close()
+        Me.Invoke(Sub() Me.Close())
 
     End Sub
 
