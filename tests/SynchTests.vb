@@ -308,6 +308,17 @@ Public Class SynchTests
     End Sub
 
     <Fact>
+    Public Sub ARestoreThatFailsSaysSo()
+        Dim folder = Directory.CreateDirectory(Path.Combine(HttpFolder, "restore-failed")).FullName
+        File.WriteAllText(Path.Combine(folder, "account_master.xml"), "<DocumentElement><account_master><am_account>1001")
+        Using f As New AutoRestore With {.ImportPath = folder}
+            f.Show()
+            WaitFor(Function() Not f.Visible)
+        End Using
+        Assert.Single(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub SendTransactionsPostsTheTicketsAndClosesOrReturnsTheCalls()
         Ticket(5001, 1001, Today, 1, 100, 40)
         Ticket(4999, 1002, Today.AddDays(-1), 0, 80)

@@ -108,7 +108,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex2 As Exception
-
+            Me.Invoke(Sub() ShowEx(ex2, False, Nothing))
         End Try
 #End Region
 
@@ -137,7 +137,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -162,7 +162,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -187,7 +187,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -213,7 +213,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -238,7 +238,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -263,7 +263,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -288,7 +288,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -313,7 +313,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -338,7 +338,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -363,7 +363,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -388,7 +388,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -414,7 +414,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -439,7 +439,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -465,7 +465,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -490,7 +490,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -515,7 +515,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -540,7 +540,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -565,7 +565,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -592,7 +592,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -617,7 +617,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -642,7 +642,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -668,7 +668,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -693,7 +693,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -718,7 +718,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -745,7 +745,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -772,7 +772,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -797,7 +797,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -822,7 +822,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -849,7 +849,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -874,7 +874,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -899,7 +899,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -924,7 +924,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -949,7 +949,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -974,7 +974,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -999,7 +999,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1024,7 +1024,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1049,7 +1049,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1074,7 +1074,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1099,7 +1099,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1124,7 +1124,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1149,7 +1149,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1174,7 +1174,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1200,7 +1200,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1225,7 +1225,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1250,7 +1250,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1275,7 +1275,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1300,7 +1300,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1325,7 +1325,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1350,7 +1350,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1375,7 +1375,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1400,7 +1400,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1425,7 +1425,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1450,7 +1450,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1475,7 +1475,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1500,7 +1500,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1525,7 +1525,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1550,7 +1550,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1575,7 +1575,7 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
 
@@ -1600,13 +1600,13 @@ Public Class AutoRestore
                 File.Delete(filename)
             End If
         Catch ex As Exception
-
+            Me.Invoke(Sub() ShowEx(ex, False, Nothing))
         End Try
 #End Region
         ' Clears the last table's message so it does not stay on screen while the window closes.
         Me.Invoke(Sub() LabelStatus.Text = Nothing)
         ' Runs after every region, however many tables were restored, skipped or failed. Any files
-        ' that remain in the folder are the only record of which tables did not complete.
+        ' that remain in the folder are those of the tables that did not complete.
         Me.Invoke(Sub() Me.Close())
 
     End Sub
