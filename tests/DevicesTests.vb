@@ -111,6 +111,17 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub APositionBelowTenDegreesKeepsItsDegrees()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Using f As New SetupGPS
+            For Each reader As Object In {New GPS, New SerialGPS, f}
+                Assert.Equal(5.205, CDbl(Run(reader, "cLatLong", 512.3, "N")), 6)
+                Assert.Equal(-8.5, CDbl(Run(reader, "cLatLong", 830.0, "W")), 6)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LcNodeTestReadsEachMeterTheSettingsName()
         UI.AnswerMessages()
         BelmeNia.My.MySettings.Default.LCMeters = 2
@@ -308,5 +319,10 @@ Public Class DevicesTests
     Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
         f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, Nothing})
     End Sub
+
+    ' A private method of a receiver, run on the given input.
+    Private Shared Function Run(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
+    End Function
 
 End Class

@@ -113,14 +113,14 @@ Public Class SerialGPS
     Private Function cLatLong(ByVal coord As Double, Optional ByVal dir As String = Nothing) As String
         'parses a latitude or longitude into a double before it is returned to the GPS class.  This way it will be more usable down the road. Can be converted back if needed
         If coord <> Nothing And dir <> Nothing Then
-            ' coord arrives as a Double, so leading zeros are lost. Any whole part not 4 or 5
-            ' digits long falls to Case Else and gives 0.
-            Dim working As String = coord                   'work on all methods with a string variable but return the double value
+            ' coord arrives as a Double, which loses the leading zeros; they are put back, so the
+            ' whole part is 4 digits (ddmm) below 100 degrees and 5 (dddmm) from there.
+            Dim working As String = Format(coord, "0000.##########") 'work on all methods with a string variable but return the double value
             Dim d, m As String                              'new sting values for degrees and minutes
             Dim parts() As String = Split(working, ".")     'I decided not to use a function and just use code formatting to split the double easier.
             Dim ret As String                               'final string to be returned to GPS class
 
-            Select Case Microsoft.VisualBasic.Len(parts(0)) 'NMEA string reports Lat & Long in whole numbers.  If num=7 then the first 2 numbers are the whole degree, the rest are minutes.  Proceeding zeros are ignored leaving 6 number byte (there is a decimal)
+            Select Case Microsoft.VisualBasic.Len(parts(0)) 'NMEA string reports Lat & Long in whole numbers.  If num=7 then the first 2 numbers are the whole degree, the rest are minutes.  Proceeding zeros are put back up to four whole digits
                 Case 4                                      'Longitude due to west resides in the 4xx.xxxxx range (two proceding zero) so db --> 4.xxxxx = 5xxx.xxxxx
                     ' NMEA gives ddmm.mmm. For 4807.038, d is "48" and 07.038/60 is 0.1173, so the
                     ' result is "48.1173".

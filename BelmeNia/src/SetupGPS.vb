@@ -264,7 +264,7 @@ Public Class SetupGPS
         'convert degrees and minutes (ddmm.mmmm) to decimal degrees
 
         If coord <> 0 And dir <> Nothing Then
-            Dim coor As String = CStr(coord)   'ddmm.mmmm  or ddmm.mmm
+            Dim coor As String = Format(coord, "0000.##########")   'ddmm.mmmm  or ddmm.mmm, its leading zeros put back
 
             ' The length of the integer part selects the degree digits: 4 means two degree digits,
             ' 5 means three. Any other length returns 0.

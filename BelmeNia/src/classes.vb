@@ -128,10 +128,10 @@ Public Class GPS
         Dim ms As String
         Dim s() As String
         If (coord <> 0) And (dir <> Nothing) Then
-            temp = coord
+            temp = Format(coord, "0000.##########")
             s = Split(temp, ".")
-            ' The digit count before the point picks the format: 4 digits for latitude (ddmm), 5
-            ' for longitude (dddmm). Any other count returns 0.
+            ' The digit count before the point picks the format, the leading zeros that the
+            ' Double lost being put back: 4 digits below 100 degrees (ddmm), 5 from there (dddmm).
             Select Case Len(s(0))
                 Case 4
                     deg = temp.Substring(0, 2)
