@@ -122,6 +122,14 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub GpsReadsTheSentenceAfterAShortFragment()
+        Dim receiver As New GPS
+        Run(receiver, "DecodeBuffer", "*5C" & vbCrLf & "$GPGGA,120000.00,4304.3860,N,08924.0720,W,1,08,0.9,250.0,M,-33.7,M,,*5D" & vbCrLf)
+        Assert.Equal(43.0731, receiver.Latitude, 4)
+        Assert.Equal(-89.4012, receiver.Longitude, 4)
+    End Sub
+
+    <Fact>
     Public Sub LcNodeTestReadsEachMeterTheSettingsName()
         UI.AnswerMessages()
         BelmeNia.My.MySettings.Default.LCMeters = 2

@@ -164,9 +164,8 @@ Public Class GPS
         For i = 0 To UBound(val)
             ' Lines are split on CR only, so every line after the first still starts with its LF;
             ' offset 4 then lands on the sentence type in LF + "$GPGGA". A fragment shorter than 7
-            ' characters throws, and the caller's Try ends the whole decode, so later lines and
-            ' the log entry are skipped.
-            If val(i).Substring(4, 3) = "GGA" Then
+            ' characters holds no sentence and is passed over.
+            If val(i).Length > 6 AndAlso val(i).Substring(4, 3) = "GGA" Then
                 temp = Split(val(i), ",")
                 ' A complete GGA sentence has 15 comma fields (indices 0 to 14), with the
                 ' satellite count at 7 and lat/N/long/E at 2 to 5. Shorter or longer lines are
