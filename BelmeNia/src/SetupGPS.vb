@@ -64,9 +64,9 @@ Public Class SetupGPS
 
     Private Sub OpenSerialGPSTest()
         Try
-            ' A selected value of 3 gives "COM3". OpenSerialPort returns the port already open, so
-            ' the timer is normally started in Finally.
-            Comm2 = My.Computer.Ports.OpenSerialPort("COM" & ComboGPSComm.SelectedValue)
+            ' A selected value of 3 gives "COM3". The port opens below with these settings, which
+            ' raises RTS and DTR and starts the timer.
+            Comm2 = New SerialPort("COM" & CStr(ComboGPSComm.SelectedValue))
             ' ReadLine in Timer_Tick runs on the UI thread and waits up to 10000 ms before
             ' throwing, which Timer_Tick catches.
             Comm2.ReadTimeout = 10000
