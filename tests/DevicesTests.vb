@@ -76,6 +76,17 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub GpsSetupOpensAgainAfterClosingWithoutOK()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        For i As Integer = 1 To 2
+            Using f As New SetupGPS
+                f.Show()
+                UI.Pump()
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub SerialGpsReadsThePositionWithWestNegative()
         BelmeNia.My.MySettings.Default.GPSCommPort = DeviceLines.Gps
         Dim receiver As New SerialGPS With {.BaudRate = 4800}

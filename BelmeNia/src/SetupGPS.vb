@@ -4,7 +4,7 @@ Public Class SetupGPS
     Dim Comm2 As SerialPort
     Dim Comm As New Rs232
     ''' <summary>
-    ''' Opened in append mode when the form is created, and closed only by OK.
+    ''' Opened in append mode when the form is created, and closed by OK or when the form is disposed.
     ''' </summary>
     Dim sw As New System.IO.StreamWriter(My.Computer.FileSystem.SpecialDirectories.Desktop & "\gps.txt", True)
 
@@ -227,6 +227,10 @@ Public Class SetupGPS
 
         End Try
 
+    End Sub
+
+    Private Sub SetupGPS_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        sw.Close()
     End Sub
 
     Private Sub SetupGPS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
