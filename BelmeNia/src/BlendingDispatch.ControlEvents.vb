@@ -77,7 +77,7 @@ Partial Public Class BlendingDispatch
                         mr.bm_orderdate = DecodeDate(reader.Item("MHORDT"))
                         mr.bm_loc = reader.Item("MHLC")
                         mr.bm_formula = Val(reader.Item("MHFORM"))
-                        mr.bm_liquid = If(formadapter.LiquidOrDry(mr.bm_formula), 0)
+                        mr.bm_liquid = If(formadapter.LiquidOrDry(mr.bm_formula) <> 0, 1, 0)
                         mr.bm_comments = Trim(reader.Item("MHCOMM"))
                         mr.bm_farm = Trim(reader.Item("MHFMCD"))
                         mr.bm_field = Trim(reader.Item("MHFDNO"))

@@ -173,13 +173,14 @@ Partial Public Class BlendingDispatch
                     End If
                 End If
 
-                ' bd_liquid is 0 for dry and 1 for liquid. ComboBlendType index 0 shows both
-                ' types, 1 shows only dry and 2 shows only liquid.
+                ' bd_liquid is 0 for dry and any other value for liquid, as the blend screen reads
+                ' the formula. ComboBlendType index 0 shows both types, 1 shows only dry and 2
+                ' shows only liquid.
                 Select Case r.Item("bd_liquid")
                     Case 0
                         ' 0 = all, 1 = dry
                         show = ComboBlendType.SelectedIndex = 0 Or ComboBlendType.SelectedIndex = 1
-                    Case 1
+                    Case Else
                         ' 0 = all, 2 = liquid
                         show = ComboBlendType.SelectedIndex = 0 Or ComboBlendType.SelectedIndex = 2
                 End Select
