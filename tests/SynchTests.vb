@@ -71,7 +71,7 @@ Public Class SynchTests
     Public Sub UploadTodaysTicketsPutsTheirLinesIntoMidcom()
         Ticket(5001, 1001, Today, 1, 120.5, 52.25)
         Ticket(4999, 1002, Today.AddDays(-1), 1, 80)
-        Inspection(Today, heater:=True, tires:=True, hose:=False)
+        Inspection(Today, heater:=True, tires:=True, hose:=True)
         Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS) VALUES (1001, 1, 'HOUSE TANK')")
         Db.Execute(Db.Local, "INSERT INTO tank_master (tm_account, tm_tank, tm_desc, tm_serial, tm_route, tm_lat, tm_long, tm_meter, tm_metercode, tm_montior, tm_control, tm_regserial1, tm_regserial2, tm_regserial3, tm_regserial4, " &
                    "tm_oktank, tm_okpaint, tm_okgauge, tm_okfittings, tm_okpigtails, tm_okrelief, tm_okleaktest, tm_okanode, tm_sTank, tm_sPaint, tm_sGauge, tm_sFittings, tm_sPigtails, tm_sRelief, tm_sLeak, tm_sAnode, " &
@@ -92,7 +92,7 @@ Public Class SynchTests
         Assert.Equal("HOUSE TANK NORTH|S-101|Dog in yard|20270115|Y", ISeriesRows("SELECT CTTKDS, CTTKSR, CTCMT1, CTDTNF, CTTANK FROM U7CSTNK"))
         Assert.Equal("0", LocalRows("SELECT tm_modified FROM tank_master"))
         ' The inspection goes out with each item in its own column.
-        Assert.Equal("Y|N|Y|N|N", ISeriesRows("SELECT HEATER, HORN, TIRES, WIPERS, HOSE FROM U7DIRPT WHERE TRUCK = 12"))
+        Assert.Equal("Y|N|Y|N|Y", ISeriesRows("SELECT HEATER, HORN, TIRES, WIPERS, HOSE FROM U7DIRPT WHERE TRUCK = 12"))
         ' In the AgVV 8.1 layout a changed tank without a tank_master2 row goes up too.
         BelmeNia.My.MySettings.Default.agvv81 = True
         Db.Execute(Db.Local, "UPDATE tank_master SET tm_desc = 'HOUSE TANK SOUTH', tm_modified = 1")
