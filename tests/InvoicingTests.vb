@@ -97,6 +97,28 @@ Public Class InvoicingTests
     End Sub
 
     <Fact>
+    Public Sub TheCashDiscountLineIsBilledToTheAccount()
+        UI.AnswerMessages()
+        Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc, im_display, im_energy, im_metered, im_track, im_discount, im_flc, im_salesgl) VALUES ('CD', 'CASH DISCOUNT', 'CASH DISCOUNT', 0, 0, 0, 0, 0, '4100')")
+        BelmeNia.My.MySettings.Default.CashDiscount = "CD"
+        BelmeNia.My.MySettings.Default.CashDiscountPercent = 2
+        ' The discount is figured from the total as shown, "$ 12.60", which reads back in the United States.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            AddLine(f, "OIL", "2")
+            f.CheckCashDiscount.Checked = True
+            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "BEN BERG")
+        End Using
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        Assert.Empty(UI.Messages)
+        Assert.Equal("1002|-1|-0.25", Fields("SELECT id_account, id_qty, id_amt FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'CD'"))
+    End Sub
+
+    <Fact>
     Public Sub APaymentIsSavedAsACredit()
         UI.AnswerMessages()
         Using f As New xRemoteInvoicing

@@ -73,10 +73,10 @@ Partial Public Class xRemoteInvoicing
             If CheckCashDiscount.Checked = True Then
                 CheckCashDiscount.Checked = False
                 Dim BTAccount As Int64
-                BTAccount = BTAccount = ComboAccount.SelectedValue
-                ' When the bill-to account differs from the account, the discount line is billed
-                ' to the bill-to account.
-                If ComboAccount.SelectedValue <> ComboBillTo.SelectedValue Then
+                BTAccount = ComboAccount.SelectedValue
+                ' When a bill-to account is chosen and differs from the account, the discount
+                ' line is billed to the bill-to account.
+                If ComboBillTo.SelectedValue <> Nothing And ComboAccount.SelectedValue <> ComboBillTo.SelectedValue Then
                     BTAccount = ComboBillTo.SelectedValue
                 End If
                 ' The discount is one line with quantity -1 and a price of the total times the
