@@ -234,6 +234,27 @@ Public Class DispatchTests
     End Sub
 
     <Fact>
+    Public Sub TheBatchKeepsItsDeliveryTypesForTheNextBatch()
+        BelmeNia.My.MySettings.Default.EnergyShowKeepFull = True
+        BelmeNia.My.MySettings.Default.ListDeliveryType = "W,M"
+        Dim restored As String = Nothing
+        Using f = OpenBoard()
+            OnDialog(Of BatchDelivery)(Sub(d)
+                                           restored = String.Join(",", d.ListDeliveryType.SelectedIndices.Cast(Of Integer))
+                                           d.ListDeliveryType.ClearSelected()
+                                           d.ListDeliveryType.SetSelected(0, True)
+                                           d.ListDeliveryType.SetSelected(2, True)
+                                           d.CheckDeliveryType.Checked = True
+                                           d.ButtonOK.PerformClick()
+                                       End Sub)
+            f.ButtonBatch.PerformClick()
+            Check()
+        End Using
+        Assert.Equal("1,2", restored)
+        Assert.Equal("K,M", BelmeNia.My.MySettings.Default.ListDeliveryType)
+    End Sub
+
+    <Fact>
     Public Sub TheBoardIsFilteredByRouteAndGroupAndColumnsAreHidden()
         Using f = OpenBoard()
             OnDialog(Of FilterCalls)(Sub(d)

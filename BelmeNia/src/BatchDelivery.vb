@@ -34,6 +34,7 @@ Public Class BatchDelivery
             ListDeliveryType.ValueMember = "dt_type"
             If Not My.Settings.ListDeliveryType = Nothing Then
                 dType = My.Settings.ListDeliveryType
+                ftype = dType
                 Select Case ftype
                     Case "K,W,M"
                         ftype = "0,1,2"
@@ -50,11 +51,11 @@ Public Class BatchDelivery
                     Case "W,M"
                         ftype = "1,2"
                 End Select
-                Dim str() As String = dType.Split(New Char() {","c})
+                Dim str() As String = ftype.Split(New Char() {","c})
                 Dim i As Integer
                 Dim n As Integer = UBound(str)
                 For i = 0 To n
-                    ListDeliveryType.SelectedIndex = ftype
+                    ListDeliveryType.SelectedIndex = str(i)
                 Next
             Else
                 ' With no saved delivery types, the first delivery type starts selected.
@@ -198,7 +199,7 @@ Public Class BatchDelivery
                 Case "0,1,2"
                     result = "K,W,M"
                 Case "0,2"
-                    result = "K,W"
+                    result = "K,M"
                 Case "0"
                     result = "K"
                 Case "1"
