@@ -277,6 +277,27 @@ Public Class DeliveriesTests
     End Sub
 
     <Fact>
+    Public Sub DriverDeliveriesPrintsToTheNeptuneRegister()
+        UI.AnswerMessages()
+        Dim printout As String = "COM" & DeviceLines.Neptune & ".txt"
+        File.Delete(printout)
+        With BelmeNia.My.MySettings.Default
+            .EnableNeptune = True
+            .NeptuneCommPort = DeviceLines.Neptune
+            .NeptuneBaudRate = 9600
+        End With
+        Using f As New DriverDeliveries
+            f.Show()
+            UI.Pump()
+            Assert.True(f.CheckPrintNS.Visible And f.CheckPrintNS.Enabled And f.CheckPrintNS.Checked)
+            f.ButtonPrint.PerformClick()
+        End Using
+        Threading.Thread.Sleep(500)
+        Assert.StartsWith("DRIVER DELIVERIES REPORT" & vbCrLf, File.ReadAllText(printout))
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub CallTransferUploadsModifiedCallsAndDownloadsChangedOnes()
         UI.AnswerMessages()
         Db.Execute(Db.Local, "UPDATE fuel_calls SET fc_modified = 1 WHERE fc_account = 1001 AND fc_tank = 1")

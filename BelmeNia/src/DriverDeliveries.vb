@@ -106,6 +106,7 @@ Public Class DriverDeliveries
             DateTimeStart.Value = Date.Now.AddDays(My.Settings.EnergyDriverDelDefault * -1)
             FillData(DateTimeStart.Value.ToShortDateString, DateTimeEnd.Value.ToShortDateString)
 
+            NeptuneActive = My.Settings.EnableNeptune
             If (My.Settings.EnableLC) Then
                 CheckPrintNS.Text = "Print report to LC printer"
                 CheckPrintNS.Enabled = True
@@ -124,7 +125,7 @@ Public Class DriverDeliveries
 
             End If
 
-            If Not My.Settings.EnableLC And Not My.Settings.EnableEpson Then
+            If Not My.Settings.EnableLC And Not My.Settings.EnableEpson And Not NeptuneActive Then
                 ButtonLCConnect.Visible = False
                 CheckPrintNS.Visible = False
             End If
