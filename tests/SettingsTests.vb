@@ -248,6 +248,26 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub APercentAddedForOneItemIsNotAddedToTheNext()
+        Db.Reset()
+        UI.AnswerMessages()
+        Using f = ShowEnergySettings()
+            FillRequired(f)
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.TextDiscItem.Text = "FUEL1"
+            f.TextDiscPercent.Text = "5"
+            f.ButtonDiscountAdd.PerformClick()
+            f.TextDiscItem.Text = "FUEL2"
+            f.TextDiscRate.Text = "0.20"
+            f.ButtonDiscountAdd.PerformClick()
+            f.ButtonOK.PerformClick()
+            UI.Pump()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("FUEL1:5|FUEL2:0", String.Join("|", {"FUEL1", "FUEL2"}.Select(Function(i) i & ":" & Convert.ToString(Db.Scalar(Db.Local, "SELECT dl_percent FROM discount_lines WHERE dl_item = ?", i)))))
+    End Sub
+
+    <Fact>
     Public Sub TestEmailReachesTheMailServer()
         UI.AnswerMessages()
         Dim inbox = "/srv/smtp/new"

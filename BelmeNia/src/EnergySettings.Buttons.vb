@@ -97,10 +97,10 @@ Partial Class EnergySettings
                     row.dl_percent = TextDiscPercent.Text
                 End If
             End If
-            ' Only the item and rate boxes are cleared. The percent box keeps its text for the
-            ' next add.
+            ' The item, rate and percent boxes are cleared for the next add.
             TextDiscItem.Text = Nothing
             TextDiscRate.Text = Nothing
+            TextDiscPercent.Text = Nothing
             ' Keeps Delete enabled only while the table still has rows.
             ButtonDiscountDelete.Enabled = (Data.discount_lines.Rows.Count <> 0)
 
