@@ -285,6 +285,8 @@ Partial Public Class FuelCall
                     If read.HasRows Then
                         CheckEmailDriver.Checked = True
                     End If
+                    read.Close()
+                    cmd.Dispose()
                 End If
             End If
         Catch ex As Exception
