@@ -345,6 +345,21 @@ Public Class DeliveriesTests
     End Sub
 
     <Fact>
+    Public Sub ACallWithNoPhonesOrContactShowsItsOwnDetails()
+        UI.AnswerMessages()
+        Db.Execute(Db.Local, "UPDATE fuel_calls SET fc_contact = 'ERIK' WHERE fc_account = 1001 AND fc_tank = 1")
+        Db.Execute(Db.Local, "UPDATE fuel_calls SET fc_homephone = NULL, fc_cellphone = NULL, fc_contact = NULL, fc_ocomment1 = 'BARN DOOR' WHERE fc_account = 1002 AND fc_driver = 7")
+        Using f As New Deliveries
+            f.Show()
+            UI.Pump()
+            SelectCall(f, 1001, 1)
+            SelectCall(f, 1002, 1)
+            Assert.Equal("BARN DOOR|0|0|", String.Join("|", f.TextComments1.Text, f.TextBoxHomePhone.Text, f.TextBoxCellPhone.Text, f.TextContact.Text))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub ArchiveCallsMovesClosedCallsUpToADateAndBack()
         UI.AnswerMessages()
         For Each c In {({20260110, 7}), ({20260115, 0}), ({20260210, 8}), ({20260301, 7})}

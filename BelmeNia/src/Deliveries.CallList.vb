@@ -87,7 +87,7 @@ Partial Public Class Deliveries
                     TextAddress2.Text = rowFuelCalls.fc_address2
                     TextCityStateZip.Text = Trim(rowFuelCalls.fc_city & " " & rowFuelCalls.fc_state)
 
-                    If Not IsDBNull(rowFuelCalls.fc_homephone) Then
+                    If Not IsDBNull(rowFuelCalls("fc_homephone")) Then
                         TextBoxHomePhone.Text = cPhone(rowFuelCalls.fc_homephone)
                     Else
                         ' A null phone is shown as "0", not left blank.
@@ -95,7 +95,7 @@ Partial Public Class Deliveries
                     End If
 
 
-                    If Not IsDBNull(rowFuelCalls.fc_cellphone) Then
+                    If Not IsDBNull(rowFuelCalls("fc_cellphone")) Then
                         TextBoxCellPhone.Text = cPhone(rowFuelCalls.fc_cellphone)
                     Else
                         TextBoxCellPhone.Text = "0"
@@ -110,8 +110,10 @@ Partial Public Class Deliveries
                     TextOpenedBy.Text = Trim(rowFuelCalls.fc_ouser)
                     TextARMemo.Text = Trim(rowFuelCalls.fc_armemo)
 
-                    If Not IsDBNull(rowFuelCalls.fc_contact) Then
+                    If Not IsDBNull(rowFuelCalls("fc_contact")) Then
                         TextContact.Text = rowFuelCalls.fc_contact
+                    Else
+                        TextContact.Text = ""
                     End If
 
                     TextSpecIns1.Text = tankMasterDA.TankIns1(account, tankNum)
@@ -165,7 +167,7 @@ Partial Public Class Deliveries
 
                     If My.Settings.AgVV8 = True Or My.Settings.agvv81 = True Then
 
-                        If Not IsDBNull(rowFuelCalls.fc_runout) Then
+                        If Not IsDBNull(rowFuelCalls("fc_runout")) Then
 
                             If rowFuelCalls.fc_runout = "Y" Then
                                 Labelrunout.Visible = True
@@ -175,7 +177,7 @@ Partial Public Class Deliveries
                             End If
                         End If
 
-                        If Not IsDBNull(rowFuelCalls.fc_leak) Then
+                        If Not IsDBNull(rowFuelCalls("fc_leak")) Then
                             If rowFuelCalls.fc_leak = "Y" Then
                                 LabelLeak.Visible = True
                                 TextLeak.Visible = True
