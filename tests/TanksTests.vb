@@ -273,6 +273,39 @@ Public Class TanksTests
     End Sub
 
     <Fact>
+    Public Sub AnItemCellEditKeepsTheUnsavedReceiptAndEndOfDay()
+        UI.AnswerMessages()
+        Using f As New InventoryMaintenance
+            f.Show()
+            UI.Pump()
+            f.ComboItemIR.SelectedValue = "LP"
+            f.TextQtyIR1.Text = "300"
+            f.ButtonAddIR.PerformClick()
+            f.TabControl1.SelectedTab = f.TabPage2
+            UI.Pump()
+            f.ComboItemEOD.SelectedValue = "LP"
+            f.TextQtyEOD.Text = "950"
+            f.ButtonAddEOD.PerformClick()
+            f.TabControl1.SelectedTab = f.TabPage3
+            UI.Pump()
+            Dim grid As DataGridView = f.Item_masterDataGridView
+            Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "DSL")
+            grid.CurrentCell = row.Cells(1)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "DIESEL #2"
+            grid.CurrentCell = row.Cells(2)
+            UI.Pump()
+            f.TabControl1.SelectedTab = f.TabPage1
+            f.ButtonSaveIR.PerformClick()
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.ButtonSaveEOD.PerformClick()
+        End Using
+        Assert.Empty(UI.Messages)
+        Assert.Equal("300", Fields("SELECT ir_qty FROM inventory_received WHERE ir_item = 'LP'"))
+        Assert.Equal("950", Fields("SELECT ie_actual FROM inventory_balance WHERE ie_item = 'LP' AND ie_date = ?", Today))
+    End Sub
+
+    <Fact>
     Public Sub SystemTestFormPrintsForAnAccountAndTank()
         UI.AnswerMessages()
         Db.Execute(Db.ISeries(), "INSERT INTO U7CSTNK (CTCNO, CTSEQ, CTTKDS, CTTKSR, CTTKSZ, CTFUEL, CTTAD1, CTCITY, CTST, CTZIP) VALUES (1001, 1, 'HOUSE TANK', 'SN-4455', 500, 'LP', '12 Elm Rd', 'Ames', 'IA', '50010')")

@@ -114,11 +114,12 @@ Partial Public Class InventoryMaintenance
         Try
             ' Each validated cell is saved at once; Mono validates a cell before it commits the
             ' value, so a changed value is saved too. The receive and end-of-day lists are then
-            ' refreshed because item fields such as the tracking flag may have changed.
+            ' refreshed because item fields such as the tracking flag may have changed; a list
+            ' holding unsaved entries is left as it is, as its refill would drop them.
             Item_masterBindingSource.EndEdit()
             Item_masterTableAdapter.Update(Data.item_master)
-            FilterIR()
-            FilterEOD()
+            If Data.inventory_received.GetChanges() Is Nothing Then FilterIR()
+            If Data.inventory_balance.GetChanges() Is Nothing Then FilterEOD()
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         End Try
