@@ -277,6 +277,19 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub TheScaleInterfaceOpensOnce()
+        Dim scales As New Helpers.Settings With {.Grain_LocalScales = "1"}
+        Try
+            Start()
+            Click("ScaleInterfaceToolStripMenuItem01_Click")
+            Click("ScaleInterfaceToolStripMenuItem01_Click")
+            Assert.Equal("Scale Interface 001", main.MdiChildren.OfType(Of Grain.ScaleInterface).Single.Text)
+        Finally
+            scales.Grain_LocalScales = ""
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CtrlTShowsTheTestMenuAndPrintInvoiceFindsTheCachedInvoice()
         SaveLSD("transaction_master", {7L, 1001L, 55, #3/4/2026#, True})
         Dim printed As Boolean

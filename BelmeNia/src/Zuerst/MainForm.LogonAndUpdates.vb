@@ -354,7 +354,7 @@ Partial Public Class MainForm
       da.Fill(dt)
 
       For Each ChildForm As Form In Me.MdiChildren
-        If ChildForm.Name.Contains("Scale Interface") Then ScaleExists = True
+        If ChildForm.Text.Contains("Scale Interface") Then ScaleExists = True
       Next
 
       If Not ScaleExists Then
