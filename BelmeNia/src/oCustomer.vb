@@ -152,10 +152,8 @@ Public Class oCustomer
                     If Not Trim(CStr(rdr("C1ALOV"))) = "" Then
                         codovr = CInt(rdr("C1ALOV"))
                     Else
+                        ' CODOverride stays 0; memo, phones and both balances are still loaded.
                         MessageBox.Show(String.Format("COD Code {0} is not setup correctly. Please verify COD code setup and correct if necessary", cod), "COD Setup Issue", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                        ' Leaving here keeps Valid True, but memo, phones and both balances are
-                        ' never loaded, so they stay Nothing or 0.
-                        Exit Sub
                     End If
                 End If
                 If Not IsDBNull(rdr("CSMEMO")) Then
