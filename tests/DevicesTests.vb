@@ -336,7 +336,7 @@ Public Class DevicesTests
     End Sub
 
     Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
-        f.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, Nothing})
+        Run(f, name, f, Nothing)
     End Sub
 
     ' A private method of a receiver, run on the given input.

@@ -260,13 +260,7 @@ Public Class TanksTests
             f.Show()
             f.TabControl1.SelectedTab = f.TabPage3
             UI.Pump()
-            Dim grid As DataGridView = f.Item_masterDataGridView
-            Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "LP")
-            grid.CurrentCell = row.Cells(1)
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = "PROPANE HD5"
-            grid.CurrentCell = row.Cells(2)
-            UI.Pump()
+            EditItemDescription(f, "LP", "PROPANE HD5")
         End Using
         Assert.Empty(UI.Messages)
         Assert.Equal("PROPANE HD5", Fields("SELECT im_desc FROM item_master WHERE im_item = 'LP'"))
@@ -288,13 +282,7 @@ Public Class TanksTests
             f.ButtonAddEOD.PerformClick()
             f.TabControl1.SelectedTab = f.TabPage3
             UI.Pump()
-            Dim grid As DataGridView = f.Item_masterDataGridView
-            Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "DSL")
-            grid.CurrentCell = row.Cells(1)
-            grid.BeginEdit(True)
-            grid.EditingControl.Text = "DIESEL #2"
-            grid.CurrentCell = row.Cells(2)
-            UI.Pump()
+            EditItemDescription(f, "DSL", "DIESEL #2")
             f.TabControl1.SelectedTab = f.TabPage1
             f.ButtonSaveIR.PerformClick()
             f.TabControl1.SelectedTab = f.TabPage2
@@ -396,6 +384,17 @@ Public Class TanksTests
                                   End If
                               End Sub
         poll.Start()
+    End Sub
+
+    ''' <summary>Types a new description into an item's row of the item master grid and leaves the cell, as a user does.</summary>
+    Private Shared Sub EditItemDescription(f As InventoryMaintenance, item As String, description As String)
+        Dim grid As DataGridView = f.Item_masterDataGridView
+        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = item)
+        grid.CurrentCell = row.Cells(1)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = description
+        grid.CurrentCell = row.Cells(2)
+        UI.Pump()
     End Sub
 
 End Class
