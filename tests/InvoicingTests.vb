@@ -105,15 +105,18 @@ Public Class InvoicingTests
         ' The discount is figured from the total as shown, "$ 12.60", which reads back in the United States.
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-        Using f As New xRemoteInvoicing
-            f.Show()
-            UI.Pump()
-            ChooseAccount(f, "berg")
-            AddLine(f, "OIL", "2")
-            f.CheckCashDiscount.Checked = True
-            Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "BEN BERG")
-        End Using
-        Threading.Thread.CurrentThread.CurrentCulture = culture
+        Try
+            Using f As New xRemoteInvoicing
+                f.Show()
+                UI.Pump()
+                ChooseAccount(f, "berg")
+                AddLine(f, "OIL", "2")
+                f.CheckCashDiscount.Checked = True
+                Printed(Sub() f.ButtonComplete.PerformClick(), "INVOICE 1001", "BEN BERG")
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Assert.Empty(UI.Messages)
         Assert.Equal("1002|-1|-0.25", Fields("SELECT id_account, id_qty, id_amt FROM invoice_detail WHERE id_invoice = 1001 AND id_item = 'CD'"))
     End Sub
