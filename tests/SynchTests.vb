@@ -242,6 +242,18 @@ Public Class SynchTests
         Assert.Empty(UI.Messages)
     End Sub
 
+    <Fact>
+    Public Sub AnAgrisImportThatFailsKeepsTheLocalAccounts()
+        Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
+        ' The second customer has no account number, so the import stops at it.
+        ImportFromAgris(False,
+            "CREATE TABLE FuelData ([Acct#] INT, FName TEXT, LName TEXT, Name TEXT, Address1 TEXT, Address2 TEXT, City TEXT, State TEXT, Zip TEXT)",
+            "INSERT INTO FuelData VALUES (1001, 'ERIK', 'ANDERSON', 'ANDERSON FARMS', '12 Elm Rd', '', 'Ames', 'IA', '50010')",
+            "INSERT INTO FuelData VALUES (NULL, '', '', 'BERG DAIRY', '40 Oak St', '', 'Nevada', 'IA', '50201')")
+        Assert.Single(UI.Messages)
+        Assert.Equal("1001|ANDERSON (1001)", LocalRows("SELECT am_account, am_display FROM account_master"))
+    End Sub
+
     ''' <summary>Imports an Agris mdb made of the statements, everything in it or its contracts only, on the import tab.</summary>
     Private Shared Sub ImportFromAgris(contractsOnly As Boolean, ParamArray statements As String())
         Dim mdb = Path.Combine(AppDir, "agris.mdb")

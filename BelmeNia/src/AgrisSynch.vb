@@ -586,8 +586,6 @@ Public Class AgrisSynch
                 ' row in FuelData. The count only sizes the progress bar; the import itself reads
                 ' every row anyway.
                 RowCount1 = CType(lSQLCmd.ExecuteScalar, Integer)
-                am_da.DeleteAll()
-                am_da.Fill(am_dt)
 
                 ' LET USER KNOW WHAT IS BEING IMPORTED
                 Me.LabelStatusDown.Text = "Importing " & RowCount1 & " Customer Record(s)"
@@ -641,6 +639,7 @@ Public Class AgrisSynch
 
                 ' IMPORT CUSTOMER DATA INTO VAN
                 Me.LabelStatusDown.Text = "Saving Customers..."
+                am_da.DeleteAll()
                 am_da.Update(am_dt)
                 lSQLReader.Close()
 
@@ -649,10 +648,6 @@ Public Class AgrisSynch
                 ' =================================
                 lSQLCmd.CommandText = "SELECT COUNT(FuelCode) FROM FuelCodesTrans"
                 RowCount1 = CType(lSQLCmd.ExecuteScalar, Integer)
-                im_da.DeleteAll()
-                ib_da.DeleteAll()
-                im_da.Fill(im_dt)
-                ib_da.Fill(ib_dt)
 
                 ' LET USER KNOW WHAT IS BEING IMPORTED
                 Me.LabelStatusDown.Text = "Importing " & RowCount1 & " Item Record(s)"
@@ -715,7 +710,9 @@ Public Class AgrisSynch
 
                 ' IMPORT ITEM DATA INTO VAN
                 Me.LabelStatusDown.Text = "Saving Items..."
+                im_da.DeleteAll()
                 im_da.Update(im_dt)
+                ib_da.DeleteAll()
                 ib_da.Update(ib_dt)
                 lSQLReader.Close()
 
@@ -724,8 +721,6 @@ Public Class AgrisSynch
                 ' =================================
                 lSQLCmd.CommandText = "SELECT COUNT(PriceCode) FROM LPPrice"
                 RowCount1 = CType(lSQLCmd.ExecuteScalar, Integer)
-                pc_da.DeleteAll()
-                pc_da.Fill(pc_dt)
 
                 ' LET USER KNOW WHAT IS BEING IMPORTED
                 Me.LabelStatusDown.Text = "Importing " & RowCount1 & " Price Code Record(s)"
@@ -761,6 +756,7 @@ Public Class AgrisSynch
 
                 ' IMPORT PRICECODE DATA INTO VAN
                 Me.LabelStatusDown.Text = "Saving Price Codes..."
+                pc_da.DeleteAll()
                 pc_da.Update(pc_dt)
                 lSQLReader.Close()
 
@@ -768,8 +764,6 @@ Public Class AgrisSynch
                 ' =================================
                 lSQLCmd.CommandText = "SELECT COUNT('Acct#') FROM TankList01"
                 RowCount1 = CType(lSQLCmd.ExecuteScalar, Integer)
-                tm_da.DeleteAll()
-                tm_da.Fill(tm_dt)
 
                 ' LET USER KNOW WHAT IS BEING IMPORTED
                 Me.LabelStatusDown.Text = "Importing " & RowCount1 & " Tank Record(s)"
@@ -822,6 +816,7 @@ Public Class AgrisSynch
 
                 ' IMPORT TANK DATA INTO VAN
                 Me.LabelStatusDown.Text = "Saving Tanks..."
+                tm_da.DeleteAll()
                 tm_da.Update(tm_dt)
                 lSQLReader.Close()
 
@@ -830,8 +825,6 @@ Public Class AgrisSynch
                 ' =================================
                 lSQLCmd.CommandText = "SELECT COUNT(tc_code) FROM tax_codes"
                 RowCount1 = CType(lSQLCmd.ExecuteScalar, Integer)
-                tc_da.DeleteAll()
-                tc_da.Fill(tc_dt)
 
                 ' LET USER KNOW WHAT IS BEING IMPORTED
                 Me.LabelStatusDown.Text = "Importing " & RowCount1 & " Tax Record(s)"
@@ -885,6 +878,7 @@ Public Class AgrisSynch
 
                 ' IMPORT TAX DATA INTO VAN
                 Me.LabelStatusDown.Text = "Saving Taxes..."
+                tc_da.DeleteAll()
                 tc_da.Update(tc_dt)
                 lSQLReader.Close()
 
@@ -900,11 +894,6 @@ Public Class AgrisSynch
                 ' In Access SQL a null Expired fails the <> true test, so contracts with no
                 ' Expired value are left out of both the count and the import.
                 RowCount1 = CType(lSQLCmd.ExecuteScalar, Integer)
-                ' The local contract table is emptied before the source is read. If a read or cast
-                ' fails later, the Catch skips Update and the table stays empty. The same holds
-                ' for every section that calls DeleteAll.
-                cm_da.DeleteAll()
-                cm_da.Fill(cm_dt)
 
                 ' LET USER KNOW WHAT IS BEING IMPORTED
                 Me.LabelStatusDown.Text = "Importing " & RowCount1 & " Contract Record(s)"
@@ -956,6 +945,9 @@ Public Class AgrisSynch
 
                 ' IMPORT CONTRACT DATA INTO VAN
                 Me.LabelStatusDown.Text = "Saving Contracts..."
+                ' The local contract table is emptied only once every source row has been read, so
+                ' a read or cast that fails leaves it as it was. The same holds for every section.
+                cm_da.DeleteAll()
                 cm_da.Update(cm_dt)
                 lSQLReader.Close()
 
