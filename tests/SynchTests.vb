@@ -320,7 +320,8 @@ Public Class SynchTests
     End Sub
 
     <Fact>
-    Public Sub ARestoreThatFailsSaysSo()
+    Public Sub ARestoreThatFailsSaysSoAndKeepsTheTablesRows()
+        Db.Execute(Db.Local, "INSERT INTO account_master (am_account, am_display) VALUES (1001, 'ANDERSON (1001)')")
         Dim folder = Directory.CreateDirectory(Path.Combine(HttpFolder, "restore-failed")).FullName
         File.WriteAllText(Path.Combine(folder, "account_master.xml"), "<DocumentElement><account_master><am_account>1001")
         Using f As New AutoRestore With {.ImportPath = folder}
@@ -328,6 +329,7 @@ Public Class SynchTests
             WaitFor(Function() Not f.Visible)
         End Using
         Assert.Single(UI.Messages)
+        Assert.Equal("1001|ANDERSON (1001)", LocalRows("SELECT am_account, am_display FROM account_master"))
     End Sub
 
     <Fact>

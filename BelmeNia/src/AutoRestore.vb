@@ -80,22 +80,19 @@ Public Class AutoRestore
                     ' Set before the slow steps so the user sees which group is being processed.
                     ' Several related tables share one message.
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Customers...")
-                    ' The table is emptied before the file is parsed. If ReadXml or Update then
-                    ' throws, the table is left empty while the backup file stays on disk, because
-                    ' the delete below is never reached.
-                    adp.DeleteAll()
                     ' A new typed table for each file, so columns and rows from the previous
                     ' region never mix in.
                     myTable = New data.account_detailDataTable
-                    ' Rows returned by Fill are marked unchanged, so Update does not write them
-                    ' back. Only the rows added from the file are sent.
-                    adp.Fill(myTable)
                     ' Rows read from a plain XML file are marked as added. That is what makes
                     ' Update send them to the database as inserts.
                     myTable.ReadXml(myReader)
                     ' Runs after the file has been read and before Update, so it sees every row
                     ' from the file before any of them reach the database.
                     FixNulls(myTable)
+                    ' The table is emptied only once the whole file has been read, so a file that
+                    ' can't be read leaves the table's rows as they were. An insert that fails in
+                    ' Update still leaves the table with only the rows sent before it.
+                    adp.DeleteAll()
                     ' Sends only the pending changes, which here are the rows added by ReadXml.
                     adp.Update(myTable)
                 End With
@@ -113,8 +110,8 @@ Public Class AutoRestore
 #End Region
 
 #Region "Import account_exempt"
-        ' Same steps as account_detail, in the same order. The delete-then-read order and the
-        ' delete-after-close order carry the same consequences here as noted there.
+        ' Same steps as account_detail, in the same order, with the same consequences as noted
+        ' there.
         Try
             filename = String.Format("{0}/{1}.xml", path, "account_exempt")
             If File.Exists(filename) Then
@@ -125,11 +122,10 @@ Public Class AutoRestore
                     ' Shares "Importing Customers..." with the other account tables, so the label
                     ' does not change between them.
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Customers...")
-                    adp.DeleteAll()
                     myTable = New data.account_exemptDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -150,11 +146,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Customers...")
-                    adp.DeleteAll()
                     myTable = New data.account_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -175,11 +170,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Appliances...")
-                    adp.DeleteAll()
                     myTable = New data.appliance_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -201,11 +195,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Blends...")
-                    adp.DeleteAll()
                     myTable = New data.blend_detailDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -226,11 +219,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Blends...")
-                    adp.DeleteAll()
                     myTable = New data.blend_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -251,11 +243,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Bulk Tanks...")
-                    adp.DeleteAll()
                     myTable = New data.bulk_tanksDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -276,11 +267,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing COD Codes...")
-                    adp.DeleteAll()
                     myTable = New data.cod_codesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -301,11 +291,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Company Info...")
-                    adp.DeleteAll()
                     myTable = New data.company_infoDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -326,11 +315,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Contracts...")
-                    adp.DeleteAll()
                     myTable = New data.contract_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -351,11 +339,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Crops...")
-                    adp.DeleteAll()
                     myTable = New data.crop_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -376,11 +363,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Discounts...")
-                    adp.DeleteAll()
                     myTable = New data.discount_codesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -402,11 +388,10 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' Shares "Importing Discounts..." with discount_codes.
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Discounts...")
-                    adp.DeleteAll()
                     myTable = New data.discount_linesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -427,11 +412,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Farms...")
-                    adp.DeleteAll()
                     myTable = New data.farm_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -453,11 +437,10 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' field_crops, field_images and field_master all show "Importing Fields...".
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Fields...")
-                    adp.DeleteAll()
                     myTable = New data.field_cropsDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -478,11 +461,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Fields...")
-                    adp.DeleteAll()
                     myTable = New data.field_imagesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -503,11 +485,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Fields...")
-                    adp.DeleteAll()
                     myTable = New data.field_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -528,11 +509,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Final Factor Data...")
-                    adp.DeleteAll()
                     myTable = New data.final_factorDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -553,11 +533,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Formulas...")
-                    adp.DeleteAll()
                     myTable = New data.formula_derivedDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -580,11 +559,10 @@ Public Class AutoRestore
                     ' formula_derived, formula_detail and formula_master all show "Importing
                     ' Formulas...".
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Formulas...")
-                    adp.DeleteAll()
                     myTable = New data.formula_detailDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -605,11 +583,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Formulas...")
-                    adp.DeleteAll()
                     myTable = New data.formula_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -630,11 +607,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Fuel Calls...")
-                    adp.DeleteAll()
                     myTable = New data.fuel_callsDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -656,11 +632,10 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' fuel_truck reuses the "Importing Fuel Calls..." message from fuel_calls.
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Fuel Calls...")
-                    adp.DeleteAll()
                     myTable = New data.fuel_truckDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -681,11 +656,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Inventory Blends...")
-                    adp.DeleteAll()
                     myTable = New data.inventory_blendsDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -706,11 +680,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Inventory...")
-                    adp.DeleteAll()
                     myTable = New data.inventory_balanceDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -733,11 +706,10 @@ Public Class AutoRestore
                     ' inventory_balance and inventory_received both show "Importing Inventory...".
                     ' inventory_blends has its own message.
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Inventory...")
-                    adp.DeleteAll()
                     myTable = New data.inventory_receivedDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -760,11 +732,10 @@ Public Class AutoRestore
                     ' invoice_detail, invoice_header and invoice_splits all show "Importing
                     ' Invoices...".
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Invoices...")
-                    adp.DeleteAll()
                     myTable = New data.invoice_detailDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -785,11 +756,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Invoices...")
-                    adp.DeleteAll()
                     myTable = New data.invoice_headerDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -810,11 +780,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Invoices...")
-                    adp.DeleteAll()
                     myTable = New data.invoice_splitsDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -837,11 +806,10 @@ Public Class AutoRestore
                     ' item_balance, item_hazard, item_master and item_source all show "Importing
                     ' Items...".
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
-                    adp.DeleteAll()
                     myTable = New data.item_balanceDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -862,11 +830,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
-                    adp.DeleteAll()
                     myTable = New data.item_hazardDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -887,11 +854,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
-                    adp.DeleteAll()
                     myTable = New data.item_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -912,11 +878,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Items...")
-                    adp.DeleteAll()
                     myTable = New data.item_sourceDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -937,11 +902,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Machines...")
-                    adp.DeleteAll()
                     myTable = New data.machinesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -962,11 +926,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Manure...")
-                    adp.DeleteAll()
                     myTable = New data.manure_detailDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -987,11 +950,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Manure...")
-                    adp.DeleteAll()
                     myTable = New data.manure_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1012,11 +974,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Operators...")
-                    adp.DeleteAll()
                     myTable = New data.operatorsDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1037,11 +998,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Pay Types...")
-                    adp.DeleteAll()
                     myTable = New data.pay_typesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1062,11 +1022,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Plans...")
-                    adp.DeleteAll()
                     myTable = New data.plan_detailDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1087,11 +1046,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Plans...")
-                    adp.DeleteAll()
                     myTable = New data.plan_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1112,11 +1070,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Price Levels...")
-                    adp.DeleteAll()
                     myTable = New data.plevel_itemDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1137,11 +1094,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Price Levels...")
-                    adp.DeleteAll()
                     myTable = New data.plevel_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1162,11 +1118,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing PPE Data...")
-                    adp.DeleteAll()
                     myTable = New data.ppe_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1188,11 +1143,10 @@ Public Class AutoRestore
                     .XmlResolver = Nothing
                     ' price_codes shares "Importing Price Levels..." with the plevel tables.
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Price Levels...")
-                    adp.DeleteAll()
                     myTable = New data.price_codesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1213,11 +1167,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Soil Tests...")
-                    adp.DeleteAll()
                     myTable = New data.soil_testsDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1238,11 +1191,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Splits...")
-                    adp.DeleteAll()
                     myTable = New data.splits_detailDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1263,11 +1215,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Splits...")
-                    adp.DeleteAll()
                     myTable = New data.splits_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1288,11 +1239,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Starters...")
-                    adp.DeleteAll()
                     myTable = New data.starter_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1313,11 +1263,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing States...")
-                    adp.DeleteAll()
                     myTable = New data.state_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1338,11 +1287,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Statement Cycles...")
-                    adp.DeleteAll()
                     myTable = New data.statement_cyclesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1363,11 +1311,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Tank Appliances...")
-                    adp.DeleteAll()
                     myTable = New data.tank_appliancesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1388,11 +1335,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Tanks...")
-                    adp.DeleteAll()
                     myTable = New data.tank_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1413,11 +1359,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Tax Codes...")
-                    adp.DeleteAll()
                     myTable = New data.tax_codesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1438,11 +1383,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Term Codes...")
-                    adp.DeleteAll()
                     myTable = New data.term_codesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1463,11 +1407,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Tran Codes...")
-                    adp.DeleteAll()
                     myTable = New data.tran_codesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1488,11 +1431,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Tran Types...")
-                    adp.DeleteAll()
                     myTable = New data.tran_typesDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1513,11 +1455,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Truck Inspections...")
-                    adp.DeleteAll()
                     myTable = New data.truck_inspectionDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1538,11 +1479,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Unit Conversions...")
-                    adp.DeleteAll()
                     myTable = New data.unit_conversionDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1563,11 +1503,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Unit of Measures...")
-                    adp.DeleteAll()
                     myTable = New data.unit_masterDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
@@ -1588,11 +1527,10 @@ Public Class AutoRestore
                 With myReader
                     .XmlResolver = Nothing
                     Me.Invoke(Sub() LabelStatus.Text = "Importing Vehicle Inspections...")
-                    adp.DeleteAll()
                     myTable = New data.truck_inspectionDataTable
-                    adp.Fill(myTable)
                     myTable.ReadXml(myReader)
                     FixNulls(myTable)
+                    adp.DeleteAll()
                     adp.Update(myTable)
                 End With
                 adp.Dispose()
