@@ -425,6 +425,27 @@ Public Class InvoicingTests
     End Sub
 
     <Fact>
+    Public Sub ASurchargeAfterAnUntaxedDiscountIsTaxedLikeTheItem()
+        UI.AnswerMessages()
+        Dim s = BelmeNia.My.MySettings.Default
+        s.EnergyFuelSurchargeItem = "FSC"
+        s.EnergyFuelSurchargeAmount = 5
+        Db.Execute(Db.Local, "INSERT INTO discount_lines (dl_item, dl_desc, dl_percent, dl_rate) VALUES ('DISC', 'PROMPT PAY', 10, 0)")
+        Db.Execute(Db.Local, "INSERT INTO item_master (im_item, im_desc, im_display, im_energy, im_metered, im_track, im_discount, im_flc) VALUES ('FSC', 'FUEL SURCHARGE', 'FUEL SURCHARGE', 0, 0, 0, 0, 0)")
+        Db.Execute(Db.Local, "INSERT INTO item_balance (ib_item, ib_loc, ib_upr, ib_taxcode, ib_balance) VALUES ('FSC', 0, 5, 'ST', 0)")
+        Using f As New xRemoteInvoicing
+            f.Show()
+            UI.Pump()
+            ChooseAccount(f, "berg")
+            f.DiscountList.Rows(0).Cells("dl_checked").Value = True
+            AddLine(f, "OIL", "20")
+            ' The discount goes untaxed, and the 5.00 surcharge takes the oil's 5% tax code.
+            Assert.Equal({"OIL|120|ST|6", "DISC|-12||0", "FSC|5|ST|0.25"}, f.invoice_detail.Rows.Cast(Of DataRow).Select(Function(r) r("item") & "|" & r("amt") & "|" & r("taxcode") & "|" & r("tax")))
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub TwoDiscountedItemsShareADiscountLineTaxedOnTheSum()
         UI.AnswerMessages()
         BelmeNia.My.MySettings.Default.AllowTaxDiscounts = True

@@ -222,6 +222,7 @@ Partial Public Class RemoteInvoicing
                     Dim ItemDesc As String = Nothing                             'ACCOUNT ITEM DESCRIPTION
                     Dim ContractType As String = ""                     'ACCOUNT CONTRACT TYPE
                     Dim TaxCode As String = ""                          'ACCOUNT TAX CODE
+                    Dim ItemTaxCode As String = ""                      'ITEM LINE TAX CODE, KEPT FOR THE SURCHARGE
                     Dim taxauth As String = ""                          'TAX AUTHORITY
                     Dim Quantity As Double                              'ACCOUNT TOTAL QUANTITY
                     Dim UPR As Double = 0                               'ACCOUNT UNIT $ PER UNIT
@@ -758,6 +759,7 @@ ContractCheck:
                                             AddItem(Item, ItemDesc, Quantity, UPR, Amount, ContractNum, ContractType, TaxCode, taxauth, TaxAmount, _
                                                     Tran_cd, iReceiptType, PayType, InvDate, DueDate, iTerm, iLocation, TankNum, iDriver, PpAmount, _
                                                     iDiscDays, Deposit, intLong, intLat, EnergyGallons, "", ExemptCodes, taxontax, taxontaxamount)
+                                            ItemTaxCode = TaxCode
 
                                             If dispDep = True Then
                                                 AddItem(My.Settings.DepositItem, "Deposit Refund", Quantity * -1, dispdepupr, FormatNumber((Quantity * -1) * dispdepupr, 2), 0, "", _
@@ -933,6 +935,7 @@ FormatLine:
                     AddItem(Item, ItemDesc, Quantity, UPR, Amount, ContractNum, ContractType, TaxCode, taxauth, TaxAmount, _
                             Tran_cd, iReceiptType, PayType, InvDate, DueDate, iTerm, iLocation, TankNum, iDriver, PpAmount, _
                             iDiscDays, Deposit, intLong, intLat, EnergyGallons, "", ExemptCodes, taxontax, taxontaxamount)
+                    ItemTaxCode = TaxCode
 
                     'insert discounts
                     If Not isConsumptive Then
@@ -1014,6 +1017,7 @@ ContinueAdd:
                     ' surcharge and leaves the flag set for the next line.
                     If addSurcharge = True And isConsumptive = False Then
                         addSurcharge = False                            'END SURCHARGES FUNCTION
+                        TaxCode = ItemTaxCode                           'TAKE THE ITEM LINE'S TAX CODE BACK FROM THE DISCOUNT LINES
                         ' ResetItem clears the entry fields before the surcharge values are loaded
                         ' into them.
                         ResetItem()                                     'RESET DATA INPUT SCREEN FOR NEW LINE ITEM
@@ -1055,9 +1059,9 @@ ContinueAdd:
 
                                 'SET TAXES
                                 Select Case My.Settings.EnergyFuelSurchargeTax
-                                    ' Setting 0 reuses the TaxCode local as it was last set above,
-                                    ' which may come from the final discount line rather than the
-                                    ' item line. An empty code makes the surcharge untaxed.
+                                    ' Setting 0 reuses the item line's tax code, put back into
+                                    ' TaxCode above after the discount lines. An empty code makes
+                                    ' the surcharge untaxed.
                                     Case 0
                                         'tax code
                                         If TaxCode = "" Then
@@ -1128,6 +1132,7 @@ ContinueAdd:
                     Dim ItemDesc As String = Nothing                             'ACCOUNT ITEM DESCRIPTION
                     Dim ContractType As String = ""                     'ACCOUNT CONTRACT TYPE
                     Dim TaxCode As String = ""                          'ACCOUNT TAX CODE
+                    Dim ItemTaxCode As String = ""                      'ITEM LINE TAX CODE, KEPT FOR THE SURCHARGE
                     Dim taxauth As String = ""                          'TAX AUTHORITY
                     Dim Quantity As Double                              'ACCOUNT TOTAL QUANTITY
                     Dim UPR As Double = 0                               'ACCOUNT UNIT $ PER UNIT
@@ -1520,6 +1525,7 @@ bkcontract:
                                             AddItem(Item, ItemDesc, Quantity, UPR, Amount, ContractNum, ContractType, TaxCode, taxauth, TaxAmount, _
                                                     Tran_cd, iReceiptType, PayType, InvDate, DueDate, iTerm, iLocation, TankNum, iDriver, PpAmount, _
                                                     iDiscDays, Deposit, intLong, intLat, EnergyGallons, "", ExemptCodes, taxontax, taxontaxamount)
+                                            ItemTaxCode = TaxCode
 
                                             If dispDep = True Then
                                                 AddItem(My.Settings.DepositItem, "Deposit Refund", Quantity * -1, dispdepupr, FormatNumber((Quantity * -1) * dispdepupr, 2), 0, "", _
@@ -1643,6 +1649,7 @@ FormatLine2:
                     AddItem(Item, ItemDesc, Quantity, UPR, Amount, ContractNum, ContractType, TaxCode, taxauth, TaxAmount, _
                             Tran_cd, iReceiptType, PayType, InvDate, DueDate, iTerm, iLocation, TankNum, iDriver, PpAmount, _
                             iDiscDays, Deposit, intLong, intLat, EnergyGallons, "", ExemptCodes, taxontax, taxontaxamount)
+                    ItemTaxCode = TaxCode
 
                     'insert discounts
                     If Not isConsumptive Then
@@ -1716,6 +1723,7 @@ ContinueAdd2:
 
                     If addSurcharge = True And isConsumptive = False Then
                         addSurcharge = False                            'END SURCHARGES FUNCTION
+                        TaxCode = ItemTaxCode                           'TAKE THE ITEM LINE'S TAX CODE BACK FROM THE DISCOUNT LINES
                         ResetItem()                                     'RESET DATA INPUT SCREEN FOR NEW LINE ITEM
                         If My.Settings.FuelSurchargeTax Then
                             Dim SurchargeTax As New FuelSurchargeTax

@@ -55,6 +55,7 @@ Partial Public Class xRemoteInvoicing
         Dim loop_index As Integer = 0
         Dim trow As data.item_masterRow
         Dim otherTaxCode As String
+        Dim itemTaxCode As String
         Dim acctNumber As Long = 0
         Dim fPrice As String = ""
         Dim discCode As Long
@@ -799,6 +800,7 @@ New_Item:
 
                             AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
                                     dtd, dt, termCode, loc, tankNumber, driver, percentFull, excludeDisc, bDep, lat, [long], meter, GLNo, ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                            itemTaxCode = taxCode
 
                             ' The refund line has a negative quantity at the deposit price. For
                             ' example, 200 units at 0.10 gives -20.00. The flag is cleared so a
@@ -980,6 +982,7 @@ New_Item:
 
                             AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
                                     dtd, dt, termCode, loc, tankNumber, driver, percentFull, excludeDisc, bDep, lat, [long], meter, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                            itemTaxCode = taxCode
 
                             If bDeposit = True Then
                                 AddItem(My.Settings.DepositItem, "Deposit Refund", qty * -1, depAmt, FormatNumber(qty * -1 * depAmt, 2), 0, "", "", "", 0, tranCode, tranTyp, payTyp, _
@@ -1177,6 +1180,7 @@ no_contract_for_item:
                     itemDesc = ItemDescription(item, ItemDescriptionType.InternalOnly)
                     AddItem(item, itemDesc, qty, UnitPrice, prevamt, cCont, autoGroup, taxCode, "", tax, tranCode, tranTyp, payTyp, _
                                 dtd, dt, termCode, loc, tankNumber, driver, percentFull, excludeDisc, bDep, lat, [long], meter, "", ExemptCheck, otherTaxCode, taxontax, splitAcct, fPrice)
+                    itemTaxCode = taxCode
                     If Not isConsumptive Then
                         '
                         ' break down the item's discounts to the bill
@@ -1280,6 +1284,8 @@ no_contract_for_item:
                     ' On a split invoice ResetItem below raises the flag again, so each account gets
                     ' a surcharge line for its share. Credits never do.
                     addSurcharge = False
+                    ' Discount lines posted untaxed clear taxCode, so the surcharge takes the item line's code.
+                    taxCode = itemTaxCode
                     ResetItem()
                     'check for fueltaxcode selection form
                     If My.Settings.FuelSurchargeTax Then
