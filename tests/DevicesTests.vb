@@ -105,6 +105,13 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub SerialGpsClosesWithoutHavingOpened()
+        Dim receiver As New SerialGPS
+        receiver.Close()
+        Assert.False(receiver.Connected)
+    End Sub
+
+    <Fact>
     Public Sub GpsReadsThePositionWithWestNegative()
         Dim receiver As New GPS With {.CommPort = DeviceLines.Gps, .BaudRate = 4800, .Buffer = 300}
         receiver.Open()

@@ -93,7 +93,7 @@ Public Class SerialGPS
             iLong = Nothing
         Catch ex As Exception
         Finally
-            connect = comm.IsOpen                       'GPS returns to program either connected or not
+            connect = comm IsNot Nothing AndAlso comm.IsOpen 'GPS returns to program either connected or not
         End Try
     End Sub
     '--------------------------------
