@@ -86,8 +86,10 @@ Public Class DevicesTests
         Next
     End Sub
 
+    ' The receiver sends a sentence a second and SerialGPS reads every five: after it moves, the next
+    ' ticks report where it is now, not the older sentences still waiting on the line.
     <Fact>
-    Public Sub SerialGpsReadsThePositionWithWestNegative()
+    Public Sub SerialGpsReadsTheLatestPositionWithWestNegative()
         BelmeNia.My.MySettings.Default.GPSCommPort = DeviceLines.Gps
         Dim receiver As New SerialGPS With {.BaudRate = 4800}
         receiver.Open()
@@ -99,8 +101,16 @@ Public Class DevicesTests
             Loop
             Assert.Equal(43.0731, receiver.Latitude, 4)
             Assert.Equal(-89.4012, receiver.Longitude, 4)
+            lines.Command("gps " & DeviceLines.Gps & " -33.8688 151.2093")
+            until = Now.AddSeconds(12)
+            Do While receiver.Latitude > 0 And Now < until
+                Threading.Thread.Sleep(200)
+            Loop
+            Assert.Equal(-33.8688, receiver.Latitude, 4)
+            Assert.Equal(151.2093, receiver.Longitude, 4)
         Finally
             receiver.Close()
+            lines.Command("gps " & DeviceLines.Gps & " 43.0731 -89.4012")
         End Try
     End Sub
 

@@ -100,9 +100,9 @@ Public Class SerialGPS
     Private Sub timer_tick(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles timer.Elapsed
         Try
             If comm.IsOpen Then                     'read the port if it is still open
-                ' ReadLine returns a single line, so DecodeBuffer normally receives one sentence
-                ' with a trailing Cr.
-                DecodeBuffer(comm.ReadLine)         'Text string is begin translated here
+                ' ReadLine waits for a line and ReadExisting adds every line waiting behind it, so
+                ' the sentences sent since the last tick are all decoded and the latest is kept.
+                DecodeBuffer(comm.ReadLine & comm.ReadExisting) 'Text string is begin translated here
             Else
                 Open()                              'if port is closed then try to open it
             End If
@@ -164,13 +164,13 @@ Public Class SerialGPS
         Dim tempStrg2() As String                           'we are only using GGA since it is commonly used and gives us the best numbers
         Dim cntr As Integer
 
-        ' A line shorter than seven characters throws in Substring; timer_tick catches it, and the
-        ' remaining lines are skipped for this tick.
-        tempStrg = output.Split(ControlChars.Cr)            'batch could be long 9 to 12 lines or more.  Lines are formed with CR+LF.  Cr removed to allow multiple lines to be parsed (otherwise only the first string would be processed)
+        ' A line shorter than seven characters, such as the empty piece between Cr and Lf or part
+        ' of a sentence, holds no sentence and is passed over.
+        tempStrg = output.Split(ControlChars.Cr, ControlChars.Lf) 'batch could be long 9 to 12 lines or more.  Lines are formed with CR+LF.  Both removed to allow multiple lines to be parsed (otherwise only the first string would be processed)
         For cntr = 0 To UBound(tempStrg)
             ' Characters 3 to 5 hold the sentence type after "$" and the two-letter talker ID, so
             ' $GPGGA and $GNGGA both match.
-            If tempStrg(cntr).Substring(3, 3) = "GGA" Then  'Checking string identifer (GGA)
+            If tempStrg(cntr).Length > 6 AndAlso tempStrg(cntr).Substring(3, 3) = "GGA" Then 'Checking string identifer (GGA)
                 tempStrg2 = Split(tempStrg(cntr), ",")      'Split into an array of comman delimited values ($GPGGA	0=GGA String)
                 ' A GGA sentence has 15 comma fields, the checksum being attached to the last one.
                 ' Any other count is ignored.

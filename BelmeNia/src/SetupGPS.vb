@@ -109,7 +109,9 @@ Public Class SetupGPS
                 TextOutput.Text = Comm.InputStreamString
                 bytes = Comm.InputStream
             Else
-                Dim validLines() As String = Comm2.ReadLine().Split(ControlChars.CrLf)
+                ' A line and every line waiting behind it, so the lines sent since the last tick are
+                ' all read and the latest GGA is logged.
+                Dim validLines() As String = (Comm2.ReadLine() & Comm2.ReadExisting()).Split(ControlChars.CrLf)
                 ' These locals are fresh on every tick, so a tick without a GGA line logs 0 and
                 ' empty directions.
                 Dim ggaNumSat As Integer = 0
