@@ -402,6 +402,26 @@ Public Class DispatchTests
         Assert.Contains("Quantity:  150", mail)
     End Sub
 
+    <Fact>
+    Public Sub ACallDeclinedAsADuplicateClosesFuelCallWithCancel()
+        Dim result As DialogResult
+        Using f = OpenBoard()
+            UI.AnswerMessages(DialogResult.No)
+            OnDialog(Of FuelCall)(Sub(fc)
+                                      fc.ComboAccount.SelectedValue = 1001
+                                      Handler(fc, "ComboAccount_LostFocus")
+                                      fc.ComboTank.SelectedValue = 1
+                                      fc.ButtonSave.PerformClick()
+                                      result = fc.DialogResult
+                                  End Sub)
+            f.ButtonAddLPCall.PerformClick()
+            Check()
+            Assert.Equal("3", f.TextTotalCalls.Text)
+        End Using
+        Assert.StartsWith("BelmeNia: The customer and tank number you are entering already exists in the call records.", Said().Single)
+        Assert.Equal(DialogResult.Cancel, result)
+    End Sub
+
     ''' <summary>Runs act on the dialog of type T each time it shows, times times, from within its modal loop.</summary>
     Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T), Optional times As Integer = 1)
         Dim poll As New Timer With {.Interval = 100}

@@ -131,7 +131,7 @@ Partial Public Class FuelCall
             End If
             r("ITEM") = TextItem1.Text
             ' CDbl throws on non-numeric label text. The Catch handles it, so the row is not
-            ' added, but the form still closes.
+            ' added and the form closes with Cancel.
             r("BALANCE") = CDbl(LabelAccountBalance.Text)
             r("MODIFIED") = True
             If TextLastFillDate.Text <> Nothing Then r("lastFill") = TextLastFillDate.Text
@@ -189,13 +189,14 @@ Partial Public Class FuelCall
                     ds.Tables("U7LPCALLS").Rows.Add(r)
                 End If
             End If
+            ' OK tells the caller the call was saved: an edited row, or a new row that was added.
+            If Not isNew OrElse r.RowState = DataRowState.Added Then DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             ShowEx(ex, False, Nothing)
         Finally
-            ' This runs on every path, including after an exception or a declined duplicate. The
-            ' form always closes with OK, so DialogResult does not tell the caller whether a row
-            ' was added.
-            DialogResult = Windows.Forms.DialogResult.OK
+            ' After an exception or a declined duplicate the form closes with Cancel, so the
+            ' caller sends nothing.
+            If DialogResult <> Windows.Forms.DialogResult.OK Then DialogResult = Windows.Forms.DialogResult.Cancel
             Close()
         End Try
     End Sub
