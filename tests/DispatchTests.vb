@@ -422,6 +422,23 @@ Public Class DispatchTests
         Assert.Equal(DialogResult.Cancel, result)
     End Sub
 
+    <Fact>
+    Public Sub ACallForATankWhoseListedCallIsClosedIsAddedWithoutAsking()
+        Using f = OpenBoard()
+            f.ComboFilter.SelectedValue = 9
+            UI.Pump()
+            OnDialog(Of FuelCall)(Sub(fc)
+                                      fc.ComboAccount.SelectedValue = 1003
+                                      Handler(fc, "ComboAccount_LostFocus")
+                                      fc.ButtonSave.PerformClick()
+                                  End Sub)
+            f.ButtonAddLPCall.PerformClick()
+            Check()
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("CARLSON LODGE|LODGE TANK|0", Fields("SELECT LPNAME, LPTKDD, LPSTATUS FROM U7LPCALLS WHERE LPCNO = 1003 AND LPSTATUS < 7"))
+    End Sub
+
     ''' <summary>Runs act on the dialog of type T each time it shows, times times, from within its modal loop.</summary>
     Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T), Optional times As Integer = 1)
         Dim poll As New Timer With {.Interval = 100}

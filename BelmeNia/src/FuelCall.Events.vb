@@ -171,12 +171,13 @@ Partial Public Class FuelCall
                 End If
             End If
             ' The duplicate check runs before the new row is added, so the row cannot match
-            ' itself. It only scans rows already in the in-memory U7LPCALLS table. If the user
-            ' answers No, the row is never added and nothing is saved.
+            ' itself. It only scans rows already in the in-memory U7LPCALLS table, and only their
+            ' open calls (status 2 or lower) count. If the user answers No, the row is never added
+            ' and nothing is saved.
             If isNew Then
                 Dim found As Boolean = False
                 For Each rw As DataRow In ds.Tables("U7LPCALLS").Rows
-                    If rw("CNO") = r("CNO") And rw("SEQ") = r("SEQ") And r("STATUS") <= 2 Then found = True
+                    If rw("CNO") = r("CNO") And rw("SEQ") = r("SEQ") And rw("STATUS") <= 2 Then found = True
                 Next
                 If found Then
                     Dim result As DialogResult
