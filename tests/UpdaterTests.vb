@@ -224,6 +224,20 @@ Public Class UpdaterTests
         Assert.Equal("the local database", File.ReadAllText(Path.Combine(AppDir, "bad Data.mdb")))
     End Sub
 
+    <Fact>
+    Public Sub GetUpdateWhoseDownloadIsNotInTheTempFolderSaysSoAndKeepsTheProgram()
+        Dim installed = File.ReadAllBytes(Path.Combine(AppDir, "BelmeNia.exe"))
+        Serve(FtpFolder, "update.data", "0" & vbCrLf & "0" & vbCrLf & "0" & vbCrLf)
+        Dim f = OpenOlderUpdater()
+        UI.AnswerMessages()
+        ' The download of the build reports success, but no file of it is in the temp folder.
+        File.Delete(Path.Combine(Path.GetTempPath, "BelmeNia.exe"))
+        f.GetType.GetMethod("DownloadComplete", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New ComponentModel.AsyncCompletedEventArgs(Nothing, False, Nothing)})
+        UI.Pump()
+        Assert.StartsWith("Error: System.IO.FileNotFoundException", UI.Messages.Single)
+        Assert.Equal(installed, File.ReadAllBytes(Path.Combine(AppDir, "BelmeNia.exe")))
+    End Sub
+
     ''' <summary>Opens the updater's window and points its hosts at this run's stand-ins.</summary>
     Private Function OpenUpdater() As Global.Update.FormUpdate2
         UI.AnswerMessages()

@@ -251,6 +251,7 @@ Public Class FormMain
       w.Close()
 
     Catch ex As Exception
+      MessageBox.Show(ex.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
   End Sub
