@@ -255,6 +255,28 @@ Public Class DispatchTests
     End Sub
 
     <Fact>
+    Public Sub ATankWhoseOnlyCallIsClosedGetsABatchCall()
+        BelmeNia.My.MySettings.Default.EnergyShowKeepFull = True
+        Using f = OpenBoard()
+            ' The board shows the cancelled calls, CARLSON LODGE's among them.
+            f.ComboFilter.SelectedValue = 9
+            UI.Pump()
+            OnDialog(Of BatchDelivery)(Sub(d)
+                                           d.CheckDeliveryType.Checked = False
+                                           d.CheckRoute.Checked = True
+                                           d.TextRoute.Text = "A1"
+                                           d.CheckPercentFull.Checked = True
+                                           d.TextPercentFull.Text = "22"
+                                           d.ButtonOK.PerformClick()
+                                       End Sub)
+            f.ButtonBatch.PerformClick()
+            Check()
+        End Using
+        Assert.Empty(Said())
+        Assert.Equal("1003|1|0", Fields("SELECT LPCNO, LPSEQ, LPSTATUS FROM U7LPCALLS WHERE LPOUSR = 'KEEP FILL BATCH'"))
+    End Sub
+
+    <Fact>
     Public Sub TheBoardIsFilteredByRouteAndGroupAndColumnsAreHidden()
         Using f = OpenBoard()
             OnDialog(Of FilterCalls)(Sub(d)

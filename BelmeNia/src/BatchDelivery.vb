@@ -462,12 +462,11 @@ Public Class BatchDelivery
                 Else
                     row("BALANCE") = 0
                 End If
-                ' A tank that already has a row in U7LPCALLS with the same CNO and SEQ is not
-                ' added again. The STATUS test reads the new row, which was set to 0 above, so it
-                ' never stops a match.
+                ' A tank that already has an open call (STATUS 6 or below) in U7LPCALLS with the
+                ' same CNO and SEQ is not added again; a closed call does not stop it.
                 dNew = False
                 For Each row1 As DataRow In ds.Tables("U7LPCALLS").Rows
-                    If row1("CNO") = row("CNO") And row1("SEQ") = row("SEQ") And row("STATUS") <= 6 Then dNew = True
+                    If row1("CNO") = row("CNO") And row1("SEQ") = row("SEQ") And row1("STATUS") <= 6 Then dNew = True
                 Next
                 If dNew = False Then ds.Tables("U7LPCALLS").Rows.Add(row)
 
