@@ -181,6 +181,10 @@ Public Class BatchDelivery
         Dim dNew As Boolean
         Dim dCnt As String
         Dim a As String
+        If Me.CheckPercentFull.Checked = True And Not IsNumeric(Me.TextPercentFull.Text) Then
+            MessageBox.Show("Percent full must be numeric.", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         My.Settings.CheckDeliveryType = True
         Try
             Dim i As Object
