@@ -354,12 +354,16 @@ Public Class BatchDelivery
             sWhere = sWhere & String.Format("CTFUSE IN ({0})", a)
             cond = True
         End If
-        ' Closes the group opened in the starting WHERE text.
+        ' Closes the group opened in the starting WHERE text; with no criterion in it, the group
+        ' holds 1 = 1, as an empty group is no valid SQL.
+        If cond = False Then sBWHERE = sBWHERE & "1 = 1"
         sBWHERE = sBWHERE & ")"
         sWhere = sWhere & ")"
 
         ' The percent clause is added after the main group, joined to the criteria repeated from
         ' sWhere by OR when a computed fill or degree day filter is on, and by AND otherwise.
+        ' With no route or list criterion, sWhere holds only the closing ")" and the percent
+        ' clause stands alone in its group.
         If Me.CheckPercentFull.Checked = True Then
             If cond = True Then
                 If Me.CheckComputedFill.Checked = True Or Me.CheckDegreeDay.Checked = True Then
@@ -368,6 +372,7 @@ Public Class BatchDelivery
                     sBAND = "AND"
                 End If
             End If
+            If sWhere = ")" Then sBAND = ""
 
 
             If IsNothing(sBWHERE) = False Then
