@@ -255,6 +255,30 @@ Public Class DispatchTests
     End Sub
 
     <Fact>
+    Public Sub ABatchOnPercentFullAloneAsksForANumberAndTakesEveryDriverWhenNoneIsPicked()
+        BelmeNia.My.MySettings.Default.EnergyShowKeepFull = True
+        Using f = OpenBoard()
+            OnDialog(Of BatchDelivery)(Sub(d)
+                                           d.CheckDeliveryType.Checked = False
+                                           d.CheckPercentFull.Checked = True
+                                           d.TextPercentFull.Text = ""
+                                           d.ButtonOK.PerformClick()
+                                           Assert.True(d.Visible)
+                                           d.TextPercentFull.Text = "22"
+                                           d.CheckDriver.Checked = True
+                                           d.ListDrivers.ClearSelected()
+                                           d.ButtonOK.PerformClick()
+                                       End Sub)
+            f.ButtonBatch.PerformClick()
+            Check()
+            Assert.Equal("4", f.TextTotalCalls.Text)
+        End Using
+        Assert.Equal({"BelmeNia: Percent full must be numeric."}, Said())
+        ' Of the tanks at 22 percent or less, BERG DAIRY's already has an open call.
+        Assert.Equal("1|1003|1", Fields("SELECT COUNT(*), LPCNO, LPSEQ FROM U7LPCALLS WHERE LPOUSR = 'KEEP FILL BATCH'"))
+    End Sub
+
+    <Fact>
     Public Sub ATankWhoseOnlyCallIsClosedGetsABatchCall()
         BelmeNia.My.MySettings.Default.EnergyShowKeepFull = True
         Using f = OpenBoard()

@@ -279,8 +279,10 @@ Public Class BatchDelivery
             cond = True
         End If
 
+        ' Each list filter is left out while nothing in its list is selected, as an empty IN list
+        ' is no valid SQL.
         'Driver
-        If Me.CheckDriver.Checked = True Then
+        If Me.CheckDriver.Checked = True And Me.ListDrivers.SelectedItems.Count > 0 Then
             a = Nothing
             If cond = True Then sBWHERE = sBWHERE & sBAND
             If cond = True Then sWhere = sWhere & sBAND
@@ -300,7 +302,7 @@ Public Class BatchDelivery
         End If
 
         'Delivery Type
-        If Me.CheckDeliveryType.Checked = True Then
+        If Me.CheckDeliveryType.Checked = True And Me.ListDeliveryType.SelectedItems.Count > 0 Then
             a = Nothing
             If cond = True Then sBWHERE = sBWHERE & sBAND
             If cond = True Then sWhere = sWhere & sBAND
@@ -319,7 +321,7 @@ Public Class BatchDelivery
         End If
 
         'Fuel type
-        If Me.CheckFuelType.Checked = True Then
+        If Me.CheckFuelType.Checked = True And Me.ListFuelType.SelectedItems.Count > 0 Then
             a = Nothing
             If cond = True Then sBWHERE = sBWHERE & sBAND
             If cond = True Then sWhere = sWhere & sBAND
@@ -339,7 +341,7 @@ Public Class BatchDelivery
 
 
         'Fuel Use
-        If Me.CheckFuelUse.Checked = True Then
+        If Me.CheckFuelUse.Checked = True And Me.ListFuelUse.SelectedItems.Count > 0 Then
             a = Nothing
             If cond = True Then sBWHERE = sBWHERE & sBAND
             If cond = True Then sWhere = sWhere & sBAND
