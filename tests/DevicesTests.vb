@@ -255,6 +255,113 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub AMeterAsksAgainAfterAGarbledReply()
+        UI.AnswerMessages()
+        With BelmeNia.My.MySettings.Default
+            .MidcomInterface = "Smartlink"
+            .MidcomQtyType = "Net"
+        End With
+        Using hand As New MeterByHand(0)
+            ' The first reply to each request has a character garbled on the line in its gallons.
+            hand.Add("I"c, MeterByHand.Lines("SMARTLINK", "060124", "1200", "1", "1001", "M1", "2?0", "250", "M2", "0", "0", "END"))
+            hand.Add("I"c, MeterByHand.Lines("SMARTLINK", "060124", "1200", "1", "1001", "M1", "250", "250", "M2", "0", "0", "END"))
+            hand.Add("T"c, MeterByHand.Lines("T0601241200", "0601241203", "01", "007", "1", "5", "25", "2?", "0", "60.0", "STOPPED", "|"))
+            hand.Add("T"c, MeterByHand.Lines("T0601241200", "0601241203", "01", "007", "1", "5", "25", "25", "0", "60.0", "STOPPED", "|"))
+            Dim midcom As New Midcom With {.CommPort = MeterByHand.Port, .BaudRate = 9600}
+            midcom.Open()
+            Try
+                midcom.GetInfo(1)
+            Finally
+                midcom.Close()
+            End Try
+            Assert.Equal({1001.0, 2.5, 2.5}, {midcom.TicketNumber, midcom.QuantityGross, midcom.QuantityNet})
+            Dim meter As New eCount With {.CommPort = MeterByHand.Port, .BaudRate = 9600}
+            meter.Open()
+            Try
+                meter.GetMeterBlock(1)
+            Finally
+                meter.Close()
+            End Try
+            Assert.Equal("DATE 06/01/24 TIME 12:00,DATE 06/01/24 TIME 12:03,TRUCK 7,DRIVER 1,SALE # 5,GALLONS 2.5,GALLONS START 0.0,GALLONS FINISH 2.5", meter.MeterBlock)
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    ''' <summary>
+    ''' A meter the test answers for, on its own pair of pseudo-terminals (COM47, and COM47.device at
+    ''' its end): each request letter gets its replies in turn, the last one again once they run out,
+    ''' and a reply given in parts comes with the pause between them.
+    ''' </summary>
+    Private Class MeterByHand
+        Implements IDisposable
+
+        Public Const Port As Integer = 47
+        Private ReadOnly name As String = Path.GetFullPath("COM" & Port)
+        Private ReadOnly pause As Integer
+        Private ReadOnly link As Process
+        Private ReadOnly line As IO.Ports.SerialPort
+        Private ReadOnly listener As Threading.Thread
+        Private ReadOnly replies As New Dictionary(Of Char, Queue(Of String()))
+        Private closing As Boolean
+
+        Public Sub New(ByVal pause As Integer)
+            Me.pause = pause
+            link = Process.Start(New ProcessStartInfo("socat", String.Format("pty,raw,echo=0,link={0} pty,raw,echo=0,link={0}.device", name)) With {.UseShellExecute = False})
+            For i As Integer = 1 To 50
+                If File.Exists(name) And File.Exists(name & ".device") Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            line = New IO.Ports.SerialPort(name & ".device") With {.Encoding = Text.Encoding.GetEncoding(28591), .ReadTimeout = 100}
+            line.Open()
+            listener = New Threading.Thread(AddressOf Answer) With {.IsBackground = True}
+            listener.Start()
+        End Sub
+
+        Public Sub Add(ByVal request As Char, ParamArray parts() As String)
+            SyncLock replies
+                If Not replies.ContainsKey(request) Then replies(request) = New Queue(Of String())
+                replies(request).Enqueue(parts)
+            End SyncLock
+        End Sub
+
+        ' A reply's lines as a meter sends them, each ended by CR LF.
+        Public Shared Function Lines(ByVal ParamArray text() As String) As String
+            Return String.Join(vbCrLf, text) & vbCrLf
+        End Function
+
+        Private Sub Answer()
+            Do Until closing
+                Dim request As Char
+                Try
+                    request = ChrW(line.ReadByte())
+                Catch ex As TimeoutException
+                    Continue Do
+                End Try
+                Dim parts() As String = Nothing
+                SyncLock replies
+                    If replies.ContainsKey(request) Then parts = If(replies(request).Count > 1, replies(request).Dequeue, replies(request).Peek)
+                End SyncLock
+                If parts Is Nothing Then Continue Do
+                For i As Integer = 0 To parts.Length - 1
+                    If i > 0 Then Threading.Thread.Sleep(pause)
+                    line.Write(parts(i))
+                Next
+            Loop
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            closing = True
+            listener.Join()
+            line.Close()
+            link.Kill()
+            link.WaitForExit()
+            File.Delete(name)
+            File.Delete(name & ".device")
+        End Sub
+
+    End Class
+
+    <Fact>
     Public Sub EpsonReportLandsInThePrintersFile()
         UI.AnswerMessages()
         Dim printout As String = "COM" & DeviceLines.Epson & ".txt"

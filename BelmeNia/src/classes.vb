@@ -314,11 +314,12 @@ Public Class Midcom
         Dim v() As String
         Dim i As Integer
         i = 0
-        Try
-            ' Up to three attempts. Each one clears the fields, sends the request and waits 1
-            ' second for the 1-second timer to copy the reply into s. The loop ends early only
-            ' when a reply with enough lines was parsed.
-            For i = 1 To 3
+        ' Up to three attempts. Each one clears the fields, sends the request and waits 1
+        ' second for the 1-second timer to copy the reply into s. The loop ends early only
+        ' when a reply with enough lines was parsed; a reply that fails to convert clears the
+        ' fields again and the next attempt runs, so a ticket number of 0 still means no reading.
+        For i = 1 To 3
+            Try
                 ClearBuffer()
                 If My.Settings.MidcomInterface = "MID:COM 8000" Then
                     'Get all ticket data
@@ -349,9 +350,10 @@ Public Class Midcom
                         Exit For
                     End If
                 End If
-            Next
-        Catch
-        End Try
+            Catch
+                ClearBuffer()
+            End Try
+        Next
     End Sub
     '***************************************************************
     Public Sub PrintLine(ByVal sLine As String)

@@ -321,7 +321,8 @@ Public Class eCount
         End Try
     End Sub
     ''' <summary>
-    ''' Makes at most three tries. Values from an earlier call stay in place if every try fails.
+    ''' Makes at most three tries; a try whose reply fails to convert is logged and the next one
+    ''' runs. Values from an earlier call stay in place where every try fails to set them.
     ''' </summary>
     Public Sub GetMeterBlock(ByVal meter As Integer)
         Dim a() As String
@@ -331,57 +332,61 @@ Public Class eCount
         Dim sPreviousGross As String
         Try
             For i = 1 To 3
-                ClearBuffer()
-                If My.Settings.MidcomInterface = "MID:COM 8000" Then
-                    comm.Write(Chr(17))
-                    logMidcom("Chr(17)", "A")
-                    Thread.Sleep(1000)
+                Try
+                    ClearBuffer()
+                    If My.Settings.MidcomInterface = "MID:COM 8000" Then
+                        comm.Write(Chr(17))
+                        logMidcom("Chr(17)", "A")
+                        Thread.Sleep(1000)
 
-                    a = Split(s, vbCrLf, -1)
-                    If UBound(a) >= 5 Then
-                        iTicket = a(3)
-                        c = Split(a(4), " ", -1)
-                        iGQty = CDbl(c(1))
+                        a = Split(s, vbCrLf, -1)
+                        If UBound(a) >= 5 Then
+                            iTicket = a(3)
+                            c = Split(a(4), " ", -1)
+                            iGQty = CDbl(c(1))
 
-                        iNQty = CDbl(c(1))
-                        Exit For
+                            iNQty = CDbl(c(1))
+                            Exit For
+                        End If
+                    Else
+                        comm.Write("T")
+                        logMidcom("T", "A")
+
+                        Thread.Sleep(1000)
+                        a = Split(s, vbCrLf, -1)
+
+                        If UBound(a) > 10 Then
+                            sStart = a(0).Replace("T", "")
+                            sStop = a(1)
+                            sStart = "DATE " & sStart.Substring(0, 2) & "/" & sStart.Substring(2, 2) & "/" & _
+                                sStart.Substring(4, 2) & " TIME " & sStart.Substring(6, 2) & ":" & _
+                                sStart.Substring(8, 2)
+
+                            sStop = "DATE " & sStop.Substring(0, 2) & "/" & sStop.Substring(2, 2) & "/" & _
+                                sStop.Substring(4, 2) & " TIME " & sStop.Substring(6, 2) & ":" & _
+                                sStop.Substring(8, 2)
+                            ' Passing through CDbl drops leading zeros, so "007" prints as "TRUCK 7".
+                            sTruck = "TRUCK " & CType(CDbl(a(3)), String)
+                            sDriver = "DRIVER " & a(4)
+                            sSale = "SALE # " & a(5)
+                            sNetVol = "GALLONS " & CType((CDbl(a(7)) / 10.0), String)
+                            sGrossVol = "GALLONS " & CType((CDbl(a(6)) / 10.0), String)
+                            Dim grossTotal As Double = CDbl(a(6)) / 10.0
+                            Dim netTotal As Double = CDbl(a(7)) / 10.0
+
+                            ' Start is always 0.0 and finish equals this delivery's volume. Example: a
+                            ' raw 1234 gives "GALLONS 123.4" and "GALLONS FINISH 123.4".
+                            sPreviousNet = "GALLONS START 0.0"
+                            sPreviousGross = "GALLONS START 0.0"
+
+                            sNetTotal = "GALLONS FINISH " & FormatNumber(netTotal, 1)
+                            sGrossTotal = "GALLONS FINISH " & FormatNumber(grossTotal, 1)
+                            Exit For
+                        End If
                     End If
-                Else
-                    comm.Write("T")
-                    logMidcom("T", "A")
-
-                    Thread.Sleep(1000)
-                    a = Split(s, vbCrLf, -1)
-
-                    If UBound(a) > 10 Then
-                        sStart = a(0).Replace("T", "")
-                        sStop = a(1)
-                        sStart = "DATE " & sStart.Substring(0, 2) & "/" & sStart.Substring(2, 2) & "/" & _
-                            sStart.Substring(4, 2) & " TIME " & sStart.Substring(6, 2) & ":" & _
-                            sStart.Substring(8, 2)
-
-                        sStop = "DATE " & sStop.Substring(0, 2) & "/" & sStop.Substring(2, 2) & "/" & _
-                            sStop.Substring(4, 2) & " TIME " & sStop.Substring(6, 2) & ":" & _
-                            sStop.Substring(8, 2)
-                        ' Passing through CDbl drops leading zeros, so "007" prints as "TRUCK 7".
-                        sTruck = "TRUCK " & CType(CDbl(a(3)), String)
-                        sDriver = "DRIVER " & a(4)
-                        sSale = "SALE # " & a(5)
-                        sNetVol = "GALLONS " & CType((CDbl(a(7)) / 10.0), String)
-                        sGrossVol = "GALLONS " & CType((CDbl(a(6)) / 10.0), String)
-                        Dim grossTotal As Double = CDbl(a(6)) / 10.0
-                        Dim netTotal As Double = CDbl(a(7)) / 10.0
-
-                        ' Start is always 0.0 and finish equals this delivery's volume. Example: a
-                        ' raw 1234 gives "GALLONS 123.4" and "GALLONS FINISH 123.4".
-                        sPreviousNet = "GALLONS START 0.0"
-                        sPreviousGross = "GALLONS START 0.0"
-
-                        sNetTotal = "GALLONS FINISH " & FormatNumber(netTotal, 1)
-                        sGrossTotal = "GALLONS FINISH " & FormatNumber(grossTotal, 1)
-                        Exit For
-                    End If
-                End If
+                Catch ex As Exception
+                    Call BelmeNia.Helpers.ShowEx(ex, True, "ecountMeterBlock")
+                End Try
             Next
             ' Nine comma-separated fields, using net volumes when MidcomQtyType is "Net" and gross
             ' volumes otherwise.
