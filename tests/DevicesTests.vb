@@ -255,6 +255,37 @@ Public Class DevicesTests
     End Sub
 
     <Fact>
+    Public Sub AMeterReplyInTwoPartsIsReadWhole()
+        UI.AnswerMessages()
+        BelmeNia.My.MySettings.Default.MidcomInterface = "Smartlink"
+        Using hand As New MeterByHand(500)
+            hand.Add("I"c, MeterByHand.Lines("SMARTLINK", "060124", "1200", "1", "1001"), MeterByHand.Lines("M1", "250", "250", "M2", "0", "0", "END"))
+            hand.Add("T"c, MeterByHand.Lines("T0601241200", "0601241203", "01", "007", "1", "5"), MeterByHand.Lines("25", "25", "0", "60.0", "STOPPED", "|"))
+            ' Each request goes out three quarters of a second after the port opened, so a tick a
+            ' second after it comes between the reply's two parts.
+            Dim midcom As New Midcom With {.CommPort = MeterByHand.Port, .BaudRate = 9600}
+            midcom.Open()
+            Try
+                Threading.Thread.Sleep(750)
+                midcom.GetInfo(1)
+            Finally
+                midcom.Close()
+            End Try
+            Assert.Equal({1001.0, 2.5, 2.5}, {midcom.TicketNumber, midcom.QuantityGross, midcom.QuantityNet})
+            Dim meter As New eCount With {.CommPort = MeterByHand.Port, .BaudRate = 9600}
+            meter.Open()
+            Try
+                Threading.Thread.Sleep(750)
+                meter.GetInfo()
+            Finally
+                meter.Close()
+            End Try
+            Assert.Equal({2.5, 2.5}, {meter.QuantityGross, meter.QuantityNet})
+        End Using
+        Assert.Empty(UI.Messages)
+    End Sub
+
+    <Fact>
     Public Sub AMeterAsksAgainAfterAGarbledReply()
         UI.AnswerMessages()
         With BelmeNia.My.MySettings.Default

@@ -274,7 +274,7 @@ Public Class Midcom
                 comm.Rts = True
                 comm.Dtr = True
                 With timer
-                    .Interval = 1000
+                    .Interval = 100
                     .Start()
                 End With
             End If
@@ -315,7 +315,7 @@ Public Class Midcom
         Dim i As Integer
         i = 0
         ' Up to three attempts. Each one clears the fields, sends the request and waits 1
-        ' second for the 1-second timer to copy the reply into s. The loop ends early only
+        ' second while the timer adds what comes to s every 100 ms. The loop ends early only
         ' when a reply with enough lines was parsed; a reply that fails to convert clears the
         ' fields again and the next attempt runs, so a ticket number of 0 still means no reading.
         For i = 1 To 3
@@ -409,19 +409,19 @@ Public Class Midcom
         Try
             If comm.IsOpen = True Then
                 If comm.InBufferCount <> 0 Then
-                    ' s is replaced on each tick, not appended, so a reply spread across two ticks
-                    ' keeps only the later part.
+                    ' What came is added to s, so a reply spread across ticks is kept whole until
+                    ' ClearBuffer empties s for the next request.
                     comm.Read(comm.InBufferCount)
-                    s = comm.InputStreamString
+                    s &= comm.InputStreamString
                     If My.Settings.MidcomInterface <> "MID:COM 8000" Then
                         ' Once set, nothing in this class clears this flag.
-                        If s.Contains("Z") Then
+                        If comm.InputStreamString.Contains("Z") Then
                             _meterTicketPrinted = True
                         End If
                     End If
                     If My.Settings.LogMidcom = True Then
                         Dim log As New StreamWriter("midcomout.txt", True)
-                        log.WriteLine(String.Format("{0} - {1}", s, Now))
+                        log.WriteLine(String.Format("{0} - {1}", comm.InputStreamString, Now))
                         log.Flush()
                         log.Close()
                         log.Dispose()

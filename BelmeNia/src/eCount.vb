@@ -2,8 +2,8 @@ Imports System.Threading
 Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Drives the meter over Rs232. Commands are written and then waited out with fixed sleeps. Replies
-''' reach s only through the timer, which polls every 1000 ms, so a parser that sleeps less than a
-''' tick can see an older reply or Nothing.
+''' reach s only through the timer, which adds what came to s every 100 ms, so a parser that sleeps
+''' less than a tick can see Nothing or part of a reply.
 ''' </summary>
 Public Class eCount
     Private WithEvents comm As New Rs232
@@ -413,7 +413,7 @@ Public Class eCount
             comm.Write("J")
             logMidcom("J", "A")
             Thread.Sleep(500)
-            ' The reply reaches s on the timer's next tick, up to a second after it came.
+            ' The reply reaches s on the timer's next tick, up to 100 ms after it came.
             If s Is Nothing Then Thread.Sleep(1000)
             a = Split(s, vbCrLf, -1)
 
@@ -466,7 +466,7 @@ Public Class eCount
 
                 comm.Open()
                 With timer
-                    .Interval = 1000
+                    .Interval = 100
                     .Start()
                 End With
 
@@ -565,16 +565,17 @@ Public Class eCount
         Try
             If comm.IsOpen Then
                 ' Runs on a thread-pool thread, apart from the command methods that read s. Any
-                ' nonzero buffer count counts as data, and s is overwritten on each such tick.
+                ' nonzero buffer count counts as data, and it is added to s, so a reply spread
+                ' across ticks is kept whole until ClearBuffer empties s for the next command.
                 If comm.InBufferCount Then
                     comm.Read(comm.InBufferCount)
-                    s = comm.InputStreamString
-                    logMidcom(s, "M")
+                    s &= comm.InputStreamString
+                    logMidcom(comm.InputStreamString, "M")
 
 
                 End If
             Else
-                ' A closed port is reopened on the next tick, once per second.
+                ' A closed port is reopened on the next tick, ten times a second.
                 Open()
             End If
         Catch ex As Exception
