@@ -335,6 +335,7 @@ Partial Public Class FuelDispatch
             Timer.Start()
             ButtonEditLPCall.Text = "&Edit"
             ButtonEditLPCall.Enabled = True
+            EditingFuelCall.Dispose()
         End Try
 
     End Sub

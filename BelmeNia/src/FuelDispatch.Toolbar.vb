@@ -74,6 +74,7 @@ Partial Public Class FuelDispatch
             ' Runs even when the dialog or SendCalls fails, so Edit is enabled only while rows
             ' exist.
             ButtonEditLPCall.Enabled = (DataGridLPCalls.Rows.Count <> 0)
+            form.Dispose()
         End Try
     End Sub
 
@@ -499,6 +500,7 @@ Partial Public Class FuelDispatch
             ' The row count converts to Boolean, so any nonzero count enables Edit.
             ButtonEditLPCall.Enabled = DataGridLPCalls.RowCount
             TextTotalCalls.Text = DataGridLPCalls.RowCount
+            form.Dispose()
         End Try
 
     End Sub
