@@ -412,16 +412,17 @@ Public Class Midcom
                     ' What came is added to s, so a reply spread across ticks is kept whole until
                     ' ClearBuffer empties s for the next request.
                     comm.Read(comm.InBufferCount)
-                    s &= comm.InputStreamString
+                    Dim got As String = comm.InputStreamString
+                    s &= got
                     If My.Settings.MidcomInterface <> "MID:COM 8000" Then
                         ' Once set, nothing in this class clears this flag.
-                        If comm.InputStreamString.Contains("Z") Then
+                        If got.Contains("Z") Then
                             _meterTicketPrinted = True
                         End If
                     End If
                     If My.Settings.LogMidcom = True Then
                         Dim log As New StreamWriter("midcomout.txt", True)
-                        log.WriteLine(String.Format("{0} - {1}", comm.InputStreamString, Now))
+                        log.WriteLine(String.Format("{0} - {1}", got, Now))
                         log.Flush()
                         log.Close()
                         log.Dispose()

@@ -569,8 +569,9 @@ Public Class eCount
                 ' across ticks is kept whole until ClearBuffer empties s for the next command.
                 If comm.InBufferCount Then
                     comm.Read(comm.InBufferCount)
-                    s &= comm.InputStreamString
-                    logMidcom(comm.InputStreamString, "M")
+                    Dim got As String = comm.InputStreamString
+                    s &= got
+                    logMidcom(got, "M")
 
 
                 End If
